@@ -1,0 +1,3 @@
+Partial Public Class LogTypeBaseView
+    Inherits Framework.Gui.BaseView
+End Class

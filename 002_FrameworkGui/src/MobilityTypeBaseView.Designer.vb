@@ -1,0 +1,3 @@
+Partial Public Class MobilityTypeBaseView
+    Inherits Framework.Gui.BaseView
+End Class

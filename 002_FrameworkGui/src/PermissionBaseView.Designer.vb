@@ -1,0 +1,3 @@
+Partial Public Class PermissionBaseView
+    Inherits Framework.Gui.BaseView
+End Class

@@ -1,0 +1,113 @@
+Imports DratetixEBC.Common.Reports
+
+Public Class ReviewTypeReport
+    Inherits XLReport
+
+#Region " Private Members "
+    Private m_Table As Table
+#End Region
+
+#Region " Constructor(s) "
+    Public Sub New()
+        MyBase.New()
+        Me.Name = "ReviewTypeReport"
+        InitializeColumns()
+    End Sub
+
+    Public Sub New(ByVal Name As String)
+        MyBase.New()
+        Me.Name = Name
+        InitializeColumns()
+    End Sub
+#End Region
+
+#Region " Protected Methods "
+    Protected Overrides Sub InitializeRows()
+        Dim frm As New FrmProgress(Me.Name)
+        Try
+            Dim Facade As New Database.ReviewTypeFacade
+            Dim list As List(Of Common.Business.ReviewType)
+            Dim strWhere As String
+            strWhere = "[ReviewTypeID]<>0 "
+            If Me.FilterBy.Length > 0 Then
+                strWhere &= " AND " & Me.FilterBy
+            End If
+            strWhere &= " "
+            If Me.OrderBy.Length > 0 Then
+                strWhere &= Me.OrderBy
+            End If
+            Try
+                list = Facade.GetReviewTypeListWhere(strWhere)
+                frm.Progress.Minimum = 0
+                frm.Progress.Maximum = list.Count
+                frm.Show()
+                frm.ShowMessage("Initializing Worksheet(s)...", False)
+                frm.TopLevel = True
+
+                Dim row As Row = Nothing
+                Dim x As Integer = 1
+                For x = 0 To list.Count - 1
+                    If frm.Escape Then
+                        Exit Sub
+                    End If
+                    row = New Row(x)
+                    Try
+                        Dim obj As Common.Business.ReviewType
+                        obj = list.Item(x)
+                        Dim cellname As New Cell
+                        cellname.Value = obj.Name.ToString
+                        cellname.CellType = CellTypeEnum.Characters
+                        row.Cells.Add(cellname)
+
+                        Dim cellreviewtype As New Cell
+                        cellreviewtype.Value = obj.ReviewTypeID.ToString
+                        cellreviewtype.CellType = CellTypeEnum.Characters
+                        row.Cells.Add(cellreviewtype)
+
+                    Catch ex As Exception
+
+                    End Try
+
+                    m_Table.Rows.Add(row)
+                    frm.ShowMessage("Adding rows... (" & x.ToString & ") Row(s) added", False)
+                    frm.Progress.Value = x
+                    frm.Refresh()
+                    Application.DoEvents()
+                Next
+            Catch ex As Exception
+                Dim msg As New FrmMessage(ex.Message)
+                msg.ShowDialog()
+            End Try
+        Finally
+            frm.ShowMessage("Done", False)
+            frm.Progress.Value = frm.Progress.Maximum
+            frm.Refresh()
+            frm.Hide()
+            frm.Close()
+        End Try
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeColumns()
+        Dim sheet As New Sheet
+        sheet.Name = "ReviewType"
+        sheet.Table.Name = "ReviewType"
+        m_Table = sheet.Table
+
+        Dim cName As New Column
+        cName.Name = "Name"
+        cName.Index = 1
+        cName.Width = 125
+        m_Table.Columns.Add(cName)
+
+        Dim cReviewType As New Column
+        cReviewType.Name = "Review Type"
+        cReviewType.Index = 2
+        cReviewType.Width = 125
+        m_Table.Columns.Add(cReviewType)
+
+        Workbook.Worksheets.Add(sheet)
+    End Sub
+
+#End Region
+End Class

@@ -1,0 +1,130 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AccountListPane
+    Inherits Framework.Gui.BaseListPane
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents AccountList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ActiveHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents AlphaPartHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents IntegerPartHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents IsValidHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LastModifiedHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NumberHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents OpeningBalanceHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmiSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiDelete As System.Windows.Forms.ToolStripMenuItem
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AccountListPane))
+        Me.AccountList = New DratetixEBC.Common.OutlookGrid
+        Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiOpen = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiPrint = New System.Windows.Forms.ToolStripMenuItem
+        Me.cmiSelectAll = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiDelete = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextMenu1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'AccountList
+        '
+        Me.AccountList.ContextMenuStrip = Me.ContextMenu1
+        Me.AccountList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.AccountList.Location = New System.Drawing.Point(0, 0)
+        Me.AccountList.Name = StringTable.dnn(-2086230124)
+        Me.AccountList.Size = New System.Drawing.Size(667, 482)
+        Me.AccountList.TabIndex = 0
+        Me.AccountList.AllowDrop = True
+        '
+        'ContextMenu1
+        '
+        Me.ContextMenu1.Items.Add(Me.cmiNew)
+        Me.ContextMenu1.Items.Add(Me.ToolStripMenuItem0)
+        Me.ContextMenu1.Items.Add(Me.cmiOpen)
+        Me.ContextMenu1.Items.Add(Me.ToolStripMenuItem1)
+        Me.ContextMenu1.Items.Add(Me.cmiPrint)
+        Me.ContextMenu1.Items.Add(Me.cmiSelectAll)
+        Me.ContextMenu1.Items.Add(Me.ToolStripMenuItem2)
+        Me.ContextMenu1.Items.Add(Me.cmiDelete)
+        '
+        'cmiNew
+        '
+        Me.cmiNew.Name = StringTable.dnn(-2086230138)
+        Me.cmiNew.Size = New System.Drawing.Size(180, 22)
+        Me.cmiNew.Text = StringTable.dnn(-2086230133)
+        '
+        'ToolStripMenuItem0
+        '
+        Me.ToolStripMenuItem0.Name = StringTable.dnn(-2086230408)
+        Me.ToolStripMenuItem0.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiOpen
+        '
+        Me.cmiOpen.Name = StringTable.dnn(-2086230447)
+        Me.cmiOpen.Size = New System.Drawing.Size(180, 22)
+        Me.cmiOpen.Text = StringTable.dnn(-2086211116)
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = StringTable.dnn(-2086230457)
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiPrint
+        '
+        Me.cmiPrint.Image = Resources2.GetBitmap46()
+        Me.cmiPrint.Name = StringTable.dnn(-2086230472)
+        Me.cmiPrint.Size = New System.Drawing.Size(180, 22)
+        Me.cmiPrint.Text = StringTable.dnn(-2086230481)
+        '
+        'cmiSelectAll
+        '
+        Me.cmiSelectAll.Name = StringTable.dnn(-2086230498)
+        Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
+        Me.cmiSelectAll.Text = StringTable.dnn(-2086230519)
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = StringTable.dnn(-2086230278)
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiDelete
+        '
+        Me.cmiDelete.Image = Resources2.GetBitmap10()
+        Me.cmiDelete.Name = StringTable.dnn(-2086230317)
+        Me.cmiDelete.Size = New System.Drawing.Size(180, 22)
+        Me.cmiDelete.Text = StringTable.dnn(-2086209505)
+        '
+        'AccountListPane
+        '
+        Me.Controls.Add(Me.AccountList)
+        Me.Name = StringTable.dnn(-2086230333)
+        Me.ContextMenu1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

@@ -1,0 +1,95 @@
+Imports Common.Business
+Imports Database
+
+Friend Class AnnualRateDialog
+
+#Region "    Instance Fields    Private Fields"
+    Private _account As Account = Nothing
+#End Region
+
+#Region " Constructors "
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+#End Region
+
+#Region " Form Events "
+
+    'Reload Data
+    Private Sub UpdateAnnualForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            AccountIDEditor1.DataBind()
+        Catch ex As Exception
+        End Try
+    End Sub
+#End Region
+
+    Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
+        Me.Cursor = Cursors.WaitCursor
+        Dim pg As ProgressForm = Nothing
+        Dim nBER As Annual
+        Try
+            ' Without a selected account, or with an ID of zero or below, nothing is saved; the
+            ' Finally block still restores the cursor.
+            If _account Is Nothing Then Return
+            If _account.AccountID <= 0 Then Return
+            Dim fin As New AnnualFacade
+            Dim cri As String = Columns.Annual.AccountID & " = " & _account.AccountID.ToString
+            Dim nbrOfUpdated As Int32 = 0
+            pg = New ProgressForm("Modifying Annual ...")
+            pg.Show()
+            pg.ShowStatus("Retrieving Annual(s) ...", False)
+            Dim nBERList As List(Of Annual) = fin.GetAnnualListWhere(cri)
+            ' The maximum equals the record count, so the value set after each save never exceeds
+            ' it. With no records the loop is skipped and the dialog still returns OK.
+            pg.ProgressIndicator.Maximum = nBERList.Count
+            pg.ProgressIndicator.Value = 0
+            pg.ShowStatus("Loading Annual(s) by " & _account.Name & "...", False)
+            For Each nBER In nBERList
+                ' Cancel is checked before each record, so records saved earlier keep the new
+                ' value.
+                If pg.IsCancelRequested() Then Exit For
+                nBER.Value = numAnnual.Value
+                fin.UpdateAnnual(nBER)
+                nbrOfUpdated += 1
+                pg.ProgressIndicator.Value = nbrOfUpdated
+                Me.Refresh()
+                ' Lets the progress window handle a cancel click between records.
+                Application.DoEvents()
+            Next
+            pg.Hide()
+            pg.Close()
+            Me.Refresh()
+            Application.DoEvents()
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Catch ex As Exception
+            Return
+        Finally
+            pg = Nothing
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    Private Function GetID() As Int32
+        Dim fry As New Database.AccountFacade
+        Try
+            Return fry.GetAllAccounts()(0).AccountID
+        Catch ex As Exception
+        End Try
+    End Function
+
+    Private Sub AccountIDEditor1_AddNewItemClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountIDEditor1.AddNewItemClicked
+        MessageBox.Show("Temporarily disabled. Please contact Manager!", "Add Account", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Return
+    End Sub
+
+    Private Sub AccountIDEditor1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountIDEditor1.SelectedValueChanged
+        Try
+            Dim cbo As ComboBox = CType(sender, ComboBox)
+            ' The account is set only here.
+            _account = CType(cbo.SelectedItem, Account)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+End Class

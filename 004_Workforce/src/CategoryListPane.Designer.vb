@@ -1,0 +1,118 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CategoryListPane
+    Inherits Framework.Gui.BaseListPane
+
+    Friend WithEvents CategoryList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents AcronymHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents DescriptionHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents SequenceHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmiSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmiDelete As System.Windows.Forms.ToolStripMenuItem
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+    End Sub
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    '
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CategoryListPane))
+        Me.CategoryList = New ArkitechEBC.Common.OutlookGrid
+        Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiOpen = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiPrint = New System.Windows.Forms.ToolStripMenuItem
+        Me.cmiSelectAll = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator
+        Me.cmiDelete = New System.Windows.Forms.ToolStripMenuItem
+        Me.ContextMenu1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'CategoryList
+        '
+        Me.CategoryList.ContextMenuStrip = Me.ContextMenu1
+        Me.CategoryList.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.CategoryList.Location = New System.Drawing.Point(0, 0)
+        Me.CategoryList.Name = "CategoryList"
+        Me.CategoryList.Size = New System.Drawing.Size(667, 482)
+        Me.CategoryList.TabIndex = 0
+        Me.CategoryList.AllowDrop = True
+        '
+        'ContextMenu1
+        '
+        Me.ContextMenu1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmiNew, Me.ToolStripMenuItem0, Me.cmiOpen, Me.ToolStripMenuItem1, Me.cmiPrint, Me.cmiSelectAll, Me.ToolStripMenuItem2, Me.cmiDelete})
+        '
+        'cmiNew
+        '
+        Me.cmiNew.Name = "cmiNew"
+        Me.cmiNew.Size = New System.Drawing.Size(180, 22)
+        Me.cmiNew.Text = "New Category"
+        '
+        'ToolStripMenuItem0
+        '
+        Me.ToolStripMenuItem0.Name = "ToolStripMenuItem0"
+        Me.ToolStripMenuItem0.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiOpen
+        '
+        Me.cmiOpen.Name = "cmiOpen"
+        Me.cmiOpen.Size = New System.Drawing.Size(180, 22)
+        Me.cmiOpen.Text = "Open Category..."
+        '
+        'ToolStripMenuItem1
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiPrint
+        '
+        Me.cmiPrint.Image = Resources2.GetBitmap46()
+        Me.cmiPrint.Name = "cmiPrint"
+        Me.cmiPrint.Size = New System.Drawing.Size(180, 22)
+        Me.cmiPrint.Text = "&Print..."
+        '
+        'cmiSelectAll
+        '
+        Me.cmiSelectAll.Name = "cmiSelectAll"
+        Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
+        Me.cmiSelectAll.Text = "Select &All"
+        '
+        'ToolStripMenuItem2
+        '
+        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        '
+        'cmiDelete
+        '
+        Me.cmiDelete.Image = Resources2.GetBitmap10()
+        Me.cmiDelete.Name = "cmiDelete"
+        Me.cmiDelete.Size = New System.Drawing.Size(180, 22)
+        Me.cmiDelete.Text = "&Delete"
+        '
+        'CategoryListPane
+        '
+        Me.Controls.Add(Me.CategoryList)
+        Me.Name = "CategoryListPane"
+        Me.ContextMenu1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

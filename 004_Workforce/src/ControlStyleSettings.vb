@@ -1,0 +1,57 @@
+Imports System.ComponentModel
+
+''' <summary>
+''' Lets a property grid expand this object into its own properties.
+''' </summary>
+<TypeConverter(GetType(ExpandableObjectConverter))> _
+Friend NotInheritable Class ControlStyleSettings
+
+    Private _alignment As DrawAlignment = CType(0, DrawAlignment)
+    Private _spacing As DrawAlignment = CType(2, DrawAlignment)
+    Private _layout As LineStyle = Nothing
+    ''' <summary>
+    ''' The owner control is invalidated whenever Alignment or Spacing changes.
+    ''' </summary>
+    Private _owner As Control = Nothing
+
+    Friend Sub New(ByVal owner As Control)
+        _owner = owner
+        _layout = New LineStyle(owner)
+    End Sub
+
+    Public ReadOnly Property Layout() As LineStyle
+        Get
+            Return _layout
+        End Get
+    End Property
+
+    Public Property Alignment() As DrawAlignment
+        Get
+            Return _alignment
+        End Get
+        Set(ByVal value As DrawAlignment)
+            ' A repaint is requested only when the value actually changes.
+            If _alignment <> value Then
+                _alignment = value
+                _owner.Invalidate()
+            End If
+        End Set
+    End Property
+
+    Public Property Spacing() As DrawAlignment
+        Get
+            Return _spacing
+        End Get
+        Set(ByVal value As DrawAlignment)
+            If _spacing <> value Then
+                _spacing = value
+                _owner.Invalidate()
+            End If
+        End Set
+    End Property
+
+    Public Overrides Function ToString() As String
+        Return StringTable.dnn(-2086219375) & Me.GetType().Name & StringTable.dnn(-2086219367)
+    End Function
+
+End Class

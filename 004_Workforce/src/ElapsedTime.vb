@@ -1,0 +1,75 @@
+''' <summary>
+''' Turns the span between two dates into whole days, hours and minutes plus display text. Call
+''' Calculate before any getter, or the numbers stay zero and the text is Nothing.
+''' </summary>
+Friend Class ElapsedTime
+
+#Region " Class Properties "
+    Private _di As Long
+    Private _ho As Long
+    Private _mins As Long
+    Private _days As Long
+    Private _ot As String
+#End Region
+
+#Region " Constructors "
+    Public Sub New()
+    End Sub
+#End Region
+
+#Region " Class Methods "
+    Public Sub Calculate(ByVal from As DateTime, ByVal [to] As DateTime)
+        Try
+            ' The week arguments only matter for week intervals. The result is negative when [to]
+            ' is before from.
+            _days = DateDiff(DateInterval.Day, from, [to], FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1)
+            ' For a two-day span: 48 hours, 2880 minutes, and 16 for the work-shift value.
+            _di = CInt(_days * 24)
+            _mins = CInt(_di * 60)
+            _ho = CInt(_days * 8)
+            If (_di > 23) Then
+                If (_days = 1) Then
+                    _ot = "Day"
+                ElseIf (_days = 0) Then
+                    _ot = String.Empty
+                Else
+                    _ot = (_days & " Day")
+                End If
+            End If
+            If (_di = 1) Then
+                _ot &= " Hour"
+            Else
+                _ot &= (_di & " Hours")
+            End If
+            If (_mins = 1) Then
+                _ot &= " Minute"
+            Else
+                _ot &= (_mins & " Minutes")
+            End If
+        Catch x As Exception
+            ' CInt throws OverflowException once minutes pass the Integer range, at about
+            ' 1,491,308 days. The message then becomes the text, and fields assigned before the
+            ' throw keep their values.
+            _ot = x.Message.ToString()
+        End Try
+    End Sub
+#End Region
+
+#Region " Class Properties "
+    Public Function GetHours() As Long
+        Return _di
+    End Function
+    Public Function GetWorkShifts() As Long
+        Return _ho
+    End Function
+    Public Function GetMinutes() As Long
+        Return _mins
+    End Function
+    Public Function GetDays() As Long
+        Return _days
+    End Function
+    Public Overrides Function ToString() As String
+        Return _ot
+    End Function
+#End Region
+End Class

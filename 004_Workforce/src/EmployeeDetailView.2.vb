@@ -1,0 +1,472 @@
+Imports Framework.Gui
+
+Partial Friend NotInheritable Class EmployeeDetailView
+    Inherits EmployeeBaseView
+
+    ''' <summary>
+    ''' Exactly one section button is checked at a time. Each of these handlers clears the other
+    ''' eleven and then selects its own panel, so a new section needs a Checked = False line added
+    ''' to every handler.
+    ''' </summary>
+    Private Sub OnPanelOneSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        GrantNav.Checked = True
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        TargetNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = GrantPanel
+    End Sub
+
+    Private Sub OnPanelTwoSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        PhotoNav.Checked = True
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        ReviewNav.Checked = False
+        TargetNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = PhotoPanel
+    End Sub
+
+    Private Sub OnPanelThreeSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        ReviewNav.Checked = True
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        TargetNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = ReviewPanel
+    End Sub
+
+    ''' <summary>
+    ''' In this handler and the next three, the checked button is set in its place among the others
+    ''' rather than first. The outcome is the same as in the handlers above.
+    ''' </summary>
+    Private Sub OnPanelFourSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        TargetNav.Checked = False
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = True
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = FourthPanel
+    End Sub
+
+    Private Sub OnPanelFiveSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        TargetNav.Checked = False
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = True
+        SectionHost.SelectedPanel = FifthPanel
+    End Sub
+
+    Private Sub OnPanelSixSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        TargetNav.Checked = False
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = True
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = SixthPanel
+    End Sub
+
+    Private Sub OnPanelSevenSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        TargetNav.Checked = False
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        SeventhNav.Checked = True
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = SeventhPanel
+    End Sub
+
+    Private Sub OnPanelEightSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+        TargetNav.Checked = True
+        GeneralNav.Checked = False
+        DetailsNav.Checked = False
+        AnnualNav.Checked = False
+        DocumentNav.Checked = False
+        GrantNav.Checked = False
+        PhotoNav.Checked = False
+        ReviewNav.Checked = False
+        SeventhNav.Checked = False
+        SixthNav.Checked = False
+        FourthNav.Checked = False
+        FifthNav.Checked = False
+        SectionHost.SelectedPanel = TargetPanel
+    End Sub
+
+    Private Sub OnFirstLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowFirstReport()
+    End Sub
+
+    Private Sub OnSecondLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowSummaryReport()
+    End Sub
+
+    Private Sub ShowFirstReport()
+        Try
+            ' The document is built for the Employee current at click time. Any exception while
+            ' opening it is caught, so the link click then shows nothing.
+            Dim dlg As New EmployeeOfferDocument(Employee)
+            dlg.Execute()
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ShowSummaryReport()
+        Try
+            Dim dlg As New EmployeeSummaryLauncher(Employee)
+            dlg.Execute()
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Export()
+        Try
+            Dim dlg As New ReportDocument()
+            ' Export and Print both build the report from Employee.ToString(), so any change to
+            ' that string changes what is exported and printed.
+            dlg.SetSource(Employee.ToString())
+
+            dlg.Normalize()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Print()
+        Try
+            Dim dlg As New ReportDocument()
+            dlg.SetSource(Employee.ToString())
+            dlg.PrintReport()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Refresh()
+        Try
+            ' Nothing is reloaded here directly. The view only raises NotifyChange with the
+            ' current Employee wrapped in EmployeeEventArgs.
+            NotifyChange(Me, New ChangeEventArgs(New Common.EmployeeEventArgs(Employee)))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Delete()
+        Try
+            ' Deletion is left to the base view. An exception raised there does not reach the
+            ' caller.
+            MyBase.Delete()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Cut()
+        Try
+            ' Cut, Copy and Paste act on the focused control. If no control has focus, or the
+            ' focused control doesn't implement IEditControl, the call ends in the catch and
+            ' nothing happens.
+            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Copy()
+        Try
+            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Paste()
+        Try
+            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#Region " Sections' Buttons Clicked Events "
+
+    Private Sub OnDialogOneClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The cursor is reset after the Try block. Because the catch swallows any exception from
+        ' the dialog or the rebind, the cursor always returns to the default.
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New StatusView
+            dlg.ShowDialog()
+
+            ' The editor is bound again after the dialog closes, so entries changed in the
+            ' maintenance dialog show up in its list. This happens however the dialog was closed.
+            StatusEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OnCategoryChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Visibility is worked out again from the status combo's current value on every category
+        ' change, so it never depends on the value before the change.
+        UpdateDependentControlVisibility()
+    End Sub
+
+    Private Sub UpdateDependentControlVisibility()
+        Try
+
+            ' The separation date is hidden only when the status combo's selected value equals 25;
+            ' every other value shows it. If the cast or the comparison throws, the catch leaves
+            ' the editor's visibility as it was.
+            If CType(StatusEditor, ArkitechEBC.Common.XPComboLabel).SelectedValue = 25 Then
+                SeparationDateEditor.Visible = False
+            Else
+                SeparationDateEditor.Visible = True
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub OnDialogTwoClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New CityForm
+            dlg.ShowDialog()
+
+            CityIdEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OnDialogThreeClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New CodeForm
+            dlg.ShowDialog()
+
+            CodeEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OnDialogFourClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New DepartmentForm
+            dlg.ShowDialog()
+
+            DepartmentIdEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+
+    Private Sub OnDialogFiveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New DistrictForm
+            dlg.ShowDialog()
+
+            DistrictEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+
+    Private Sub OnDialogSixClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New GenderTypeForm
+            dlg.ShowDialog()
+
+            GenderTypeEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogSevenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New LaborerForm
+            dlg.ShowDialog()
+
+            LaborerEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogEightClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New LocationForm
+            dlg.ShowDialog()
+
+            LocationEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogNineClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New MobilityTypeForm
+            dlg.ShowDialog()
+
+            MobilityTypeEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogTenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New PlanForm
+            dlg.ShowDialog()
+
+            PlanEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogElevenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New PositionForm
+            dlg.ShowDialog()
+
+            PositionEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogTwelveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New ReferenceForm
+            dlg.ShowDialog()
+
+            ReferenceEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogThirteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New EmployeeForm
+            dlg.ShowDialog()
+
+            ' EmployeeForm maintains the records behind the supervisor list, so the supervisor
+            ' editor is the one bound again here.
+            SupervisorEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+    Private Sub OnDialogFourteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New VeteranTypeForm
+            dlg.ShowDialog()
+
+            VeteranTypeEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OnDialogFifteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        Cursor = Cursors.WaitCursor
+
+        Try
+            Dim dlg As New StatusView
+            dlg.ShowDialog()
+
+            ' This opens the same StatusView as OnDialogOneClicked, but binds the W4 status editor
+            ' again instead of StatusEditor.
+            W4StatusEditor.DataBind(Employee)
+        Catch ex As Exception
+        End Try
+
+        Cursor = Cursors.Default
+    End Sub
+#End Region
+
+
+End Class

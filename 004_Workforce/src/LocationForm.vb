@@ -1,0 +1,89 @@
+Imports Common
+Imports Framework.Gui
+
+Partial Class LocationForm
+
+   Public Sub New()
+      MyBase.New()
+
+      'This call is required by the Windows Form Designer.
+      InitializeComponent()
+
+      'Add any initialization after the InitializeComponent() call
+      MyType = "Location"
+      AddHandler Me.Load, AddressOf LocationForm_Load
+   End Sub
+
+   ''' <summary>
+   ''' The record goes to LocationView only after InitializeComponent has created it, and before
+   ''' Load calls InitializeView.
+   ''' </summary>
+   Public Sub New(ByVal record As Common.Business.Location)
+      MyBase.New()
+      'This call is required by the Windows Form Designer.
+      InitializeComponent()
+      MyType = "Location"
+      Me.LocationView.NotifyChange(Me, New ChangeEventArgs(New LocationEventArgs(record)))
+
+      'Add any initialization after the InitializeComponent() call
+      AddHandler Me.Load, AddressOf LocationForm_Load
+   End Sub
+
+   Private Sub LocationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+      Me.LocationView.InitializeView()
+   End Sub
+
+   Public Overrides Sub Close13()
+      Me.Close()
+   End Sub
+   Public Overrides Sub CreateNew()
+      ' A new empty Location takes the same NotifyChange path as a record passed to the
+      ' constructor.
+      Me.LocationView.NotifyChange(Me, New ChangeEventArgs(New LocationEventArgs(New Common.Business.Location())))
+   End Sub
+   Public Overrides Sub Delete()
+      Me.LocationView.Delete()
+   End Sub
+   Public Overrides Sub MoveNext()
+      Me.LocationView.MoveToNext()
+   End Sub
+   Public Overrides Sub MovePrevious()
+      Me.LocationView.MoveToPrevious()
+   End Sub
+   Public Overrides Sub Print()
+      Me.LocationView.Print()
+   End Sub
+   Public Overrides Sub Export20()
+      Me.LocationView.Export()
+   End Sub
+   Public Overrides Sub SaveAndClose()
+      Me.LocationView.Save()
+      My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
+      Me.Close13()
+   End Sub
+
+   ''' <summary>
+   ''' The sound blocks until it finishes. Me.Refresh then calls this class's override, which
+   ''' refreshes the view. An exception from Save skips both.
+   ''' </summary>
+   Public Overrides Sub Save3()
+      Me.LocationView.Save()
+      My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
+      Me.Refresh()
+   End Sub
+   Public Overrides Sub Cut20()
+      Me.LocationView.Cut()
+   End Sub
+   Public Overrides Sub Copy20()
+      Me.LocationView.Copy()
+   End Sub
+   Public Overrides Sub Paste()
+      Me.LocationView.Paste()
+   End Sub
+   Public Overrides Sub Refresh()
+      Me.LocationView.Refresh()
+   End Sub
+   Public Overrides Sub Undo()
+      Me.LocationView.Undo()
+   End Sub
+End Class

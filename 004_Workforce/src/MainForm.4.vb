@@ -1,0 +1,509 @@
+Partial Friend NotInheritable Class MainForm
+    Inherits DevComponents.DotNetBar.Office2007Form
+    Implements Manco.Licensing.ILicenseKeyProvider
+
+#Region "Command Handlers"
+
+    Private Sub ShowHelpContents(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Help.ShowHelp(Me, PathUtilities.GetDataDirectoryPath(), HelpNavigator.TableOfContents)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ShowHelpIndex(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Help.ShowHelp(Me, PathUtilities.GetDataDirectoryPath(), HelpNavigator.Index)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenUtilityDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim image As New AboutForm()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenAccounts(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Accounts))
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub CheckActivePane(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If ContentHost.Controls.Count > 0 Then
+                If TypeOf ContentHost.Controls(0) Is EmployeeListPane Then
+                    DirectCast(ContentHost.Controls(0), EmployeeListPane).Check()
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenDepartments(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Departments))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenLookupDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim image As DocumentForm = New DocumentForm()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenGraphs(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.GraphsButton.Checked = True
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Graphs))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenEmployees(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Employees))
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Me.Close()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ExportActivePane(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If ContentHost.Controls.Count > 0 Then
+                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Export()
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub UncheckActivePane(ByVal sender As Object, ByVal e As EventArgs)
+        If ContentHost.Controls.Count > 0 Then
+            If TypeOf ContentHost.Controls(0) Is EmployeeListPane Then
+                DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).UnCheck()
+            End If
+        End If
+    End Sub
+
+    Private Sub OpenApplicants(ByVal sender As Object, ByVal e As EventArgs)
+        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Applicants))
+    End Sub
+
+    Private Sub OpenLocations(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Locations))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenUsers(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Users))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenPermissions(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Permissions))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenActivePane(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If ContentHost.Controls.Count > 0 Then
+                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Open()
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenEhDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim image As New CompanyForm()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenPositions(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Positions))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub PrintActivePane2(ByVal sender As Object, ByVal e As EventArgs)
+
+        If ContentHost.Controls.Count > 0 Then
+            If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Print()
+            End If
+        End If
+
+    End Sub
+
+    Private Sub OpenReferences(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.References))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenJmDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim image As New ReviewForm()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub SelectAllInActivePane(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            If ContentHost.Controls.Count > 0 Then
+                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    CType(ContentHost.Controls(0), Framework.Gui.BaseListPane).SelectAll()
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenKkDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim image As New TargetForm()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenAccruals(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Accruals))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub GenerateAccrualReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.AccrualReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateApplicantReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.ApplicantReport()
+            report.OrderBy = StringTable.GetString(-2086209913) & Database.Columns.Applicant.LastNameColumn & StringTable.GetString(-2086210192)
+            report.OrderBy &= Database.Columns.Applicant.FirstNameColumn & StringTable.GetString(-2086210192)
+            report.OrderBy &= Database.Columns.Applicant.MiddleNameColumn
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateTargetReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.TargetReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New EmployeeReport2()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateDepartmentReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.DepartmentReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateDocumentReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.DocumentReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateEmployeeReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.EmployeeReport()
+            report.OrderBy = StringTable.GetString(-2086209913) & Database.Columns.Employee.LastNameColumn & StringTable.GetString(-2086210192)
+            report.OrderBy &= Database.Columns.Employee.FirstNameColumn & StringTable.GetString(-2086210192)
+            report.OrderBy &= Database.Columns.Employee.MiddleNameColumn
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateAnnualReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Dim annualReport As Framework.Reports.AnnualReport
+        Dim image As Database.AccountFacade
+        Dim view As String
+        Dim accountid As Integer
+        Try
+            image = New Database.AccountFacade
+            view = Database.Columns.Account.NameColumn & StringTable.GetString(-2086211832)
+            accountid = image.GetAccountListWhere(view)(0).AccountID
+            annualReport = New Framework.Reports.AnnualReport
+            annualReport.FilterBy = Database.Columns.Annual.AccountIDColumn & StringTable.GetString(-2086211602) & accountid.ToString
+            annualReport.Generate()
+        Catch ex As Exception
+            MessageBox.Show(StringTable.GetString(-2086211626), StringTable.GetString(-2086211703), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateLocationReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.LocationReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateScoreReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.ScoreReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GeneratePlanReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.PlanReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateReviewReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.ReviewReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateGrantReport(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim report As New Framework.Reports.GrantReport()
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub GenerateEmployeeReportByStatus(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim image As Database.StatusFacade = New Database.StatusFacade
+            Dim order As String = Database.Columns.Status.NameColumn & StringTable.GetString(-2086211995)
+            Dim statusId As Integer = image.GetStatusListWhere(order)(0).StatusID
+            Dim report As New Framework.Reports.EmployeeReport()
+            report.FilterBy = Database.Columns.Employee.StatusIDColumn & StringTable.GetString(-2086211602) & statusId.ToString
+            report.OrderBy = Database.Columns.Employee.LastNameColumn
+            report.Generate()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub OpenHgDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim frmOptions As GrantForm = New GrantForm
+            frmOptions.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenImDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim frmAbout As PhotoForm = New PhotoForm
+            frmAbout.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenHome(ByVal sender As Object, ByVal e As EventArgs)
+        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Home))
+    End Sub
+
+    Private Sub OpenIlDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            Dim forms As New PlanForm()
+            forms.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenGrants(ByVal sender As Object, ByVal e As EventArgs)
+        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Grants))
+    End Sub
+
+    Private Sub OpenPhotos(ByVal sender As Object, ByVal e As EventArgs)
+        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Photos))
+    End Sub
+
+    Private Sub OpenReviews(ByVal sender As Object, ByVal e As EventArgs)
+        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Reviews))
+    End Sub
+
+    Private Sub OpenReports(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            ContentHost.ReportsButton.Checked = True
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Reports))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenDiagram(ByVal e As Object, ByVal e2 As EventArgs)
+        Try
+            ContentHost.DiagramButton.Checked = True
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Diagram))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenLists(ByVal e As Object, ByVal e2 As EventArgs)
+        Try
+            ContentHost.ListsButton.Checked = True
+            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Lists))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OpenSetupDialog(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim forms As New System.Windows.Forms.Form
+            forms = CType(Activator.CreateInstance(GetType(SetupForm), True), System.Windows.Forms.Form)
+            forms.ShowDialog()
+        Catch ex As Exception
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub NoOpHandler(ByVal sender As Object, ByVal e As EventArgs)
+    End Sub
+
+    Private Sub ToggleSerializeLogin(ByVal sender As Object, ByVal e As EventArgs)
+        Dim Result As DialogResult
+        Dim frmstatus As SetPasswordDialog
+        Dim login As Common.Business.Login
+        Dim facade As Database.LoginFacade
+        Dim encrypted As String
+        Dim bResult As DialogResult
+        Try
+            If Not SettingsAccess.GetSettings().SerializeValue Then
+                Result = MessageBox.Show(StringTable.GetString(-2086212015) & Environment.NewLine & StringTable.GetString(-2086212083), StringTable.GetString(-2086211886), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                If Result = DialogResult.Yes Then
+                    frmstatus = New SetPasswordDialog
+                    Result = frmstatus.ShowDialog()
+                    If Result = DialogResult.OK Then
+                        facade = New Database.LoginFacade
+                        login = facade.GetAllLogins()(0)
+                        If (Not login Is Nothing) Then
+                            encrypted = HighBitSwapper.ToggleHighBit(frmstatus.txtName.Text)
+                            login.Password = encrypted
+                            facade.UpdateLogin(login)
+                            MessageBox.Show(StringTable.GetString(-2086211896) & Environment.NewLine & StringTable.GetString(-2086212229) & Environment.NewLine & Environment.NewLine & StringTable.GetString(-2086212293), StringTable.GetString(-2086211775), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                            SettingsAccess.GetSettings().SerializeValue = True
+                        End If
+
+                    End If
+                End If
+            Else
+                bResult = MessageBox.Show(StringTable.GetString(-2086212334) & Environment.NewLine & StringTable.GetString(-2086212083), StringTable.GetString(-2086212158), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                If bResult = DialogResult.Yes Then
+                    SettingsAccess.GetSettings().SerializeValue = False
+                End If
+            End If
+            SettingsAccess.GetSettings().Save()
+
+            Me.UpdateSerializationStatus()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Gets the license parameter.
+    ''' </summary>
+    ''' <value>The license parameters.</value>
+    Public ReadOnly Property LicenseParameters() As String Implements Manco.Licensing.ILicenseKeyProvider.LicenseParameters
+        Get
+            Return "YOUR_LICENSE_PARAMETERS"
+        End Get
+    End Property
+
+    Public ReadOnly Property LicenseKey() As String Implements Manco.Licensing.ILicenseKeyProvider.LicenseKey
+        Get
+            Return "YOUR_LICENSE_KEY"
+        End Get
+    End Property
+
+    Public ReadOnly Property LicenseFileName() As String Implements Manco.Licensing.ILicenseKeyProvider.LicenseFileName
+        Get
+            Return StringTable.GetString(-2086218405)
+        End Get
+    End Property
+
+End Class

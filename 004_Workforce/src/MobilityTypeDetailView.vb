@@ -1,0 +1,109 @@
+Imports ArkitechEBC.Common
+
+Class MobilityTypeDetailView
+    Private Sub MobilityTypePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        SetupControls()
+        ConnectEvents()
+    End Sub
+    Private Sub MobilityTypePanel_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Keeps the panel beside the 150-wide navigation at x=5. At the designed width of 680 this
+        ' gives 510, the designed panel width.
+        Me.PanelManager1.Width = Me.Width - 170
+    End Sub
+    Private Sub SetupControls()
+    End Sub
+    Public Overrides Sub InitializeView()
+        ' The handler uses neither argument, so passing Nothing still rebinds every editor.
+        Me.MobilityTypePanel_MobilityTypeChanged(Nothing, Nothing)
+    End Sub
+    Private Sub ConnectEvents()
+        AddHandler Me.MobilityTypeChanged, AddressOf MobilityTypePanel_MobilityTypeChanged
+        AddHandler Me.MobilityTypeValidating, AddressOf MobilityTypePanel_Validating
+
+        AddHandler navGeneral.Click, AddressOf OnModuleClick
+
+        AddHandler Me.Resize, AddressOf MobilityTypePanel_Resize
+    End Sub
+
+    Private Sub MobilityTypePanel_MobilityTypeChanged(ByVal sender As Object, ByVal e As Common.MobilityTypeEventArgs)
+        ' Stops binding while the form is open in the designer.
+        If Me.DesignMode Then Return
+
+        For panelindex As Integer = 0 To Me.PanelManager1.Panels.Count - 1
+            Dim pnl As ManagedPanel = CType(Me.PanelManager1.Panels(panelindex), ManagedPanel)
+            For itemIndex As Integer = 0 To pnl.Controls.Count - 1
+                Dim c As Control = pnl.Controls(itemIndex)
+                Try
+                    ' Controls not implementing IEditorControl throw on the cast and the empty
+                    ' Catch skips them, so only editors are bound.
+                    DirectCast(c, Framework.Gui.IEditorControl).Databind(Me.MobilityType)
+                Catch ex As Exception
+                End Try
+            Next
+        Next
+    End Sub
+
+    Private Sub MobilityTypePanel_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Try
+            ' Copies the edited name back. e.Cancel is never set, so this never blocks validation.
+            Me.MobilityType.Name = MobilityTypeNameEditor1.Text
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub OnModuleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.navGeneral.Checked = True
+        Me.PanelManager1.SelectedPanel = Me.pnlGeneral
+    End Sub
+    Public Overrides Sub Export()
+        Try
+            Dim bw As New ReportDocument
+            bw.SetSource(Me.MobilityType.ToString)
+            bw.Normalize()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Print()
+        Try
+            Dim bw As New ReportDocument
+            bw.SetSource(Me.MobilityType.ToString)
+            bw.PrintReport()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Refresh()
+        Me.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.MobilityTypeEventArgs(MobilityType)))
+
+    End Sub
+
+    Public Overrides Sub Delete()
+        Try
+            MyBase.Delete()
+        Catch ex As Exception
+        End Try
+    End Sub
+    Public Overrides Sub Cut()
+        Try
+            ' With no active control, or one without IEditControl, the call throws and the command
+            ' does nothing.
+            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+        Catch ex As Exception
+        End Try
+    End Sub
+    Public Overrides Sub Copy()
+        Try
+            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Public Overrides Sub Paste()
+        Try
+            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+End Class
