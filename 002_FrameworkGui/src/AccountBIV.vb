@@ -1,6 +1,6 @@
 Imports Framework.Gui.Editors
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Common
+Imports Common.Business
 Imports System.ComponentModel
 
 ''' <summary>
@@ -220,8 +220,8 @@ Public Class AccountBaseView
         If Account Is Nothing Then Exit Sub
 
         If ConfirmDelete() = DialogResult.Yes Then
-            Dim AccountFacade As Framework.Database.AccountFacade
-            AccountFacade = New Framework.Database.AccountFacade
+            Dim AccountFacade As Database.AccountFacade
+            AccountFacade = New Database.AccountFacade
             ' The in-memory account keeps its AccountID after the row is deleted, so
             ' MoveToNext then searches past the deleted id.
             AccountFacade.DeleteAccount(Account.AccountID)
@@ -241,7 +241,7 @@ Public Class AccountBaseView
 #Region "Move Methods"
 
     Public Overrides Sub MoveToNext()
-        Dim AccountFacade As New Framework.Database.AccountFacade
+        Dim AccountFacade As New Database.AccountFacade
         Dim CurrentAccount As Account
         Dim Filter As String
         ' For AccountID 7 the filter is the id column name followed by ">7". Only the first
@@ -264,7 +264,7 @@ Public Class AccountBaseView
     End Sub
 
     Public Overrides Sub MoveToPrevious()
-        Dim AccountFacade As New Framework.Database.AccountFacade
+        Dim AccountFacade As New Database.AccountFacade
         Dim CurrentAccount As Account
         Dim Filter As String
         ' Same lookup as MoveToNext but with "<". The first row returned is taken.
@@ -283,11 +283,11 @@ Public Class AccountBaseView
 #Region "Save Methods"
 
     Public Overrides Sub Save()
-        ' Only SystemException and its subclasses are shown to the user. Other exception types
+        ' Every exception, a failed validation's included, is shown to the user and does not
         ' pass out of Save to the caller.
         Try
             SaveAccount()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Account", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -300,8 +300,8 @@ Public Class AccountBaseView
         If Not m_IsValid Then
             Throw New Exception("An error occured while attempting to save information!" + System.Environment.NewLine + m_Errors)
         Else
-            Dim AccountFacade As Framework.Database.AccountFacade
-            AccountFacade = New Framework.Database.AccountFacade
+            Dim AccountFacade As Database.AccountFacade
+            AccountFacade = New Database.AccountFacade
 
             ' A positive id means the row already exists. Otherwise the id returned by the
             ' insert is written back, so the next save updates rather than inserting again.
@@ -326,8 +326,8 @@ Public Class AccountBaseView
         If Not m_IsValid Then
             Throw New Exception("An error occured while attempting to save information!" + System.Environment.NewLine + m_Errors)
         Else
-            Dim AccrualFacade As Framework.Database.AccrualFacade
-            AccrualFacade = New Framework.Database.AccrualFacade
+            Dim AccrualFacade As Database.AccrualFacade
+            AccrualFacade = New Database.AccrualFacade
 
             If m_Accrual.AccrualID > 0 Then
                 AccrualFacade.UpdateAccrual(m_Accrual)
@@ -345,8 +345,8 @@ Public Class AccountBaseView
         If Not m_IsValid Then
             Throw New Exception("An error occured while attempting to save information!" + System.Environment.NewLine + m_Errors)
         Else
-            Dim AnnualFacade As Framework.Database.AnnualFacade
-            AnnualFacade = New Framework.Database.AnnualFacade
+            Dim AnnualFacade As Database.AnnualFacade
+            AnnualFacade = New Database.AnnualFacade
 
             If m_Annual.AnnualID > 0 Then
                 AnnualFacade.UpdateAnnual(m_Annual)
@@ -363,6 +363,7 @@ Public Class AccountBaseView
         ' methods then read m_IsValid to decide whether to write.
         Dim e As New CancelEventArgs(False)
         RaiseEvent AccountValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
     End Sub
@@ -370,6 +371,7 @@ Public Class AccountBaseView
     Private Sub ValidateAccrual()
         Dim e As New CancelEventArgs(False)
         RaiseEvent AccrualValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
     End Sub
@@ -377,6 +379,7 @@ Public Class AccountBaseView
     Private Sub ValidateAnnual()
         Dim e As New CancelEventArgs(False)
         RaiseEvent AnnualValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
     End Sub

@@ -179,7 +179,7 @@ Public Class AccountTypeBaseView
     Public Overrides Sub Save()
         Try
             Me.SaveAccountType()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show AccountType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -224,12 +224,14 @@ Public Class AccountTypeBaseView
         ' A handler sets Cancel to block the save. Only an uncancelled pass sets IsValid to True.
         Dim ev As New CancelEventArgs(False)
         RaiseEvent AccountTypeValidating(Me, ev)
+        m_IsValid = False
         If ev.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub
     Private Sub ValidateAccount()
         Dim ev As New CancelEventArgs(False)
         RaiseEvent AccountValidating(Me, ev)
+        m_IsValid = False
         If ev.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub

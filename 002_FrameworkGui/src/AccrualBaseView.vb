@@ -189,7 +189,7 @@ Public Class AccrualBaseView
     Public Overrides Sub Save()
         Try
             Me.SaveAccrual()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Accrual", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -220,6 +220,7 @@ Public Class AccrualBaseView
         ' A handler sets Cancel to block the save. Only an uncancelled pass sets IsValid to True.
         Dim ev As New CancelEventArgs(False)
         RaiseEvent AccrualValidating(Me, ev)
+        m_IsValid = False
         If ev.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub

@@ -236,7 +236,7 @@ Public Class ApplicantBaseView
     Public Overrides Sub Save()
         Try
             Me.SaveApplicant()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Applicant", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -298,6 +298,7 @@ Public Class ApplicantBaseView
         ' A handler rejects the applicant by setting Cancel. m_IsValid is set True only when
         ' no handler did.
         RaiseEvent ApplicantValidating(Me, args)
+        m_IsValid = False
         If args.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub
@@ -309,6 +310,7 @@ Public Class ApplicantBaseView
     Private Sub ValidateApplication()
         Dim args As New CancelEventArgs(False)
         RaiseEvent ApplicationValidating(Me, args)
+        m_IsValid = False
         If args.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub

@@ -208,7 +208,7 @@ Public Class ApplicationBaseView
     Public Overrides Sub Save()
         Try
             Me.SaveApplication()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Application", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -246,6 +246,7 @@ Public Class ApplicationBaseView
         ' Setting Cancel in a handler rejects the save. m_IsValid becomes True only when no
         ' handler cancels.
         RaiseEvent ApplicationValidating(Me, args)
+        m_IsValid = False
         If args.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub

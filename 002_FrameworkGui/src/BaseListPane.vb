@@ -1,7 +1,7 @@
 Option Explicit On 
 
 Imports Common.Object
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Util
 
 ''' <summary>

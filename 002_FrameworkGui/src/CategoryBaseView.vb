@@ -230,7 +230,7 @@ Public Class CategoryBaseView
     Public Overrides Sub Save()
         Try
             Me.SaveCategory()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Category", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -294,6 +294,7 @@ Public Class CategoryBaseView
         ' A handler rejects the category by setting Cancel. m_IsValid is set True only when
         ' none did.
         RaiseEvent CategoryValidating(Me, args)
+        m_IsValid = False
         If args.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub
@@ -305,6 +306,7 @@ Public Class CategoryBaseView
     Private Sub ValidateScore()
         Dim args As New CancelEventArgs(False)
         RaiseEvent ScoreValidating(Me, args)
+        m_IsValid = False
         If args.Cancel = True Then Exit Sub
         m_IsValid = True
     End Sub

@@ -237,11 +237,11 @@ Public Class CategoryTypeBaseView
     Public Overrides Sub Save()
 
         Try
-            ' Only errors derived from SystemException are shown here. The validation failure
-            ' in SaveCategoryType throws a plain Exception, so it reaches the caller.
+            ' Every error is shown here, including the plain Exception the validation failure
+            ' in SaveCategoryType throws, so none reaches the caller.
             SaveCategoryType()
 
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show CategoryType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -299,7 +299,8 @@ Public Class CategoryTypeBaseView
 
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent CategoryTypeValidating(Me, e)
-        ' When a handler sets Cancel, m_IsValid keeps whatever value it had before.
+        ' When a handler sets Cancel, m_IsValid stays False and the save stops.
+        m_IsValid = False
         If e.Cancel Then Exit Sub
 
         m_IsValid = True
@@ -310,6 +311,7 @@ Public Class CategoryTypeBaseView
 
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent CategoryValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
 
         m_IsValid = True

@@ -253,11 +253,11 @@ Public Class CityBaseView
     Public Overrides Sub Save()
 
         Try
-            ' Only errors derived from SystemException are shown here. The validation failures
-            ' in the Save steps throw a plain Exception, so they reach the caller.
+            ' Every error is shown here, including the plain Exception the validation failures
+            ' in the Save steps throw, so none reaches the caller.
             SaveCity()
 
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show City", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -341,7 +341,8 @@ Public Class CityBaseView
 
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent CityValidating(Me, e)
-        ' When a handler sets Cancel, m_IsValid keeps whatever value it had before.
+        ' When a handler sets Cancel, m_IsValid stays False and the save stops.
+        m_IsValid = False
         If e.Cancel Then Exit Sub
 
         m_IsValid = True
@@ -352,6 +353,7 @@ Public Class CityBaseView
 
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent CompanyValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
 
         m_IsValid = True
@@ -362,6 +364,7 @@ Public Class CityBaseView
 
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
 
         m_IsValid = True

@@ -255,7 +255,7 @@ Public Class CodeBaseView
 
         Try
             Me.SaveCode()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show( _
                             ex.Message, _
                             "Show Code", _
@@ -336,6 +336,7 @@ Public Class CodeBaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent CodeValidating(Me, e)
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         Me.m_IsValid = True
@@ -345,6 +346,7 @@ Public Class CodeBaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent ApplicantValidating(Me, e)
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         Me.m_IsValid = True
@@ -354,6 +356,7 @@ Public Class CodeBaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         Me.m_IsValid = True

@@ -234,7 +234,7 @@ Public Class CompanyBaseView
 
         Try
             Me.SaveCompany()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show( _
                             ex.Message, _
                             "Show Company", _
@@ -293,6 +293,7 @@ Public Class CompanyBaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent CompanyValidating(Me, e)
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         Me.m_IsValid = True
@@ -302,6 +303,7 @@ Public Class CompanyBaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent LocationValidating(Me, e)
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         Me.m_IsValid = True

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
-Imports Framework.Database
+Imports Database
 Imports Common
 Imports Common.Business
 
@@ -212,7 +212,7 @@ Public Class CountryBaseView
   Public Overrides Sub Save()
     Try
       SaveCountry()
-    Catch ex As SystemException
+    Catch ex As Exception
       MessageBox.Show(ex.Message, "Show Country", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
@@ -279,20 +279,23 @@ Public Class CountryBaseView
   Private Sub ValidateCountry()
     Dim e As New CancelEventArgs(False)
     RaiseEvent CountryValidating(Me, e)
-    ' A cancelled event leaves m_IsValid as it was, so a handler that cancels must also set
-    ' IsValid to False and fill Errors for the save to stop.
+    ' A cancelled event leaves m_IsValid False, so the save stops; the handler may fill
+    ' Errors for the message.
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub
   Private Sub ValidateDistrict()
     Dim e As New CancelEventArgs(False)
     RaiseEvent DistrictValidating(Me, e)
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub
   Private Sub ValidateLocation()
     Dim e As New CancelEventArgs(False)
     RaiseEvent LocationValidating(Me, e)
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
-Imports Framework.Database
+Imports Database
 Imports Common
 Imports Common.Business
 
@@ -182,7 +182,7 @@ Public Class CountyBaseView
   Public Overrides Sub Save()
     Try
       SaveCounty()
-    Catch ex As SystemException
+    Catch ex As Exception
       MessageBox.Show(ex.Message, "Show County", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
@@ -231,14 +231,16 @@ Public Class CountyBaseView
   Private Sub ValidateCounty()
     Dim e As New CancelEventArgs(False)
     RaiseEvent CountyValidating(Me, e)
-    ' A cancelled event leaves m_IsValid unchanged; the cancelling handler must set IsValid to
-    ' False and fill Errors to block the save.
+    ' A cancelled event leaves m_IsValid False, which blocks the save; the cancelling handler
+    ' may fill Errors.
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub
   Private Sub ValidateCompany()
     Dim e As New CancelEventArgs(False)
     RaiseEvent CompanyValidating(Me, e)
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Windows.Forms
 
-Imports Framework.Database
+Imports Database
 Imports Common
 Imports Common.Business
 
@@ -29,7 +29,7 @@ Public Class DayBaseView
   Public Sub New()
     MyBase.New()
 
-    m_Day = New Day()
+    m_Day = New Business.Day()
     m_Editors = New List(Of IEditorControl)
 
     InitializeClass()
@@ -49,11 +49,11 @@ Public Class DayBaseView
     End Get
   End Property
   <Browsable(False)> _
-  Protected Property Day() As Day
+  Protected Property Day() As Business.Day
     Get
       Return m_Day
     End Get
-    Set(ByVal value As Day)
+    Set(ByVal value As Business.Day)
       m_Day = value
     End Set
   End Property
@@ -168,7 +168,7 @@ Public Class DayBaseView
   Public Overrides Sub Save()
     Try
       SaveDay()
-    Catch ex As SystemException
+    Catch ex As Exception
       MessageBox.Show(ex.Message, "Show Day", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
@@ -198,8 +198,9 @@ Public Class DayBaseView
   Private Sub ValidateDay()
     Dim e As New CancelEventArgs(False)
     RaiseEvent DayValidating(Me, e)
-    ' A cancelled event leaves m_IsValid unchanged; the cancelling handler must set IsValid to
-    ' False for the save to stop.
+    ' A cancelled event leaves m_IsValid False, so the save stops before anything is
+    ' written.
+    m_IsValid = False
     If e.Cancel = True Then : Return : End If
     m_IsValid = True
   End Sub

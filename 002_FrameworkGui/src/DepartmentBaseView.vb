@@ -1,5 +1,5 @@
-Imports IxteRia.Common
-Imports IxteRia.Common.Business
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one Department plus optional linked Application, Employee and Succession
@@ -333,6 +333,7 @@ Public Class DepartmentBaseView
     Private Sub ValidateDepartment()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent DepartmentValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -341,6 +342,7 @@ Public Class DepartmentBaseView
     Private Sub ValidateApplication()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent ApplicationValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -349,6 +351,7 @@ Public Class DepartmentBaseView
     Private Sub ValidateEmployee()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -357,6 +360,7 @@ Public Class DepartmentBaseView
     Private Sub ValidateSuccession()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent SuccessionValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True

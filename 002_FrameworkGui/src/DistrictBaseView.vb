@@ -1,5 +1,5 @@
-Imports IxteRia.Common
-Imports IxteRia.Common.Business
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one District plus optional linked Company, Applicant and Employee records, kept
@@ -329,6 +329,7 @@ Public Class DistrictBaseView
     Private Sub ValidateDistrict()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent DistrictValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -337,6 +338,7 @@ Public Class DistrictBaseView
     Private Sub ValidateCompany()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent CompanyValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -345,6 +347,7 @@ Public Class DistrictBaseView
     Private Sub ValidateApplicant()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent ApplicantValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True
@@ -353,6 +356,7 @@ Public Class DistrictBaseView
     Private Sub ValidateEmployee()
         Dim args As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, args)
+        m_IsValid = False
         If args.Cancel Then Return
 
         m_IsValid = True

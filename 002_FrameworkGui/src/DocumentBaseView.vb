@@ -238,7 +238,7 @@ Public Class DocumentBaseView
     Public Overrides Sub Save()
         Try
             SaveDocument()
-        Catch e As System.SystemException
+        Catch e As System.Exception
             MessageBox.Show(e.Message, "Show Document", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -288,6 +288,7 @@ Public Class DocumentBaseView
         Dim e As New System.ComponentModel.CancelEventArgs
         e.Cancel = False
         RaiseEvent DocumentValidating(Me, e)
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
 
         m_IsValid = True
@@ -297,6 +298,7 @@ Public Class DocumentBaseView
         Dim e As New System.ComponentModel.CancelEventArgs
         e.Cancel = False
         RaiseEvent LogValidating(Me, e)
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
 
         m_IsValid = True

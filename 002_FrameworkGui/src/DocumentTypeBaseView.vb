@@ -236,7 +236,7 @@ Public Class DocumentTypeBaseView
     Public Overrides Sub Save()
         Try
             SaveDocumentType()
-        Catch e As System.SystemException
+        Catch e As System.Exception
             MessageBox.Show(e.Message, "Show DocumentType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -289,6 +289,7 @@ Public Class DocumentTypeBaseView
         Dim e As New System.ComponentModel.CancelEventArgs
         e.Cancel = False
         RaiseEvent DocumentTypeValidating(Me, e)
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
 
         m_IsValid = True
@@ -298,6 +299,7 @@ Public Class DocumentTypeBaseView
         Dim e As New System.ComponentModel.CancelEventArgs
         e.Cancel = False
         RaiseEvent DocumentValidating(Me, e)
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
 
         m_IsValid = True

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports DratetixEBC.Common
-Imports DratetixEBC.Database
-Imports DratetixEBC.Database.Columns
+Imports Common
+Imports Database
+Imports Database.Columns
 
 
 ''' <summary>
@@ -357,12 +357,12 @@ Public Class EmployeeBaseView : Inherits BaseView
 
     Public Overloads Overrides Sub Save()
 
-        ' Only SystemException and its subclasses reach the message box. The plain Exception
-        ' thrown by a failed validation is not a SystemException, so it passes on to the
+        ' Every exception reaches the message box, including the plain Exception thrown by
+        ' a failed validation, so none passes on to the
         ' caller.
         Try
             SaveEmployee()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Employee", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -624,14 +624,15 @@ Public Class EmployeeBaseView : Inherits BaseView
     End Sub
 
     ''' <summary>
-    ''' Cancelling only returns before the flag is set, so m_IsValid keeps whatever value it had
-    ''' before; the save checks stop only if a handler has set IsValid to False. The same rule
+    ''' Cancelling returns before the flag is set True, so m_IsValid stays False and the save
+    ''' checks stop. The same rule
     ''' holds for every Validate method below.
     ''' </summary>
     Private Sub ValidateEmployee()
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -641,6 +642,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent DayValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -650,6 +652,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent AccrualValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -659,6 +662,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent AnnualValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -668,6 +672,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent DocumentValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -677,6 +682,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent GrantValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -686,6 +692,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent PhotoValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -695,6 +702,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent ReviewValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -704,6 +712,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent SuccessionValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -713,6 +722,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent TargetValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True
@@ -722,6 +732,7 @@ Public Class EmployeeBaseView : Inherits BaseView
 
         Dim e As New CancelEventArgs(False)
         RaiseEvent WageValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
 
         m_IsValid = True

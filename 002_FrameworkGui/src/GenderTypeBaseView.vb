@@ -1,5 +1,5 @@
-Imports Framework.Common.Business
-Imports Framework.Common
+Imports Common.Business
+Imports Common
 Imports Framework.GuiInterface
 Imports System.Windows.Forms
 Imports System.ComponentModel
@@ -250,12 +250,12 @@ Public Class GenderTypeBaseView
     End Sub
 
     ''' <summary>
-    ''' A SystemException raised while saving is shown in a message box instead of propagating.
+    ''' An exception raised while saving is shown in a message box instead of propagating.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             Me.SaveGenderType()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show GenderType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -337,6 +337,7 @@ Public Class GenderTypeBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent GenderTypeValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If
@@ -348,6 +349,7 @@ Public Class GenderTypeBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent ApplicantValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If
@@ -359,6 +361,7 @@ Public Class GenderTypeBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If

@@ -1,5 +1,5 @@
-Imports Framework.Common.Business
-Imports Framework.Common
+Imports Common.Business
+Imports Common
 Imports Framework.GuiInterface
 Imports System.Windows.Forms
 Imports System.ComponentModel
@@ -208,12 +208,12 @@ Public Class GrantBaseView
     End Sub
 
     ''' <summary>
-    ''' A SystemException from saving is shown to the user instead of propagating.
+    ''' An exception from saving is shown to the user instead of propagating.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             Me.SaveGrant()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Grant", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -249,6 +249,7 @@ Public Class GrantBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent GrantValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If

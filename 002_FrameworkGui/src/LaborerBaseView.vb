@@ -1,5 +1,5 @@
-Imports Framework.Common.Business
-Imports Framework.Common
+Imports Common.Business
+Imports Common
 Imports Framework.GuiInterface
 Imports System.Windows.Forms
 Imports System.ComponentModel
@@ -227,12 +227,12 @@ Public Class LaborerBaseView
     End Sub
 
     ''' <summary>
-    ''' A SystemException from saving is reported in a message box.
+    ''' An exception from saving is reported in a message box.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             Me.SaveLaborer()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Laborer", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -290,6 +290,7 @@ Public Class LaborerBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent LaborerValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If
@@ -301,6 +302,7 @@ Public Class LaborerBaseView
         Dim cancelArgs As New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, cancelArgs)
 
+        Me.m_IsValid = False
         If cancelArgs.Cancel Then
             Return
         End If

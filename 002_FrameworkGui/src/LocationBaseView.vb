@@ -1,8 +1,8 @@
 Imports System.ComponentModel
 Imports Framework
-Imports Framework.Database
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Database
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen that shows one Location at a time. It also holds Department, Employee and Succession
@@ -208,13 +208,13 @@ Public Class LocationBaseView
     End Sub
 
     ''' <summary>
-    ''' Only SystemException-derived errors get a message box here. Any other exception leaves Save
-    ''' and reaches the caller.
+    ''' Every error gets a message box here, so no exception leaves Save
+    ''' for the caller.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             SaveLocation()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Location", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -298,12 +298,13 @@ Public Class LocationBaseView
     End Sub
 
     ''' <summary>
-    ''' Handlers reject by setting Cancel. A cancel returns without touching m_IsValid, which only
+    ''' Handlers reject by setting Cancel. A cancel returns with m_IsValid False, which only
     ''' an uncancelled event sets to True.
     ''' </summary>
     Private Sub ValidateLocation()
         Dim e As New CancelEventArgs(False)
         RaiseEvent LocationValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
 
@@ -312,6 +313,7 @@ Public Class LocationBaseView
     Private Sub ValidateDepartment()
         Dim e As New CancelEventArgs(False)
         RaiseEvent DepartmentValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
 
@@ -320,6 +322,7 @@ Public Class LocationBaseView
     Private Sub ValidateEmployee()
         Dim e As New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
 
@@ -328,6 +331,7 @@ Public Class LocationBaseView
     Private Sub ValidateSuccession()
         Dim e As New CancelEventArgs(False)
         RaiseEvent SuccessionValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
 

@@ -1,5 +1,5 @@
-Imports Framework.Common
-Imports Framework.Database
+Imports Common
+Imports Database
 
 ''' <summary>
 ''' Base screen for one log type record and its linked log. Subclasses add editors to Editors and
@@ -147,7 +147,7 @@ Public Class LogTypeBaseView : Inherits BaseView
 
         'ask if to delete
         If ConfirmDelete() = DialogResult.Yes Then
-            Dim facade As New Framework.Database.LogTypeFacade
+            Dim facade As New Database.LogTypeFacade
             facade.DeleteLogType(Me.LogType.LogTypeID)
 
             ' The deleted ID is still held and serves as the starting point, so the screen moves
@@ -163,7 +163,7 @@ Public Class LogTypeBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToNext()
         'requery for the next one
-        Dim facade As New Framework.Database.LogTypeFacade
+        Dim facade As New Database.LogTypeFacade
         ' With LogTypeID 12 the filter reads LogTypeIDColumn & ">12", and the first row the facade
         ' returns is shown.
         Dim where As String = Database.Columns.LogType.LogTypeIDColumn & ">" & Me.LogType.LogTypeID.ToString
@@ -182,7 +182,7 @@ Public Class LogTypeBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToPrevious()
         'requery for the previous one
-        Dim facade As New Framework.Database.LogTypeFacade
+        Dim facade As New Database.LogTypeFacade
         ' Works like MoveToNext but with "<": LogTypeID 12 gives LogTypeIDColumn & "<12", and the
         ' first returned row is taken.
         Dim where As String = Database.Columns.LogType.LogTypeIDColumn & "<" & Me.LogType.LogTypeID.ToString
@@ -201,7 +201,7 @@ Public Class LogTypeBaseView : Inherits BaseView
     Public Overrides Sub Save()
         Try
             SaveLogType()
-        Catch exc As System.SystemException
+        Catch exc As System.Exception
             MessageBox.Show(exc.Message, "Show LogType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports Framework.Database
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Database
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen that shows one Login record at a time and saves or deletes it.
@@ -158,12 +158,12 @@ Public Class LoginBaseView
     End Sub
 
     ''' <summary>
-    ''' Only SystemException-derived errors get a message box. Other exceptions reach the caller.
+    ''' Every error gets a message box, so no exception reaches the caller.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             SaveLogin()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Login", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -190,7 +190,8 @@ Public Class LoginBaseView
     Private Sub ValidateLogin()
         Dim e As New CancelEventArgs(False)
         RaiseEvent LoginValidating(Me, e)
-        ' Cancel leaves m_IsValid unchanged. Only an uncancelled event sets it to True.
+        ' Cancel leaves m_IsValid False. Only an uncancelled event sets it to True.
+        m_IsValid = False
         If e.Cancel Then Return
         m_IsValid = True
 

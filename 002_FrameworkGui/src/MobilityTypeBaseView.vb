@@ -1,5 +1,5 @@
-Imports Framework.Common
-Imports Framework.Database
+Imports Common
+Imports Database
 
 ''' <summary>
 ''' Base screen for one mobility type and its linked employee. Subclasses register editors in
@@ -148,7 +148,7 @@ Public Class MobilityTypeBaseView : Inherits BaseView
 
         'ask if to delete
         If ConfirmDelete() = DialogResult.Yes Then
-            Dim facade As New Framework.Database.MobilityTypeFacade
+            Dim facade As New Database.MobilityTypeFacade
             facade.DeleteMobilityType(Me.MobilityType.MobilityTypeID)
 
             ' The deleted record's ID is still in m_MobilityType, so the next lookup searches
@@ -164,7 +164,7 @@ Public Class MobilityTypeBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToNext()
         'requery for the next one
-        Dim facade As New Framework.Database.MobilityTypeFacade
+        Dim facade As New Database.MobilityTypeFacade
         ' For MobilityTypeID 5 this builds MobilityTypeIDColumn & ">5"; whichever row the facade
         ' lists first becomes current.
         Dim where As String = Database.Columns.MobilityType.MobilityTypeIDColumn & ">" & Me.MobilityType.MobilityTypeID.ToString
@@ -183,7 +183,7 @@ Public Class MobilityTypeBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToPrevious()
         'requery for the previous one
-        Dim facade As New Framework.Database.MobilityTypeFacade
+        Dim facade As New Database.MobilityTypeFacade
         ' MobilityTypeID 5 gives MobilityTypeIDColumn & "<5"; the first listed row is used, with
         ' the same blank fallback as MoveToNext.
         Dim where As String = Database.Columns.MobilityType.MobilityTypeIDColumn & "<" & Me.MobilityType.MobilityTypeID.ToString
@@ -202,7 +202,7 @@ Public Class MobilityTypeBaseView : Inherits BaseView
     Public Overrides Sub Save()
         Try
             SaveMobilityType()
-        Catch exc As System.SystemException
+        Catch exc As System.Exception
             MessageBox.Show(exc.Message, "Show MobilityType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

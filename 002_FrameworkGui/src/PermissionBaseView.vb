@@ -1,5 +1,5 @@
-Imports Framework.Common
-Imports Framework.Database
+Imports Common
+Imports Database
 
 ''' <summary>
 ''' Base screen for one permission and its linked user. Subclasses supply editors through Editors
@@ -147,7 +147,7 @@ Public Class PermissionBaseView : Inherits BaseView
 
         'ask if to delete
         If ConfirmDelete() = DialogResult.Yes Then
-            Dim facade As New Framework.Database.PermissionFacade
+            Dim facade As New Database.PermissionFacade
             facade.DeletePermission(Me.Permission.PermissionID)
 
             ' The removed permission's ID is still current, so the search continues from it to a
@@ -163,7 +163,7 @@ Public Class PermissionBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToNext()
         'requery for the next one
-        Dim facade As New Framework.Database.PermissionFacade
+        Dim facade As New Database.PermissionFacade
         ' With PermissionID 40 this produces PermissionIDColumn & ">40", and the first row in the
         ' returned list becomes current.
         Dim where As String = Database.Columns.Permission.PermissionIDColumn & ">" & Me.Permission.PermissionID.ToString
@@ -181,7 +181,7 @@ Public Class PermissionBaseView : Inherits BaseView
 
     Public Overrides Sub MoveToPrevious()
         'requery for the previous one
-        Dim facade As New Framework.Database.PermissionFacade
+        Dim facade As New Database.PermissionFacade
         ' PermissionID 40 yields PermissionIDColumn & "<40". The first row returned is taken,
         ' falling back to a blank permission as in MoveToNext.
         Dim where As String = Database.Columns.Permission.PermissionIDColumn & "<" & Me.Permission.PermissionID.ToString
@@ -200,7 +200,7 @@ Public Class PermissionBaseView : Inherits BaseView
     Public Overrides Sub Save()
         Try
             SavePermission()
-        Catch exc As System.SystemException
+        Catch exc As System.Exception
             MessageBox.Show(exc.Message, "Show Permission", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

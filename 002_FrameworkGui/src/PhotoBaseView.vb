@@ -169,7 +169,7 @@ Public Class PhotoBaseView
     Public Overrides Sub Save()
         Try
             SavePhoto()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Photo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -204,7 +204,8 @@ Public Class PhotoBaseView
         ' additional items
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent PhotoValidating(Me, e)
-        ' Cancelling returns without touching m_IsValid, so it keeps whatever value it had before.
+        ' Cancelling returns with m_IsValid False, so the save stops.
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         ' If we get here, the photo is valid

@@ -183,7 +183,7 @@ Public Class PlanBaseView
     Public Overrides Sub Save()
         Try
             SavePlan()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Plan", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -239,7 +239,8 @@ Public Class PlanBaseView
         ' additional items
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent PlanValidating(Me, e)
-        ' Cancelling returns without touching m_IsValid, so it keeps whatever value it had before.
+        ' Cancelling returns with m_IsValid False, so the save stops.
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         ' If we get here, the plan is valid
@@ -252,8 +253,9 @@ Public Class PlanBaseView
         ' additional items
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
-        ' Cancelling returns without touching m_IsValid, so it keeps the value left by plan
-        ' validation.
+        ' Cancelling returns with m_IsValid False, whatever the plan validation
+        ' left.
+        Me.m_IsValid = False
         If e.Cancel Then Return
 
         ' If we get here, the employee is valid

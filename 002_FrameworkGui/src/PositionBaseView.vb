@@ -246,7 +246,7 @@ Public Class PositionBaseView
 		Try
 			SavePosition()
 
-		Catch ex As SystemException
+		Catch ex As Exception
 			'Show user Error 
 			MessageBox.Show(ex.Message, "Show Position", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
@@ -338,6 +338,7 @@ Public Class PositionBaseView
 	Private Sub ValidatePosition()
 		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent PositionValidating(Me, e)
+		m_IsValid = False
 		If e.Cancel Then Exit Sub
 		m_IsValid = True
 	End Sub
@@ -345,6 +346,7 @@ Public Class PositionBaseView
 	Private Sub ValidateApplication()
 		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent ApplicationValidating(Me, e)
+		m_IsValid = False
 		If e.Cancel Then Exit Sub
 		m_IsValid = True
 	End Sub
@@ -352,6 +354,7 @@ Public Class PositionBaseView
 	Private Sub ValidateEmployee()
 		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent EmployeeValidating(Me, e)
+		m_IsValid = False
 		If e.Cancel Then Exit Sub
 		m_IsValid = True
 	End Sub
@@ -359,6 +362,7 @@ Public Class PositionBaseView
 	Private Sub ValidateSuccession()
 		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent SuccessionValidating(Me, e)
+		m_IsValid = False
 		If e.Cancel Then Exit Sub
 		m_IsValid = True
 	End Sub

@@ -229,7 +229,7 @@ Public Class ReferenceBaseView
         Try
             SaveReference()
 
-        Catch ex As SystemException
+        Catch ex As Exception
             'Show user Error 
             MessageBox.Show(ex.Message, "Show Reference", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -301,6 +301,7 @@ Public Class ReferenceBaseView
     Private Sub ValidateReference()
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent ReferenceValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
         m_IsValid = True
     End Sub
@@ -308,6 +309,7 @@ Public Class ReferenceBaseView
     Private Sub ValidateApplicant()
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent ApplicantValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
         m_IsValid = True
     End Sub
@@ -315,6 +317,7 @@ Public Class ReferenceBaseView
     Private Sub ValidateEmployee()
         Dim e As New System.ComponentModel.CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
+        m_IsValid = False
         If e.Cancel Then Exit Sub
         m_IsValid = True
     End Sub

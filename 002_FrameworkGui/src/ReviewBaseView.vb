@@ -210,13 +210,13 @@ Public Class ReviewBaseView
     End Sub
 
     ''' <summary>
-    ''' Exceptions deriving from SystemException are shown in a message box instead of
+    ''' Exceptions are shown in a message box instead of
     ''' propagating to the caller.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             SaveReview()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Review", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -265,6 +265,7 @@ Public Class ReviewBaseView
     Private Sub ValidateReview()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent ReviewValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub
@@ -272,6 +273,7 @@ Public Class ReviewBaseView
     Private Sub ValidateScore()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent ScoreValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub

@@ -209,13 +209,13 @@ Public Class ReviewTypeBaseView
     End Sub
 
     ''' <summary>
-    ''' Exceptions deriving from SystemException are reported in a message box rather than
+    ''' Exceptions are reported in a message box rather than
     ''' passed to the caller.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             SaveReviewType()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show ReviewType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -263,6 +263,7 @@ Public Class ReviewTypeBaseView
     Private Sub ValidateReviewType()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent ReviewTypeValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub
@@ -270,6 +271,7 @@ Public Class ReviewTypeBaseView
     Private Sub ValidateReview()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent ReviewValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub

@@ -210,12 +210,12 @@ Public Class RoleBaseView
     End Sub
 
     ''' <summary>
-    ''' Exceptions deriving from SystemException are shown to the user instead of propagating.
+    ''' Exceptions are shown to the user instead of propagating.
     ''' </summary>
     Public Overrides Sub Save()
         Try
             SaveRole()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Role", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -262,6 +262,7 @@ Public Class RoleBaseView
     Private Sub ValidateRole()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent RoleValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub
@@ -269,6 +270,7 @@ Public Class RoleBaseView
     Private Sub ValidateUser()
         Dim ce As New CancelEventArgs(False)
         RaiseEvent UserValidating(Me, ce)
+        m_IsValid = False
         If ce.Cancel Then Return
         m_IsValid = True
     End Sub

@@ -1,6 +1,6 @@
-Imports Framework.Common
-Imports Framework.Common.Business
-Imports Framework.Database
+Imports Common
+Imports Common.Business
+Imports Database
 Imports System.ComponentModel
 
 ''' <summary>
@@ -178,7 +178,7 @@ Public Class ScoreBaseView
 	Public Overrides Sub Save()
 		Try
 			SaveScore()
-		Catch ex As SystemException
+		Catch ex As Exception
 			MessageBox.Show(ex.Message, "Show Score", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 	End Sub

@@ -1,6 +1,6 @@
-Imports Framework.Common
-Imports Framework.Common.Business
-Imports Framework.Database
+Imports Common
+Imports Common.Business
+Imports Database
 Imports System.ComponentModel
 
 ''' <summary>
@@ -210,7 +210,7 @@ Public Class StatusBaseView
 	Public Overrides Sub Save()
 		Try
 			SaveStatus()
-		Catch ex As SystemException
+		Catch ex As Exception
 			MessageBox.Show(ex.Message, "Show Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 	End Sub

@@ -1,6 +1,6 @@
-Imports Framework.Common
-Imports Framework.Common.Business
-Imports Framework.Database
+Imports Common
+Imports Common.Business
+Imports Database
 Imports System.ComponentModel
 
 ''' <summary>
@@ -194,7 +194,7 @@ Public Class StatusTypeBaseView
 	Public Overrides Sub Save()
 		Try
 			SaveStatusType()
-		Catch ex As SystemException
+		Catch ex As Exception
 			MessageBox.Show(ex.Message, "Show StatusType", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 	End Sub

@@ -1,10 +1,10 @@
 Imports System.Windows.Forms
 
 Imports Framework
-Imports Framework.Common
+Imports Common
 Imports Framework.Context
-Imports Framework.Database
-Imports Framework.Common.Business
+Imports Database
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one succession at a time. It hands the current record to every editor in
@@ -81,7 +81,7 @@ Public Class SuccessionBaseView
 
 	Protected Event SuccessionChanged As SuccessionEventHandler
 	Protected Event FilterChanged As EventHandler(Of FilterEventArgs)
-	Protected Event SuccessionValidating As EventHandler(Of ComponentModel.CancelEventArgs)
+	Protected Event SuccessionValidating As EventHandler(Of System.ComponentModel.CancelEventArgs)
 
 	Public Overridable Sub InitializeView()
 	End Sub
@@ -232,9 +232,10 @@ Public Class SuccessionBaseView
 	End Sub
 
 	Private Sub ValidateSuccession()
-		Dim e As New ComponentModel.CancelEventArgs(False)
+		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent SuccessionValidating(Me, e)
 
+		m_IsValid = False
 		If e.Cancel Then
 			Return
 		End If

@@ -1,10 +1,10 @@
 Imports System.Windows.Forms
 
 Imports Framework
-Imports Framework.Common
+Imports Common
 Imports Framework.Context
-Imports Framework.Database
-Imports Framework.Common.Business
+Imports Database
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one target at a time. It hands the current record to every editor in Editors
@@ -81,7 +81,7 @@ Public Class TargetBaseView
 
 	Protected Event TargetChanged As TargetEventHandler
 	Protected Event FilterChanged As EventHandler(Of FilterEventArgs)
-	Protected Event TargetValidating As EventHandler(Of ComponentModel.CancelEventArgs)
+	Protected Event TargetValidating As EventHandler(Of System.ComponentModel.CancelEventArgs)
 
 	Public Overridable Sub InitializeView()
 	End Sub
@@ -230,9 +230,10 @@ Public Class TargetBaseView
 	End Sub
 
 	Private Sub ValidateTarget()
-		Dim e As New ComponentModel.CancelEventArgs(False)
+		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent TargetValidating(Me, e)
 
+		m_IsValid = False
 		If e.Cancel Then
 			Return
 		End If

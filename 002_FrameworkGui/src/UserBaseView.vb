@@ -1,10 +1,10 @@
 Imports System.Windows.Forms
 
 Imports Framework
-Imports Framework.Common
+Imports Common
 Imports Framework.Context
-Imports Framework.Database
-Imports Framework.Common.Business
+Imports Database
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for a user plus an optional login and log entry. Only the user is bound to
@@ -107,9 +107,9 @@ Public Class UserBaseView
 
 	Protected Event UserChanged As UserEventHandler
 	Protected Event FilterChanged As EventHandler(Of FilterEventArgs)
-	Protected Event UserValidating As EventHandler(Of ComponentModel.CancelEventArgs)
-	Protected Event LoginValidating As EventHandler(Of ComponentModel.CancelEventArgs)
-	Protected Event LogValidating As EventHandler(Of ComponentModel.CancelEventArgs)
+	Protected Event UserValidating As EventHandler(Of System.ComponentModel.CancelEventArgs)
+	Protected Event LoginValidating As EventHandler(Of System.ComponentModel.CancelEventArgs)
+	Protected Event LogValidating As EventHandler(Of System.ComponentModel.CancelEventArgs)
 
 	Public Overridable Sub InitializeView()
 	End Sub
@@ -314,9 +314,10 @@ Public Class UserBaseView
 
 
 	Private Sub ValidateUser()
-		Dim e As New ComponentModel.CancelEventArgs(False)
+		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent UserValidating(Me, e)
 
+		m_IsValid = False
 		If e.Cancel Then
 			Return
 		End If
@@ -325,9 +326,10 @@ Public Class UserBaseView
 	End Sub
 
 	Private Sub ValidateLogin()
-		Dim e As New ComponentModel.CancelEventArgs(False)
+		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent LoginValidating(Me, e)
 
+		m_IsValid = False
 		If e.Cancel Then
 			Return
 		End If
@@ -336,9 +338,10 @@ Public Class UserBaseView
 	End Sub
 
 	Private Sub ValidateLog()
-		Dim e As New ComponentModel.CancelEventArgs(False)
+		Dim e As New System.ComponentModel.CancelEventArgs(False)
 		RaiseEvent LogValidating(Me, e)
 
+		m_IsValid = False
 		If e.Cancel Then
 			Return
 		End If

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports Framework.Database
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Database
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one veteran type record, with an optional linked applicant and employee
@@ -255,7 +255,7 @@ Public Class VeteranTypeBaseView
         Dim criteria As String
 
         ' For ID 7 this builds VeteranTypeIDColumn followed by ">7".
-        criteria = Framework.Database.Columns.VeteranType.VeteranTypeIDColumn _
+        criteria = Database.Columns.VeteranType.VeteranTypeIDColumn _
                               & ">" & VeteranType.VeteranTypeID.ToString()
 
         type = Nothing
@@ -280,7 +280,7 @@ Public Class VeteranTypeBaseView
         Dim criteria As String
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
-        criteria = Framework.Database.Columns.VeteranType.VeteranTypeIDColumn _
+        criteria = Database.Columns.VeteranType.VeteranTypeIDColumn _
                     & "<" & VeteranType.VeteranTypeID.ToString()
 
         type = Nothing
@@ -300,7 +300,7 @@ Public Class VeteranTypeBaseView
 
         Try
             SaveVeteranType()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show VeteranType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -394,6 +394,7 @@ Public Class VeteranTypeBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent VeteranTypeValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 
@@ -404,6 +405,7 @@ Public Class VeteranTypeBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent ApplicantValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 
@@ -414,6 +416,7 @@ Public Class VeteranTypeBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent EmployeeValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 

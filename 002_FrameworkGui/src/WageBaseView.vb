@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports Framework.Database
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Database
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one wage record. Subclasses add editors to Editors and handle WageValidating
@@ -211,7 +211,7 @@ Public Class WageBaseView
         Dim criteria As String
 
         ' For ID 7 this builds WageIDColumn followed by ">7".
-        criteria = Framework.Database.Columns.Wage.WageIDColumn _
+        criteria = Database.Columns.Wage.WageIDColumn _
                               & ">" & Wage.WageID.ToString()
 
         found = Nothing
@@ -236,7 +236,7 @@ Public Class WageBaseView
         Dim criteria As String
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
-        criteria = Framework.Database.Columns.Wage.WageIDColumn _
+        criteria = Database.Columns.Wage.WageIDColumn _
                     & "<" & Wage.WageID.ToString()
 
         found = Nothing
@@ -256,7 +256,7 @@ Public Class WageBaseView
 
         Try
             SaveWage()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show Wage", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -296,6 +296,7 @@ Public Class WageBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent WageValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 

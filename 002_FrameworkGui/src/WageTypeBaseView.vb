@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports Framework.Database
-Imports Framework.Common
-Imports Framework.Common.Business
+Imports Database
+Imports Common
+Imports Common.Business
 
 ''' <summary>
 ''' Base screen for one wage type record, with an optional linked wage saved after it.
@@ -233,7 +233,7 @@ Public Class WageTypeBaseView
         Dim criteria As String
 
         ' For ID 7 this builds WageTypeIDColumn followed by ">7".
-        criteria = Framework.Database.Columns.WageType.WageTypeIDColumn _
+        criteria = Database.Columns.WageType.WageTypeIDColumn _
                               & ">" & WageType.WageTypeID.ToString()
 
         type = Nothing
@@ -258,7 +258,7 @@ Public Class WageTypeBaseView
         Dim criteria As String
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
-        criteria = Framework.Database.Columns.WageType.WageTypeIDColumn _
+        criteria = Database.Columns.WageType.WageTypeIDColumn _
                     & "<" & WageType.WageTypeID.ToString()
 
         type = Nothing
@@ -278,7 +278,7 @@ Public Class WageTypeBaseView
 
         Try
             SaveWageType()
-        Catch ex As SystemException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "Show WageType", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -346,6 +346,7 @@ Public Class WageTypeBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent WageTypeValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 
@@ -356,6 +357,7 @@ Public Class WageTypeBaseView
         Dim e As CancelEventArgs = New CancelEventArgs(False)
         RaiseEvent WageValidating(Me, e)
 
+        m_IsValid = False
         If e.Cancel = True Then Exit Sub
         m_IsValid = True
 

@@ -100,7 +100,7 @@ Public Class WeekBaseView
 
     Protected Event WeekChanged As Common.WeekEventHandler
 
-    Protected Event FilterChanged As EventHandler(Of Framework.FilterEventArgs)
+    Protected Event FilterChanged As EventHandler(Of Framework.Gui.FilterEventArgs)
 
     Protected Event WeekValidating As EventHandler(Of CancelEventArgs)
 
@@ -149,7 +149,7 @@ Public Class WeekBaseView
 
     End Sub 'ChangeDay
 
-    Private Sub ChangeFilter(ByVal sender As Object, ByVal e As Framework.FilterEventArgs)
+    Private Sub ChangeFilter(ByVal sender As Object, ByVal e As Framework.Gui.FilterEventArgs)
 
         m_Filter = CStr(e.Filter)
         RaiseEvent FilterChanged(sender, e)
@@ -165,7 +165,7 @@ Public Class WeekBaseView
     ''' WeekEventArgs or FilterEventArgs match neither branch and are ignored, as are all other
     ''' argument types.
     ''' </summary>
-    Public Overrides Sub NotifyChange(ByVal sender As Object, ByVal e As Framework.ChangeEventArgs)
+    Public Overrides Sub NotifyChange(ByVal sender As Object, ByVal e As Framework.Gui.ChangeEventArgs)
         'The following code has been updated to handle the problem that CLS will raise an error
         'if this object is created.  The reason is that "Models" resides in the framework assembly
         'and has a reference to DratetixEBC.  This is a circular reference.  The solution is to utilize
@@ -177,9 +177,9 @@ Public Class WeekBaseView
 
             ChangeWeek(sender, CType(e.ObjectEventArgs, Common.WeekEventArgs))
 
-        ElseIf (e.ObjectEventArgs.GetType() Is GetType(Framework.FilterEventArgs)) Then
+        ElseIf (e.ObjectEventArgs.GetType() Is GetType(Framework.Gui.FilterEventArgs)) Then
 
-            ChangeFilter(sender, CType(e.ObjectEventArgs, Framework.FilterEventArgs))
+            ChangeFilter(sender, CType(e.ObjectEventArgs, Framework.Gui.FilterEventArgs))
 
         End If
 
@@ -266,11 +266,11 @@ Public Class WeekBaseView
     End Sub
 
     Public Overrides Sub Save()
-        ' Only SystemException is caught and shown to the user. Other exceptions reach the caller.
+        ' Any exception is caught and shown to the user, so none reaches the caller.
         Try
             'It is the responsibility of the individual item to save themselves.
             Me.SaveWeek()
-        Catch ex As System.SystemException
+        Catch ex As System.Exception
             System.Windows.Forms.MessageBox.Show(ex.Message, "Show Week", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
         End Try
 
@@ -334,6 +334,7 @@ Public Class WeekBaseView
         ' sets m_IsValid to True here.
         RaiseEvent WeekValidating(Me, e)
 
+        m_IsValid = False
         If (e.Cancel) Then
             Exit Sub
         End If
@@ -349,6 +350,7 @@ Public Class WeekBaseView
         ' Same rule as ValidateWeek, applied through DayValidating.
         RaiseEvent DayValidating(Me, e)
 
+        m_IsValid = False
         If (e.Cancel) Then
             Exit Sub
         End If

@@ -101,7 +101,7 @@ Public Class WeekDayBaseView
 
     Protected Event WeekDayChanged As Common.WeekDayEventHandler
 
-    Protected Event FilterChanged As EventHandler(Of Framework.FilterEventArgs)
+    Protected Event FilterChanged As EventHandler(Of Framework.Gui.FilterEventArgs)
 
     Protected Event WeekDayValidating As EventHandler(Of CancelEventArgs)
 
@@ -150,7 +150,7 @@ Public Class WeekDayBaseView
 
     End Sub 'ChangeDay
 
-    Private Sub ChangeFilter(ByVal sender As Object, ByVal e As Framework.FilterEventArgs)
+    Private Sub ChangeFilter(ByVal sender As Object, ByVal e As Framework.Gui.FilterEventArgs)
 
         m_Filter = CStr(e.Filter)
         RaiseEvent FilterChanged(sender, e)
@@ -166,7 +166,7 @@ Public Class WeekDayBaseView
     ''' WeekDayEventArgs or FilterEventArgs match neither branch and are ignored, as are all other
     ''' argument types.
     ''' </summary>
-    Public Overrides Sub NotifyChange(ByVal sender As Object, ByVal e As Framework.ChangeEventArgs)
+    Public Overrides Sub NotifyChange(ByVal sender As Object, ByVal e As Framework.Gui.ChangeEventArgs)
         'The following code has been updated to handle the problem that CLS will raise an error
         'if this object is created.  The reason is that "Models" resides in the framework assembly
         'and has a reference to DratetixEBC.  This is a circular reference.  The solution is to utilize
@@ -178,9 +178,9 @@ Public Class WeekDayBaseView
 
             ChangeWeekDay(sender, CType(e.ObjectEventArgs, Common.WeekDayEventArgs))
 
-        ElseIf (e.ObjectEventArgs.GetType() Is GetType(Framework.FilterEventArgs)) Then
+        ElseIf (e.ObjectEventArgs.GetType() Is GetType(Framework.Gui.FilterEventArgs)) Then
 
-            ChangeFilter(sender, CType(e.ObjectEventArgs, Framework.FilterEventArgs))
+            ChangeFilter(sender, CType(e.ObjectEventArgs, Framework.Gui.FilterEventArgs))
 
         End If
 
@@ -267,11 +267,11 @@ Public Class WeekDayBaseView
     End Sub
 
     Public Overrides Sub Save()
-        ' Only SystemException is caught and shown to the user. Other exceptions reach the caller.
+        ' Any exception is caught and shown to the user, so none reaches the caller.
         Try
             'It is the responsibility of the individual item to save themselves.
             Me.SaveWeekDay()
-        Catch ex As System.SystemException
+        Catch ex As System.Exception
             System.Windows.Forms.MessageBox.Show(ex.Message, "Show WeekDay", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
         End Try
 
@@ -335,6 +335,7 @@ Public Class WeekDayBaseView
         ' sets m_IsValid to True here.
         RaiseEvent WeekDayValidating(Me, e)
 
+        m_IsValid = False
         If (e.Cancel) Then
             Exit Sub
         End If
@@ -349,6 +350,7 @@ Public Class WeekDayBaseView
 
         RaiseEvent DayValidating(Me, e)
 
+        m_IsValid = False
         If (e.Cancel) Then
             Exit Sub
         End If

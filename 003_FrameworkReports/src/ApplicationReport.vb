@@ -1,6 +1,5 @@
-Imports Dratetix.Firebase
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common
+Imports Common.Reports
+Imports Common
 
 ''' <summary>
 ''' Builds one "Application" sheet. Its four columns are fixed at construction, and
@@ -66,7 +65,7 @@ Public Class ApplicationReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
+        Dim frmProgress As New ProgressForm(Name)
 
         Try
             Dim objApplicationFacade As Database.ApplicationFacade
@@ -101,11 +100,11 @@ Public Class ApplicationReport
 
                 listofApplication = objApplicationFacade.GetApplicationListWhere(strCriteria)
 
-                frmProgress.Progress.Minimum = 0
+                frmProgress.ProgressIndicator.Minimum = 0
                 ' With an empty list the loop never runs and the window is shown only briefly.
-                frmProgress.Progress.Maximum = listofApplication.Count
+                frmProgress.ProgressIndicator.Maximum = listofApplication.Count
                 frmProgress.Show()
-                frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 frmProgress.TopLevel = True
 
                 SheetRow = Nothing
@@ -116,7 +115,7 @@ Public Class ApplicationReport
 
                     ' Exit Sub still runs the Finally block, so the window closes and the rows
                     ' added so far stay in the table.
-                    If frmProgress.Escape Then
+                    If frmProgress.IsCancelRequested() Then
                         Exit Sub
                     End If
 
@@ -152,8 +151,8 @@ Public Class ApplicationReport
 
                     End Try
                     m_Table.Rows.Add(SheetRow)
-                    frmProgress.ShowMessage("Adding rows... (" & intApplicationIndex.ToString & ") Row(s) added", False)
-                    frmProgress.Progress.Value = intApplicationIndex
+                    frmProgress.ShowStatus("Adding rows... (" & intApplicationIndex.ToString & ") Row(s) added", False)
+                    frmProgress.ProgressIndicator.Value = intApplicationIndex
                     frmProgress.Refresh()
                     ' Handles pending window messages between rows, so the progress window
                     ' repaints and Escape can change while the loop runs.
@@ -162,13 +161,13 @@ Public Class ApplicationReport
                     intApplicationIndex += 1
                 End While
             Catch ex As Exception
-                Dim frmError As New FrmMessage(ex.Message)
+                Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

@@ -1,5 +1,5 @@
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common
+Imports Common.Reports
+Imports Common
 
 ''' <summary>
 ''' Builds one "Category" sheet with seven columns. The rows hold a category's name, acronym,
@@ -91,7 +91,7 @@ Public Class CategoryReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
+        Dim frmProgress As New ProgressForm(Name)
 
         Try
             Dim objCategoryFacade As Database.CategoryFacade
@@ -128,12 +128,12 @@ Public Class CategoryReport
 
                 listofCategory = objCategoryFacade.GetCategoryListWhere(strCriteria)
 
-                frmProgress.Progress.Minimum = 0
+                frmProgress.ProgressIndicator.Minimum = 0
                 ' The bar spans 0 to Count. Inside the loop it reaches only Count - 1, and
                 ' Finally sets it to Maximum.
-                frmProgress.Progress.Maximum = listofCategory.Count
+                frmProgress.ProgressIndicator.Maximum = listofCategory.Count
                 frmProgress.Show()
-                frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 frmProgress.TopLevel = True
 
                 SheetRow = Nothing
@@ -146,7 +146,7 @@ Public Class CategoryReport
 
                     ' Checked before each row. Leaving here still runs Finally, and rows
                     ' already added stay in the table.
-                    If frmProgress.Escape Then
+                    If frmProgress.IsCancelRequested() Then
                         Exit Sub
                     End If
 
@@ -201,8 +201,8 @@ Public Class CategoryReport
                     m_Table.Rows.Add(SheetRow)
                     ' The number shown is the zero-based index, so after the first row it
                     ' reads (0).
-                    frmProgress.ShowMessage("Adding rows... (" & intCategoryIndex.ToString & ") Row(s) added", False)
-                    frmProgress.Progress.Value = intCategoryIndex
+                    frmProgress.ShowStatus("Adding rows... (" & intCategoryIndex.ToString & ") Row(s) added", False)
+                    frmProgress.ProgressIndicator.Value = intCategoryIndex
                     frmProgress.Refresh()
                     ' Lets the progress window repaint and handle input between rows. Escape
                     ' can only change while messages are processed.
@@ -213,13 +213,13 @@ Public Class CategoryReport
             Catch ex As Exception
                 ' Failures in the query or the setup are shown in a modal message. Finally
                 ' then still closes the progress window.
-                Dim frmError As New FrmMessage(ex.Message)
+                Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()
@@ -277,7 +277,7 @@ Public Class CategoryTypeReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
+        Dim frmProgress As New ProgressForm(Name)
 
         Try
             Dim objCategoryTypeFacade As Database.CategoryTypeFacade
@@ -309,10 +309,10 @@ Public Class CategoryTypeReport
 
                 listofCategoryType = objCategoryTypeFacade.GetCategoryTypeListWhere(strCriteria)
 
-                frmProgress.Progress.Minimum = 0
-                frmProgress.Progress.Maximum = listofCategoryType.Count
+                frmProgress.ProgressIndicator.Minimum = 0
+                frmProgress.ProgressIndicator.Maximum = listofCategoryType.Count
                 frmProgress.Show()
-                frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 frmProgress.TopLevel = True
 
                 SheetRow = Nothing
@@ -322,7 +322,7 @@ Public Class CategoryTypeReport
                 While intCategoryTypeIndex <= listofCategoryType.Count - 1
 
                     ' Exiting here still runs Finally and keeps the rows already added.
-                    If frmProgress.Escape Then
+                    If frmProgress.IsCancelRequested() Then
                         Exit Sub
                     End If
 
@@ -346,8 +346,8 @@ Public Class CategoryTypeReport
 
                     End Try
                     m_Table.Rows.Add(SheetRow)
-                    frmProgress.ShowMessage("Adding rows... (" & intCategoryTypeIndex.ToString & ") Row(s) added", False)
-                    frmProgress.Progress.Value = intCategoryTypeIndex
+                    frmProgress.ShowStatus("Adding rows... (" & intCategoryTypeIndex.ToString & ") Row(s) added", False)
+                    frmProgress.ProgressIndicator.Value = intCategoryTypeIndex
                     frmProgress.Refresh()
                     ' Lets the window repaint and respond between rows.
                     Application.DoEvents()
@@ -355,13 +355,13 @@ Public Class CategoryTypeReport
                     intCategoryTypeIndex += 1
                 End While
             Catch ex As Exception
-                Dim frmError As New FrmMessage(ex.Message)
+                Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

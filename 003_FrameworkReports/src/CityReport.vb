@@ -1,6 +1,5 @@
-Imports Dratetix.Firebase
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common
+Imports Common.Reports
+Imports Common
 
 ''' <summary>
 ''' Builds one "City" sheet. Its columns are name, number, ID under "City", active flag and tax,
@@ -81,7 +80,7 @@ Public Class CityReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
+        Dim frmProgress As New ProgressForm(Name)
 
         Try
             Dim objCityFacade As Database.CityFacade
@@ -116,12 +115,12 @@ Public Class CityReport
 
                 listofCity = objCityFacade.GetCityListWhere(strCriteria)
 
-                frmProgress.Progress.Minimum = 0
+                frmProgress.ProgressIndicator.Minimum = 0
                 ' The bar spans 0 to Count. The loop stops at Count - 1, and Finally fills the
                 ' bar.
-                frmProgress.Progress.Maximum = listofCity.Count
+                frmProgress.ProgressIndicator.Maximum = listofCity.Count
                 frmProgress.Show()
-                frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 frmProgress.TopLevel = True
 
                 SheetRow = Nothing
@@ -132,7 +131,7 @@ Public Class CityReport
 
                     ' Leaving here still runs Finally, so the window closes. Rows added so far
                     ' remain in the table.
-                    If frmProgress.Escape Then
+                    If frmProgress.IsCancelRequested() Then
                         Exit Sub
                     End If
 
@@ -174,8 +173,8 @@ Public Class CityReport
 
                     End Try
                     m_Table.Rows.Add(SheetRow)
-                    frmProgress.ShowMessage("Adding rows... (" & intCityIndex.ToString & ") Row(s) added", False)
-                    frmProgress.Progress.Value = intCityIndex
+                    frmProgress.ShowStatus("Adding rows... (" & intCityIndex.ToString & ") Row(s) added", False)
+                    frmProgress.ProgressIndicator.Value = intCityIndex
                     frmProgress.Refresh()
                     ' Processes window messages between rows, so the window repaints and
                     ' Escape can change.
@@ -186,13 +185,13 @@ Public Class CityReport
             Catch ex As Exception
                 ' Query and setup errors appear in a modal message, and Finally still closes
                 ' the window.
-                Dim frmError As New FrmMessage(ex.Message)
+                Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

@@ -1,5 +1,5 @@
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common
+Imports Common.Reports
+Imports Common
 
 ''' <summary>
 ''' Builds one "Code" sheet with the code name in the first column and its ID under "Code".
@@ -52,7 +52,7 @@ Public Class CodeReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
+        Dim frmProgress As New ProgressForm(Name)
 
         Try
             Dim objCodeFacade As Database.CodeFacade
@@ -84,10 +84,10 @@ Public Class CodeReport
 
                 listofCode = objCodeFacade.GetCodeListWhere(strCriteria)
 
-                frmProgress.Progress.Minimum = 0
-                frmProgress.Progress.Maximum = listofCode.Count
+                frmProgress.ProgressIndicator.Minimum = 0
+                frmProgress.ProgressIndicator.Maximum = listofCode.Count
                 frmProgress.Show()
-                frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 frmProgress.TopLevel = True
 
                 SheetRow = Nothing
@@ -98,7 +98,7 @@ Public Class CodeReport
                 While intCodeIndex <= listofCode.Count - 1
 
                     ' Exiting here still runs Finally and keeps the rows already added.
-                    If frmProgress.Escape Then
+                    If frmProgress.IsCancelRequested() Then
                         Exit Sub
                     End If
 
@@ -124,8 +124,8 @@ Public Class CodeReport
 
                     End Try
                     m_Table.Rows.Add(SheetRow)
-                    frmProgress.ShowMessage("Adding rows... (" & intCodeIndex.ToString & ") Row(s) added", False)
-                    frmProgress.Progress.Value = intCodeIndex
+                    frmProgress.ShowStatus("Adding rows... (" & intCodeIndex.ToString & ") Row(s) added", False)
+                    frmProgress.ProgressIndicator.Value = intCodeIndex
                     frmProgress.Refresh()
                     ' Lets the window repaint and handle input between rows.
                     Application.DoEvents()
@@ -133,13 +133,13 @@ Public Class CodeReport
                     intCodeIndex += 1
                 End While
             Catch ex As Exception
-                Dim frmError As New FrmMessage(ex.Message)
+                Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

@@ -1,6 +1,5 @@
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common.Exceptions
-Imports DratetixEBC.Common.Database
+Imports Common.Reports
+Imports Database
 
 ''' <summary>
 ''' Builds the "Company" worksheet: one column per company field and one row per company returned by
@@ -282,7 +281,7 @@ Public Class CompanyReport
     ''' closes the progress window.
     ''' </summary>
     Protected Overrides Sub InitializeRows()
-        Dim Progress As New FrmProgress(Me.Name)
+        Dim Progress As New ProgressForm(Me.Name)
         Try
             Dim CompanyFacade As New Database.CompanyFacade
             Dim I As Integer
@@ -315,12 +314,12 @@ Public Class CompanyReport
             Companies = CompanyFacade.GetCompanyListWhere(Filter)
 
             ' Initialize Progress
-            Progress.Progress.Minimum = 0
+            Progress.ProgressIndicator.Minimum = 0
             ' The maximum is the record count. An empty list gives 0, the loop never runs, and the
             ' Finally block still shows "Done".
-            Progress.Progress.Maximum = Companies.Count
+            Progress.ProgressIndicator.Maximum = Companies.Count
             Progress.Show()
-            Progress.ShowMessage("Initializing Worksheet(s)...", False)
+            Progress.ShowStatus("Initializing Worksheet(s)...", False)
             Progress.TopLevel = True
 
             ' Initialize row loop variables
@@ -333,7 +332,7 @@ Public Class CompanyReport
             I = 0
             While I <= Companies.Count - 1
                 ' Check if Escape was pressed
-                If Progress.Escape = True Then
+                If Progress.IsCancelRequested() = True Then
                     ' Return
                     Return
                 End If
@@ -597,9 +596,9 @@ Public Class CompanyReport
 
                 Me.m_Table.Rows.Add(Row)
 
-                Progress.ShowMessage("Adding rows... (" & I.ToString & ") Row(s) added", False)
+                Progress.ShowStatus("Adding rows... (" & I.ToString & ") Row(s) added", False)
                 ' The bar reaches Count-1 at most here. The Finally block then sets it to Maximum.
-                Progress.Progress.Value = I
+                Progress.ProgressIndicator.Value = I
                 Progress.Refresh()
                 ' Processes pending window messages so the progress form repaints and stays
                 ' responsive. The Escape check at the top of the loop depends on that.
@@ -611,15 +610,15 @@ Public Class CompanyReport
         Catch Ex As Exception
             ' A failure outside the per-row Catch, such as the query, ends the export with a modal
             ' message. Rows already added stay in the table.
-            Dim Message As New FrmMessage(Ex.Message)
+            Dim Message As New ErrorDialog(Ex.Message)
             Message.ShowDialog()
 
         Finally
             ' Runs after normal completion, cancel or error, so the progress window is always
             ' closed.
-            Progress.ShowMessage("Done", False)
+            Progress.ShowStatus("Done", False)
             ' Fills the bar even when the loop ended early or never ran.
-            Progress.Progress.Value = Progress.Progress.Maximum
+            Progress.ProgressIndicator.Value = Progress.ProgressIndicator.Maximum
             Progress.Refresh()
             Progress.Hide()
             ' Hide and Close come last, after the final message and bar value are painted.

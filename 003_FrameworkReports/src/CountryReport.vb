@@ -1,6 +1,5 @@
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common.Exceptions
-Imports DratetixEBC.Common.Database
+Imports Common.Reports
+Imports Database
 
 ''' <summary>
 ''' Builds the "Country" worksheet: five columns and one row per country returned by the filtered
@@ -94,7 +93,7 @@ Public Class CountryReport
     ''' block always closes the progress window.
     ''' </summary>
     Protected Overrides Sub InitializeRows()
-        Dim Progress As New FrmProgress(Me.Name)
+        Dim Progress As New ProgressForm(Me.Name)
         Try
             Dim CountryFacade As New Database.CountryFacade
             Dim I As Integer
@@ -123,11 +122,11 @@ Public Class CountryReport
             Countries = CountryFacade.GetCountryListWhere(Filter)
 
             ' Initialize Progress
-            Progress.Progress.Minimum = 0
+            Progress.ProgressIndicator.Minimum = 0
             ' With an empty list the loop never runs and the Finally block still shows "Done".
-            Progress.Progress.Maximum = Countries.Count
+            Progress.ProgressIndicator.Maximum = Countries.Count
             Progress.Show()
-            Progress.ShowMessage("Initializing Worksheet(s)...", False)
+            Progress.ShowStatus("Initializing Worksheet(s)...", False)
             Progress.TopLevel = True
 
             ' Initialize row loop variables
@@ -140,7 +139,7 @@ Public Class CountryReport
             I = 0
             While I <= Countries.Count - 1
                 ' Check if Escape was pressed
-                If Progress.Escape = True Then
+                If Progress.IsCancelRequested() = True Then
                     ' Return
                     Return
                 End If
@@ -201,8 +200,8 @@ Public Class CountryReport
 
                 Me.m_Table.Rows.Add(Row)
 
-                Progress.ShowMessage("Adding rows... (" & I.ToString & ") Row(s) added", False)
-                Progress.Progress.Value = I
+                Progress.ShowStatus("Adding rows... (" & I.ToString & ") Row(s) added", False)
+                Progress.ProgressIndicator.Value = I
                 Progress.Refresh()
                 ' Keeps the progress window responsive so the Escape check at the top of the loop
                 ' can take effect.
@@ -214,13 +213,13 @@ Public Class CountryReport
         Catch Ex As Exception
             ' A failure outside the per-row Catch ends the export with a modal message. Rows
             ' already added remain.
-            Dim Message As New FrmMessage(Ex.Message)
+            Dim Message As New ErrorDialog(Ex.Message)
             Message.ShowDialog()
 
         Finally
             ' Runs after completion, cancel or error.
-            Progress.ShowMessage("Done", False)
-            Progress.Progress.Value = Progress.Progress.Maximum
+            Progress.ShowStatus("Done", False)
+            Progress.ProgressIndicator.Value = Progress.ProgressIndicator.Maximum
             Progress.Refresh()
             Progress.Hide()
             Progress.Close()

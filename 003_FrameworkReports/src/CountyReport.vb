@@ -1,6 +1,5 @@
-Imports DratetixEBC.Common.Reports
-Imports DratetixEBC.Common.Exceptions
-Imports DratetixEBC.Common.Database
+Imports Common.Reports
+Imports Database
 
 ''' <summary>
 ''' Builds the "County" worksheet: five columns and one row per county returned by the filtered
@@ -94,7 +93,7 @@ Public Class CountyReport
     ''' always closes the progress window.
     ''' </summary>
     Protected Overrides Sub InitializeRows()
-        Dim Progress As New FrmProgress(Me.Name)
+        Dim Progress As New ProgressForm(Me.Name)
         Try
             Dim CountyFacade As New Database.CountyFacade
             Dim I As Integer
@@ -123,11 +122,11 @@ Public Class CountyReport
             Counties = CountyFacade.GetCountyListWhere(Filter)
 
             ' Initialize Progress
-            Progress.Progress.Minimum = 0
+            Progress.ProgressIndicator.Minimum = 0
             ' With an empty list the loop never runs and the Finally block still shows "Done".
-            Progress.Progress.Maximum = Counties.Count
+            Progress.ProgressIndicator.Maximum = Counties.Count
             Progress.Show()
-            Progress.ShowMessage("Initializing Worksheet(s)...", False)
+            Progress.ShowStatus("Initializing Worksheet(s)...", False)
             Progress.TopLevel = True
 
             ' Initialize row loop variables
@@ -140,7 +139,7 @@ Public Class CountyReport
             I = 0
             While I <= Counties.Count - 1
                 ' Check if Escape was pressed
-                If Progress.Escape = True Then
+                If Progress.IsCancelRequested() = True Then
                     ' Return
                     Return
                 End If
@@ -202,8 +201,8 @@ Public Class CountyReport
 
                 Me.m_Table.Rows.Add(Row)
 
-                Progress.ShowMessage("Adding rows... (" & I.ToString & ") Row(s) added", False)
-                Progress.Progress.Value = I
+                Progress.ShowStatus("Adding rows... (" & I.ToString & ") Row(s) added", False)
+                Progress.ProgressIndicator.Value = I
                 Progress.Refresh()
                 ' Keeps the progress window responsive so the Escape check at the top of the loop
                 ' can take effect.
@@ -215,13 +214,13 @@ Public Class CountyReport
         Catch Ex As Exception
             ' A failure outside the per-row Catch ends the export with a modal message. Rows
             ' already added remain.
-            Dim Message As New FrmMessage(Ex.Message)
+            Dim Message As New ErrorDialog(Ex.Message)
             Message.ShowDialog()
 
         Finally
             ' Runs after completion, cancel or error.
-            Progress.ShowMessage("Done", False)
-            Progress.Progress.Value = Progress.Progress.Maximum
+            Progress.ShowStatus("Done", False)
+            Progress.ProgressIndicator.Value = Progress.ProgressIndicator.Maximum
             Progress.Refresh()
             Progress.Hide()
             Progress.Close()

@@ -1,7 +1,7 @@
 Public Class DayReport
-    Inherits DratetixEBC.Common.Reports.XLReport
+    Inherits Common.Reports.XLReport
 
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         Name = "DayReport"
@@ -17,51 +17,51 @@ Public Class DayReport
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeColumns()
 
-        Dim sheet As New DratetixEBC.Common.Reports.Sheet
-        Dim column As DratetixEBC.Common.Reports.Column
+        Dim sheet As New Common.Reports.Sheet
+        Dim column As Common.Reports.Column
 
         sheet.Name = "Day"
         sheet.Table.Name = "Day"
 
         m_Table = sheet.Table
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Day"
         column.Index = 1
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Employee"
         column.Index = 2
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Overtime"
         column.Index = 3
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Status"
         column.Index = 4
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Value"
         column.Index = 5
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Day"
         column.Index = 6
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Week"
         column.Index = 7
         column.Width = 125
@@ -73,8 +73,8 @@ Public Class DayReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
-        Dim frmMessage As FrmMessage
+        Dim frmProgress As New ProgressForm(Name)
+        Dim frmMessage As ErrorDialog
 
 
         Dim facade As Database.DayFacade
@@ -83,7 +83,7 @@ Public Class DayReport
         Dim index As Int32
         Dim items As Generic.List(Of Common.Business.Day)
 
-        Dim row As DratetixEBC.Common.Reports.Row
+        Dim row As Common.Reports.Row
 
         Dim select_ As String
 
@@ -110,60 +110,60 @@ Public Class DayReport
             items = facade.GetDayListWhere(select_)
 
 
-            frmProgress.Progress.Minimum = 0
-            frmProgress.Progress.Maximum = items.Count
+            frmProgress.ProgressIndicator.Minimum = 0
+            frmProgress.ProgressIndicator.Maximum = items.Count
 
             frmProgress.Show()
-            frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+            frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
             frmProgress.TopLevel = True
 
             row = Nothing
 
             For index = 0 To items.Count() - 1
 
-                If frmProgress.Escape Then
+                If frmProgress.IsCancelRequested() Then
                     Exit Sub
                 End If
 
-                row = New DratetixEBC.Common.Reports.Row(index)
+                row = New Common.Reports.Row(index)
 
                 Try
 
                     item = items.Item(index)
 
-                    Dim cell_DayID As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_DayID As New Common.Reports.Cell
                     cell_DayID.Value = item.DayID.ToString()
-                    cell_DayID.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_DayID.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_DayID)
 
-                    Dim cell_Employee As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Employee As New Common.Reports.Cell
                     cell_Employee.Value = item.Employee.Name.ToString()
-                    cell_Employee.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Employee.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Employee)
 
-                    Dim cell_Overtime As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Overtime As New Common.Reports.Cell
                     cell_Overtime.Value = item.Overtime.ToString()
-                    cell_Overtime.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Overtime.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Overtime)
 
-                    Dim cell_Status As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Status As New Common.Reports.Cell
                     cell_Status.Value = item.Status.Name.ToString()
-                    cell_Status.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Status.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Status)
 
-                    Dim cell_Value As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Value As New Common.Reports.Cell
                     cell_Value.Value = item.Value.ToString()
-                    cell_Value.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Value.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Value)
 
-                    Dim cell_WeekDay As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_WeekDay As New Common.Reports.Cell
                     cell_WeekDay.Value = item.WeekDay.Name.ToString()
-                    cell_WeekDay.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_WeekDay.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_WeekDay)
 
-                    Dim cell_Week As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Week As New Common.Reports.Cell
                     cell_Week.Value = item.Week.Name.ToString()
-                    cell_Week.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Week.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Week)
 
                 Catch ex As Exception
@@ -172,8 +172,8 @@ Public Class DayReport
 
                 m_Table.Rows.Add(row)
 
-                frmProgress.ShowMessage("Adding rows... (" & index.ToString() & ") Row(s) added", False)
-                frmProgress.Progress.Value = index
+                frmProgress.ShowStatus("Adding rows... (" & index.ToString() & ") Row(s) added", False)
+                frmProgress.ProgressIndicator.Value = index
                 frmProgress.Refresh()
 
                 System.Windows.Forms.Application.DoEvents()
@@ -183,12 +183,12 @@ Public Class DayReport
 
         Catch ex As Exception
 
-            frmMessage = New FrmMessage(ex.Message)
+            frmMessage = New ErrorDialog(ex.Message)
             frmMessage.ShowDialog()
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

@@ -1,7 +1,7 @@
 Public Class DepartmentReport
-    Inherits DratetixEBC.Common.Reports.XLReport
+    Inherits Common.Reports.XLReport
 
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         Name = "DepartmentReport"
@@ -17,39 +17,39 @@ Public Class DepartmentReport
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeColumns()
 
-        Dim sheet As New DratetixEBC.Common.Reports.Sheet
-        Dim column As DratetixEBC.Common.Reports.Column
+        Dim sheet As New Common.Reports.Sheet
+        Dim column As Common.Reports.Column
 
         sheet.Name = "Department"
         sheet.Table.Name = "Department"
 
         m_Table = sheet.Table
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Name"
         column.Index = 1
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Department"
         column.Index = 2
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Description"
         column.Index = 3
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Location"
         column.Index = 4
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Parent"
         column.Index = 5
         column.Width = 125
@@ -61,8 +61,8 @@ Public Class DepartmentReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
-        Dim frmMessage As FrmMessage
+        Dim frmProgress As New ProgressForm(Name)
+        Dim frmMessage As ErrorDialog
 
 
         Dim facade As Database.DepartmentFacade
@@ -71,7 +71,7 @@ Public Class DepartmentReport
         Dim index As Int32
         Dim items As Generic.List(Of Common.Business.Department)
 
-        Dim row As DratetixEBC.Common.Reports.Row
+        Dim row As Common.Reports.Row
 
         Dim select_ As String
 
@@ -98,50 +98,50 @@ Public Class DepartmentReport
             items = facade.GetDepartmentListWhere(select_)
 
 
-            frmProgress.Progress.Minimum = 0
-            frmProgress.Progress.Maximum = items.Count
+            frmProgress.ProgressIndicator.Minimum = 0
+            frmProgress.ProgressIndicator.Maximum = items.Count
 
             frmProgress.Show()
-            frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+            frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
             frmProgress.TopLevel = True
 
             row = Nothing
 
             For index = 0 To items.Count() - 1
 
-                If frmProgress.Escape Then
+                If frmProgress.IsCancelRequested() Then
                     Exit Sub
                 End If
 
-                row = New DratetixEBC.Common.Reports.Row(index)
+                row = New Common.Reports.Row(index)
 
                 Try
 
                     item = items.Item(index)
 
-                    Dim cell_Name As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Name As New Common.Reports.Cell
                     cell_Name.Value = item.Name.ToString()
-                    cell_Name.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Name.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Name)
 
-                    Dim cell_DepartmentID As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_DepartmentID As New Common.Reports.Cell
                     cell_DepartmentID.Value = item.DepartmentID.ToString()
-                    cell_DepartmentID.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_DepartmentID.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_DepartmentID)
 
-                    Dim cell_Description As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Description As New Common.Reports.Cell
                     cell_Description.Value = item.Description.ToString()
-                    cell_Description.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Description.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Description)
 
-                    Dim cell_Location As New DratetixEBC.Common.Reports.Cell
-                    cell_Location.Value = item.Location.Name.ToString()
-                    cell_Location.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    Dim cell_Location As New Common.Reports.Cell
+                    cell_Location.Value = item.Location?.Name.ToString()
+                    cell_Location.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Location)
 
-                    Dim cell_Parent As New DratetixEBC.Common.Reports.Cell
-                    cell_Parent.Value = item.Parent.Name.ToString()
-                    cell_Parent.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    Dim cell_Parent As New Common.Reports.Cell
+                    cell_Parent.Value = item.Parent?.Name.ToString()
+                    cell_Parent.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Parent)
 
                 Catch ex As Exception
@@ -150,8 +150,8 @@ Public Class DepartmentReport
 
                 m_Table.Rows.Add(row)
 
-                frmProgress.ShowMessage("Adding rows... (" & index.ToString() & ") Row(s) added", False)
-                frmProgress.Progress.Value = index
+                frmProgress.ShowStatus("Adding rows... (" & index.ToString() & ") Row(s) added", False)
+                frmProgress.ProgressIndicator.Value = index
                 frmProgress.Refresh()
 
                 System.Windows.Forms.Application.DoEvents()
@@ -161,12 +161,12 @@ Public Class DepartmentReport
 
         Catch ex As Exception
 
-            frmMessage = New FrmMessage(ex.Message)
+            frmMessage = New ErrorDialog(ex.Message)
             frmMessage.ShowDialog()
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

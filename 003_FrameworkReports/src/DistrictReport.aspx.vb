@@ -1,7 +1,7 @@
 Public Class DistrictReport
-    Inherits DratetixEBC.Common.Reports.XLReport
+    Inherits Common.Reports.XLReport
 
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         Name = "DistrictReport"
@@ -17,33 +17,33 @@ Public Class DistrictReport
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeColumns()
 
-        Dim sheet As New DratetixEBC.Common.Reports.Sheet
-        Dim column As DratetixEBC.Common.Reports.Column
+        Dim sheet As New Common.Reports.Sheet
+        Dim column As Common.Reports.Column
 
         sheet.Name = "District"
         sheet.Table.Name = "District"
 
         m_Table = sheet.Table
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Name"
         column.Index = 1
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Short Name"
         column.Index = 2
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "District"
         column.Index = 3
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Country"
         column.Index = 4
         column.Width = 125
@@ -55,8 +55,8 @@ Public Class DistrictReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
-        Dim frmMessage As FrmMessage
+        Dim frmProgress As New ProgressForm(Name)
+        Dim frmMessage As ErrorDialog
 
 
         Dim facade As Database.DistrictFacade
@@ -65,7 +65,7 @@ Public Class DistrictReport
         Dim index As Int32
         Dim items As Generic.List(Of Common.Business.District)
 
-        Dim row As DratetixEBC.Common.Reports.Row
+        Dim row As Common.Reports.Row
 
         Dim select_ As String
 
@@ -92,45 +92,45 @@ Public Class DistrictReport
             items = facade.GetDistrictListWhere(select_)
 
 
-            frmProgress.Progress.Minimum = 0
-            frmProgress.Progress.Maximum = items.Count
+            frmProgress.ProgressIndicator.Minimum = 0
+            frmProgress.ProgressIndicator.Maximum = items.Count
 
             frmProgress.Show()
-            frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+            frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
             frmProgress.TopLevel = True
 
             row = Nothing
 
             For index = 0 To items.Count() - 1
 
-                If frmProgress.Escape Then
+                If frmProgress.IsCancelRequested() Then
                     Exit Sub
                 End If
 
-                row = New DratetixEBC.Common.Reports.Row(index)
+                row = New Common.Reports.Row(index)
 
                 Try
 
                     item = items.Item(index)
 
-                    Dim cell_Name As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Name As New Common.Reports.Cell
                     cell_Name.Value = item.Name.ToString()
-                    cell_Name.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Name.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Name)
 
-                    Dim cell_ShortName As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_ShortName As New Common.Reports.Cell
                     cell_ShortName.Value = item.ShortName.ToString()
-                    cell_ShortName.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_ShortName.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_ShortName)
 
-                    Dim cell_DistrictID As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_DistrictID As New Common.Reports.Cell
                     cell_DistrictID.Value = item.DistrictID.ToString()
-                    cell_DistrictID.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_DistrictID.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_DistrictID)
 
-                    Dim cell_Country As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Country As New Common.Reports.Cell
                     cell_Country.Value = item.Country.Name.ToString()
-                    cell_Country.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Country.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Country)
 
                 Catch ex As Exception
@@ -139,8 +139,8 @@ Public Class DistrictReport
 
                 m_Table.Rows.Add(row)
 
-                frmProgress.ShowMessage("Adding rows... (" & index.ToString() & ") Row(s) added", False)
-                frmProgress.Progress.Value = index
+                frmProgress.ShowStatus("Adding rows... (" & index.ToString() & ") Row(s) added", False)
+                frmProgress.ProgressIndicator.Value = index
                 frmProgress.Refresh()
 
                 System.Windows.Forms.Application.DoEvents()
@@ -150,12 +150,12 @@ Public Class DistrictReport
 
         Catch ex As Exception
 
-            frmMessage = New FrmMessage(ex.Message)
+            frmMessage = New ErrorDialog(ex.Message)
             frmMessage.ShowDialog()
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

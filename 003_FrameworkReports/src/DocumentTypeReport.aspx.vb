@@ -1,7 +1,7 @@
 Public Class DocumentTypeReport
-    Inherits DratetixEBC.Common.Reports.XLReport
+    Inherits Common.Reports.XLReport
 
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         Name = "DocumentTypeReport"
@@ -17,27 +17,27 @@ Public Class DocumentTypeReport
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeColumns()
 
-        Dim sheet As New DratetixEBC.Common.Reports.Sheet
-        Dim column As DratetixEBC.Common.Reports.Column
+        Dim sheet As New Common.Reports.Sheet
+        Dim column As Common.Reports.Column
 
         sheet.Name = "DocumentType"
         sheet.Table.Name = "DocumentType"
 
         m_Table = sheet.Table
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Name"
         column.Index = 1
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Document Type"
         column.Index = 2
         column.Width = 125
         m_Table.Columns.Add(column)
 
-        column = New DratetixEBC.Common.Reports.Column
+        column = New Common.Reports.Column
         column.Name = "Description"
         column.Index = 3
         column.Width = 125
@@ -49,8 +49,8 @@ Public Class DocumentTypeReport
 
     Protected Overrides Sub InitializeRows()
 
-        Dim frmProgress As New FrmProgress(Name)
-        Dim frmMessage As FrmMessage
+        Dim frmProgress As New ProgressForm(Name)
+        Dim frmMessage As ErrorDialog
 
 
         Dim facade As Database.DocumentTypeFacade
@@ -59,7 +59,7 @@ Public Class DocumentTypeReport
         Dim index As Int32
         Dim items As Generic.List(Of Common.Business.DocumentType)
 
-        Dim row As DratetixEBC.Common.Reports.Row
+        Dim row As Common.Reports.Row
 
         Dim select_ As String
 
@@ -86,40 +86,40 @@ Public Class DocumentTypeReport
             items = facade.GetDocumentTypeListWhere(select_)
 
 
-            frmProgress.Progress.Minimum = 0
-            frmProgress.Progress.Maximum = items.Count
+            frmProgress.ProgressIndicator.Minimum = 0
+            frmProgress.ProgressIndicator.Maximum = items.Count
 
             frmProgress.Show()
-            frmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+            frmProgress.ShowStatus("Initializing Worksheet(s)...", False)
             frmProgress.TopLevel = True
 
             row = Nothing
 
             For index = 0 To items.Count() - 1
 
-                If frmProgress.Escape Then
+                If frmProgress.IsCancelRequested() Then
                     Exit Sub
                 End If
 
-                row = New DratetixEBC.Common.Reports.Row(index)
+                row = New Common.Reports.Row(index)
 
                 Try
 
                     item = items.Item(index)
 
-                    Dim cell_Name As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Name As New Common.Reports.Cell
                     cell_Name.Value = item.Name.ToString()
-                    cell_Name.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Name.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Name)
 
-                    Dim cell_DocumentTypeID As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_DocumentTypeID As New Common.Reports.Cell
                     cell_DocumentTypeID.Value = item.DocumentTypeID.ToString()
-                    cell_DocumentTypeID.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_DocumentTypeID.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_DocumentTypeID)
 
-                    Dim cell_Description As New DratetixEBC.Common.Reports.Cell
+                    Dim cell_Description As New Common.Reports.Cell
                     cell_Description.Value = item.Description.ToString()
-                    cell_Description.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                    cell_Description.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Description)
 
                 Catch ex As Exception
@@ -128,8 +128,8 @@ Public Class DocumentTypeReport
 
                 m_Table.Rows.Add(row)
 
-                frmProgress.ShowMessage("Adding rows... (" & index.ToString() & ") Row(s) added", False)
-                frmProgress.Progress.Value = index
+                frmProgress.ShowStatus("Adding rows... (" & index.ToString() & ") Row(s) added", False)
+                frmProgress.ProgressIndicator.Value = index
                 frmProgress.Refresh()
 
                 System.Windows.Forms.Application.DoEvents()
@@ -139,12 +139,12 @@ Public Class DocumentTypeReport
 
         Catch ex As Exception
 
-            frmMessage = New FrmMessage(ex.Message)
+            frmMessage = New ErrorDialog(ex.Message)
             frmMessage.ShowDialog()
 
         Finally
-            frmProgress.ShowMessage("Done", False)
-            frmProgress.Progress.Value = frmProgress.Progress.Maximum
+            frmProgress.ShowStatus("Done", False)
+            frmProgress.ProgressIndicator.Value = frmProgress.ProgressIndicator.Maximum
             frmProgress.Refresh()
             frmProgress.Hide()
             frmProgress.Close()

@@ -1,8 +1,8 @@
 Imports System
 Imports System.Windows.Forms
 
-Imports DratetixEBC.Common
-Imports DratetixEBC.Common.Reports
+Imports Common
+Imports Common.Reports
 
 ''' <summary>
 ''' An XLReport to generate excel reports for Employee
@@ -373,7 +373,7 @@ Public Class EmployeeReport
     ''' </summary>
     ''' <remarks>Creates the rows and adds it to the table</remarks>
     Protected Overloads Overrides Sub InitializeRows()
-        Dim frm As New FrmProgress(Name)
+        Dim frm As New ProgressForm(Name)
         Try
             Dim oDBFacade As New Database.EmployeeFacade
             Dim nCount As Integer
@@ -393,17 +393,17 @@ Public Class EmployeeReport
 
             lstData = oDBFacade.GetEmployeeListWhere(strWhere)
 
-            frm.Progress.Minimum = 0
-            frm.Progress.Maximum = lstData.Count
+            frm.ProgressIndicator.Minimum = 0
+            frm.ProgressIndicator.Maximum = lstData.Count
             frm.Show()
-            frm.ShowMessage("Initializing Worksheet(s)...", False)
+            frm.ShowStatus("Initializing Worksheet(s)...", False)
             frm.TopLevel = True
 
             oRow = Nothing
             nCount = 1
 
             For nCount = 0 To lstData.Count - 1
-                If frm.Escape Then
+                If frm.IsCancelRequested() Then
                     Return
                 End If
 
@@ -415,271 +415,271 @@ Public Class EmployeeReport
                     'LastName
                     Dim col9 As New Cell
                     col9.Value = oEmployee.lastname.ToString
-                    col9.CellType = CellTypeEnum.Normal
+                    col9.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col9)
                     
                     'FirstName
                     Dim col8 As New Cell
                     col8.Value = oEmployee.firstname.ToString
-                    col8.CellType = CellTypeEnum.Normal
+                    col8.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col8)
                     
                     'MiddleName
                     Dim col7 As New Cell
                     col7.Value = oEmployee.middlename.ToString
-                    col7.CellType = CellTypeEnum.Normal
+                    col7.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col7)
                     
                     'Address1
                     Dim col6 As New Cell
                     col6.Value = oEmployee.address1.ToString
-                    col6.CellType = CellTypeEnum.Normal
+                    col6.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col6)
                     
                     'Address2
                     Dim col5 As New Cell
                     col5.Value = oEmployee.address2.ToString
-                    col5.CellType = CellTypeEnum.Normal
+                    col5.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col5)
                     
                     'Address3
                     Dim col4 As New Cell
                     col4.Value = oEmployee.address3.ToString
-                    col4.CellType = CellTypeEnum.Normal
+                    col4.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col4)
                     
                     'ZipCode
                     Dim col45 As New Cell
                     col45.Value = oEmployee.zipcode.ToString
-                    col45.CellType = CellTypeEnum.Normal
+                    col45.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col45)
                     
                     'TaxNumber
                     Dim col44 As New Cell
                     col44.Value = oEmployee.taxnumber.ToString
-                    col44.CellType = CellTypeEnum.Normal
+                    col44.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col44)
                     
                     'OfficePhone
                     Dim col43 As New Cell
                     col43.Value = oEmployee.officephone.ToString
-                    col43.CellType = CellTypeEnum.Normal
+                    col43.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col43)
                     
                     'HomePhone
                     Dim col42 As New Cell
                     col42.Value = oEmployee.homephone.ToString
-                    col42.CellType = CellTypeEnum.Normal
+                    col42.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col42)
                     
                     'FaxPhone
                     Dim col41 As New Cell
                     col41.Value = oEmployee.faxphone.ToString
-                    col41.CellType = CellTypeEnum.Normal
+                    col41.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col41)
                     
                     'CellPhone
                     Dim col40 As New Cell
                     col40.Value = oEmployee.cellphone.ToString
-                    col40.CellType = CellTypeEnum.Normal
+                    col40.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col40)
                     
                     'BirthDate
                     Dim col39 As New Cell
                     col39.Value = oEmployee.birthdate.ToString
-                    col39.CellType = CellTypeEnum.Normal
+                    col39.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col39)
                     
                     'Number
                     Dim col38 As New Cell
                     col38.Value = oEmployee.number.ToString
-                    col38.CellType = CellTypeEnum.Normal
+                    col38.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col38)
                     
                     'Email1
                     Dim col37 As New Cell
                     col37.Value = oEmployee.email1.ToString
-                    col37.CellType = CellTypeEnum.Normal
+                    col37.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col37)
                     
                     'Comments
                     Dim col36 As New Cell
                     col36.Value = oEmployee.comments.ToString
-                    col36.CellType = CellTypeEnum.Normal
+                    col36.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col36)
                     
                     'EmployeeID
                     Dim col35 As New Cell
                     col35.Value = oEmployee.employeeid.ToString
-                    col35.CellType = CellTypeEnum.Normal
+                    col35.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col35)
                     
                     'BonusPercent
                     Dim col34 As New Cell
                     col34.Value = oEmployee.bonuspercent.ToString
-                    col34.CellType = CellTypeEnum.Normal
+                    col34.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col34)
                     
                     'City
                     Dim col33 As New Cell
-                    col33.Value = oEmployee.city.Name.ToString
-                    col33.CellType = CellTypeEnum.Normal
+                    col33.Value = oEmployee.city?.Name.ToString
+                    col33.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col33)
                     
                     'Code
                     Dim col32 As New Cell
-                    col32.Value = oEmployee.code.Name.ToString
-                    col32.CellType = CellTypeEnum.Normal
+                    col32.Value = oEmployee.code?.Name.ToString
+                    col32.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col32)
                     
                     'Degrees
                     Dim col31 As New Cell
                     col31.Value = oEmployee.degrees.ToString
-                    col31.CellType = CellTypeEnum.Normal
+                    col31.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col31)
                     
                     'Department
                     Dim col30 As New Cell
-                    col30.Value = oEmployee.department.Name.ToString
-                    col30.CellType = CellTypeEnum.Normal
+                    col30.Value = oEmployee.department?.Name.ToString
+                    col30.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col30)
                     
                     'District
                     Dim col3 As New Cell
-                    col3.Value = oEmployee.district.Name.ToString
-                    col3.CellType = CellTypeEnum.Normal
+                    col3.Value = oEmployee.district?.Name.ToString
+                    col3.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col3)
                     
                     'Email2
                     Dim col29 As New Cell
                     col29.Value = oEmployee.email2.ToString
-                    col29.CellType = CellTypeEnum.Normal
+                    col29.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col29)
                     
                     'Exemptions
                     Dim col28 As New Cell
                     col28.Value = oEmployee.exemptions.ToString
-                    col28.CellType = CellTypeEnum.Normal
+                    col28.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col28)
                     
                     'GenderType
                     Dim col27 As New Cell
-                    col27.Value = oEmployee.gendertype.Name.ToString
-                    col27.CellType = CellTypeEnum.Normal
+                    col27.Value = oEmployee.gendertype?.Name.ToString
+                    col27.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col27)
                     
                     'HireDate
                     Dim col26 As New Cell
                     col26.Value = oEmployee.hiredate.ToString
-                    col26.CellType = CellTypeEnum.Normal
+                    col26.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col26)
                     
                     'IsHourly
                     Dim col25 As New Cell
                     col25.Value = oEmployee.ishourly.ToString
-                    col25.CellType = CellTypeEnum.Normal
+                    col25.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col25)
                     
                     'IsRehirable
                     Dim col24 As New Cell
                     col24.Value = oEmployee.isrehirable.ToString
-                    col24.CellType = CellTypeEnum.Normal
+                    col24.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col24)
                     
                     'Laborer
                     Dim col23 As New Cell
-                    col23.Value = oEmployee.laborer.Name.ToString
-                    col23.CellType = CellTypeEnum.Normal
+                    col23.Value = oEmployee.laborer?.Name.ToString
+                    col23.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col23)
                     
                     'Languages
                     Dim col22 As New Cell
                     col22.Value = oEmployee.languages.ToString
-                    col22.CellType = CellTypeEnum.Normal
+                    col22.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col22)
                     
                     'Location
                     Dim col21 As New Cell
-                    col21.Value = oEmployee.location.Name.ToString
-                    col21.CellType = CellTypeEnum.Normal
+                    col21.Value = oEmployee.location?.Name.ToString
+                    col21.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col21)
                     
                     'MobilityType
                     Dim col20 As New Cell
-                    col20.Value = oEmployee.mobilitytype.Name.ToString
-                    col20.CellType = CellTypeEnum.Normal
+                    col20.Value = oEmployee.mobilitytype?.Name.ToString
+                    col20.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col20)
                     
                     'Name
                     Dim col2 As New Cell
                     col2.Value = oEmployee.name.ToString
-                    col2.CellType = CellTypeEnum.Normal
+                    col2.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col2)
                     
                     'Plan
                     Dim col19 As New Cell
-                    col19.Value = oEmployee.plan.Name.ToString
-                    col19.CellType = CellTypeEnum.Normal
+                    col19.Value = oEmployee.plan?.Name.ToString
+                    col19.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col19)
                     
                     'PositionDate
                     Dim col18 As New Cell
                     col18.Value = oEmployee.positiondate.ToString
-                    col18.CellType = CellTypeEnum.Normal
+                    col18.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col18)
                     
                     'Position
                     Dim col17 As New Cell
-                    col17.Value = oEmployee.position.Name.ToString
-                    col17.CellType = CellTypeEnum.Normal
+                    col17.Value = oEmployee.position?.Name.ToString
+                    col17.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col17)
                     
                     'Reference
                     Dim col16 As New Cell
-                    col16.Value = oEmployee.reference.Name.ToString
-                    col16.CellType = CellTypeEnum.Normal
+                    col16.Value = oEmployee.reference?.Name.ToString
+                    col16.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col16)
                     
                     'ReviewDate
                     Dim col15 As New Cell
                     col15.Value = oEmployee.reviewdate.ToString
-                    col15.CellType = CellTypeEnum.Normal
+                    col15.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col15)
                     
                     'Salary
                     Dim col14 As New Cell
                     col14.Value = oEmployee.salary.ToString
-                    col14.CellType = CellTypeEnum.Normal
+                    col14.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col14)
                     
                     'SeparationDate
                     Dim col13 As New Cell
                     col13.Value = oEmployee.separationdate.ToString
-                    col13.CellType = CellTypeEnum.Normal
+                    col13.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col13)
                     
                     'Status
                     Dim col12 As New Cell
-                    col12.Value = oEmployee.status.Name.ToString
-                    col12.CellType = CellTypeEnum.Normal
+                    col12.Value = oEmployee.status?.Name.ToString
+                    col12.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col12)
                     
                     'Supervisor
                     Dim col11 As New Cell
-                    col11.Value = oEmployee.supervisor.Name.ToString
-                    col11.CellType = CellTypeEnum.Normal
+                    col11.Value = oEmployee.supervisor?.Name.ToString
+                    col11.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col11)
                     
                     'VeteranType
                     Dim col10 As New Cell
-                    col10.Value = oEmployee.veterantype.Name.ToString
-                    col10.CellType = CellTypeEnum.Normal
+                    col10.Value = oEmployee.veterantype?.Name.ToString
+                    col10.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col10)
                     
                     'W4
                     Dim col1 As New Cell
-                    col1.Value = oEmployee.w4.Name.ToString
-                    col1.CellType = CellTypeEnum.Normal
+                    col1.Value = oEmployee.w4?.Name.ToString
+                    col1.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col1)
                     
                 Catch ex As Exception
@@ -687,17 +687,17 @@ Public Class EmployeeReport
                 End Try
 
                 m_Table.Rows.Add(oRow)
-                frm.ShowMessage("Adding rows... (" & nCount.ToString & ") Row(s) added", False)
-                frm.Progress.Value = nCount
+                frm.ShowStatus("Adding rows... (" & nCount.ToString & ") Row(s) added", False)
+                frm.ProgressIndicator.Value = nCount
                 frm.Refresh()
                 Application.DoEvents()
             Next
         Catch ex As Exception
-            Dim oFrm As New FrmMessage(ex.Message)
+            Dim oFrm As New ErrorDialog(ex.Message)
             oFrm.ShowDialog()
         Finally
-            frm.ShowMessage("Done", False)
-            frm.Progress.Value = frm.Progress.Maximum
+            frm.ShowStatus("Done", False)
+            frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
             frm.Refresh()
             frm.Hide()
             frm.Close()

@@ -1,8 +1,8 @@
 Imports System
 Imports System.Windows.Forms
 
-Imports DratetixEBC.Common
-Imports DratetixEBC.Common.Reports
+Imports Common
+Imports Common.Reports
 
 ''' <summary>
 ''' An XLReport to generate excel reports for GenderType
@@ -68,7 +68,7 @@ Public Class GenderTypeReport
     ''' </summary>
     ''' <remarks>Creates the rows and adds it to the table</remarks>
     Protected Overloads Overrides Sub InitializeRows()
-        Dim frm As New FrmProgress(Name)
+        Dim frm As New ProgressForm(Name)
         Try
             Dim oDBFacade As New Database.GenderTypeFacade
             Dim nCount As Integer
@@ -88,17 +88,17 @@ Public Class GenderTypeReport
 
             lstData = oDBFacade.GetGenderTypeListWhere(strWhere)
 
-            frm.Progress.Minimum = 0
-            frm.Progress.Maximum = lstData.Count
+            frm.ProgressIndicator.Minimum = 0
+            frm.ProgressIndicator.Maximum = lstData.Count
             frm.Show()
-            frm.ShowMessage("Initializing Worksheet(s)...", False)
+            frm.ShowStatus("Initializing Worksheet(s)...", False)
             frm.TopLevel = True
 
             oRow = Nothing
             nCount = 1
 
             For nCount = 0 To lstData.Count - 1
-                If frm.Escape Then
+                If frm.IsCancelRequested() Then
                     Return
                 End If
 
@@ -110,13 +110,13 @@ Public Class GenderTypeReport
                     'Name
                     Dim col2 As New Cell
                     col2.Value = oGenderType.name.ToString
-                    col2.CellType = CellTypeEnum.Normal
+                    col2.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col2)
                     
                     'GenderType
                     Dim col1 As New Cell
                     col1.Value = oGenderType.gendertypeid.ToString
-                    col1.CellType = CellTypeEnum.Normal
+                    col1.CellType = CellTypeEnum.String
                     oRow.Cells.Add(col1)
                     
                 Catch ex As Exception
@@ -124,17 +124,17 @@ Public Class GenderTypeReport
                 End Try
 
                 m_Table.Rows.Add(oRow)
-                frm.ShowMessage("Adding rows... (" & nCount.ToString & ") Row(s) added", False)
-                frm.Progress.Value = nCount
+                frm.ShowStatus("Adding rows... (" & nCount.ToString & ") Row(s) added", False)
+                frm.ProgressIndicator.Value = nCount
                 frm.Refresh()
                 Application.DoEvents()
             Next
         Catch ex As Exception
-            Dim oFrm As New FrmMessage(ex.Message)
+            Dim oFrm As New ErrorDialog(ex.Message)
             oFrm.ShowDialog()
         Finally
-            frm.ShowMessage("Done", False)
-            frm.Progress.Value = frm.Progress.Maximum
+            frm.ShowStatus("Done", False)
+            frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
             frm.Refresh()
             frm.Hide()
             frm.Close()

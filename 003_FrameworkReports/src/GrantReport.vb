@@ -1,12 +1,12 @@
-Imports IxteRia.Common.Business
-Imports IxteRia.Common.Reports
-Imports Framework.Database
+Imports Common.Business
+Imports Common.Reports
+Imports Database
 
 
 Public Class GrantReport
   Inherits XLReport
 
-  Private m_Table As IxteRia.Common.Reports.Table
+  Private m_Table As Common.Reports.Table
 
   Sub New()
     MyBase.New()
@@ -102,7 +102,7 @@ Public Class GrantReport
     Dim cNotes As Cell
     Dim cValue As Cell
     Dim ex As Exception
-    Dim frm As New FrmProgress(Me.Name)
+    Dim frm As New ProgressForm(Me.Name)
 
     Try
 
@@ -122,10 +122,10 @@ Public Class GrantReport
       oGrantList = f.GetGrantListWhere(Where)
 
       'Configure ProgressForm
-      frm.Progress.Minimum = 0
-      frm.Progress.Maximum = oGrantList.Count
+      frm.ProgressIndicator.Minimum = 0
+      frm.ProgressIndicator.Maximum = oGrantList.Count
       frm.Show()
-      frm.ShowMessage("Initializing Worksheet(s)...", False)
+      frm.ShowStatus("Initializing Worksheet(s)...", False)
       frm.TopLevel = True
 
 
@@ -136,7 +136,7 @@ Public Class GrantReport
       i = 1
       For i = 0 To oGrantList.Count - 1
 
-        If frm.Escape Then
+        If frm.IsCancelRequested() Then
           Exit Sub
         End If
 
@@ -150,37 +150,37 @@ Public Class GrantReport
           'Instantiate Cell objects and add them to the row object
           cEligibilityDate = New Cell
           cEligibilityDate.Value = oGrant.EligibilityDate.ToString
-          cEligibilityDate.CellType = CellTypeEnum.m_String
+          cEligibilityDate.CellType = CellTypeEnum.String
           r.Cells.Add(cEligibilityDate)
 
           cNumber = New Cell
           cNumber.Value = oGrant.Number.ToString
-          cNumber.CellType = CellTypeEnum.m_String
+          cNumber.CellType = CellTypeEnum.String
           r.Cells.Add(cNumber)
 
           cGrantID = New Cell
           cGrantID.Value = oGrant.GrantID.ToString
-          cGrantID.CellType = CellTypeEnum.m_String
+          cGrantID.CellType = CellTypeEnum.String
           r.Cells.Add(cGrantID)
 
           cEmployeeName = New Cell
-          cEmployeeName.Value = oGrant.Employee.Name.ToString
-          cEmployeeName.CellType = CellTypeEnum.m_String
+          cEmployeeName.Value = oGrant.Employee?.Name.ToString
+          cEmployeeName.CellType = CellTypeEnum.String
           r.Cells.Add(cEmployeeName)
 
           cIsEnrolled = New Cell
           cIsEnrolled.Value = oGrant.IsEnrolled.ToString
-          cIsEnrolled.CellType = CellTypeEnum.m_String
+          cIsEnrolled.CellType = CellTypeEnum.String
           r.Cells.Add(cIsEnrolled)
 
           cNotes = New Cell
           cNotes.Value = oGrant.Notes.ToString
-          cNotes.CellType = CellTypeEnum.m_String
+          cNotes.CellType = CellTypeEnum.String
           r.Cells.Add(cNotes)
 
           cValue = New Cell
           cValue.Value = oGrant.Value.ToString
-          cValue.CellType = CellTypeEnum.m_String
+          cValue.CellType = CellTypeEnum.String
           r.Cells.Add(cValue)
 
         Catch ex
@@ -189,20 +189,20 @@ Public Class GrantReport
 
         'Add the row to the table
         Me.m_Table.Rows.Add(r)
-        frm.ShowMessage("Adding rows... (" & i.ToString & ") Row(s) added", False)
-        frm.Progress.Value = i
+        frm.ShowStatus("Adding rows... (" & i.ToString & ") Row(s) added", False)
+        frm.ProgressIndicator.Value = i
         frm.Refresh()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
       Next
 
 
     Catch ex
-      Dim msg As New FrmMessage(ex.Message)
+      Dim msg As New ErrorDialog(ex.Message)
       msg.ShowDialog()
       Return
     Finally
-      frm.ShowMessage("Done", False)
-      frm.Progress.Value = frm.Progress.Maximum
+      frm.ShowStatus("Done", False)
+      frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
       frm.Refresh()
       frm.Hide()
       frm.Close()

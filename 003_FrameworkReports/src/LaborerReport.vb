@@ -1,12 +1,12 @@
-Imports IxteRia.Common.Business
-Imports IxteRia.Common.Reports
-Imports Framework.Database
+Imports Common.Business
+Imports Common.Reports
+Imports Database
 
 
 Public Class LaborerReport
   Inherits XLReport
 
-  Private m_Table As IxteRia.Common.Reports.Table
+  Private m_Table As Common.Reports.Table
 
   Sub New()
     MyBase.New()
@@ -62,7 +62,7 @@ Public Class LaborerReport
     Dim cName As Cell
     Dim cLaborerID As Cell
     Dim ex As Exception
-    Dim frm As New FrmProgress(Me.Name)
+    Dim frm As New ProgressForm(Me.Name)
 
     Try
 
@@ -82,10 +82,10 @@ Public Class LaborerReport
       oLaborerList = f.GetLaborerListWhere(Where)
 
       'Configure ProgressForm
-      frm.Progress.Minimum = 0
-      frm.Progress.Maximum = oLaborerList.Count
+      frm.ProgressIndicator.Minimum = 0
+      frm.ProgressIndicator.Maximum = oLaborerList.Count
       frm.Show()
-      frm.ShowMessage("Initializing Worksheet(s)...", False)
+      frm.ShowStatus("Initializing Worksheet(s)...", False)
       frm.TopLevel = True
 
 
@@ -96,7 +96,7 @@ Public Class LaborerReport
       i = 1
       For i = 0 To oLaborerList.Count - 1
 
-        If frm.Escape Then
+        If frm.IsCancelRequested() Then
           Exit Sub
         End If
 
@@ -110,12 +110,12 @@ Public Class LaborerReport
           'Instantiate Cell objects and add them to the row object
           cName = New Cell
           cName.Value = oLaborer.Name.ToString
-          cName.CellType = CellTypeEnum.m_String
+          cName.CellType = CellTypeEnum.String
           r.Cells.Add(cName)
 
           cLaborerID = New Cell
           cLaborerID.Value = oLaborer.LaborerID.ToString
-          cLaborerID.CellType = CellTypeEnum.m_String
+          cLaborerID.CellType = CellTypeEnum.String
           r.Cells.Add(cLaborerID)
 
         Catch ex
@@ -124,20 +124,20 @@ Public Class LaborerReport
 
         'Add the row to the table
         Me.m_Table.Rows.Add(r)
-        frm.ShowMessage("Adding rows... (" & i.ToString & ") Row(s) added", False)
-        frm.Progress.Value = i
+        frm.ShowStatus("Adding rows... (" & i.ToString & ") Row(s) added", False)
+        frm.ProgressIndicator.Value = i
         frm.Refresh()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
       Next
 
 
     Catch ex
-      Dim msg As New FrmMessage(ex.Message)
+      Dim msg As New ErrorDialog(ex.Message)
       msg.ShowDialog()
       Return
     Finally
-      frm.ShowMessage("Done", False)
-      frm.Progress.Value = frm.Progress.Maximum
+      frm.ShowStatus("Done", False)
+      frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
       frm.Refresh()
       frm.Hide()
       frm.Close()

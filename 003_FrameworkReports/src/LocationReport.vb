@@ -1,12 +1,12 @@
-Imports IxteRia.Common.Business
-Imports IxteRia.Common.Reports
-Imports Framework.Database
+Imports Common.Business
+Imports Common.Reports
+Imports Database
 
 
 Public Class LocationReport
   Inherits XLReport
 
-  Private m_Table As IxteRia.Common.Reports.Table
+  Private m_Table As Common.Reports.Table
 
   Sub New()
     MyBase.New()
@@ -158,7 +158,7 @@ Public Class LocationReport
     Dim cCountry As Cell
     Dim cLocality As Cell
     Dim ex As Exception
-    Dim frm As New FrmProgress(Me.Name)
+    Dim frm As New ProgressForm(Me.Name)
 
     Try
 
@@ -178,10 +178,10 @@ Public Class LocationReport
       oLocationList = f.GetLocationListWhere(Where)
 
       'Configure ProgressForm
-      frm.Progress.Minimum = 0
-      frm.Progress.Maximum = oLocationList.Count
+      frm.ProgressIndicator.Minimum = 0
+      frm.ProgressIndicator.Maximum = oLocationList.Count
       frm.Show()
-      frm.ShowMessage("Initializing Worksheet(s)...", False)
+      frm.ShowStatus("Initializing Worksheet(s)...", False)
       frm.TopLevel = True
 
 
@@ -192,7 +192,7 @@ Public Class LocationReport
       i = 1
       For i = 0 To oLocationList.Count - 1
 
-        If frm.Escape Then
+        If frm.IsCancelRequested() Then
           Exit Sub
         End If
 
@@ -206,72 +206,72 @@ Public Class LocationReport
           'Instantiate Cell objects and add them to the row object
           cName = New Cell
           cName.Value = oLocation.Name.ToString
-          cName.CellType = CellTypeEnum.m_String
+          cName.CellType = CellTypeEnum.String
           r.Cells.Add(cName)
 
           cAddress1 = New Cell
           cAddress1.Value = oLocation.Address1.ToString
-          cAddress1.CellType = CellTypeEnum.m_String
+          cAddress1.CellType = CellTypeEnum.String
           r.Cells.Add(cAddress1)
 
           cAddress2 = New Cell
           cAddress2.Value = oLocation.Address2.ToString
-          cAddress2.CellType = CellTypeEnum.m_String
+          cAddress2.CellType = CellTypeEnum.String
           r.Cells.Add(cAddress2)
 
           cAddress3 = New Cell
           cAddress3.Value = oLocation.Address3.ToString
-          cAddress3.CellType = CellTypeEnum.m_String
+          cAddress3.CellType = CellTypeEnum.String
           r.Cells.Add(cAddress3)
 
           cTerritory = New Cell
           cTerritory.Value = oLocation.Territory.ToString
-          cTerritory.CellType = CellTypeEnum.m_String
+          cTerritory.CellType = CellTypeEnum.String
           r.Cells.Add(cTerritory)
 
           cPostalCode = New Cell
           cPostalCode.Value = oLocation.PostalCode.ToString
-          cPostalCode.CellType = CellTypeEnum.m_String
+          cPostalCode.CellType = CellTypeEnum.String
           r.Cells.Add(cPostalCode)
 
           cPhone1 = New Cell
           cPhone1.Value = oLocation.Phone1.ToString
-          cPhone1.CellType = CellTypeEnum.m_String
+          cPhone1.CellType = CellTypeEnum.String
           r.Cells.Add(cPhone1)
 
           cPhone2 = New Cell
           cPhone2.Value = oLocation.Phone2.ToString
-          cPhone2.CellType = CellTypeEnum.m_String
+          cPhone2.CellType = CellTypeEnum.String
           r.Cells.Add(cPhone2)
 
           cFaxNumber = New Cell
           cFaxNumber.Value = oLocation.FaxNumber.ToString
-          cFaxNumber.CellType = CellTypeEnum.m_String
+          cFaxNumber.CellType = CellTypeEnum.String
           r.Cells.Add(cFaxNumber)
 
           cShortName = New Cell
           cShortName.Value = oLocation.ShortName.ToString
-          cShortName.CellType = CellTypeEnum.m_String
+          cShortName.CellType = CellTypeEnum.String
           r.Cells.Add(cShortName)
 
           cLocation = New Cell
           cLocation.Value = oLocation.LocationID.ToString
-          cLocation.CellType = CellTypeEnum.m_String
+          cLocation.CellType = CellTypeEnum.String
           r.Cells.Add(cLocation)
 
           cCompany = New Cell
-          cCompany.Value = oLocation.Company.Name.ToString
-          cCompany.CellType = CellTypeEnum.m_String
+          cCompany.Value = oLocation.Company?.Name.ToString
+          cCompany.CellType = CellTypeEnum.String
           r.Cells.Add(cCompany)
 
           cCountry = New Cell
-          cCountry.Value = oLocation.Country.Name.ToString
-          cCountry.CellType = CellTypeEnum.m_String
+          cCountry.Value = oLocation.Country?.Name.ToString
+          cCountry.CellType = CellTypeEnum.String
           r.Cells.Add(cCountry)
 
           cLocality = New Cell
           cLocality.Value = oLocation.Locality.ToString
-          cLocality.CellType = CellTypeEnum.m_String
+          cLocality.CellType = CellTypeEnum.String
           r.Cells.Add(cLocality)
 
         Catch ex
@@ -280,20 +280,20 @@ Public Class LocationReport
 
         'Add the row to the table
         Me.m_Table.Rows.Add(r)
-        frm.ShowMessage("Adding rows... (" & i.ToString & ") Row(s) added", False)
-        frm.Progress.Value = i
+        frm.ShowStatus("Adding rows... (" & i.ToString & ") Row(s) added", False)
+        frm.ProgressIndicator.Value = i
         frm.Refresh()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
       Next
 
 
     Catch ex
-      Dim msg As New FrmMessage(ex.Message)
+      Dim msg As New ErrorDialog(ex.Message)
       msg.ShowDialog()
       Return
     Finally
-      frm.ShowMessage("Done", False)
-      frm.Progress.Value = frm.Progress.Maximum
+      frm.ShowStatus("Done", False)
+      frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
       frm.Refresh()
       frm.Hide()
       frm.Close()

@@ -1,12 +1,12 @@
-Imports IxteRia.Common.Business
-Imports IxteRia.Common.Reports
-Imports Framework.Database
+Imports Common.Business
+Imports Common.Reports
+Imports Database
 
 
 Public Class LogReport
   Inherits XLReport
 
-  Private m_Table As IxteRia.Common.Reports.Table
+  Private m_Table As Common.Reports.Table
 
   Sub New()
     MyBase.New()
@@ -94,7 +94,7 @@ Public Class LogReport
     Dim cLogType As Cell
     Dim cUser As Cell
     Dim ex As Exception
-    Dim frm As New FrmProgress(Me.Name)
+    Dim frm As New ProgressForm(Me.Name)
 
     Try
 
@@ -114,10 +114,10 @@ Public Class LogReport
       oLogList = f.GetLogListWhere(Where)
 
       'Configure ProgressForm
-      frm.Progress.Minimum = 0
-      frm.Progress.Maximum = oLogList.Count
+      frm.ProgressIndicator.Minimum = 0
+      frm.ProgressIndicator.Maximum = oLogList.Count
       frm.Show()
-      frm.ShowMessage("Initializing Worksheet(s)...", False)
+      frm.ShowStatus("Initializing Worksheet(s)...", False)
       frm.TopLevel = True
 
 
@@ -128,7 +128,7 @@ Public Class LogReport
       i = 1
       For i = 0 To oLogList.Count - 1
 
-        If frm.Escape Then
+        If frm.IsCancelRequested() Then
           Exit Sub
         End If
 
@@ -142,32 +142,32 @@ Public Class LogReport
           'Instantiate Cell objects and add them to the row object
           cName = New Cell
           cName.Value = oLog.Name.ToString
-          cName.CellType = CellTypeEnum.m_String
+          cName.CellType = CellTypeEnum.String
           r.Cells.Add(cName)
 
           cLog = New Cell
           cLog.Value = oLog.LogID.ToString
-          cLog.CellType = CellTypeEnum.m_String
+          cLog.CellType = CellTypeEnum.String
           r.Cells.Add(cLog)
 
           cDescription = New Cell
           cDescription.Value = oLog.Description.ToString
-          cDescription.CellType = CellTypeEnum.m_String
+          cDescription.CellType = CellTypeEnum.String
           r.Cells.Add(cDescription)
 
           cDocument = New Cell
           cDocument.Value = oLog.Document.Name.ToString
-          cDocument.CellType = CellTypeEnum.m_String
+          cDocument.CellType = CellTypeEnum.String
           r.Cells.Add(cDocument)
 
           cLogType = New Cell
           cLogType.Value = oLog.LogType.Name.ToString
-          cLogType.CellType = CellTypeEnum.m_String
+          cLogType.CellType = CellTypeEnum.String
           r.Cells.Add(cLogType)
 
           cUser = New Cell
           cUser.Value = oLog.User.Name.ToString
-          cUser.CellType = CellTypeEnum.m_String
+          cUser.CellType = CellTypeEnum.String
           r.Cells.Add(cUser)
 
         Catch ex
@@ -176,20 +176,20 @@ Public Class LogReport
 
         'Add the row to the table
         Me.m_Table.Rows.Add(r)
-        frm.ShowMessage("Adding rows... (" & i.ToString & ") Row(s) added", False)
-        frm.Progress.Value = i
+        frm.ShowStatus("Adding rows... (" & i.ToString & ") Row(s) added", False)
+        frm.ProgressIndicator.Value = i
         frm.Refresh()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
       Next
 
 
     Catch ex
-      Dim msg As New FrmMessage(ex.Message)
+      Dim msg As New ErrorDialog(ex.Message)
       msg.ShowDialog()
       Return
     Finally
-      frm.ShowMessage("Done", False)
-      frm.Progress.Value = frm.Progress.Maximum
+      frm.ShowStatus("Done", False)
+      frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
       frm.Refresh()
       frm.Hide()
       frm.Close()

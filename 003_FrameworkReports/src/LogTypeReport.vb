@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class LogTypeReport
 	Inherits XLReport
@@ -43,7 +43,7 @@ Public Class LogTypeReport
 	End Sub
 
 	Protected Overrides Sub InitializeRows()
-		Dim _FrmProgress As New FrmProgress(Name)
+		Dim _FrmProgress As New ProgressForm(Name)
 
 		Try
 			Dim _LogTypeFacade As Database.LogTypeFacade
@@ -69,10 +69,10 @@ Public Class LogTypeReport
 
 				_LogTypeList = _LogTypeFacade.GetLogTypeListWhere(_Date)
 
-				_FrmProgress.Progress.Minimum = 0
-				_FrmProgress.Progress.Maximum = _LogTypeList.Count
+				_FrmProgress.ProgressIndicator.Minimum = 0
+				_FrmProgress.ProgressIndicator.Maximum = _LogTypeList.Count
 				_FrmProgress.Show()
-				_FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+				_FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
 				_FrmProgress.TopLevel = True
 
 				_Row = Nothing
@@ -81,7 +81,7 @@ Public Class LogTypeReport
 				_Rowcount = 0
 
 				While _Rowcount <= _LogTypeList.Count - 1
-					If _FrmProgress.Escape Then
+					If _FrmProgress.IsCancelRequested() Then
 						Return
 					End If
 
@@ -92,13 +92,13 @@ Public Class LogTypeReport
 
 						_NameCell = New Cell
 						_NameCell.Value = _LogType.Name.ToString
-						_NameCell.CellType = CellTypeEnum.Text
+						_NameCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_NameCell)
 
 
 						_LogTypeIDCell = New Cell
 						_LogTypeIDCell.Value = _LogType.LogTypeID.ToString
-						_LogTypeIDCell.CellType = CellTypeEnum.Text
+						_LogTypeIDCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_LogTypeIDCell)
 					Catch _Ex As Exception
 
@@ -107,21 +107,21 @@ Public Class LogTypeReport
 
 					m_Table.Rows.Add(_Row)
 
-					_FrmProgress.ShowMessage("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
-					_FrmProgress.Progress.Value = _Rowcount
+					_FrmProgress.ShowStatus("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
+					_FrmProgress.ProgressIndicator.Value = _Rowcount
 					_FrmProgress.Refresh()
 					Application.DoEvents()
 
 					_Rowcount += 1
 				End While
 			Catch _Ex As Exception
-				Dim _FrmMessage As New FrmMessage(_Ex.Message)
+				Dim _FrmMessage As New ErrorDialog(_Ex.Message)
 				_FrmMessage.ShowDialog()
 			End Try
 
 		Finally
-			_FrmProgress.ShowMessage("Done", False)
-			_FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+			_FrmProgress.ShowStatus("Done", False)
+			_FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
 			_FrmProgress.Refresh()
 			_FrmProgress.Hide()
 			_FrmProgress.Close()

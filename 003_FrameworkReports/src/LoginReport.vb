@@ -1,12 +1,12 @@
-Imports IxteRia.Common.Business
-Imports IxteRia.Common.Reports
-Imports Framework.Database
+Imports Common.Business
+Imports Common.Reports
+Imports Database
 
 
 Public Class LoginReport
   Inherits XLReport
 
-  Private m_Table As IxteRia.Common.Reports.Table
+  Private m_Table As Common.Reports.Table
 
   Sub New()
     MyBase.New()
@@ -94,7 +94,7 @@ Public Class LoginReport
     Dim cQuestion As Cell
     Dim cUser As Cell
     Dim ex As Exception
-    Dim frm As New FrmProgress(Me.Name)
+    Dim frm As New ProgressForm(Me.Name)
 
     Try
 
@@ -114,10 +114,10 @@ Public Class LoginReport
       oLoginList = f.GetLoginListWhere(Where)
 
       'Configure ProgressForm
-      frm.Progress.Minimum = 0
-      frm.Progress.Maximum = oLoginList.Count
+      frm.ProgressIndicator.Minimum = 0
+      frm.ProgressIndicator.Maximum = oLoginList.Count
       frm.Show()
-      frm.ShowMessage("Initializing Worksheet(s)...", False)
+      frm.ShowStatus("Initializing Worksheet(s)...", False)
       frm.TopLevel = True
 
 
@@ -128,7 +128,7 @@ Public Class LoginReport
       i = 1
       For i = 0 To oLoginList.Count - 1
 
-        If frm.Escape Then
+        If frm.IsCancelRequested() Then
           Exit Sub
         End If
 
@@ -142,32 +142,32 @@ Public Class LoginReport
           'Instantiate Cell objects and add them to the row object
           cLogin = New Cell
           cLogin.Value = oLogin.LoginID.ToString
-          cLogin.CellType = CellTypeEnum.m_String
+          cLogin.CellType = CellTypeEnum.String
           r.Cells.Add(cLogin)
 
           cAnswer = New Cell
           cAnswer.Value = oLogin.Answer.ToString
-          cAnswer.CellType = CellTypeEnum.m_String
+          cAnswer.CellType = CellTypeEnum.String
           r.Cells.Add(cAnswer)
 
           cIsReset = New Cell
           cIsReset.Value = oLogin.IsReset.ToString
-          cIsReset.CellType = CellTypeEnum.m_String
+          cIsReset.CellType = CellTypeEnum.String
           r.Cells.Add(cIsReset)
 
           cPassword = New Cell
           cPassword.Value = oLogin.Password.ToString
-          cPassword.CellType = CellTypeEnum.m_String
+          cPassword.CellType = CellTypeEnum.String
           r.Cells.Add(cPassword)
 
           cQuestion = New Cell
           cQuestion.Value = oLogin.Question.ToString
-          cQuestion.CellType = CellTypeEnum.m_String
+          cQuestion.CellType = CellTypeEnum.String
           r.Cells.Add(cQuestion)
 
           cUser = New Cell
           cUser.Value = oLogin.User.Name.ToString
-          cUser.CellType = CellTypeEnum.m_String
+          cUser.CellType = CellTypeEnum.String
           r.Cells.Add(cUser)
 
         Catch ex
@@ -176,20 +176,20 @@ Public Class LoginReport
 
         'Add the row to the table
         Me.m_Table.Rows.Add(r)
-        frm.ShowMessage("Adding rows... (" & i.ToString & ") Row(s) added", False)
-        frm.Progress.Value = i
+        frm.ShowStatus("Adding rows... (" & i.ToString & ") Row(s) added", False)
+        frm.ProgressIndicator.Value = i
         frm.Refresh()
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
       Next
 
 
     Catch ex
-      Dim msg As New FrmMessage(ex.Message)
+      Dim msg As New ErrorDialog(ex.Message)
       msg.ShowDialog()
       Return
     Finally
-      frm.ShowMessage("Done", False)
-      frm.Progress.Value = frm.Progress.Maximum
+      frm.ShowStatus("Done", False)
+      frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
       frm.Refresh()
       frm.Hide()
       frm.Close()

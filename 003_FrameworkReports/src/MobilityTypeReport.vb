@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class MobilityTypeReport
     Inherits XLReport
@@ -43,7 +43,7 @@ Public Class MobilityTypeReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim _FrmProgress As New FrmProgress(Name)
+        Dim _FrmProgress As New ProgressForm(Name)
 
         Try
             Dim _mobilitytypeFacade As Database.MobilityTypeFacade
@@ -69,10 +69,10 @@ Public Class MobilityTypeReport
 
                 _mobilitytypeList = _mobilitytypeFacade.GetMobilityTypeListWhere(_Data)
 
-                _FrmProgress.Progress.Minimum = 0
-                _FrmProgress.Progress.Maximum = _mobilitytypeList.Count
+                _FrmProgress.ProgressIndicator.Minimum = 0
+                _FrmProgress.ProgressIndicator.Maximum = _mobilitytypeList.Count
                 _FrmProgress.Show()
-                _FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                _FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 _FrmProgress.TopLevel = True
 
                 _Row = Nothing
@@ -81,7 +81,7 @@ Public Class MobilityTypeReport
                 _rowCount = 0
 
                 While _rowCount <= _mobilitytypeList.Count - 1
-                    If _FrmProgress.Escape Then
+                    If _FrmProgress.IsCancelRequested() Then
                         Return
                     End If
 
@@ -92,13 +92,13 @@ Public Class MobilityTypeReport
 
                         _NameCell = New Cell
                         _NameCell.Value = _MobilityType.Name.ToString
-                        _NameCell.CellType = CellTypeEnum.Text
+                        _NameCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NameCell)
 
 
                         _MobilityTypeIDCell = New Cell
                         _MobilityTypeIDCell.Value = _MobilityType.MobilityTypeID.ToString
-                        _MobilityTypeIDCell.CellType = CellTypeEnum.Text
+                        _MobilityTypeIDCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_MobilityTypeIDCell)
                     Catch _Ex As Exception
 
@@ -106,21 +106,21 @@ Public Class MobilityTypeReport
 
                     m_Table.Rows.Add(_Row)
 
-                    _FrmProgress.ShowMessage("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
-                    _FrmProgress.Progress.Value = _rowCount
+                    _FrmProgress.ShowStatus("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
+                    _FrmProgress.ProgressIndicator.Value = _rowCount
                     _FrmProgress.Refresh()
                     Application.DoEvents()
 
                     _rowCount += 1
                 End While
             Catch _Ex As Exception
-                Dim _FrmMessage As New FrmMessage(_Ex.Message)
+                Dim _FrmMessage As New ErrorDialog(_Ex.Message)
                 _FrmMessage.ShowDialog()
             End Try
 
         Finally
-            _FrmProgress.ShowMessage("Done", False)
-            _FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+            _FrmProgress.ShowStatus("Done", False)
+            _FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
             _FrmProgress.Refresh()
             _FrmProgress.Hide()
             _FrmProgress.Close()

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class PermissionReport
     Inherits XLReport
@@ -73,7 +73,7 @@ Public Class PermissionReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim _FrmProgress As New FrmProgress(Name)
+        Dim _FrmProgress As New ProgressForm(Name)
 
         Try
             Dim _permissionFacade As Database.PermissionFacade
@@ -100,10 +100,10 @@ Public Class PermissionReport
 
                 _permissionList = _permissionFacade.GetPermissionListWhere(_Data)
 
-                _FrmProgress.Progress.Minimum = 0
-                _FrmProgress.Progress.Maximum = _permissionList.Count
+                _FrmProgress.ProgressIndicator.Minimum = 0
+                _FrmProgress.ProgressIndicator.Maximum = _permissionList.Count
                 _FrmProgress.Show()
-                _FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                _FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 _FrmProgress.TopLevel = True
 
                 _Row = Nothing
@@ -112,7 +112,7 @@ Public Class PermissionReport
                 _rowCount = 0
 
                 While _rowCount <= _permissionList.Count - 1
-                    If _FrmProgress.Escape Then
+                    If _FrmProgress.IsCancelRequested() Then
                         Return
                     End If
 
@@ -123,38 +123,38 @@ Public Class PermissionReport
 
                         _NameCell = New Cell
                         _NameCell.Value = _Permission.Name.ToString
-                        _NameCell.CellType = CellTypeEnum.Text
+                        _NameCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NameCell)
 
 
                         _PermissionIDCell = New Cell
                         _PermissionIDCell.Value = _Permission.PermissionID.ToString
-                        _PermissionIDCell.CellType = CellTypeEnum.Text
+                        _PermissionIDCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_PermissionIDCell)
 
                         _AllowCreateCell = New Cell
                         _AllowCreateCell.Value = _Permission.AllowCreate.ToString
-                        _AllowCreateCell.CellType = CellTypeEnum.Text
+                        _AllowCreateCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowCreateCell)
 
                         _AllowDeleteCell = New Cell
                         _AllowDeleteCell.Value = _Permission.AllowDelete.ToString
-                        _AllowDeleteCell.CellType = CellTypeEnum.Text
+                        _AllowDeleteCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowDeleteCell)
 
                         _AllowReportsCell = New Cell
                         _AllowReportsCell.Value = _Permission.AllowReports.ToString
-                        _AllowReportsCell.CellType = CellTypeEnum.Text
+                        _AllowReportsCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowReportsCell)
 
                         _AllowRetrieveCell = New Cell
                         _AllowRetrieveCell.Value = _Permission.AllowRetrieve.ToString
-                        _AllowRetrieveCell.CellType = CellTypeEnum.Text
+                        _AllowRetrieveCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowRetrieveCell)
 
                         _AllowUpdateCell = New Cell
                         _AllowUpdateCell.Value = _Permission.AllowUpdate.ToString
-                        _AllowUpdateCell.CellType = CellTypeEnum.Text
+                        _AllowUpdateCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowUpdateCell)
                     Catch _Ex As Exception
 
@@ -162,21 +162,21 @@ Public Class PermissionReport
 
                     m_Table.Rows.Add(_Row)
 
-                    _FrmProgress.ShowMessage("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
-                    _FrmProgress.Progress.Value = _rowCount
+                    _FrmProgress.ShowStatus("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
+                    _FrmProgress.ProgressIndicator.Value = _rowCount
                     _FrmProgress.Refresh()
                     Application.DoEvents()
 
                     _rowCount += 1
                 End While
             Catch _Ex As Exception
-                Dim _FrmMessage As New FrmMessage(_Ex.Message)
+                Dim _FrmMessage As New ErrorDialog(_Ex.Message)
                 _FrmMessage.ShowDialog()
             End Try
 
         Finally
-            _FrmProgress.ShowMessage("Done", False)
-            _FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+            _FrmProgress.ShowStatus("Done", False)
+            _FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
             _FrmProgress.Refresh()
             _FrmProgress.Hide()
             _FrmProgress.Close()

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class PhotoReport
     Inherits XLReport
@@ -50,7 +50,7 @@ Public Class PhotoReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim _FrmProgress As New FrmProgress(Name)
+        Dim _FrmProgress As New ProgressForm(Name)
 
         Try
             Dim _photoFacade As Database.PhotoFacade
@@ -76,10 +76,10 @@ Public Class PhotoReport
 
                 _photoList = _photoFacade.GetPhotoListWhere(_Data)
 
-                _FrmProgress.Progress.Minimum = 0
-                _FrmProgress.Progress.Maximum = _photoList.Count
+                _FrmProgress.ProgressIndicator.Minimum = 0
+                _FrmProgress.ProgressIndicator.Maximum = _photoList.Count
                 _FrmProgress.Show()
-                _FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                _FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 _FrmProgress.TopLevel = True
 
                 _Row = Nothing
@@ -88,7 +88,7 @@ Public Class PhotoReport
                 _rowCount = 0
 
                 While _rowCount <= _photoList.Count - 1
-                    If _FrmProgress.Escape Then
+                    If _FrmProgress.IsCancelRequested() Then
                         Return
                     End If
 
@@ -99,17 +99,17 @@ Public Class PhotoReport
 
                         _PhotoIDCell = New Cell
                         _PhotoIDCell.Value = _Photo.PhotoID.ToString
-                        _PhotoIDCell.CellType = CellTypeEnum.Text
+                        _PhotoIDCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_PhotoIDCell)
 
                         _EmployeeCell = New Cell
                         _EmployeeCell.Value = _Photo.Employee.Name.ToString
-                        _EmployeeCell.CellType = CellTypeEnum.Text
+                        _EmployeeCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_EmployeeCell)
 
                         _FileURLCell = New Cell
                         _FileURLCell.Value = _Photo.FileURL.ToString
-                        _FileURLCell.CellType = CellTypeEnum.Text
+                        _FileURLCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_FileURLCell)
 
                     Catch _Ex As Exception
@@ -118,21 +118,21 @@ Public Class PhotoReport
 
                     m_Table.Rows.Add(_Row)
 
-                    _FrmProgress.ShowMessage("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
-                    _FrmProgress.Progress.Value = _rowCount
+                    _FrmProgress.ShowStatus("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
+                    _FrmProgress.ProgressIndicator.Value = _rowCount
                     _FrmProgress.Refresh()
                     Application.DoEvents()
 
                     _rowCount += 1
                 End While
             Catch _Ex As Exception
-                Dim _FrmMessage As New FrmMessage(_Ex.Message)
+                Dim _FrmMessage As New ErrorDialog(_Ex.Message)
                 _FrmMessage.ShowDialog()
             End Try
 
         Finally
-            _FrmProgress.ShowMessage("Done", False)
-            _FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+            _FrmProgress.ShowStatus("Done", False)
+            _FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
             _FrmProgress.Refresh()
             _FrmProgress.Hide()
             _FrmProgress.Close()

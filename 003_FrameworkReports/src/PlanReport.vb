@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class PlanReport
 	Inherits XLReport
@@ -43,7 +43,7 @@ Public Class PlanReport
 	End Sub
 
 	Protected Overrides Sub InitializeRows()
-		Dim _FrmProgress As New FrmProgress(Name)
+		Dim _FrmProgress As New ProgressForm(Name)
 
 		Try
 			Dim _PlanFacade As Database.PlanFacade
@@ -69,10 +69,10 @@ Public Class PlanReport
 
 				_planList = _PlanFacade.GetPlanListWhere(_Date)
 
-				_FrmProgress.Progress.Minimum = 0
-				_FrmProgress.Progress.Maximum = _planList.Count
+				_FrmProgress.ProgressIndicator.Minimum = 0
+				_FrmProgress.ProgressIndicator.Maximum = _planList.Count
 				_FrmProgress.Show()
-				_FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+				_FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
 				_FrmProgress.TopLevel = True
 
 				_Row = Nothing
@@ -81,7 +81,7 @@ Public Class PlanReport
 				_Rowcount = 0
 
 				While _Rowcount <= _planList.Count - 1
-					If _FrmProgress.Escape Then
+					If _FrmProgress.IsCancelRequested() Then
 						Return
 					End If
 
@@ -92,13 +92,13 @@ Public Class PlanReport
 
 						_NameCell = New Cell
 						_NameCell.Value = _Plan.Name.ToString
-						_NameCell.CellType = CellTypeEnum.Text
+						_NameCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_NameCell)
 
 
 						_PlanIDCell = New Cell
 						_PlanIDCell.Value = _Plan.PlanID.ToString
-						_PlanIDCell.CellType = CellTypeEnum.Text
+						_PlanIDCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_PlanIDCell)
 					Catch _Ex As Exception
 
@@ -107,21 +107,21 @@ Public Class PlanReport
 
 					m_Table.Rows.Add(_Row)
 
-					_FrmProgress.ShowMessage("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
-					_FrmProgress.Progress.Value = _Rowcount
+					_FrmProgress.ShowStatus("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
+					_FrmProgress.ProgressIndicator.Value = _Rowcount
 					_FrmProgress.Refresh()
 					Application.DoEvents()
 
 					_Rowcount += 1
 				End While
 			Catch _Ex As Exception
-				Dim _FrmMessage As New FrmMessage(_Ex.Message)
+				Dim _FrmMessage As New ErrorDialog(_Ex.Message)
 				_FrmMessage.ShowDialog()
 			End Try
 
 		Finally
-			_FrmProgress.ShowMessage("Done", False)
-			_FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+			_FrmProgress.ShowStatus("Done", False)
+			_FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
 			_FrmProgress.Refresh()
 			_FrmProgress.Hide()
 			_FrmProgress.Close()

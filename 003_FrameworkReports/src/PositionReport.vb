@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class PositionReport
 	Inherits XLReport
@@ -67,7 +67,7 @@ Public Class PositionReport
 	End Sub
 
 	Protected Overrides Sub InitializeRows()
-		Dim _FrmProgress As New FrmProgress(Name)
+		Dim _FrmProgress As New ProgressForm(Name)
 
 		Try
 			Dim _positionFacade As Database.PositionFacade
@@ -94,10 +94,10 @@ Public Class PositionReport
 
 				_positionList = _positionFacade.GetPositionListWhere(_Date)
 
-				_FrmProgress.Progress.Minimum = 0
-				_FrmProgress.Progress.Maximum = _positionList.Count
+				_FrmProgress.ProgressIndicator.Minimum = 0
+				_FrmProgress.ProgressIndicator.Maximum = _positionList.Count
 				_FrmProgress.Show()
-				_FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+				_FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
 				_FrmProgress.TopLevel = True
 
 				_Row = Nothing
@@ -106,7 +106,7 @@ Public Class PositionReport
 				_Rowcount = 0
 
 				While _Rowcount <= _positionList.Count - 1
-					If _FrmProgress.Escape Then
+					If _FrmProgress.IsCancelRequested() Then
 						Return
 					End If
 
@@ -117,33 +117,33 @@ Public Class PositionReport
 
 						_NameCell = New Cell
 						_NameCell.Value = _Position.Name.ToString
-						_NameCell.CellType = CellTypeEnum.Text
+						_NameCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_NameCell)
 
 
 						_PositionIDCell = New Cell
 						_PositionIDCell.Value = _Position.PositionID.ToString
-						_PositionIDCell.CellType = CellTypeEnum.Text
+						_PositionIDCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_PositionIDCell)
 
 						_BaseSalaryCell = New Cell
 						_BaseSalaryCell.Value = _Position.BaseSalary.ToString
-						_BaseSalaryCell.CellType = CellTypeEnum.Text
+						_BaseSalaryCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_BaseSalaryCell)
 
 						_DescriptionCell = New Cell
 						_DescriptionCell.Value = _Position.Description.ToString
-						_DescriptionCell.CellType = CellTypeEnum.Text
+						_DescriptionCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_DescriptionCell)
 
 						_GradeCell = New Cell
 						_GradeCell.Value = _Position.Grade.ToString
-						_GradeCell.CellType = CellTypeEnum.Text
+						_GradeCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_GradeCell)
 
 						_PointsCell = New Cell
 						_PointsCell.Value = _Position.Points.ToString
-						_PointsCell.CellType = CellTypeEnum.Text
+						_PointsCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_PointsCell)
 					Catch _Ex As Exception
 
@@ -151,21 +151,21 @@ Public Class PositionReport
 
 					m_Table.Rows.Add(_Row)
 
-					_FrmProgress.ShowMessage("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
-					_FrmProgress.Progress.Value = _Rowcount
+					_FrmProgress.ShowStatus("Adding rows... (" & _Rowcount.ToString & ") Row(s) added", False)
+					_FrmProgress.ProgressIndicator.Value = _Rowcount
 					_FrmProgress.Refresh()
 					Application.DoEvents()
 
 					_Rowcount += 1
 				End While
 			Catch _Ex As Exception
-				Dim _FrmMessage As New FrmMessage(_Ex.Message)
+				Dim _FrmMessage As New ErrorDialog(_Ex.Message)
 				_FrmMessage.ShowDialog()
 			End Try
 
 		Finally
-			_FrmProgress.ShowMessage("Done", False)
-			_FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+			_FrmProgress.ShowStatus("Done", False)
+			_FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
 			_FrmProgress.Refresh()
 			_FrmProgress.Hide()
 			_FrmProgress.Close()

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class ReferenceReport
     Inherits XLReport
@@ -50,7 +50,7 @@ Public Class ReferenceReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim _FrmProgress As New FrmProgress(Name)
+        Dim _FrmProgress As New ProgressForm(Name)
 
         Try
             Dim _referenceFacade As Database.ReferenceFacade
@@ -76,10 +76,10 @@ Public Class ReferenceReport
 
                 _referenceList = _referenceFacade.GetReferenceListWhere(_Data)
 
-                _FrmProgress.Progress.Minimum = 0
-                _FrmProgress.Progress.Maximum = _referenceList.Count
+                _FrmProgress.ProgressIndicator.Minimum = 0
+                _FrmProgress.ProgressIndicator.Maximum = _referenceList.Count
                 _FrmProgress.Show()
-                _FrmProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                _FrmProgress.ShowStatus("Initializing Worksheet(s)...", False)
                 _FrmProgress.TopLevel = True
 
                 _Row = Nothing
@@ -88,7 +88,7 @@ Public Class ReferenceReport
                 _rowCount = 0
 
                 While _rowCount <= _referenceList.Count - 1
-                    If _FrmProgress.Escape Then
+                    If _FrmProgress.IsCancelRequested() Then
                         Return
                     End If
 
@@ -99,17 +99,17 @@ Public Class ReferenceReport
 
                         _NameCell = New Cell
                         _NameCell.Value = _Reference.Name.ToString
-                        _NameCell.CellType = CellTypeEnum.Text
+                        _NameCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NameCell)
 
                         _ReferenceIDCell = New Cell
                         _ReferenceIDCell.Value = _Reference.ReferenceID.ToString
-                        _ReferenceIDCell.CellType = CellTypeEnum.Text
+                        _ReferenceIDCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_ReferenceIDCell)
 
                         _NotesCell = New Cell
                         _NotesCell.Value = _Reference.Notes.ToString
-                        _NotesCell.CellType = CellTypeEnum.Text
+                        _NotesCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NotesCell)
 
                     Catch _Ex As Exception
@@ -118,21 +118,21 @@ Public Class ReferenceReport
 
                     m_Table.Rows.Add(_Row)
 
-                    _FrmProgress.ShowMessage("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
-                    _FrmProgress.Progress.Value = _rowCount
+                    _FrmProgress.ShowStatus("Adding rows... (" & _rowCount.ToString & ") Row(s) added", False)
+                    _FrmProgress.ProgressIndicator.Value = _rowCount
                     _FrmProgress.Refresh()
                     Application.DoEvents()
 
                     _rowCount += 1
                 End While
             Catch _Ex As Exception
-                Dim _FrmMessage As New FrmMessage(_Ex.Message)
+                Dim _FrmMessage As New ErrorDialog(_Ex.Message)
                 _FrmMessage.ShowDialog()
             End Try
 
         Finally
-            _FrmProgress.ShowMessage("Done", False)
-            _FrmProgress.Progress.Value = _FrmProgress.Progress.Maximum
+            _FrmProgress.ShowStatus("Done", False)
+            _FrmProgress.ProgressIndicator.Value = _FrmProgress.ProgressIndicator.Maximum
             _FrmProgress.Refresh()
             _FrmProgress.Hide()
             _FrmProgress.Close()

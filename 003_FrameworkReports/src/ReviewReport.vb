@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class ReviewReport
     Inherits XLReport
@@ -24,7 +24,7 @@ Public Class ReviewReport
 #Region " Protected Methods "
 
     Protected Overrides Sub InitializeRows()
-        Dim frm As New FrmProgress(Me.Name)
+        Dim frm As New ProgressForm(Me.Name)
         Try
             Dim Facade As New Database.ReviewFacade
             Dim list As List(Of Common.Business.Review)
@@ -39,16 +39,16 @@ Public Class ReviewReport
             End If
             Try
                 list = Facade.GetReviewListWhere(strWhere)
-                frm.Progress.Minimum = 0
-                frm.Progress.Maximum = list.Count
+                frm.ProgressIndicator.Minimum = 0
+                frm.ProgressIndicator.Maximum = list.Count
                 frm.Show()
-                frm.ShowMessage("Initializing Worksheet(s)...", False)
+                frm.ShowStatus("Initializing Worksheet(s)...", False)
                 frm.TopLevel = True
 
                 Dim row As Row = Nothing
                 Dim x As Integer = 1
                 For x = 0 To list.Count - 1
-                    If frm.Escape Then
+                    If frm.IsCancelRequested() Then
                         Exit Sub
                     End If
                     row = New Row(x)
@@ -57,42 +57,42 @@ Public Class ReviewReport
                         obj = list.Item(x)
                         Dim cellname As New Cell
                         cellname.Value = obj.Name.ToString
-                        cellname.CellType = CellTypeEnum.Characters
+                        cellname.CellType = CellTypeEnum.String
                         row.Cells.Add(cellname)
 
                         Dim cellcomments As New Cell
                         cellcomments.Value = obj.ReviewDate.ToString
-                        cellcomments.CellType = CellTypeEnum.Characters
+                        cellcomments.CellType = CellTypeEnum.String
                         row.Cells.Add(cellcomments)
 
                         Dim cellemployee As New Cell
                         cellemployee.Value = obj.Comments.ToString
-                        cellemployee.CellType = CellTypeEnum.Characters
+                        cellemployee.CellType = CellTypeEnum.String
                         row.Cells.Add(cellemployee)
 
                         Dim cellreview As New Cell
                         cellreview.Value = obj.ReviewID.ToString
-                        cellreview.CellType = CellTypeEnum.Characters
+                        cellreview.CellType = CellTypeEnum.String
                         row.Cells.Add(cellreview)
 
                         Dim celliscompleted As New Cell
-                        celliscompleted.Value = obj.Employee.Name.ToString
-                        celliscompleted.CellType = CellTypeEnum.Characters
+                        celliscompleted.Value = obj.Employee?.Name.ToString
+                        celliscompleted.CellType = CellTypeEnum.String
                         row.Cells.Add(celliscompleted)
 
                         Dim cellreviewtype As New Cell
                         cellreviewtype.Value = obj.IsCompleted.ToString
-                        cellreviewtype.CellType = CellTypeEnum.Characters
+                        cellreviewtype.CellType = CellTypeEnum.String
                         row.Cells.Add(cellreviewtype)
 
                         Dim cellscore As New Cell
-                        cellscore.Value = obj.ReviewType.Name.ToString
-                        cellscore.CellType = CellTypeEnum.Characters
+                        cellscore.Value = obj.ReviewType?.Name.ToString
+                        cellscore.CellType = CellTypeEnum.String
                         row.Cells.Add(cellscore)
 
                         Dim cellstatus As New Cell
                         cellstatus.Value = obj.Score.ToString
-                        cellstatus.CellType = CellTypeEnum.Characters
+                        cellstatus.CellType = CellTypeEnum.String
                         row.Cells.Add(cellstatus)
 
                     Catch ex As Exception
@@ -100,18 +100,18 @@ Public Class ReviewReport
                     End Try
 
                     m_Table.Rows.Add(row)
-                    frm.ShowMessage("Adding rows... (" & x.ToString & ") Row(s) added", False)
-                    frm.Progress.Value = x
+                    frm.ShowStatus("Adding rows... (" & x.ToString & ") Row(s) added", False)
+                    frm.ProgressIndicator.Value = x
                     frm.Refresh()
                     Application.DoEvents()
                 Next
             Catch ex As Exception
-                Dim msg As New FrmMessage(ex.Message)
+                Dim msg As New ErrorDialog(ex.Message)
                 msg.ShowDialog()
             End Try
         Finally
-            frm.ShowMessage("Done", False)
-            frm.Progress.Value = frm.Progress.Maximum
+            frm.ShowStatus("Done", False)
+            frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
             frm.Refresh()
             frm.Hide()
             frm.Close()

@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class ScoreReport
     Inherits XLReport
@@ -23,7 +23,7 @@ Public Class ScoreReport
 
 #Region " Protected Methods "
     Protected Overrides Sub InitializeRows()
-        Dim frm As New FrmProgress(Me.Name)
+        Dim frm As New ProgressForm(Me.Name)
         Try
             Dim Facade As New Database.ScoreFacade
             Dim list As List(Of Common.Business.Score)
@@ -38,16 +38,16 @@ Public Class ScoreReport
             End If
             Try
                 list = Facade.GetScoreListWhere(strWhere)
-                frm.Progress.Minimum = 0
-                frm.Progress.Maximum = list.Count
+                frm.ProgressIndicator.Minimum = 0
+                frm.ProgressIndicator.Maximum = list.Count
                 frm.Show()
-                frm.ShowMessage("Initializing Worksheet(s)...", False)
+                frm.ShowStatus("Initializing Worksheet(s)...", False)
                 frm.TopLevel = True
 
                 Dim row As Row = Nothing
                 Dim x As Integer = 1
                 For x = 0 To list.Count - 1
-                    If frm.Escape Then
+                    If frm.IsCancelRequested() Then
                         Exit Sub
                     End If
                     row = New Row(x)
@@ -56,22 +56,22 @@ Public Class ScoreReport
                         obj = list.Item(x)
                         Dim cellcategory As New Cell
                         cellcategory.Value = obj.ScoreID.ToString
-                        cellcategory.CellType = CellTypeEnum.Characters
+                        cellcategory.CellType = CellTypeEnum.String
                         row.Cells.Add(cellcategory)
 
                         Dim cellscore As New Cell
-                        cellscore.Value = obj.Category.Name.ToString
-                        cellscore.CellType = CellTypeEnum.Characters
+                        cellscore.Value = obj.Category?.Name.ToString
+                        cellscore.CellType = CellTypeEnum.String
                         row.Cells.Add(cellscore)
 
                         Dim cellreview As New Cell
-                        cellreview.Value = obj.Review.Name.ToString
-                        cellreview.CellType = CellTypeEnum.Characters
+                        cellreview.Value = obj.Review?.Name.ToString
+                        cellreview.CellType = CellTypeEnum.String
                         row.Cells.Add(cellreview)
 
                         Dim cellvalue As New Cell
                         cellvalue.Value = obj.Value.ToString
-                        cellvalue.CellType = CellTypeEnum.Characters
+                        cellvalue.CellType = CellTypeEnum.String
                         row.Cells.Add(cellvalue)
 
                     Catch ex As Exception
@@ -79,18 +79,18 @@ Public Class ScoreReport
                     End Try
 
                     m_Table.Rows.Add(row)
-                    frm.ShowMessage("Adding rows... (" & x.ToString & ") Row(s) added", False)
-                    frm.Progress.Value = x
+                    frm.ShowStatus("Adding rows... (" & x.ToString & ") Row(s) added", False)
+                    frm.ProgressIndicator.Value = x
                     frm.Refresh()
                     Application.DoEvents()
                 Next
             Catch ex As Exception
-                Dim msg As New FrmMessage(ex.Message)
+                Dim msg As New ErrorDialog(ex.Message)
                 msg.ShowDialog()
             End Try
         Finally
-            frm.ShowMessage("Done", False)
-            frm.Progress.Value = frm.Progress.Maximum
+            frm.ShowStatus("Done", False)
+            frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
             frm.Refresh()
             frm.Hide()
             frm.Close()

@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 Public Class StatusTypeReport
     Inherits XLReport
@@ -23,7 +23,7 @@ Public Class StatusTypeReport
 
 #Region " Protected Methods "
     Protected Overrides Sub InitializeRows()
-        Dim frm As New FrmProgress(Me.Name)
+        Dim frm As New ProgressForm(Me.Name)
         Try
             Dim Facade As New Database.StatusTypeFacade
             Dim list As List(Of Common.Business.StatusType)
@@ -38,16 +38,16 @@ Public Class StatusTypeReport
             End If
             Try
                 list = Facade.GetStatusTypeListWhere(strWhere)
-                frm.Progress.Minimum = 0
-                frm.Progress.Maximum = list.Count
+                frm.ProgressIndicator.Minimum = 0
+                frm.ProgressIndicator.Maximum = list.Count
                 frm.Show()
-                frm.ShowMessage("Initializing Worksheet(s)...", False)
+                frm.ShowStatus("Initializing Worksheet(s)...", False)
                 frm.TopLevel = True
 
                 Dim row As Row = Nothing
                 Dim x As Integer = 1
                 For x = 0 To list.Count - 1
-                    If frm.Escape Then
+                    If frm.IsCancelRequested() Then
                         Exit Sub
                     End If
                     row = New Row(x)
@@ -56,12 +56,12 @@ Public Class StatusTypeReport
                         obj = list.Item(x)
                         Dim cellname As New Cell
                         cellname.Value = obj.Name.ToString
-                        cellname.CellType = CellTypeEnum.Characters
+                        cellname.CellType = CellTypeEnum.String
                         row.Cells.Add(cellname)
 
                         Dim cellstaustype As New Cell
                         cellstaustype.Value = obj.StatusTypeID.ToString
-                        cellstaustype.CellType = CellTypeEnum.Characters
+                        cellstaustype.CellType = CellTypeEnum.String
                         row.Cells.Add(cellstaustype)
 
                     Catch ex As Exception
@@ -69,18 +69,18 @@ Public Class StatusTypeReport
                     End Try
 
                     m_Table.Rows.Add(row)
-                    frm.ShowMessage("Adding rows... (" & x.ToString & ") Row(s) added", False)
-                    frm.Progress.Value = x
+                    frm.ShowStatus("Adding rows... (" & x.ToString & ") Row(s) added", False)
+                    frm.ProgressIndicator.Value = x
                     frm.Refresh()
                     Application.DoEvents()
                 Next
             Catch ex As Exception
-                Dim msg As New FrmMessage(ex.Message)
+                Dim msg As New ErrorDialog(ex.Message)
                 msg.ShowDialog()
             End Try
         Finally
-            frm.ShowMessage("Done", False)
-            frm.Progress.Value = frm.Progress.Maximum
+            frm.ShowStatus("Done", False)
+            frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
             frm.Refresh()
             frm.Hide()
             frm.Close()

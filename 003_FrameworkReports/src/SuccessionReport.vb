@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 ''' <summary>
 ''' Worksheet report with one row per succession record whose SuccessionID is not zero. The
@@ -15,7 +15,7 @@ Public Class SuccessionReport
     ''' This is the table of the single "Succession" sheet. InitializeRows adds its rows here, so
     ''' InitializeColumns must have run first.
     ''' </summary>
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         MyBase.Name = "SuccessionReport"
@@ -29,58 +29,58 @@ Public Class SuccessionReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeColumns()
-        Dim wSheet As DratetixEBC.Common.Reports.Sheet
-        Dim wColumn As DratetixEBC.Common.Reports.Column
+        Dim wSheet As Common.Reports.Sheet
+        Dim wColumn As Common.Reports.Column
 
-        wSheet = New DratetixEBC.Common.Reports.Sheet
+        wSheet = New Common.Reports.Sheet
         wSheet.Name = "Succession"
         wSheet.Table.Name = "Succession"
         m_Table = wSheet.Table
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Eligibility Date"
         wColumn.Index = 1
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         ' This column holds SuccessionID, not a name.
         wColumn.Name = "Succession"
         wColumn.Index = 2
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Department"
         wColumn.Index = 3
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Employee"
         wColumn.Index = 4
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Location"
         wColumn.Index = 5
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Position"
         wColumn.Index = 6
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Probability"
         wColumn.Index = 7
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Risk"
         wColumn.Index = 8
         wColumn.Width = 125
@@ -90,15 +90,15 @@ Public Class SuccessionReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim wProgress As FrmProgress = New FrmProgress(MyBase.Name)
+        Dim wProgress As ProgressForm = New ProgressForm(MyBase.Name)
         Try
             Dim mFacade As Database.SuccessionFacade
             Dim wCount As Integer
             Dim wBusinessObjects As List(Of Common.Business.Succession)
-            Dim wRow As DratetixEBC.Common.Reports.Row
+            Dim wRow As Common.Reports.Row
             Dim wWhere As String
             Dim wBusinessObject As Common.Business.Succession
-            Dim wCell, wSuccessionCell, wDepartmentCell, wEmployeeCell, wLocationCell, wPositionCell, wProbabilityCell, wRiskCell As DratetixEBC.Common.Reports.Cell
+            Dim wCell, wSuccessionCell, wDepartmentCell, wEmployeeCell, wLocationCell, wPositionCell, wProbabilityCell, wRiskCell As Common.Reports.Cell
 
             Try
                 mFacade = New Database.SuccessionFacade
@@ -118,13 +118,13 @@ Public Class SuccessionReport
                 End If
                 wBusinessObjects = mFacade.GetSuccessionListWhere(wWhere)
 
-                wProgress.Progress.Minimum = 0
+                wProgress.ProgressIndicator.Minimum = 0
                 ' Progress values stay in range: the loop sets at most Count - 1, and the Finally
                 ' sets Maximum. With no records, Maximum is 0 and the loop does not run.
-                wProgress.Progress.Maximum = wBusinessObjects.Count
+                wProgress.ProgressIndicator.Maximum = wBusinessObjects.Count
                 wProgress.Show()
 
-                wProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                wProgress.ShowStatus("Initializing Worksheet(s)...", False)
 
                 wProgress.TopLevel = True
 
@@ -134,9 +134,9 @@ Public Class SuccessionReport
                 For wCount = 0 To wBusinessObjects.Count - 1
                     ' Exit Sub still runs the Finally, so the window closes. Rows already added
                     ' stay in the table.
-                    If wProgress.Escape Then Exit Sub
+                    If wProgress.IsCancelRequested() Then Exit Sub
 
-                    wRow = New DratetixEBC.Common.Reports.Row(wCount)
+                    wRow = New Common.Reports.Row(wCount)
 
                     ' If a property read fails, for example on a related object that is Nothing,
                     ' the remaining cells are skipped. The row is still added below with the cells
@@ -146,44 +146,44 @@ Public Class SuccessionReport
 
                         ' Cells are added in column Index order. Reordering them here would put
                         ' values under other headings.
-                        wCell = New DratetixEBC.Common.Reports.Cell
+                        wCell = New Common.Reports.Cell
                         wCell.Value = wBusinessObject.EligibilityDate.ToString
-                        wCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wCell)
 
-                        wSuccessionCell = New DratetixEBC.Common.Reports.Cell
+                        wSuccessionCell = New Common.Reports.Cell
                         wSuccessionCell.Value = wBusinessObject.SuccessionID.ToString
-                        wSuccessionCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wSuccessionCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wSuccessionCell)
 
-                        wDepartmentCell = New DratetixEBC.Common.Reports.Cell
-                        wDepartmentCell.Value = wBusinessObject.Department.Name.ToString
-                        wDepartmentCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wDepartmentCell = New Common.Reports.Cell
+                        wDepartmentCell.Value = wBusinessObject.Department?.Name.ToString
+                        wDepartmentCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wDepartmentCell)
 
-                        wEmployeeCell = New DratetixEBC.Common.Reports.Cell
-                        wEmployeeCell.Value = wBusinessObject.Employee.Name.ToString
-                        wEmployeeCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wEmployeeCell = New Common.Reports.Cell
+                        wEmployeeCell.Value = wBusinessObject.Employee?.Name.ToString
+                        wEmployeeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wEmployeeCell)
 
-                        wLocationCell = New DratetixEBC.Common.Reports.Cell
-                        wLocationCell.Value = wBusinessObject.Location.Name.ToString
-                        wLocationCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wLocationCell = New Common.Reports.Cell
+                        wLocationCell.Value = wBusinessObject.Location?.Name.ToString
+                        wLocationCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wLocationCell)
 
-                        wPositionCell = New DratetixEBC.Common.Reports.Cell
-                        wPositionCell.Value = wBusinessObject.Position.Name.ToString
-                        wPositionCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wPositionCell = New Common.Reports.Cell
+                        wPositionCell.Value = wBusinessObject.Position?.Name.ToString
+                        wPositionCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wPositionCell)
 
-                        wProbabilityCell = New DratetixEBC.Common.Reports.Cell
+                        wProbabilityCell = New Common.Reports.Cell
                         wProbabilityCell.Value = wBusinessObject.Probability.ToString
-                        wProbabilityCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wProbabilityCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wProbabilityCell)
 
-                        wRiskCell = New DratetixEBC.Common.Reports.Cell
+                        wRiskCell = New Common.Reports.Cell
                         wRiskCell.Value = wBusinessObject.Risk.ToString
-                        wRiskCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wRiskCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wRiskCell)
                     Catch ex As Exception
 
@@ -193,8 +193,8 @@ Public Class SuccessionReport
 
                     ' wCount is zero-based, so for 3 records the messages read 0, 1 and 2 rows
                     ' added.
-                    wProgress.ShowMessage("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
-                    wProgress.Progress.Value = wCount
+                    wProgress.ShowStatus("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
+                    wProgress.ProgressIndicator.Value = wCount
                     wProgress.Refresh()
                     ' This lets the progress window handle input, which is how Escape can become
                     ' set during the loop.
@@ -204,13 +204,13 @@ Public Class SuccessionReport
             Catch ex As Exception
                 ' Errors from the fetch or the loop are shown here and not rethrown. The caller
                 ' keeps whatever rows were added.
-                Dim wMessage As FrmMessage = New FrmMessage(ex.Message)
+                Dim wMessage As ErrorDialog = New ErrorDialog(ex.Message)
                 wMessage.ShowDialog()
             End Try
         Finally
             ' This runs on success, error and cancel alike.
-            wProgress.ShowMessage("Done", False)
-            wProgress.Progress.Value = wProgress.Progress.Maximum
+            wProgress.ShowStatus("Done", False)
+            wProgress.ProgressIndicator.Value = wProgress.ProgressIndicator.Maximum
             wProgress.Refresh()
 
             wProgress.Hide()

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 ''' <summary>
 ''' Worksheet report with one row per target record whose TargetID is not zero.
@@ -14,7 +14,7 @@ Public Class TargetReport
     ''' This is the table of the "Target" sheet, set by InitializeColumns and filled by
     ''' InitializeRows.
     ''' </summary>
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         MyBase.Name = "TargetReport"
@@ -28,46 +28,46 @@ Public Class TargetReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeColumns()
-        Dim wSheet As DratetixEBC.Common.Reports.Sheet
-        Dim wColumn As DratetixEBC.Common.Reports.Column
+        Dim wSheet As Common.Reports.Sheet
+        Dim wColumn As Common.Reports.Column
 
-        wSheet = New DratetixEBC.Common.Reports.Sheet
+        wSheet = New Common.Reports.Sheet
         wSheet.Name = "Target"
         wSheet.Table.Name = "Target"
         m_Table = wSheet.Table
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Name"
         wColumn.Index = 1
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         ' This column holds TargetID.
         wColumn.Name = "Target"
         wColumn.Index = 2
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Employee"
         wColumn.Index = 3
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Is Eligible"
         wColumn.Index = 4
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Value"
         wColumn.Index = 5
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Year"
         wColumn.Index = 6
         wColumn.Width = 125
@@ -77,15 +77,15 @@ Public Class TargetReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim wProgress As FrmProgress = New FrmProgress(MyBase.Name)
+        Dim wProgress As ProgressForm = New ProgressForm(MyBase.Name)
         Try
             Dim mFacade As Database.TargetFacade
             Dim wCount As Integer
             Dim wBusinessObjects As List(Of Common.Business.Target)
-            Dim wRow As DratetixEBC.Common.Reports.Row
+            Dim wRow As Common.Reports.Row
             Dim wWhere As String
             Dim wBusinessObject As Common.Business.Target
-            Dim wCell, wTargetCell, wEmployeeCell, wIsEligibleCell, wValueCell, wYearCell As DratetixEBC.Common.Reports.Cell
+            Dim wCell, wTargetCell, wEmployeeCell, wIsEligibleCell, wValueCell, wYearCell As Common.Reports.Cell
 
             Try
                 mFacade = New Database.TargetFacade
@@ -104,13 +104,13 @@ Public Class TargetReport
                 End If
                 wBusinessObjects = mFacade.GetTargetListWhere(wWhere)
 
-                wProgress.Progress.Minimum = 0
+                wProgress.ProgressIndicator.Minimum = 0
                 ' With 0 records, Maximum is 0 and no rows are added. The loop never sets a value
                 ' above Count - 1.
-                wProgress.Progress.Maximum = wBusinessObjects.Count
+                wProgress.ProgressIndicator.Maximum = wBusinessObjects.Count
                 wProgress.Show()
 
-                wProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                wProgress.ShowStatus("Initializing Worksheet(s)...", False)
 
                 wProgress.TopLevel = True
 
@@ -120,9 +120,9 @@ Public Class TargetReport
                 For wCount = 0 To wBusinessObjects.Count - 1
                     ' Cancelling leaves the rows added so far. The Finally still closes the
                     ' window.
-                    If wProgress.Escape Then Exit Sub
+                    If wProgress.IsCancelRequested() Then Exit Sub
 
-                    wRow = New DratetixEBC.Common.Reports.Row(wCount)
+                    wRow = New Common.Reports.Row(wCount)
 
                     ' A failing property read ends the cell list for this record, but the row is
                     ' still added with fewer cells.
@@ -130,34 +130,34 @@ Public Class TargetReport
                         wBusinessObject = wBusinessObjects.Item(wCount)
 
                         ' Cell order must follow the column Index order from InitializeColumns.
-                        wCell = New DratetixEBC.Common.Reports.Cell
+                        wCell = New Common.Reports.Cell
                         wCell.Value = wBusinessObject.Name.ToString
-                        wCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wCell)
 
-                        wTargetCell = New DratetixEBC.Common.Reports.Cell
+                        wTargetCell = New Common.Reports.Cell
                         wTargetCell.Value = wBusinessObject.TargetID.ToString
-                        wTargetCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wTargetCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wTargetCell)
 
-                        wEmployeeCell = New DratetixEBC.Common.Reports.Cell
-                        wEmployeeCell.Value = wBusinessObject.Employee.Name.ToString
-                        wEmployeeCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wEmployeeCell = New Common.Reports.Cell
+                        wEmployeeCell.Value = wBusinessObject.Employee?.Name.ToString
+                        wEmployeeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wEmployeeCell)
 
-                        wIsEligibleCell = New DratetixEBC.Common.Reports.Cell
+                        wIsEligibleCell = New Common.Reports.Cell
                         wIsEligibleCell.Value = wBusinessObject.IsEligible.ToString
-                        wIsEligibleCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wIsEligibleCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wIsEligibleCell)
 
-                        wValueCell = New DratetixEBC.Common.Reports.Cell
+                        wValueCell = New Common.Reports.Cell
                         wValueCell.Value = wBusinessObject.Value.ToString
-                        wValueCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wValueCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wValueCell)
 
-                        wYearCell = New DratetixEBC.Common.Reports.Cell
+                        wYearCell = New Common.Reports.Cell
                         wYearCell.Value = wBusinessObject.Year.ToString
-                        wYearCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wYearCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wYearCell)
                     Catch ex As Exception
 
@@ -166,8 +166,8 @@ Public Class TargetReport
                     m_Table.Rows.Add(wRow)
 
                     ' The count shown is zero-based: the first row reports 0.
-                    wProgress.ShowMessage("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
-                    wProgress.Progress.Value = wCount
+                    wProgress.ShowStatus("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
+                    wProgress.ProgressIndicator.Value = wCount
                     wProgress.Refresh()
                     ' This pumps messages so the progress window can redraw and set Escape.
                     Application.DoEvents()
@@ -175,12 +175,12 @@ Public Class TargetReport
                 Next
             Catch ex As Exception
                 ' The error is shown and swallowed. The caller gets whatever rows were added.
-                Dim wMessage As FrmMessage = New FrmMessage(ex.Message)
+                Dim wMessage As ErrorDialog = New ErrorDialog(ex.Message)
                 wMessage.ShowDialog()
             End Try
         Finally
-            wProgress.ShowMessage("Done", False)
-            wProgress.Progress.Value = wProgress.Progress.Maximum
+            wProgress.ShowStatus("Done", False)
+            wProgress.ProgressIndicator.Value = wProgress.ProgressIndicator.Maximum
             wProgress.Refresh()
 
             wProgress.Hide()

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 ''' <summary>
 ''' Worksheet report with one row per user record whose UserID is not zero.
@@ -13,7 +13,7 @@ Public Class UserReport
     ''' <summary>
     ''' This is the table of the "User" sheet, filled by InitializeRows.
     ''' </summary>
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         MyBase.Name = "UserReport"
@@ -27,40 +27,40 @@ Public Class UserReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeColumns()
-        Dim wSheet As DratetixEBC.Common.Reports.Sheet
-        Dim wColumn As DratetixEBC.Common.Reports.Column
+        Dim wSheet As Common.Reports.Sheet
+        Dim wColumn As Common.Reports.Column
 
-        wSheet = New DratetixEBC.Common.Reports.Sheet
+        wSheet = New Common.Reports.Sheet
         wSheet.Name = "User"
         wSheet.Table.Name = "User"
         m_Table = wSheet.Table
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Name"
         wColumn.Index = 1
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         ' This column holds UserID.
         wColumn.Name = "User"
         wColumn.Index = 2
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Is Disabled"
         wColumn.Index = 3
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Permission"
         wColumn.Index = 4
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Role"
         wColumn.Index = 5
         wColumn.Width = 125
@@ -70,15 +70,15 @@ Public Class UserReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim wProgress As FrmProgress = New FrmProgress(MyBase.Name)
+        Dim wProgress As ProgressForm = New ProgressForm(MyBase.Name)
         Try
             Dim mFacade As Database.UserFacade
             Dim wCount As Integer
             Dim wBusinessObjects As List(Of Common.Business.User)
-            Dim wRow As DratetixEBC.Common.Reports.Row
+            Dim wRow As Common.Reports.Row
             Dim wWhere As String
             Dim wBusinessObject As Common.Business.User
-            Dim wCell, wUserCell, wIsDisabledCell, wPermissionCell, wRoleCell As DratetixEBC.Common.Reports.Cell
+            Dim wCell, wUserCell, wIsDisabledCell, wPermissionCell, wRoleCell As Common.Reports.Cell
 
             Try
                 mFacade = New Database.UserFacade
@@ -96,13 +96,13 @@ Public Class UserReport
                 End If
                 wBusinessObjects = mFacade.GetUserListWhere(wWhere)
 
-                wProgress.Progress.Minimum = 0
+                wProgress.ProgressIndicator.Minimum = 0
                 ' Maximum equals the record count. The loop sets at most Count - 1, and the
                 ' Finally sets Maximum.
-                wProgress.Progress.Maximum = wBusinessObjects.Count
+                wProgress.ProgressIndicator.Maximum = wBusinessObjects.Count
                 wProgress.Show()
 
-                wProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                wProgress.ShowStatus("Initializing Worksheet(s)...", False)
 
                 wProgress.TopLevel = True
 
@@ -111,9 +111,9 @@ Public Class UserReport
                 wCount = 1
                 For wCount = 0 To wBusinessObjects.Count - 1
                     ' The Finally still runs on cancel. Rows added so far remain.
-                    If wProgress.Escape Then Exit Sub
+                    If wProgress.IsCancelRequested() Then Exit Sub
 
-                    wRow = New DratetixEBC.Common.Reports.Row(wCount)
+                    wRow = New Common.Reports.Row(wCount)
 
                     ' If Permission or Role fails to read, the later cells are skipped, but the
                     ' row is still added.
@@ -121,29 +121,29 @@ Public Class UserReport
                         wBusinessObject = wBusinessObjects.Item(wCount)
 
                         ' Cells are added in column Index order.
-                        wCell = New DratetixEBC.Common.Reports.Cell
+                        wCell = New Common.Reports.Cell
                         wCell.Value = wBusinessObject.Name.ToString
-                        wCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wCell)
 
-                        wUserCell = New DratetixEBC.Common.Reports.Cell
+                        wUserCell = New Common.Reports.Cell
                         wUserCell.Value = wBusinessObject.UserID.ToString
-                        wUserCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wUserCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wUserCell)
 
-                        wIsDisabledCell = New DratetixEBC.Common.Reports.Cell
+                        wIsDisabledCell = New Common.Reports.Cell
                         wIsDisabledCell.Value = wBusinessObject.IsDisabled.ToString
-                        wIsDisabledCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wIsDisabledCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wIsDisabledCell)
 
-                        wPermissionCell = New DratetixEBC.Common.Reports.Cell
+                        wPermissionCell = New Common.Reports.Cell
                         wPermissionCell.Value = wBusinessObject.Permission.Name.ToString
-                        wPermissionCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wPermissionCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wPermissionCell)
 
-                        wRoleCell = New DratetixEBC.Common.Reports.Cell
+                        wRoleCell = New Common.Reports.Cell
                         wRoleCell.Value = wBusinessObject.Role.Name.ToString
-                        wRoleCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wRoleCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wRoleCell)
                     Catch ex As Exception
 
@@ -152,8 +152,8 @@ Public Class UserReport
                     m_Table.Rows.Add(wRow)
 
                     ' For 2 users the messages show 0 and then 1.
-                    wProgress.ShowMessage("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
-                    wProgress.Progress.Value = wCount
+                    wProgress.ShowStatus("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
+                    wProgress.ProgressIndicator.Value = wCount
                     wProgress.Refresh()
                     ' This lets the progress window process input so Escape can change.
                     Application.DoEvents()
@@ -161,12 +161,12 @@ Public Class UserReport
                 Next
             Catch ex As Exception
                 ' Errors are shown, not rethrown.
-                Dim wMessage As FrmMessage = New FrmMessage(ex.Message)
+                Dim wMessage As ErrorDialog = New ErrorDialog(ex.Message)
                 wMessage.ShowDialog()
             End Try
         Finally
-            wProgress.ShowMessage("Done", False)
-            wProgress.Progress.Value = wProgress.Progress.Maximum
+            wProgress.ShowStatus("Done", False)
+            wProgress.ProgressIndicator.Value = wProgress.ProgressIndicator.Maximum
             wProgress.Refresh()
 
             wProgress.Hide()

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 ''' <summary>
 ''' Worksheet report with one row per veteran type whose VeteranTypeID is not zero.
@@ -13,7 +13,7 @@ Public Class VeteranTypeReport
     ''' <summary>
     ''' This is the table of the "VeteranType" sheet, filled by InitializeRows.
     ''' </summary>
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         MyBase.Name = "VeteranTypeReport"
@@ -27,21 +27,21 @@ Public Class VeteranTypeReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeColumns()
-        Dim wSheet As DratetixEBC.Common.Reports.Sheet
-        Dim wColumn As DratetixEBC.Common.Reports.Column
+        Dim wSheet As Common.Reports.Sheet
+        Dim wColumn As Common.Reports.Column
 
-        wSheet = New DratetixEBC.Common.Reports.Sheet
+        wSheet = New Common.Reports.Sheet
         wSheet.Name = "VeteranType"
         wSheet.Table.Name = "VeteranType"
         m_Table = wSheet.Table
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Name"
         wColumn.Index = 1
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         ' This column holds VeteranTypeID.
         wColumn.Name = "Veteran Type"
         wColumn.Index = 2
@@ -52,15 +52,15 @@ Public Class VeteranTypeReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim wProgress As FrmProgress = New FrmProgress(MyBase.Name)
+        Dim wProgress As ProgressForm = New ProgressForm(MyBase.Name)
         Try
             Dim mFacade As Database.VeteranTypeFacade
             Dim wCount As Integer
             Dim wBusinessObjects As List(Of Common.Business.VeteranType)
-            Dim wRow As DratetixEBC.Common.Reports.Row
+            Dim wRow As Common.Reports.Row
             Dim wWhere As String
             Dim wBusinessObject As Common.Business.VeteranType
-            Dim wCell, wVeteranTypeCell As DratetixEBC.Common.Reports.Cell
+            Dim wCell, wVeteranTypeCell As Common.Reports.Cell
 
             Try
                 mFacade = New Database.VeteranTypeFacade
@@ -76,12 +76,12 @@ Public Class VeteranTypeReport
                 End If
                 wBusinessObjects = mFacade.GetVeteranTypeListWhere(wWhere)
 
-                wProgress.Progress.Minimum = 0
+                wProgress.ProgressIndicator.Minimum = 0
                 ' With no records, Maximum is 0 and the loop is skipped.
-                wProgress.Progress.Maximum = wBusinessObjects.Count
+                wProgress.ProgressIndicator.Maximum = wBusinessObjects.Count
                 wProgress.Show()
 
-                wProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                wProgress.ShowStatus("Initializing Worksheet(s)...", False)
 
                 wProgress.TopLevel = True
 
@@ -90,22 +90,22 @@ Public Class VeteranTypeReport
                 wCount = 1
                 For wCount = 0 To wBusinessObjects.Count - 1
                     ' The Finally still closes the window. Rows already added stay.
-                    If wProgress.Escape Then Exit Sub
+                    If wProgress.IsCancelRequested() Then Exit Sub
 
-                    wRow = New DratetixEBC.Common.Reports.Row(wCount)
+                    wRow = New Common.Reports.Row(wCount)
 
                     ' If Name fails to read, the row is added with no cells.
                     Try
                         wBusinessObject = wBusinessObjects.Item(wCount)
 
-                        wCell = New DratetixEBC.Common.Reports.Cell
+                        wCell = New Common.Reports.Cell
                         wCell.Value = wBusinessObject.Name.ToString
-                        wCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wCell)
 
-                        wVeteranTypeCell = New DratetixEBC.Common.Reports.Cell
+                        wVeteranTypeCell = New Common.Reports.Cell
                         wVeteranTypeCell.Value = wBusinessObject.VeteranTypeID.ToString
-                        wVeteranTypeCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wVeteranTypeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wVeteranTypeCell)
                     Catch ex As Exception
 
@@ -114,8 +114,8 @@ Public Class VeteranTypeReport
                     m_Table.Rows.Add(wRow)
 
                     ' wCount is zero-based, so the first row reports 0.
-                    wProgress.ShowMessage("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
-                    wProgress.Progress.Value = wCount
+                    wProgress.ShowStatus("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
+                    wProgress.ProgressIndicator.Value = wCount
                     wProgress.Refresh()
                     ' This lets the progress window handle input so Escape can be set.
                     Application.DoEvents()
@@ -123,12 +123,12 @@ Public Class VeteranTypeReport
                 Next
             Catch ex As Exception
                 ' Errors are shown and not rethrown.
-                Dim wMessage As FrmMessage = New FrmMessage(ex.Message)
+                Dim wMessage As ErrorDialog = New ErrorDialog(ex.Message)
                 wMessage.ShowDialog()
             End Try
         Finally
-            wProgress.ShowMessage("Done", False)
-            wProgress.Progress.Value = wProgress.Progress.Maximum
+            wProgress.ShowStatus("Done", False)
+            wProgress.ProgressIndicator.Value = wProgress.ProgressIndicator.Maximum
             wProgress.Refresh()
 
             wProgress.Hide()

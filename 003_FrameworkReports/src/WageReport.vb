@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 
 ''' <summary>
 ''' Worksheet report with one row per wage record whose WageID is not zero. It has twelve columns,
@@ -15,7 +15,7 @@ Public Class WageReport
     ''' This is the table of the "Wage" sheet, set by InitializeColumns and filled by
     ''' InitializeRows.
     ''' </summary>
-    Private m_Table As DratetixEBC.Common.Reports.Table
+    Private m_Table As Common.Reports.Table
 
     Public Sub New()
         MyBase.Name = "WageReport"
@@ -29,82 +29,82 @@ Public Class WageReport
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeColumns()
-        Dim wSheet As DratetixEBC.Common.Reports.Sheet
-        Dim wColumn As DratetixEBC.Common.Reports.Column
+        Dim wSheet As Common.Reports.Sheet
+        Dim wColumn As Common.Reports.Column
 
-        wSheet = New DratetixEBC.Common.Reports.Sheet
+        wSheet = New Common.Reports.Sheet
         wSheet.Name = "Wage"
         wSheet.Table.Name = "Wage"
         m_Table = wSheet.Table
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "State"
         wColumn.Index = 1
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Overtime Rate"
         wColumn.Index = 2
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         ' This column holds WageID, not an amount. The amount is under "Value".
         wColumn.Name = "Wage"
         wColumn.Index = 3
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Employee"
         wColumn.Index = 4
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Federal"
         wColumn.Index = 5
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Insurance"
         wColumn.Index = 6
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Medicare"
         wColumn.Index = 7
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Other"
         wColumn.Index = 8
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Social Security"
         wColumn.Index = 9
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Tax Status"
         wColumn.Index = 10
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Value"
         wColumn.Index = 11
         wColumn.Width = 125
         m_Table.Columns.Add(wColumn)
 
-        wColumn = New DratetixEBC.Common.Reports.Column
+        wColumn = New Common.Reports.Column
         wColumn.Name = "Wage Type"
         wColumn.Index = 12
         wColumn.Width = 125
@@ -114,15 +114,15 @@ Public Class WageReport
     End Sub
 
     Protected Overrides Sub InitializeRows()
-        Dim wProgress As FrmProgress = New FrmProgress(MyBase.Name)
+        Dim wProgress As ProgressForm = New ProgressForm(MyBase.Name)
         Try
             Dim mFacade As Database.WageFacade
             Dim wCount As Integer
             Dim wBusinessObjects As List(Of Common.Business.Wage)
-            Dim wRow As DratetixEBC.Common.Reports.Row
+            Dim wRow As Common.Reports.Row
             Dim wWhere As String
             Dim wBusinessObject As Common.Business.Wage
-            Dim wStateCell, wOvertimeRateCell, wWageCell, wEmployeeCell, wFederalCell, wInsuranceCell, wMedicareCell, wOtherCell, wSocialSecurityCell, wTaxStatusCell, wValueCell, wWageTypeCell As DratetixEBC.Common.Reports.Cell
+            Dim wStateCell, wOvertimeRateCell, wWageCell, wEmployeeCell, wFederalCell, wInsuranceCell, wMedicareCell, wOtherCell, wSocialSecurityCell, wTaxStatusCell, wValueCell, wWageTypeCell As Common.Reports.Cell
 
             Try
                 mFacade = New Database.WageFacade
@@ -141,13 +141,13 @@ Public Class WageReport
                 End If
                 wBusinessObjects = mFacade.GetWageListWhere(wWhere)
 
-                wProgress.Progress.Minimum = 0
+                wProgress.ProgressIndicator.Minimum = 0
                 ' The loop sets at most Count - 1, and the Finally sets Maximum. With 0 records,
                 ' Maximum is 0 and no rows are added.
-                wProgress.Progress.Maximum = wBusinessObjects.Count
+                wProgress.ProgressIndicator.Maximum = wBusinessObjects.Count
                 wProgress.Show()
 
-                wProgress.ShowMessage("Initializing Worksheet(s)...", False)
+                wProgress.ShowStatus("Initializing Worksheet(s)...", False)
 
                 wProgress.TopLevel = True
 
@@ -157,9 +157,9 @@ Public Class WageReport
                 For wCount = 0 To wBusinessObjects.Count - 1
                     ' Exit Sub still runs the Finally, so the window closes. Rows already added
                     ' stay in the table.
-                    If wProgress.Escape Then Exit Sub
+                    If wProgress.IsCancelRequested() Then Exit Sub
 
-                    wRow = New DratetixEBC.Common.Reports.Row(wCount)
+                    wRow = New Common.Reports.Row(wCount)
 
                     ' If any read fails, such as Employee or WageType being Nothing, the remaining
                     ' cells are skipped. The row is still added below, shorter than twelve cells.
@@ -168,68 +168,68 @@ Public Class WageReport
 
                         ' Cells are added in column Index order, 1 to 12. Moving one here shifts
                         ' every later value under the wrong heading.
-                        wStateCell = New DratetixEBC.Common.Reports.Cell
+                        wStateCell = New Common.Reports.Cell
                         ' Every value is stored as a String cell, so numbers and rates reach the
                         ' sheet as their ToString text.
                         wStateCell.Value = wBusinessObject.State.ToString
-                        wStateCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wStateCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wStateCell)
 
-                        wOvertimeRateCell = New DratetixEBC.Common.Reports.Cell
+                        wOvertimeRateCell = New Common.Reports.Cell
                         wOvertimeRateCell.Value = wBusinessObject.OvertimeRate.ToString
-                        wOvertimeRateCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wOvertimeRateCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wOvertimeRateCell)
 
-                        wWageCell = New DratetixEBC.Common.Reports.Cell
+                        wWageCell = New Common.Reports.Cell
                         wWageCell.Value = wBusinessObject.WageID.ToString
-                        wWageCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wWageCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wWageCell)
 
-                        wEmployeeCell = New DratetixEBC.Common.Reports.Cell
+                        wEmployeeCell = New Common.Reports.Cell
                         ' Related objects contribute their Name. Employee and WageType must be set
                         ' for the row to get past these cells.
                         wEmployeeCell.Value = wBusinessObject.Employee.Name.ToString
-                        wEmployeeCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wEmployeeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wEmployeeCell)
 
-                        wFederalCell = New DratetixEBC.Common.Reports.Cell
+                        wFederalCell = New Common.Reports.Cell
                         wFederalCell.Value = wBusinessObject.Federal.ToString
-                        wFederalCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wFederalCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wFederalCell)
 
-                        wInsuranceCell = New DratetixEBC.Common.Reports.Cell
+                        wInsuranceCell = New Common.Reports.Cell
                         wInsuranceCell.Value = wBusinessObject.Insurance.ToString
-                        wInsuranceCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wInsuranceCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wInsuranceCell)
 
-                        wMedicareCell = New DratetixEBC.Common.Reports.Cell
+                        wMedicareCell = New Common.Reports.Cell
                         wMedicareCell.Value = wBusinessObject.Medicare.ToString
-                        wMedicareCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wMedicareCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wMedicareCell)
 
-                        wOtherCell = New DratetixEBC.Common.Reports.Cell
+                        wOtherCell = New Common.Reports.Cell
                         wOtherCell.Value = wBusinessObject.Other.ToString
-                        wOtherCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wOtherCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wOtherCell)
 
-                        wSocialSecurityCell = New DratetixEBC.Common.Reports.Cell
+                        wSocialSecurityCell = New Common.Reports.Cell
                         wSocialSecurityCell.Value = wBusinessObject.SocialSecurity.ToString
-                        wSocialSecurityCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wSocialSecurityCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wSocialSecurityCell)
 
-                        wTaxStatusCell = New DratetixEBC.Common.Reports.Cell
+                        wTaxStatusCell = New Common.Reports.Cell
                         wTaxStatusCell.Value = wBusinessObject.TaxStatus.ToString
-                        wTaxStatusCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wTaxStatusCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wTaxStatusCell)
 
-                        wValueCell = New DratetixEBC.Common.Reports.Cell
+                        wValueCell = New Common.Reports.Cell
                         wValueCell.Value = wBusinessObject.Value.ToString
-                        wValueCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wValueCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wValueCell)
 
-                        wWageTypeCell = New DratetixEBC.Common.Reports.Cell
+                        wWageTypeCell = New Common.Reports.Cell
                         wWageTypeCell.Value = wBusinessObject.WageType.Name.ToString
-                        wWageTypeCell.CellType = DratetixEBC.Common.Reports.CellTypeEnum.String
+                        wWageTypeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wWageTypeCell)
                     Catch ex As Exception
 
@@ -238,8 +238,8 @@ Public Class WageReport
                     m_Table.Rows.Add(wRow)
 
                     ' wCount is zero-based, so for 4 records the messages read 0, 1, 2 and 3.
-                    wProgress.ShowMessage("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
-                    wProgress.Progress.Value = wCount
+                    wProgress.ShowStatus("Adding rows... (" & wCount.ToString & ") Row(s) added", False)
+                    wProgress.ProgressIndicator.Value = wCount
                     wProgress.Refresh()
                     ' This pumps window messages so the progress form can redraw and register
                     ' Escape.
@@ -249,13 +249,13 @@ Public Class WageReport
             Catch ex As Exception
                 ' Errors from the fetch or the loop are shown here and not rethrown. The caller
                 ' keeps the rows added so far.
-                Dim wMessage As FrmMessage = New FrmMessage(ex.Message)
+                Dim wMessage As ErrorDialog = New ErrorDialog(ex.Message)
                 wMessage.ShowDialog()
             End Try
         Finally
             ' This runs on success, error and cancel alike.
-            wProgress.ShowMessage("Done", False)
-            wProgress.Progress.Value = wProgress.Progress.Maximum
+            wProgress.ShowStatus("Done", False)
+            wProgress.ProgressIndicator.Value = wProgress.ProgressIndicator.Maximum
             wProgress.Refresh()
 
             wProgress.Hide()

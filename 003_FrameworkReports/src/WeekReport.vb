@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 Public Class WeekReport
     Inherits XLReport
     Dim m_Table As Table
@@ -40,7 +40,7 @@ Public Class WeekReport
         Workbook.Worksheets.Add(_Week)
     End Sub
     Protected Overrides Sub InitializeRows()
-        Dim oProgress As New FrmProgress(Name)
+        Dim oProgress As New ProgressForm(Name)
         Try
             Dim _f As New Database.WeekFacade
             Dim _Cnt As Int32
@@ -52,17 +52,17 @@ Public Class WeekReport
             _Where = _Where & " "
             If Me.OrderBy.Length > 0 Then _Where = _Where & Me.OrderBy
             ls = _f.GetWeekListWhere(_Where)
-            oProgress.Progress.Minimum = 0
-            oProgress.Progress.Maximum = ls.Count
+            oProgress.ProgressIndicator.Minimum = 0
+            oProgress.ProgressIndicator.Maximum = ls.Count
             oProgress.Show()
-            oProgress.ShowMessage("Initializing Worksheet(s)...", False)
+            oProgress.ShowStatus("Initializing Worksheet(s)...", False)
             oProgress.TopLevel = True
             Dim _Cell As Cell
             Dim _Cell1 As Cell
             Dim _Cell2 As Cell
             Dim _Cell3 As Cell
             For _Cnt = 0 To ls.Count - 1
-                If oProgress.Escape Then Exit Sub
+                If oProgress.IsCancelRequested() Then Exit Sub
 
                 _Row = New Row(_Cnt)
                 Try
@@ -86,17 +86,17 @@ Public Class WeekReport
                 Catch ex As Exception
                 End Try
                 m_Table.Rows.Add(_Row)
-                oProgress.ShowMessage("Adding rows... (" & _Cnt.ToString & ") Row(s) added", False)
-                oProgress.Progress.Value = _Cnt
+                oProgress.ShowStatus("Adding rows... (" & _Cnt.ToString & ") Row(s) added", False)
+                oProgress.ProgressIndicator.Value = _Cnt
                 oProgress.Refresh()
                 System.Windows.Forms.Application.DoEvents()
             Next _Cnt
         Catch ex As Exception
-            Dim _frmMessage As New FrmMessage(ex.Message)
+            Dim _frmMessage As New ErrorDialog(ex.Message)
             _frmMessage.ShowDialog()
         Finally
-            oProgress.ShowMessage("Done", False)
-            oProgress.Progress.Value = oProgress.Progress.Maximum
+            oProgress.ShowStatus("Done", False)
+            oProgress.ProgressIndicator.Value = oProgress.ProgressIndicator.Maximum
             oProgress.Refresh()
             oProgress.Hide()
             oProgress.Close()

@@ -36,7 +36,7 @@ Public NotInheritable Class AccessDb
 		Dim appDir As New System.IO.DirectoryInfo(Application.StartupPath)
 		' The database sits beside the startup folder, not inside it. For example, a startup
 		' folder of X\bin gives X\Data\dbResource.mdb.
-		Dim FilePath As String = appDir.Parent.FullName & "\Data\dbResource.mdb"
+		Dim FilePath As String = System.IO.Path.Combine(appDir.Parent.FullName, "Data", "dbResource.mdb")
 
 		'Create Connection String
 		Dim connBuilder As New System.Data.Common.DbConnectionStringBuilder
@@ -132,6 +132,8 @@ Public NotInheritable Class AccessDb
 
 		' A single SELECT fills one table, and that table is returned.
 		Dim ds As DataSet = GetDataSet(sql)
+		' A DELETE fills none, so an empty table is returned for it.
+		If ds.Tables.Count = 0 Then Return New DataTable()
 		Return ds.Tables(0)
 
 	End Function

@@ -1,6 +1,6 @@
 Imports Common.Business
 Imports Database.Access
-Imports Database.Schema
+Imports Schema
 
 Namespace Database
 ''' <summary>

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 Namespace Database
 ''' <summary>
-''' Hands out OLE DB objects typed as IDb interfaces, so AccessDb depends on those interfaces only.
+''' Hands out Jet stand-in objects typed as IDb interfaces, so AccessDb depends on those interfaces only.
 ''' </summary>
 Public Class DbSingletonFactoryOleDb
 	''' <summary>
@@ -27,29 +27,29 @@ Public Class DbSingletonFactoryOleDb
 
 	Public Function CreateConnection() As IDbConnection
 
-		Return New OleDbConnection()
+		Return New Jet.JetConnection()
 
 	End Function
 
 	Public Function CreateCommand() As IDbCommand
 
-		Return New OleDbCommand()
+		Return New Jet.JetCommand()
 
 	End Function
 
 	''' <summary>
-	''' Casts to OleDbCommand, so any other command type throws InvalidCastException. The command's
+	''' Casts to JetCommand, so any other command type throws InvalidCastException. The command's
 	''' connection must already be open.
 	''' </summary>
 	Public Function CreateDataReader(ByVal command As IDbCommand) As IDataReader
 
-		Return CType(command, OleDbCommand).ExecuteReader()
+		Return CType(command, Jet.JetCommand).ExecuteReader()
 
 	End Function
 
 	Public Function CreateDataAdapter() As IDbDataAdapter
 
-		Return New OleDbDataAdapter()
+		Return New Jet.JetDataAdapter()
 	
 	End Function
 

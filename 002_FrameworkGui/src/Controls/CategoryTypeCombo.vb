@@ -1,6 +1,6 @@
 Imports Database
 Imports Common.Business
-Imports DratetixEBC.Common
+Imports Common
 
 Namespace Controls
 <Serializable()> _

@@ -6,7 +6,7 @@ Namespace Controls
     ''' Labelled combo listing every Target under an add-new entry. The bound record's TargetID
     ''' follows the TargetID of the selected item.
     ''' </summary>
-    <Serializable()> Public Class TargetCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class TargetCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -82,7 +82,7 @@ Namespace Controls
     ''' <summary>
     ''' Same pattern as TargetCombo, listing Users and binding the record's UserID.
     ''' </summary>
-    <Serializable()> Public Class UserCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class UserCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -135,7 +135,7 @@ Namespace Controls
     ''' <summary>
     ''' Same pattern as TargetCombo, listing VeteranTypes and binding the record's VeteranTypeID.
     ''' </summary>
-    <Serializable()> Public Class VeteranTypeCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class VeteranTypeCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -188,7 +188,7 @@ Namespace Controls
     ''' <summary>
     ''' Same pattern as TargetCombo, listing WageTypes and binding the record's WageTypeID.
     ''' </summary>
-    <Serializable()> Public Class WageTypeCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class WageTypeCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -241,7 +241,7 @@ Namespace Controls
     ''' <summary>
     ''' Same pattern as TargetCombo, listing Weeks and binding the record's WeekID.
     ''' </summary>
-    <Serializable()> Public Class WeekCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class WeekCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -294,7 +294,7 @@ Namespace Controls
     ''' <summary>
     ''' Same pattern as TargetCombo, listing WeekDays and binding the record's WeekDayID.
     ''' </summary>
-    <Serializable()> Public Class WeekDayCombo : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class WeekDayCombo : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()

@@ -1,6 +1,5 @@
-Imports Framework.Common.Business
-Imports DratetixEBC.Common
-Imports Framework.Common
+Imports Common.Business
+Imports Common
 
 Namespace Editors
 #Region "AccountView Lookup Controls"
@@ -274,7 +273,7 @@ Namespace Editors
         End Sub
 
         Private Sub LoadDatasource()
-            Dim WageTypeFacade As New Framework.Database.WageTypeFacade
+            Dim WageTypeFacade As New Database.WageTypeFacade
             Dim WageTypeCollection As List(Of Common.Business.WageType) = WageTypeFacade.GetAllWageTypes
             ' AllowAddNewItem is switched on together with the placeholder entry added below.
             AllowAddNewItem = True
@@ -288,8 +287,8 @@ Namespace Editors
             ' choice.
             RemoveSelectionHandler()
             Editor.DataSource = WageTypeCollection
-            Editor.DisplayMember = Framework.Database.Columns.WageType.Name
-            Editor.ValueMember = Framework.Database.Columns.WageType.WageTypeID
+            Editor.DisplayMember = Database.Columns.WageType.Name
+            Editor.ValueMember = Database.Columns.WageType.WageTypeID
             ' Reattached only after ValueMember is set, so the first handled selection already has
             ' ids available.
             AddSelectionHandler()

@@ -9,7 +9,7 @@ Namespace Editors
     ''' is selected once when Databind runs. No binding is made, so choosing another entry is not
     ''' written back to the record.
     ''' </summary>
-    <Serializable()> Public Class AccountAccountTypeID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountAccountTypeID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -121,7 +121,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box whose Text is bound to the record's AlphaPart property.
     ''' </summary>
-    <Serializable()> Public Class AccountAlphaPart : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountAlphaPart : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -150,7 +150,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker whose Value is bound to the record's DateStamp property.
     ''' </summary>
-    <Serializable()> Public Class AccountDateStamp : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountDateStamp : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -177,7 +177,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled number field whose Value is bound to the record's IntegerPart property.
     ''' </summary>
-    <Serializable()> Public Class AccountIntegerPart : Inherits IxteRia.Common.XPNumericLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountIntegerPart : Inherits Common.XPNumericLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -231,7 +231,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker bound to the record's LastModified property.
     ''' </summary>
-    <Serializable()> Public Class AccountLastModified : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountLastModified : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -259,7 +259,7 @@ Namespace Editors
     ''' Same one-shot selection as AccountAccountTypeID, reading ModifiedByUserID from an Account
     ''' record. A failed cast is swallowed and leaves the selection unset.
     ''' </summary>
-    <Serializable()> Public Class AccountModifiedByUserID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountModifiedByUserID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -317,7 +317,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the record's Name property.
     ''' </summary>
-    <Serializable()> Public Class AccountName : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountName : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -344,7 +344,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the record's Number property.
     ''' </summary>
-    <Serializable()> Public Class AccountNumber : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountNumber : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -371,7 +371,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled number field bound to the record's OpeningBalance property.
     ''' </summary>
-    <Serializable()> Public Class AccountOpeningBalance : Inherits IxteRia.Common.XPNumericLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountOpeningBalance : Inherits Common.XPNumericLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -403,7 +403,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the AccountType record's Name property.
     ''' </summary>
-    <Serializable()> Public Class AccountTypeName : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class AccountTypeName : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -436,7 +436,7 @@ Namespace Editors
     ''' Same one-shot selection as AccountAccountTypeID, reading AccountID from an Accrual record.
     ''' Any other type fails the cast, and the catch leaves the selection unset.
     ''' </summary>
-    <Serializable()> Public Class AccrualAccountID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualAccountID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -496,7 +496,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the Accrual's Comment property.
     ''' </summary>
-    <Serializable()> Public Class AccrualComment : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualComment : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -523,7 +523,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker bound to the Accrual's DateStamp property.
     ''' </summary>
-    <Serializable()> Public Class AccrualDateStamp : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualDateStamp : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -551,7 +551,7 @@ Namespace Editors
     ''' Same one-shot selection as AccountAccountTypeID, reading EmployeeID from an Accrual record
     ''' and listing Employees.
     ''' </summary>
-    <Serializable()> Public Class AccrualEmployeeID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualEmployeeID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -610,7 +610,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker bound to the Accrual's EndDate property.
     ''' </summary>
-    <Serializable()> Public Class AccrualEndDate : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualEndDate : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -637,7 +637,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker bound to the Accrual's StartDate property.
     ''' </summary>
-    <Serializable()> Public Class AccrualStartDate : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualStartDate : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -664,7 +664,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled number field bound to the Accrual's Taken property.
     ''' </summary>
-    <Serializable()> Public Class AccrualTaken : Inherits IxteRia.Common.XPNumericLabel : Implements IEditorControl
+    <Serializable()> Public Class AccrualTaken : Inherits Common.XPNumericLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -697,7 +697,7 @@ Namespace Editors
     ''' Same one-shot selection as AccountAccountTypeID, reading AccountID from an Annual record. An
     ''' Accrual or any other type fails the cast, and the failure is swallowed.
     ''' </summary>
-    <Serializable()> Public Class AnnualAccountID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AnnualAccountID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -755,7 +755,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled date picker bound to the Annual's DateStamp property.
     ''' </summary>
-    <Serializable()> Public Class AnnualDateStamp : Inherits IxteRia.Common.XPDatePickerLabel : Implements IEditorControl
+    <Serializable()> Public Class AnnualDateStamp : Inherits Common.XPDatePickerLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -783,7 +783,7 @@ Namespace Editors
     ''' Same one-shot selection as AccountAccountTypeID, reading EmployeeID from an Annual record
     ''' and listing Employees.
     ''' </summary>
-    <Serializable()> Public Class AnnualEmployeeID : Inherits IxteRia.Common.XPComboLabel : Implements IEditorControl
+    <Serializable()> Public Class AnnualEmployeeID : Inherits Common.XPComboLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -842,7 +842,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled number field bound to the Annual's Residual property.
     ''' </summary>
-    <Serializable()> Public Class AnnualResidual : Inherits IxteRia.Common.XPNumericLabel : Implements IEditorControl
+    <Serializable()> Public Class AnnualResidual : Inherits Common.XPNumericLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -869,7 +869,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled number field bound to the Annual's Value property.
     ''' </summary>
-    <Serializable()> Public Class AnnualValue : Inherits IxteRia.Common.XPNumericLabel : Implements IEditorControl
+    <Serializable()> Public Class AnnualValue : Inherits Common.XPNumericLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -901,7 +901,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the Applicant's Address1 property.
     ''' </summary>
-    <Serializable()> Public Class ApplicantAddress1 : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class ApplicantAddress1 : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -928,7 +928,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the Applicant's Address2 property.
     ''' </summary>
-    <Serializable()> Public Class ApplicantAddress2 : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class ApplicantAddress2 : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()
@@ -955,7 +955,7 @@ Namespace Editors
     ''' <summary>
     ''' Labelled text box bound to the Applicant's Address3 property.
     ''' </summary>
-    <Serializable()> Public Class ApplicantAddress3 : Inherits IxteRia.Common.XPTextBoxLabel : Implements IEditorControl
+    <Serializable()> Public Class ApplicantAddress3 : Inherits Common.XPTextBoxLabel : Implements IEditorControl
 
         Public Sub New()
             InitializeControl()

@@ -1,5 +1,5 @@
 Option Strict On
-Imports IxteRia.Common
+Imports Common
 Imports Common.Business
 Imports Database
 

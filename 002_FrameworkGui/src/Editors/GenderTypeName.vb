@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 
 Namespace Editors
 

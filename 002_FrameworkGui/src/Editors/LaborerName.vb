@@ -2,7 +2,7 @@ Namespace Editors
 
   <Serializable()> _
   Public Class LaborerName
-    Inherits DratetixEBC.Common.XPTextBoxLabel
+    Inherits Common.XPTextBoxLabel
     Implements IEditorControl
 
 #Region "Constructors"

@@ -2,7 +2,7 @@ Namespace Editors
 
   <Serializable()> _
   Public Class LogDateStamp
-    Inherits DratetixEBC.Common.XPDatePickerLabel
+    Inherits Common.XPDatePickerLabel
     Implements IEditorControl
 
 #Region "Constructors"
@@ -45,7 +45,7 @@ Namespace Editors
 
   <Serializable()> _
   Public Class LogDescription
-    Inherits DratetixEBC.Common.XPTextBoxLabel
+    Inherits Common.XPTextBoxLabel
     Implements IEditorControl
 
 #Region "Constructors"

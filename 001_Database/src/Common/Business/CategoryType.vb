@@ -1,6 +1,6 @@
 Imports System.Collections.Generic
 Imports System.Text.RegularExpressions
-Imports Common.Business.Database
+Imports Database
 
 
 Namespace Common.Business

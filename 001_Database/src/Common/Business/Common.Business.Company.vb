@@ -519,14 +519,14 @@ Public Class Company
 			m_County = Value
 		 End Set
 	End Property
-	Public Property FirstDayOfWeek() As Day
+	Public Property FirstDayOfWeek() As WeekDay
 		 Get
 			If m_FirstDayOfWeek Is Nothing Then
 				 LazyLoadFirstDayOfWeek()
 			End If
 			return m_FirstDayOfWeek
 		 End Get
-		 Set(ByVal Value As Day)
+		 Set(ByVal Value As WeekDay)
 			m_FirstDayOfWeek = Value
 		 End Set
 	End Property
@@ -562,7 +562,7 @@ Public Class Company
 	Private m_District As District = Nothing
 	Private m_City As City = Nothing
 	Private m_County As County = Nothing
-	Private m_FirstDayOfWeek As Day = Nothing
+	Private m_FirstDayOfWeek As WeekDay = Nothing
 	Private m_RestoredBy As User = Nothing
 	Private m_LocationProxy As List(Of Location) = Nothing
 #End Region
@@ -708,11 +708,11 @@ Public Class Company
 	End Sub
 	Private Sub LazyLoadFirstDayOfWeek()
 		If m_FirstDayOfWeekDayID > 0 Then
-			Dim db As New Database.DayFacade
+			Dim db As New Database.WeekDayFacade
 			Dim sWhere As String = String.Empty
-			sWhere = "[DayID]=" & m_FirstDayOfWeekDayID.ToString
-			' The day is looked up by DayID with the value stored in FirstDayOfWeekDayID.
-			m_FirstDayOfWeek = db.GetDayListWhere(sWhere)(0)
+			sWhere = "[WeekDayID]=" & m_FirstDayOfWeekDayID.ToString
+			' The week day is looked up by WeekDayID with the value stored in FirstDayOfWeekDayID.
+			m_FirstDayOfWeek = db.GetWeekDayListWhere(sWhere)(0)
 		End If
 	End Sub
 	Private Sub LazyLoadRestoredBy()

@@ -2,7 +2,7 @@ Imports DisplayMember = System.ComponentModel.DisplayNameAttribute
 Imports System.ComponentModel
 Imports System
 Imports System.Runtime.Serialization.Formatters.Binary
-Imports Common.Database
+Imports Database
 
 Namespace Common.Business
 	''' <summary>

@@ -1,5 +1,5 @@
 Imports Database
-Imports Common.Schema
+Imports Schema
 
 Namespace Common.Business
 

@@ -1,7 +1,7 @@
 Imports Microsoft.VisualBasic
 Imports System
 Imports System.Collections.Generic
-Imports Common.Database
+Imports Database
 Imports System.Text
 Imports System.Text.RegularExpressions
 

@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 Imports System.Data.SqlTypes
 
 Imports Common.Business
-Imports Common.Database
+Imports Database
 
 Namespace Common.Business
 

@@ -173,7 +173,7 @@ Public Class ApplicantDAO
     ' *********************************************************************
     Public Function GetApplicantTableWhere( _
             ByVal WhereSQL As String _
-        ) As Database.Schema.ApplicantTable
+        ) As Schema.ApplicantTable
         Dim sSQL As New System.Text.StringBuilder
         Dim dt As DataTable
         Dim dr As DataRow
@@ -186,8 +186,8 @@ Public Class ApplicantDAO
         dt = AccessDb.GetDataTable(sSQL.ToString)
         dr = Nothing
 
-        Dim bizTable As New Database.Schema.ApplicantTable()
-        Dim bizRow As Database.Schema.ApplicantRow = Nothing
+        Dim bizTable As New Schema.ApplicantTable()
+        Dim bizRow As Schema.ApplicantRow = Nothing
 
         For index = 0 To dt.Rows.Count - 1
             dr = dt.Rows(index)

@@ -1,7 +1,7 @@
 Imports Common
 Imports Common.Business
 Imports Schema
-Imports Database.Utility
+Imports Database.dbUtility
 Imports System.Text
 
 Namespace Database.Access

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Imports System.Text
 Imports Database
 Imports Common.Business
-Imports Common.Schema
+Imports Schema
 Imports Common.Collections
 
 Namespace Database.Access

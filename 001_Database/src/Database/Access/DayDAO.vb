@@ -1,5 +1,5 @@
 Imports Common.Business
-Imports Database.Schema
+Imports Schema
 
 Namespace Database.Access
 ''' <summary>

@@ -2,7 +2,7 @@ Imports System
 Imports System.Data
 Imports System.Text
 Imports Common.Business
-Imports Database.Schema
+Imports Schema
 Imports Microsoft.VisualBasic
 
 Namespace Database.Access

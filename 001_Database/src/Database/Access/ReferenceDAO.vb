@@ -3,7 +3,7 @@ Imports System.Text
 Imports System.Data
 Imports System.Collections.Generic
 Imports Database.AccessDb
-Imports dbUtility = Database.Utility
+Imports dbUtility = Database.dbUtility
 
 Namespace Database.Access
     Public Class ReferenceDAO

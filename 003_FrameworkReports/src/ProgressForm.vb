@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class ProgressForm
+Partial Public NotInheritable Class ProgressForm
 
     Public Sub New(ByVal s As String)
         InitializeComponent()

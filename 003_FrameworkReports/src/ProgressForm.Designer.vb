@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class ProgressForm
+Partial Public NotInheritable Class ProgressForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -18,7 +18,7 @@ Partial Friend NotInheritable Class ProgressForm
     Private ProgressLabel As System.Windows.Forms.Label
     Private lblStatus As System.Windows.Forms.Label
     Private PictureBox2 As System.Windows.Forms.PictureBox
-    Friend ProgressIndicator As System.Windows.Forms.ProgressBar
+    Public ProgressIndicator As System.Windows.Forms.ProgressBar
     Private lblProgress As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
