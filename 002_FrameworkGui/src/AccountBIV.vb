@@ -268,7 +268,7 @@ Public Class AccountBaseView
         Dim CurrentAccount As Account
         Dim Filter As String
         ' Same lookup as MoveToNext but with "<". The first row returned is taken.
-        Filter = Database.Columns.Account.AccountIDColumn & "<" & Account.AccountID.ToString
+        Filter = Database.Columns.Account.AccountIDColumn & "<" & Account.AccountID.ToString & " ORDER BY " & Database.Columns.Account.AccountIDColumn & " DESC"
         CurrentAccount = Nothing
         Try
             CurrentAccount = AccountFacade.GetAccountListWhere(Filter)(0)

@@ -164,7 +164,7 @@ Public Class AccountTypeBaseView
     Public Overrides Sub MoveToPrevious()
         Dim facade As AccountTypeFacade = New AccountTypeFacade
         Dim where As String = Database.Columns.AccountType.AccountTypeIDColumn & _
-            "<" & AccountType.AccountTypeID.ToString
+            "<" & AccountType.AccountTypeID.ToString & " ORDER BY " & Database.Columns.AccountType.AccountTypeIDColumn & " DESC"
         Dim record As Business.AccountType = Nothing
         Try
             record = facade.GetAccountTypeListWhere(where)(0)

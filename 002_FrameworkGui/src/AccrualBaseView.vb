@@ -171,7 +171,7 @@ Public Class AccrualBaseView
     End Sub
     Public Overrides Sub MoveToPrevious()
         Dim facade As AccrualFacade = New AccrualFacade
-        Dim where As String = Database.Columns.Accrual.AccrualIDColumn & "<" & Accrual.AccrualID.ToString
+        Dim where As String = Database.Columns.Accrual.AccrualIDColumn & "<" & Accrual.AccrualID.ToString & " ORDER BY " & Database.Columns.Accrual.AccrualIDColumn & " DESC"
         Dim record As Business.Accrual = Nothing
         Try
             record = facade.GetAccrualListWhere(where)(0)

@@ -171,7 +171,7 @@ Public Class AnnualBaseView
     End Sub
     Public Overrides Sub MoveToPrevious()
         Dim facade As AnnualFacade = New AnnualFacade
-        Dim where As String = Database.Columns.Annual.AnnualIDColumn & "<" & Annual.AnnualID.ToString
+        Dim where As String = Database.Columns.Annual.AnnualIDColumn & "<" & Annual.AnnualID.ToString & " ORDER BY " & Database.Columns.Annual.AnnualIDColumn & " DESC"
         Dim record As Business.Annual = Nothing
         Try
             record = facade.GetAnnualListWhere(where)(0)

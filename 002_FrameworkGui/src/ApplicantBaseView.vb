@@ -221,7 +221,7 @@ Public Class ApplicantBaseView
 
     Public Overrides Sub MoveToPrevious()
         Dim facade As New Database.ApplicantFacade()
-        Dim where As String = Database.Columns.Applicant.ApplicantIDColumn & "<" & Applicant.ApplicantID.ToString
+        Dim where As String = Database.Columns.Applicant.ApplicantIDColumn & "<" & Applicant.ApplicantID.ToString & " ORDER BY " & Database.Columns.Applicant.ApplicantIDColumn & " DESC"
         Dim result As Common.Business.Applicant = Nothing
         Try
             result = facade.GetApplicantListWhere(where)(0)

@@ -193,7 +193,7 @@ Public Class ApplicationBaseView
 
     Public Overrides Sub MoveToPrevious()
         Dim facade As New Database.ApplicationFacade()
-        Dim where As String = Database.Columns.Application.ApplicationIDColumn & "<" & Application.ApplicationID.ToString
+        Dim where As String = Database.Columns.Application.ApplicationIDColumn & "<" & Application.ApplicationID.ToString & " ORDER BY " & Database.Columns.Application.ApplicationIDColumn & " DESC"
         Dim result As Common.Business.Application = Nothing
         Try
             result = facade.GetApplicationListWhere(where)(0)

@@ -215,7 +215,7 @@ Public Class CategoryBaseView
 
     Public Overrides Sub MoveToPrevious()
         Dim facade As New Database.CategoryFacade()
-        Dim where As String = Database.Columns.Category.CategoryIDColumn & "<" & Category.CategoryID.ToString
+        Dim where As String = Database.Columns.Category.CategoryIDColumn & "<" & Category.CategoryID.ToString & " ORDER BY " & Database.Columns.Category.CategoryIDColumn & " DESC"
         Dim result As Common.Business.Category = Nothing
         Try
             result = facade.GetCategoryListWhere(where)(0)

@@ -16,8 +16,8 @@ Public Class CategoryTypeBaseView
     Private m_CategoryType As CategoryType = Nothing
     Private m_Category As Category = Nothing
     ''' <summary>
-    ''' Shared by every Validate step in this class. Those steps only ever set it to True, and
-    ''' only the IsValid setter can set it back to False.
+    ''' Shared by every Validate step in this class. Those steps set it to False when a handler
+    ''' cancels and to True otherwise.
     ''' </summary>
     Private m_IsValid As Boolean
     Private m_Errors As String
@@ -215,7 +215,7 @@ Public Class CategoryTypeBaseView
 
         ' For ID 7 the filter is the ID column followed by "<7". The same Nothing precondition
         ' applies as in MoveToNext.
-        Dim criteria As String = Database.Columns.CategoryType.CategoryTypeIDColumn + "<" + CategoryType.CategoryTypeID.ToString
+        Dim criteria As String = Database.Columns.CategoryType.CategoryTypeIDColumn + "<" + CategoryType.CategoryTypeID.ToString & " ORDER BY " & Database.Columns.CategoryType.CategoryTypeIDColumn & " DESC"
         foundCategoryType = Nothing
 
         Try

@@ -17,8 +17,8 @@ Public Class CityBaseView
     Private m_Company As Company = Nothing
     Private m_Employee As Employee = Nothing
     ''' <summary>
-    ''' Shared by every Validate step in this class. Those steps only ever set it to True, and
-    ''' only the IsValid setter can set it back to False.
+    ''' Shared by every Validate step in this class. Those steps set it to False when a handler
+    ''' cancels and to True otherwise.
     ''' </summary>
     Private m_IsValid As Boolean
     Private m_Errors As String
@@ -231,7 +231,7 @@ Public Class CityBaseView
 
         ' For ID 7 the filter is the ID column followed by "<7". The same Nothing precondition
         ' applies as in MoveToNext.
-        Dim criteria As String = Database.Columns.City.CityIDColumn + "<" + City.CityID.ToString
+        Dim criteria As String = Database.Columns.City.CityIDColumn + "<" + City.CityID.ToString & " ORDER BY " & Database.Columns.City.CityIDColumn & " DESC"
         foundCity = Nothing
 
         Try

@@ -237,9 +237,9 @@ Public Class CodeBaseView
         Dim _Code As Code
         Dim _WhereClause As String
 
-        ' Mirrors MoveToNext with "<". Which lower row comes first depends on the order
-        ' GetCodeListWhere returns.
-        _WhereClause = Columns.Code.CodeIDColumn & "<" & Me.Code.CodeID.ToString()
+        ' Mirrors MoveToNext with "<", highest ID first, so the nearest lower row comes
+        ' first from GetCodeListWhere.
+        _WhereClause = Columns.Code.CodeIDColumn & "<" & Me.Code.CodeID.ToString() & " ORDER BY " & Columns.Code.CodeIDColumn & " DESC"
         _Code = Nothing
         Try
             _Code = _Facade.GetCodeListWhere(_WhereClause)(0)

@@ -218,7 +218,7 @@ Public Class CompanyBaseView
 
         ' Mirrors MoveToNext. Which lower row is taken depends on the list order from
         ' GetCompanyListWhere.
-        _WhereClause = Columns.Company.CompanyIDColumn & "<" & Me.Company.CompanyID.ToString()
+        _WhereClause = Columns.Company.CompanyIDColumn & "<" & Me.Company.CompanyID.ToString() & " ORDER BY " & Columns.Company.CompanyIDColumn & " DESC"
         _Company = Nothing
         Try
             _Company = _Facade.GetCompanyListWhere(_WhereClause)(0)

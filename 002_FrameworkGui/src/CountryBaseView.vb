@@ -199,7 +199,7 @@ Public Class CountryBaseView
 
     ' Takes the first row the facade returns among lower IDs. An empty result again gives a blank
     ' Country.
-    whereClause = Columns.Country.CountryIDColumn + "<" + Country.CountryID.ToString
+    whereClause = Columns.Country.CountryIDColumn + "<" + Country.CountryID.ToString & " ORDER BY " & Columns.Country.CountryIDColumn & " DESC"
     foundCountry = Nothing
     Try
       foundCountry = database.GetCountryListWhere(whereClause)(0)

@@ -169,7 +169,7 @@ Public Class CountyBaseView
     Dim whereClause As String
     Dim foundCounty As Business.County
 
-    whereClause = Columns.County.CountyIDColumn + "<" + County.CountyID.ToString
+    whereClause = Columns.County.CountyIDColumn + "<" + County.CountyID.ToString & " ORDER BY " & Columns.County.CountyIDColumn & " DESC"
     foundCounty = Nothing
     Try
       foundCounty = database.GetCountyListWhere(whereClause)(0)

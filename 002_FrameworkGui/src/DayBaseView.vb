@@ -155,7 +155,7 @@ Public Class DayBaseView
     Dim whereClause As String
     Dim foundDay As Business.Day
 
-    whereClause = Columns.Day.DayIDColumn + "<" + Day.DayID.ToString
+    whereClause = Columns.Day.DayIDColumn + "<" + Day.DayID.ToString & " ORDER BY " & Columns.Day.DayIDColumn & " DESC"
     foundDay = Nothing
     Try
       foundDay = database.GetDayListWhere(whereClause)(0)

@@ -216,7 +216,7 @@ Public Class DepartmentBaseView
     Public Overrides Sub MoveToPrevious()
         Dim f As New Database.DepartmentFacade
         ' Same as MoveToNext with "<". The record used is whichever row the facade returns first.
-        Dim condition As String = Database.Columns.Department.DepartmentIDColumn & "<" & Me.Department.DepartmentID.ToString
+        Dim condition As String = Database.Columns.Department.DepartmentIDColumn & "<" & Me.Department.DepartmentID.ToString & " ORDER BY " & Database.Columns.Department.DepartmentIDColumn & " DESC"
         Dim dept As Department = Nothing
 
         Try

@@ -214,7 +214,7 @@ Public Class DistrictBaseView
     Public Overrides Sub MoveToPrevious()
         Dim f As New Database.DistrictFacade
         ' Uses "<" against the current ID. The first row the facade returns is the one shown.
-        Dim condition As String = Database.Columns.District.DistrictIDColumn & "<" & Me.District.DistrictID.ToString
+        Dim condition As String = Database.Columns.District.DistrictIDColumn & "<" & Me.District.DistrictID.ToString & " ORDER BY " & Database.Columns.District.DistrictIDColumn & " DESC"
         Dim dept As District = Nothing
 
         Try

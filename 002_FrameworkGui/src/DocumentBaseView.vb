@@ -224,7 +224,7 @@ Public Class DocumentBaseView
 
         Dim dl As Common.Business.Document
         ' gets the Document in question
-        Dim where As String = Database.Columns.Document.DocumentIDColumn + "<" + Me.Document.DocumentID.ToString
+        Dim where As String = Database.Columns.Document.DocumentIDColumn + "<" + Me.Document.DocumentID.ToString & " ORDER BY " & Database.Columns.Document.DocumentIDColumn & " DESC"
         dl = Nothing
         Try
             dl = df.GetDocumentListWhere(where)(0)

@@ -222,7 +222,7 @@ Public Class DocumentTypeBaseView
 
         Dim dl As Common.Business.DocumentType
         ' gets the DocumentType in question
-        Dim where As String = Database.Columns.DocumentType.DocumentTypeIDColumn + "<" + Me.DocumentType.DocumentTypeID.ToString
+        Dim where As String = Database.Columns.DocumentType.DocumentTypeIDColumn + "<" + Me.DocumentType.DocumentTypeID.ToString & " ORDER BY " & Database.Columns.DocumentType.DocumentTypeIDColumn & " DESC"
         dl = Nothing
         Try
             dl = df.GetDocumentTypeListWhere(where)(0)

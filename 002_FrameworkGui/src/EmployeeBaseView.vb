@@ -342,7 +342,7 @@ Public Class EmployeeBaseView : Inherits BaseView
         Dim e As Business.Employee
         ' For an employee with ID 42 the filter is EmployeeIDColumn followed by "<42", and the
         ' first row returned is used in the same way as in MoveToNext.
-        Dim Where As String = Columns.Employee.EmployeeIDColumn & "<" & Employee.EmployeeID.ToString
+        Dim Where As String = Columns.Employee.EmployeeIDColumn & "<" & Employee.EmployeeID.ToString & " ORDER BY " & Columns.Employee.EmployeeIDColumn & " DESC"
         e = Nothing
         Try
             e = f.GetEmployeeListWhere(Where)(0)

@@ -234,7 +234,7 @@ Public Class GenderTypeBaseView
 
         genderTypeFacade = New Database.GenderTypeFacade
         ' With a current ID of 7, the filter is the ID column name followed by "<7".
-        where = Database.Columns.GenderType.GenderTypeIDColumn & "<" & Me.GenderType.GenderTypeID.ToString
+        where = Database.Columns.GenderType.GenderTypeIDColumn & "<" & Me.GenderType.GenderTypeID.ToString & " ORDER BY " & Database.Columns.GenderType.GenderTypeIDColumn & " DESC"
         gendertype = Nothing
         Try
             gendertype = genderTypeFacade.GetGenderTypeListWhere(where)(0)

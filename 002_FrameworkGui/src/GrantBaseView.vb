@@ -192,7 +192,7 @@ Public Class GrantBaseView
 
         grantFacade = New Database.GrantFacade
         ' With a current ID of 12, the filter is the ID column name followed by "<12".
-        where = Database.Columns.Grant.GrantIDColumn & "<" & Me.Grant.GrantID.ToString
+        where = Database.Columns.Grant.GrantIDColumn & "<" & Me.Grant.GrantID.ToString & " ORDER BY " & Database.Columns.Grant.GrantIDColumn & " DESC"
         grant = Nothing
         Try
             grant = grantFacade.GetGrantListWhere(where)(0)

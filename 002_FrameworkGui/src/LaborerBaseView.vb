@@ -211,7 +211,7 @@ Public Class LaborerBaseView
 
         laborerFacade = New Database.LaborerFacade
         ' With a current ID of 3, the filter is the ID column name followed by "<3".
-        where = Database.Columns.Laborer.LaborerIDColumn & "<" & Me.Laborer.LaborerID.ToString
+        where = Database.Columns.Laborer.LaborerIDColumn & "<" & Me.Laborer.LaborerID.ToString & " ORDER BY " & Database.Columns.Laborer.LaborerIDColumn & " DESC"
         laborer = Nothing
         Try
             laborer = laborerFacade.GetLaborerListWhere(where)(0)

@@ -191,7 +191,7 @@ Public Class LocationBaseView
     Public Overrides Sub MoveToPrevious()
         Dim facade As New LocationFacade
         Dim data As Location
-        Dim criteria As String = Columns.Location.LocationIDColumn & "<" & Location.LocationID.ToString()
+        Dim criteria As String = Columns.Location.LocationIDColumn & "<" & Location.LocationID.ToString() & " ORDER BY " & Columns.Location.LocationIDColumn & " DESC"
 
         data = Nothing
         Try

@@ -143,7 +143,7 @@ Public Class LogBaseView
     Public Overrides Sub MoveToPrevious()
         Dim facade As New LogFacade
         Dim data As Log
-        Dim criteria As String = Columns.Log.LogIDColumn & "<" & Log.LogID.ToString()
+        Dim criteria As String = Columns.Log.LogIDColumn & "<" & Log.LogID.ToString() & " ORDER BY " & Columns.Log.LogIDColumn & " DESC"
 
         data = Nothing
         Try

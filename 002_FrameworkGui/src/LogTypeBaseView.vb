@@ -185,7 +185,7 @@ Public Class LogTypeBaseView : Inherits BaseView
         Dim facade As New Database.LogTypeFacade
         ' Works like MoveToNext but with "<": LogTypeID 12 gives LogTypeIDColumn & "<12", and the
         ' first returned row is taken.
-        Dim where As String = Database.Columns.LogType.LogTypeIDColumn & "<" & Me.LogType.LogTypeID.ToString
+        Dim where As String = Database.Columns.LogType.LogTypeIDColumn & "<" & Me.LogType.LogTypeID.ToString & " ORDER BY " & Database.Columns.LogType.LogTypeIDColumn & " DESC"
         Dim result As Common.Business.LogType = Nothing
         Try
             result = facade.GetLogTypeListWhere(where)(0)

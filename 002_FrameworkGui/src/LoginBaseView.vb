@@ -141,7 +141,7 @@ Public Class LoginBaseView
     Public Overrides Sub MoveToPrevious()
         Dim facade As New LoginFacade
         Dim data As Login
-        Dim criteria As String = Columns.Login.LoginIDColumn & "<" & Login.LoginID.ToString()
+        Dim criteria As String = Columns.Login.LoginIDColumn & "<" & Login.LoginID.ToString() & " ORDER BY " & Columns.Login.LoginIDColumn & " DESC"
 
         data = Nothing
         Try

@@ -186,7 +186,7 @@ Public Class MobilityTypeBaseView : Inherits BaseView
         Dim facade As New Database.MobilityTypeFacade
         ' MobilityTypeID 5 gives MobilityTypeIDColumn & "<5"; the first listed row is used, with
         ' the same blank fallback as MoveToNext.
-        Dim where As String = Database.Columns.MobilityType.MobilityTypeIDColumn & "<" & Me.MobilityType.MobilityTypeID.ToString
+        Dim where As String = Database.Columns.MobilityType.MobilityTypeIDColumn & "<" & Me.MobilityType.MobilityTypeID.ToString & " ORDER BY " & Database.Columns.MobilityType.MobilityTypeIDColumn & " DESC"
         Dim result As Common.Business.MobilityType = Nothing
         Try
             result = facade.GetMobilityTypeListWhere(where)(0)

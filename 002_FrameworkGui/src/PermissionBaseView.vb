@@ -184,7 +184,7 @@ Public Class PermissionBaseView : Inherits BaseView
         Dim facade As New Database.PermissionFacade
         ' PermissionID 40 yields PermissionIDColumn & "<40". The first row returned is taken,
         ' falling back to a blank permission as in MoveToNext.
-        Dim where As String = Database.Columns.Permission.PermissionIDColumn & "<" & Me.Permission.PermissionID.ToString
+        Dim where As String = Database.Columns.Permission.PermissionIDColumn & "<" & Me.Permission.PermissionID.ToString & " ORDER BY " & Database.Columns.Permission.PermissionIDColumn & " DESC"
         Dim result As Common.Business.Permission = Nothing
         Try
             result = facade.GetPermissionListWhere(where)(0)

@@ -152,7 +152,7 @@ Public Class PhotoBaseView
     End Sub
     Public Overrides Sub MoveToPrevious()
         Dim facade As New Database.PhotoFacade()
-        Dim Where As String = Database.Columns.Photo.PhotoIDColumn + "<" + Me.Photo.PhotoID.ToString
+        Dim Where As String = Database.Columns.Photo.PhotoIDColumn + "<" + Me.Photo.PhotoID.ToString & " ORDER BY " & Database.Columns.Photo.PhotoIDColumn & " DESC"
         Dim p As Common.Business.Photo = Nothing
 
         Try

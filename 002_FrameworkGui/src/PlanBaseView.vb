@@ -166,7 +166,7 @@ Public Class PlanBaseView
     End Sub
     Public Overrides Sub MoveToPrevious()
         Dim facade As New Database.PlanFacade()
-        Dim Where As String = Database.Columns.Plan.PlanIDColumn + "<" + Me.Plan.PlanID.ToString
+        Dim Where As String = Database.Columns.Plan.PlanIDColumn + "<" + Me.Plan.PlanID.ToString & " ORDER BY " & Database.Columns.Plan.PlanIDColumn & " DESC"
         Dim p As Common.Business.Plan = Nothing
 
         Try

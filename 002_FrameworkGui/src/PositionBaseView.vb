@@ -231,7 +231,7 @@ Public Class PositionBaseView
 		Dim facade As New PositionFacade()
 		' For PositionID 42 the clause reads "<PositionID column><42"; again the first row
 		' returned is taken.
-		Dim where As String = Columns.Position.PositionIDColumn & "<" & Position.PositionID.ToString
+		Dim where As String = Columns.Position.PositionIDColumn & "<" & Position.PositionID.ToString & " ORDER BY " & Columns.Position.PositionIDColumn & " DESC"
 		Dim b As Position = Nothing
 		Try
 			b = facade.GetPositionListWhere(where)(0)

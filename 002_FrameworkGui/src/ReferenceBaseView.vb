@@ -214,7 +214,7 @@ Public Class ReferenceBaseView
         Dim facade As New ReferenceFacade()
         ' For ReferenceID 42 the clause reads "<ReferenceID column><42"; again the first row
         ' returned is taken.
-        Dim where As String = Columns.Reference.ReferenceIDColumn & "<" & Reference.ReferenceID.ToString
+        Dim where As String = Columns.Reference.ReferenceIDColumn & "<" & Reference.ReferenceID.ToString & " ORDER BY " & Columns.Reference.ReferenceIDColumn & " DESC"
         Dim b As Reference = Nothing
         Try
             b = facade.GetReferenceListWhere(where)(0)

@@ -197,7 +197,7 @@ Public Class ReviewBaseView
     ''' </summary>
     Public Overrides Sub MoveToPrevious()
         Dim facade As New ReviewFacade()
-        Dim sqlClause As String = Columns.Review.ReviewIDColumn & "<" & Review.ReviewID.ToString
+        Dim sqlClause As String = Columns.Review.ReviewIDColumn & "<" & Review.ReviewID.ToString & " ORDER BY " & Columns.Review.ReviewIDColumn & " DESC"
         Dim res As Review = Nothing
         Try
             res = facade.GetReviewListWhere(sqlClause)(0)

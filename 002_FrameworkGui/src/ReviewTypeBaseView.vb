@@ -196,7 +196,7 @@ Public Class ReviewTypeBaseView
     ''' </summary>
     Public Overrides Sub MoveToPrevious()
         Dim facade As New ReviewTypeFacade()
-        Dim sqlClause As String = Columns.ReviewType.ReviewTypeIDColumn & "<" & ReviewType.ReviewTypeID.ToString
+        Dim sqlClause As String = Columns.ReviewType.ReviewTypeIDColumn & "<" & ReviewType.ReviewTypeID.ToString & " ORDER BY " & Columns.ReviewType.ReviewTypeIDColumn & " DESC"
         Dim res As ReviewType = Nothing
         Try
             res = facade.GetReviewTypeListWhere(sqlClause)(0)

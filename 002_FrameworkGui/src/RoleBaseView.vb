@@ -197,7 +197,7 @@ Public Class RoleBaseView
     ''' </summary>
     Public Overrides Sub MoveToPrevious()
         Dim facade As New RoleFacade()
-        Dim sqlClause As String = Columns.Role.RoleIDColumn & "<" & Role.RoleID.ToString
+        Dim sqlClause As String = Columns.Role.RoleIDColumn & "<" & Role.RoleID.ToString & " ORDER BY " & Columns.Role.RoleIDColumn & " DESC"
         Dim res As Role = Nothing
         Try
             res = facade.GetRoleListWhere(sqlClause)(0)

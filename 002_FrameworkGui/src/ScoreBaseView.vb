@@ -163,7 +163,7 @@ Public Class ScoreBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim facade As New ScoreFacade
 		Dim whereClause As String
-		whereClause = Columns.Score.ScoreIDColumn + "<" + m_Score.ScoreID.ToString
+		whereClause = Columns.Score.ScoreIDColumn + "<" + m_Score.ScoreID.ToString & " ORDER BY " & Columns.Score.ScoreIDColumn & " DESC"
 		Dim found As Common.Business.Score = Nothing
 		Try
 			found = facade.GetScoreListWhere(whereClause)(0)

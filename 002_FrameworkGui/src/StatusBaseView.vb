@@ -195,7 +195,7 @@ Public Class StatusBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim facade As New StatusFacade
 		Dim whereClause As String
-		whereClause = Columns.Status.StatusIDColumn + "<" + m_Status.StatusID.ToString
+		whereClause = Columns.Status.StatusIDColumn + "<" + m_Status.StatusID.ToString & " ORDER BY " & Columns.Status.StatusIDColumn & " DESC"
 		Dim found As Common.Business.Status = Nothing
 		Try
 			found = facade.GetStatusListWhere(whereClause)(0)

@@ -179,7 +179,7 @@ Public Class StatusTypeBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim facade As New StatusTypeFacade
 		Dim whereClause As String
-		whereClause = Columns.StatusType.StatusTypeIDColumn + "<" + m_StatusType.StatusTypeID.ToString
+		whereClause = Columns.StatusType.StatusTypeIDColumn + "<" + m_StatusType.StatusTypeID.ToString & " ORDER BY " & Columns.StatusType.StatusTypeIDColumn & " DESC"
 		Dim found As Common.Business.StatusType = Nothing
 		Try
 			found = facade.GetStatusTypeListWhere(whereClause)(0)

@@ -175,7 +175,7 @@ Public Class SuccessionBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim sf As New Database.SuccessionFacade()
 
-		Dim whereClause As String = Database.Columns.Succession.SuccessionIDColumn & "<" & m_Succession.SuccessionID.ToString()
+		Dim whereClause As String = Database.Columns.Succession.SuccessionIDColumn & "<" & m_Succession.SuccessionID.ToString() & " ORDER BY " & Database.Columns.Succession.SuccessionIDColumn & " DESC"
 		Dim successionPrevious As Succession = Nothing
 
 		Try

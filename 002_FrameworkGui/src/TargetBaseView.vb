@@ -174,7 +174,7 @@ Public Class TargetBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim tf As New Database.TargetFacade()
 
-		Dim whereClause As String = Database.Columns.Target.TargetIDColumn & "<" & m_Target.TargetID.ToString()
+		Dim whereClause As String = Database.Columns.Target.TargetIDColumn & "<" & m_Target.TargetID.ToString() & " ORDER BY " & Database.Columns.Target.TargetIDColumn & " DESC"
 		Dim targetPrevious As Target = Nothing
 
 		Try

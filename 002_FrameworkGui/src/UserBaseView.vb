@@ -207,7 +207,7 @@ Public Class UserBaseView
 	Public Overrides Sub MoveToPrevious()
 		Dim uf As New Database.UserFacade()
 
-		Dim whereClause As String = Database.Columns.User.UserIDColumn & "<" & m_User.UserID.ToString()
+		Dim whereClause As String = Database.Columns.User.UserIDColumn & "<" & m_User.UserID.ToString() & " ORDER BY " & Database.Columns.User.UserIDColumn & " DESC"
 		Dim userPrevious As User = Nothing
 
 		Try

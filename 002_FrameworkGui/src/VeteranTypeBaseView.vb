@@ -281,7 +281,7 @@ Public Class VeteranTypeBaseView
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
         criteria = Database.Columns.VeteranType.VeteranTypeIDColumn _
-                    & "<" & VeteranType.VeteranTypeID.ToString()
+                    & "<" & VeteranType.VeteranTypeID.ToString() & " ORDER BY " & Database.Columns.VeteranType.VeteranTypeIDColumn & " DESC"
 
         type = Nothing
 

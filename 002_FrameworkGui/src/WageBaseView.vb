@@ -237,7 +237,7 @@ Public Class WageBaseView
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
         criteria = Database.Columns.Wage.WageIDColumn _
-                    & "<" & Wage.WageID.ToString()
+                    & "<" & Wage.WageID.ToString() & " ORDER BY " & Database.Columns.Wage.WageIDColumn & " DESC"
 
         found = Nothing
 

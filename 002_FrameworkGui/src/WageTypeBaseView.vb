@@ -259,7 +259,7 @@ Public Class WageTypeBaseView
 
         ' Same as MoveToNext with "<", e.g. "<7" for ID 7, taking the first row returned.
         criteria = Database.Columns.WageType.WageTypeIDColumn _
-                    & "<" & WageType.WageTypeID.ToString()
+                    & "<" & WageType.WageTypeID.ToString() & " ORDER BY " & Database.Columns.WageType.WageTypeIDColumn & " DESC"
 
         type = Nothing
 

@@ -248,7 +248,7 @@ Public Class WeekBaseView
         Dim f As New Database.WeekFacade
 
         'WARNING: if the identies are not sequencial it will pukeqqqqq
-        Dim s As String = Database.Columns.Week.WeekIDColumn & "<" & m_Week.WeekID.ToString()
+        Dim s As String = Database.Columns.Week.WeekIDColumn & "<" & m_Week.WeekID.ToString() & " ORDER BY " & Database.Columns.Week.WeekIDColumn & " DESC"
         Dim w As Common.Business.Week = Nothing
 
         Try

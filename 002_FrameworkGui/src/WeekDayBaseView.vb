@@ -249,7 +249,7 @@ Public Class WeekDayBaseView
         Dim f As New Database.WeekDayFacade
 
         'WARNING: if the identies are not sequencial it will pukeqqqqq
-        Dim s As String = Database.Columns.WeekDay.WeekDayIDColumn & "<" & WeekDay.WeekDayID.ToString()
+        Dim s As String = Database.Columns.WeekDay.WeekDayIDColumn & "<" & WeekDay.WeekDayID.ToString() & " ORDER BY " & Database.Columns.WeekDay.WeekDayIDColumn & " DESC"
         Dim c As Common.Business.WeekDay = Nothing
 
         Try

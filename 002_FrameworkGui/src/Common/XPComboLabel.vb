@@ -9,6 +9,7 @@ Namespace Global.Common
         Inherits XPLabelControl
 
         Private m_AllowAddNewItem As Boolean
+        Private m_AddNewItemText As String
 
         Public Event AddNewItemClicked(ByVal sender As Object, ByVal e As EventArgs)
         Public Event SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -16,6 +17,8 @@ Namespace Global.Common
         Public Sub New()
             MyBase.New(New ComboBox())
             Me.Editor.DropDownStyle = ComboBoxStyle.DropDownList
+            Me.Editor.FormattingEnabled = True
+            AddHandler Me.Editor.Format, AddressOf Editor_Format
             Me.AddSelectionHandler()
         End Sub
 
@@ -31,6 +34,19 @@ Namespace Global.Common
             End Get
             Set(ByVal value As Boolean)
                 m_AllowAddNewItem = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The text shown for the add-new entry at index 0, for lists whose items have no name to
+        ''' carry it. Nothing leaves the entry's own display text.
+        ''' </summary>
+        Public Property AddNewItemText() As String
+            Get
+                Return m_AddNewItemText
+            End Get
+            Set(ByVal value As String)
+                m_AddNewItemText = value
             End Set
         End Property
 
@@ -67,6 +83,12 @@ Namespace Global.Common
             If m_AllowAddNewItem AndAlso Me.Editor.SelectedIndex = 0 Then
                 RaiseEvent AddNewItemClicked(Me, EventArgs.Empty)
             End If
+        End Sub
+
+        Private Sub Editor_Format(ByVal sender As Object, ByVal e As ListControlConvertEventArgs)
+            Dim items As IList = TryCast(Me.Editor.DataSource, IList)
+            If m_AddNewItemText IsNot Nothing AndAlso items IsNot Nothing AndAlso items.Count > 0 _
+                AndAlso items(0) Is e.ListItem Then e.Value = m_AddNewItemText
         End Sub
 
         Private Sub Editor_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)

@@ -58,8 +58,9 @@ Public Class AccrualCombo : Inherits XPComboLabel : Implements IEditorControl
 
         Me.AllowAddNewItem = True
         cbobject = New Accrual
-        ' No Name is set here, so row 0 shows a new Accrual's DateStamp rather than an add-new
-        ' prompt.
+        ' An Accrual has no Name, so row 0 gets its add-new prompt from the combo rather than
+        ' showing a new Accrual's DateStamp.
+        Me.AddNewItemText = "Click to add new Accrual"
         col.Insert(0, cbobject)
 
         Me.RemoveSelectionHandler()

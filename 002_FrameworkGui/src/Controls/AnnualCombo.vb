@@ -58,7 +58,8 @@ Public Class AnnualCombo : Inherits XPComboLabel : Implements IEditorControl
 
         Me.AllowAddNewItem = True
         cbobject = New Annual
-        ' No Name is set, so row 0 displays a new Annual's DateStamp.
+        ' An Annual has no Name, so row 0 gets its add-new prompt from the combo.
+        Me.AddNewItemText = "Click to add new Annual"
         col.Insert(0, cbobject)
 
         Me.RemoveSelectionHandler()

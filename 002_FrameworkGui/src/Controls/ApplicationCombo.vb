@@ -57,7 +57,8 @@ Public Class ApplicationCombo : Inherits XPComboLabel : Implements IEditorContro
 
         Me.AllowAddNewItem = True
         cbobject = New Application
-        ' No Name is set, so row 0 shows a new Application's DateStamp as its text.
+        ' An Application has no Name, so row 0 gets its add-new prompt from the combo.
+        Me.AddNewItemText = "Click to add new Application"
         col.Insert(0, cbobject)
 
         Me.RemoveSelectionHandler()

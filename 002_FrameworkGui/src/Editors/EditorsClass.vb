@@ -287,20 +287,20 @@ Namespace Editors
         End Sub
 
         Private Overloads Sub LoadDatasource()
-            Dim f As New Database.AccountFacade()
-            Dim c As List(Of Common.Business.Account)
-            c = f.GetAllAccounts()
+            Dim f As New Database.UserFacade()
+            Dim c As List(Of Common.Business.User)
+            c = f.GetAllUsers()
 
             Me.AllowAddNewItem = True
-            Dim n As New Common.Business.Account()
-            n.Name = "Click to add new Account"
+            Dim n As New Common.Business.User()
+            n.Name = "Click to add new User"
             c.Insert(0, n)
 
             Me.RemoveSelectionHandler()
 
             Editor.DataSource = c
-            Editor.DisplayMember = Database.Columns.Account.Name
-            Editor.ValueMember = Database.Columns.Account.AccountID
+            Editor.DisplayMember = Database.Columns.User.Name
+            Editor.ValueMember = Database.Columns.User.UserID
 
             Me.AddSelectionHandler()
         End Sub

@@ -711,24 +711,24 @@ Namespace Editors
     End Sub
 
     Private Sub LoadDatasource()
-      Dim factory As New Database.EmployeeFacade
-      Dim o As List(Of Common.Business.Employee) = factory.GetAllEmployees
+      Dim factory As New Database.StatusFacade
+      Dim o As List(Of Common.Business.Status) = factory.GetAllStatuses
 
       '
-      ' Allow a new employee item to be added and
-      ' add the Start New Employee option to datasource
+      ' Allow a new status item to be added and
+      ' add the Start New Status option to datasource
       '
       Me.AllowAddNewItem = True
 
-      Dim n As New Common.Business.Employee
-      n.Name = "Click to add new Employee"
+      Dim n As New Common.Business.Status
+      n.Name = "Click to add new Status"
       o.Insert(0, n)
 
       ' Handler off during the list swap, back on once members are set.
       RemoveSelectionHandler()
       Editor.DataSource = o
-      Editor.DisplayMember = Database.Columns.Employee.Name
-      Editor.ValueMember = Database.Columns.Employee.EmployeeID
+      Editor.DisplayMember = Database.Columns.Status.Name
+      Editor.ValueMember = Database.Columns.Status.StatusID
       AddSelectionHandler()
 
     End Sub
