@@ -119,29 +119,29 @@ Namespace Global.Common.Reports
             Using writer As XmlWriter = XmlWriter.Create(fileName, settings)
                 writer.WriteStartDocument()
                 writer.WriteProcessingInstruction("mso-application", "progid=""Excel.Sheet""")
-                writer.WriteStartElement("Workbook", SpreadsheetNamespace)
+                writer.WriteStartElement("", "Workbook", SpreadsheetNamespace)
                 writer.WriteAttributeString("xmlns", "ss", Nothing, SpreadsheetNamespace)
 
                 For Each sheet As Sheet In m_Workbook.Worksheets
-                    writer.WriteStartElement("Worksheet", SpreadsheetNamespace)
-                    writer.WriteAttributeString("Name", SpreadsheetNamespace, sheet.Name)
-                    writer.WriteStartElement("Table", SpreadsheetNamespace)
+                    writer.WriteStartElement("", "Worksheet", SpreadsheetNamespace)
+                    writer.WriteAttributeString("ss", "Name", SpreadsheetNamespace, sheet.Name)
+                    writer.WriteStartElement("", "Table", SpreadsheetNamespace)
 
                     For Each column As Column In sheet.Table.Columns
-                        writer.WriteStartElement("Column", SpreadsheetNamespace)
-                        writer.WriteAttributeString("Index", SpreadsheetNamespace, column.Index.ToString(CultureInfo.InvariantCulture))
-                        writer.WriteAttributeString("Width", SpreadsheetNamespace, column.Width.ToString(CultureInfo.InvariantCulture))
+                        writer.WriteStartElement("", "Column", SpreadsheetNamespace)
+                        writer.WriteAttributeString("ss", "Index", SpreadsheetNamespace, column.Index.ToString(CultureInfo.InvariantCulture))
+                        writer.WriteAttributeString("ss", "Width", SpreadsheetNamespace, column.Width.ToString(CultureInfo.InvariantCulture))
                         writer.WriteEndElement()
                     Next
 
-                    writer.WriteStartElement("Row", SpreadsheetNamespace)
+                    writer.WriteStartElement("", "Row", SpreadsheetNamespace)
                     For Each column As Column In sheet.Table.Columns
                         WriteCell(writer, CellTypeEnum.String, column.Name)
                     Next
                     writer.WriteEndElement()
 
                     For Each row As Row In sheet.Table.Rows
-                        writer.WriteStartElement("Row", SpreadsheetNamespace)
+                        writer.WriteStartElement("", "Row", SpreadsheetNamespace)
                         For Each cell As Cell In row.Cells
                             WriteCell(writer, cell.CellType, Convert.ToString(cell.Value, CultureInfo.CurrentCulture))
                         Next
@@ -158,9 +158,9 @@ Namespace Global.Common.Reports
         End Sub
 
         Private Sub WriteCell(ByVal writer As XmlWriter, ByVal cellType As CellTypeEnum, ByVal text As String)
-            writer.WriteStartElement("Cell", SpreadsheetNamespace)
-            writer.WriteStartElement("Data", SpreadsheetNamespace)
-            writer.WriteAttributeString("Type", SpreadsheetNamespace, cellType.ToString())
+            writer.WriteStartElement("", "Cell", SpreadsheetNamespace)
+            writer.WriteStartElement("", "Data", SpreadsheetNamespace)
+            writer.WriteAttributeString("ss", "Type", SpreadsheetNamespace, cellType.ToString())
             writer.WriteString(text)
             writer.WriteEndElement()
             writer.WriteEndElement()
