@@ -1,21 +1,21 @@
 Imports Framework.Gui
 Imports Framework.Gui.Editors
-Imports ArkitechEBC.Common
+Imports Common
 
 Partial Friend NotInheritable Class AccountDetailView
     Inherits Framework.Gui.AccountBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManagerView As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents AccrualPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManagerView As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
+    Friend WithEvents AccrualPanel As Common.ManagedPanel
     Friend WithEvents AccrualListPane As AccrualListPane
     Friend WithEvents AccrualNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlAnnual As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlAnnual As Common.ManagedPanel
     Friend WithEvents AnnualListPane As AnnualListPane
     Friend WithEvents AnnualNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents AccountActiveEditor1 As Framework.Gui.Editors.AccountActive
     Friend WithEvents ValidEditor As Framework.Gui.Editors.AccountIsValid
     Friend WithEvents NumberEditor As Framework.Gui.Editors.AccountNumber
@@ -43,19 +43,19 @@ Partial Friend NotInheritable Class AccountDetailView
         Me.AccrualNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.AnnualNavItem = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManagerView = New ArkitechEBC.Common.PanelManager
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManagerView = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.AccountAccountTypeIDEditor1 = New Framework.Gui.Editors.AccountAccountTypeID
         Me.AccountActiveEditor1 = New Framework.Gui.Editors.AccountActive
         Me.ValidEditor = New Framework.Gui.Editors.AccountIsValid
         Me.NameEditor = New Framework.Gui.Editors.AccountName
         Me.NumberEditor = New Framework.Gui.Editors.AccountNumber
         Me.OpeningBalanceEditor = New Framework.Gui.Editors.AccountOpeningBalance
-        Me.AccrualPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.AccrualPanel = New Common.ManagedPanel
         Me.AccrualListPane = New AccrualListPane
-        Me.pnlAnnual = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlAnnual = New Common.ManagedPanel
         Me.AnnualListPane = New AnnualListPane
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.PanelManagerView.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
@@ -150,7 +150,7 @@ Partial Friend NotInheritable Class AccountDetailView
         Me.AccountAccountTypeIDEditor1.Label = "Account Type"
         Me.AccountAccountTypeIDEditor1.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccountAccountTypeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccountAccountTypeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.AccountAccountTypeIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.AccountAccountTypeIDEditor1.Location = New System.Drawing.Point(23, 62)
         Me.AccountAccountTypeIDEditor1.Name = "AccountAccountTypeIDEditor1"
         Me.AccountAccountTypeIDEditor1.SelectedValue = 0
@@ -181,7 +181,7 @@ Partial Friend NotInheritable Class AccountDetailView
         Me.NameEditor.Label = "Name"
         Me.NameEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.NameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.NameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.NameEditor.LabelOrientation = Common.LabelOrientation.Left
         Me.NameEditor.Location = New System.Drawing.Point(23, 115)
         Me.NameEditor.Multiline = False
         Me.NameEditor.Name = "AccountNameEditor1"
@@ -196,7 +196,7 @@ Partial Friend NotInheritable Class AccountDetailView
         Me.NumberEditor.Label = "Number"
         Me.NumberEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.NumberEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.NumberEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.NumberEditor.LabelOrientation = Common.LabelOrientation.Left
         Me.NumberEditor.Location = New System.Drawing.Point(23, 170)
         Me.NumberEditor.Multiline = False
         Me.NumberEditor.Name = "AccountNumberEditor1"
@@ -215,7 +215,7 @@ Partial Friend NotInheritable Class AccountDetailView
         Me.OpeningBalanceEditor.Label = "Opening Balance"
         Me.OpeningBalanceEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.OpeningBalanceEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.OpeningBalanceEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.OpeningBalanceEditor.LabelOrientation = Common.LabelOrientation.Left
         Me.OpeningBalanceEditor.Location = New System.Drawing.Point(23, 226)
         Me.OpeningBalanceEditor.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.OpeningBalanceEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})

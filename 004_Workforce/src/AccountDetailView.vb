@@ -32,7 +32,7 @@ Partial Class AccountDetailView
             ' Every control on every managed panel is bound to Account. A control that is not an
             ' IEditorControl fails the cast and is passed over.
             For i As Integer = 0 To PanelManagerView.Panels.Count - 1
-                Dim panel As ArkitechEBC.Common.ManagedPanel = CType(PanelManagerView.Panels(i), ArkitechEBC.Common.ManagedPanel)
+                Dim panel As Common.ManagedPanel = CType(PanelManagerView.Panels(i), Common.ManagedPanel)
                 For j As Integer = 0 To panel.Controls.Count - 1
                     Dim ctl As System.Windows.Forms.Control = panel.Controls(j)
                     Try
@@ -42,8 +42,8 @@ Partial Class AccountDetailView
                     End Try
                 Next
             Next
-            AccrualListPane.Reload("" & Account.AccountID.ToString)
-            AnnualListPane.Reload("" & Account.AccountID.ToString)
+            AccrualListPane.Reload("AccountID=" & Account.AccountID.ToString)
+            AnnualListPane.Reload("AccountID=" & Account.AccountID.ToString)
         End If
     End Sub
 
@@ -149,7 +149,7 @@ Partial Class AccountDetailView
     Public Overrides Sub Cut()
         Try
             ' Acts only when the focused control is an IEditControl, and otherwise does nothing.
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -157,7 +157,7 @@ Partial Class AccountDetailView
 
     Public Overrides Sub Copy()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -165,7 +165,7 @@ Partial Class AccountDetailView
 
     Public Overrides Sub Paste()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

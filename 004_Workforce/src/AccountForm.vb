@@ -36,11 +36,11 @@ Friend NotInheritable Class AccountForm
 
 #Region " Toolbar Handling "
 
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank Account is sent through the same change notification the record constructor
         ' uses.
         AccountView.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.AccountEventArgs(New Common.Business.Account)))
@@ -62,7 +62,7 @@ Friend NotInheritable Class AccountForm
         AccountView.Print()
     End Sub
 
-    Public Overrides Sub Export4()
+    Public Overrides Sub Export()
         AccountView.Export()
     End Sub
 
@@ -71,7 +71,7 @@ Friend NotInheritable Class AccountForm
         ' WaitToComplete blocks until the sound ends, so the form closes afterwards; if Save
         ' throws, neither the sound nor the close happens.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        CloseView()
+        CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -82,11 +82,11 @@ Friend NotInheritable Class AccountForm
         Refresh()
     End Sub
 
-    Public Overrides Sub Cut4()
+    Public Overrides Sub Cut()
         AccountView.Cut()
     End Sub
 
-    Public Overrides Sub Copy4()
+    Public Overrides Sub Copy()
         AccountView.Copy()
     End Sub
 

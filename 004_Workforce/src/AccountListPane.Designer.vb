@@ -5,7 +5,7 @@ Partial Class AccountListPane
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents AccountList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents AccountList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ActiveHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AlphaPartHeader As System.Windows.Forms.ColumnHeader
@@ -37,7 +37,7 @@ Partial Class AccountListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AccountListPane))
-        Me.AccountList = New DratetixEBC.Common.OutlookGrid
+        Me.AccountList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -55,7 +55,7 @@ Partial Class AccountListPane
         Me.AccountList.ContextMenuStrip = Me.ContextMenu1
         Me.AccountList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.AccountList.Location = New System.Drawing.Point(0, 0)
-        Me.AccountList.Name = StringTable.dnn(-2086230124)
+        Me.AccountList.Name = StringTable.GetString(-2086230124)
         Me.AccountList.Size = New System.Drawing.Size(667, 482)
         Me.AccountList.TabIndex = 0
         Me.AccountList.AllowDrop = True
@@ -73,55 +73,55 @@ Partial Class AccountListPane
         '
         'cmiNew
         '
-        Me.cmiNew.Name = StringTable.dnn(-2086230138)
+        Me.cmiNew.Name = StringTable.GetString(-2086230138)
         Me.cmiNew.Size = New System.Drawing.Size(180, 22)
-        Me.cmiNew.Text = StringTable.dnn(-2086230133)
+        Me.cmiNew.Text = StringTable.GetString(-2086230133)
         '
         'ToolStripMenuItem0
         '
-        Me.ToolStripMenuItem0.Name = StringTable.dnn(-2086230408)
+        Me.ToolStripMenuItem0.Name = StringTable.GetString(-2086230408)
         Me.ToolStripMenuItem0.Size = New System.Drawing.Size(177, 6)
         '
         'cmiOpen
         '
-        Me.cmiOpen.Name = StringTable.dnn(-2086230447)
+        Me.cmiOpen.Name = StringTable.GetString(-2086230447)
         Me.cmiOpen.Size = New System.Drawing.Size(180, 22)
-        Me.cmiOpen.Text = StringTable.dnn(-2086211116)
+        Me.cmiOpen.Text = StringTable.GetString(-2086211116)
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Name = StringTable.dnn(-2086230457)
+        Me.ToolStripMenuItem1.Name = StringTable.GetString(-2086230457)
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
         '
         'cmiPrint
         '
         Me.cmiPrint.Image = Resources2.GetBitmap46()
-        Me.cmiPrint.Name = StringTable.dnn(-2086230472)
+        Me.cmiPrint.Name = StringTable.GetString(-2086230472)
         Me.cmiPrint.Size = New System.Drawing.Size(180, 22)
-        Me.cmiPrint.Text = StringTable.dnn(-2086230481)
+        Me.cmiPrint.Text = StringTable.GetString(-2086230481)
         '
         'cmiSelectAll
         '
-        Me.cmiSelectAll.Name = StringTable.dnn(-2086230498)
+        Me.cmiSelectAll.Name = StringTable.GetString(-2086230498)
         Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
-        Me.cmiSelectAll.Text = StringTable.dnn(-2086230519)
+        Me.cmiSelectAll.Text = StringTable.GetString(-2086230519)
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Name = StringTable.dnn(-2086230278)
+        Me.ToolStripMenuItem1.Name = StringTable.GetString(-2086230278)
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
         Me.cmiDelete.Image = Resources2.GetBitmap10()
-        Me.cmiDelete.Name = StringTable.dnn(-2086230317)
+        Me.cmiDelete.Name = StringTable.GetString(-2086230317)
         Me.cmiDelete.Size = New System.Drawing.Size(180, 22)
-        Me.cmiDelete.Text = StringTable.dnn(-2086209505)
+        Me.cmiDelete.Text = StringTable.GetString(-2086209505)
         '
         'AccountListPane
         '
         Me.Controls.Add(Me.AccountList)
-        Me.Name = StringTable.dnn(-2086230333)
+        Me.Name = StringTable.GetString(-2086230333)
         Me.ContextMenu1.ResumeLayout(False)
         Me.ResumeLayout(False)
 

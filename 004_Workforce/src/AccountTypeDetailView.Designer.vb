@@ -3,13 +3,13 @@ Partial Class AccountTypeDetailView
   Inherits Framework.Gui.AccountTypeBaseView
 
   Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-  Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-  Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-  Friend WithEvents pnlAccount As ArkitechEBC.Common.ManagedPanel
+  Friend WithEvents PanelManager1 As Common.PanelManager
+  Friend WithEvents pnlGeneral As Common.ManagedPanel
+  Friend WithEvents pnlAccount As Common.ManagedPanel
   Friend WithEvents AccountListPane1 As AccountListPane
   Friend WithEvents navAccount As DevComponents.DotNetBar.ButtonItem
   Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-  Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+  Friend WithEvents FocusProvider1 As Common.XPFocusProvider
   Friend WithEvents AccountTypeNameEditor1 As Framework.Gui.Editors.AccountTypeName
   Private components As System.ComponentModel.IContainer
 
@@ -33,12 +33,12 @@ Partial Class AccountTypeDetailView
     Me.Navigation = New DevComponents.DotNetBar.ItemPanel
     Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
     Me.navAccount = New DevComponents.DotNetBar.ButtonItem
-    Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-    Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+    Me.PanelManager1 = New Common.PanelManager
+    Me.pnlGeneral = New Common.ManagedPanel
     Me.AccountTypeNameEditor1 = New Framework.Gui.Editors.AccountTypeName
-    Me.pnlAccount = New ArkitechEBC.Common.ManagedPanel
+    Me.pnlAccount = New Common.ManagedPanel
     Me.AccountListPane1 = New AccountListPane
-    Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+    Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
     Me.PanelManager1.SuspendLayout()
     Me.pnlGeneral.SuspendLayout()
     Me.pnlAccount.SuspendLayout()
@@ -114,7 +114,7 @@ Partial Class AccountTypeDetailView
     Me.AccountTypeNameEditor1.Label = "ชื่อ"
     Me.AccountTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.AccountTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-    Me.AccountTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+    Me.AccountTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Top
     Me.AccountTypeNameEditor1.Location = New System.Drawing.Point(25, 25)
     Me.AccountTypeNameEditor1.Multiline = False
     Me.AccountTypeNameEditor1.Name = "AccountTypeNameEditor1"

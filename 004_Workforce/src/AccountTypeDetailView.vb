@@ -51,7 +51,7 @@ Friend NotInheritable Class AccountTypeDetailView
   Private Sub LoadData(ByVal sender As Object, ByVal e As Common.AccountTypeEventArgs)
     If Not Me.DesignMode Then
       For pidx As Integer = 0 To PanelManager1.Panels.Count - 1
-        Dim p As ArkitechEBC.Common.ManagedPanel = CType(PanelManager1.Panels.Item(pidx), ArkitechEBC.Common.ManagedPanel)
+        Dim p As Common.ManagedPanel = CType(PanelManager1.Panels.Item(pidx), Common.ManagedPanel)
         ' Only direct children of each panel are checked, so nested editors are never bound.
         For i As Integer = 0 To p.Controls.Count - 1
           Dim ctrl As Control = p.Controls(i)
@@ -65,8 +65,8 @@ Friend NotInheritable Class AccountTypeDetailView
           End If
         Next
       Next
-      ' For AccountTypeID 7 the filter is "accounttypeitemtype.accounttype_id = 7".
-      Me.AccountListPane1.Reload("accounttypeitemtype.accounttype_id = " + AccountType.AccountTypeID.ToString)
+      ' For AccountTypeID 7 the filter is "AccountTypeID = 7".
+      Me.AccountListPane1.Reload("AccountTypeID = " + AccountType.AccountTypeID.ToString)
     End If
   End Sub
 
@@ -138,10 +138,10 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Cut()
     Try
-      Dim editControl As ArkitechEBC.Common.IEditControl
+      Dim editControl As Common.IEditControl
       ' A non-editing or absent active control throws here, and the catch turns the command into a
       ' no-op.
-      editControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+      editControl = CType(Me.ActiveControl, Common.IEditControl)
       editControl.Cut()
     Catch ex As Exception
 
@@ -150,8 +150,8 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Copy()
     Try
-      Dim editControl As ArkitechEBC.Common.IEditControl
-      editControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+      Dim editControl As Common.IEditControl
+      editControl = CType(Me.ActiveControl, Common.IEditControl)
       editControl.Copy()
     Catch ex As Exception
 
@@ -160,8 +160,8 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Paste()
     Try
-      Dim editControl As ArkitechEBC.Common.IEditControl
-      editControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+      Dim editControl As Common.IEditControl
+      editControl = CType(Me.ActiveControl, Common.IEditControl)
       editControl.Paste()
     Catch ex As Exception
 

@@ -35,11 +35,11 @@ Friend NotInheritable Class AccountTypeForm
 
 #Region " Toolbar Handling "
 
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank AccountType takes the same change notification path as the record constructor.
         AccountTypeView.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.AccountTypeEventArgs(New Common.Business.AccountType)))
     End Sub
@@ -60,7 +60,7 @@ Friend NotInheritable Class AccountTypeForm
         AccountTypeView.Print()
     End Sub
 
-    Public Overrides Sub Export3()
+    Public Overrides Sub Export()
         AccountTypeView.Export()
     End Sub
 
@@ -69,7 +69,7 @@ Friend NotInheritable Class AccountTypeForm
         ' Playback waits for the sound to finish, so closing follows it; an exception from Save
         ' skips both the sound and the close.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        CloseView()
+        CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -80,11 +80,11 @@ Friend NotInheritable Class AccountTypeForm
         Refresh()
     End Sub
 
-    Public Overrides Sub Cut3()
+    Public Overrides Sub Cut()
         AccountTypeView.Cut()
     End Sub
 
-    Public Overrides Sub Copy3()
+    Public Overrides Sub Copy()
         AccountTypeView.Copy()
     End Sub
 

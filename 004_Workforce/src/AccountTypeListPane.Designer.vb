@@ -2,7 +2,7 @@
 Partial Class AccountTypeListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents AccountTypeGrid As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents AccountTypeGrid As Common.OutlookGrid
     Friend WithEvents BlankHeaderColumn As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeaderColumn As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
@@ -31,7 +31,7 @@ Partial Class AccountTypeListPane
 
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AccountTypeListPane))
 
-        Me.AccountTypeGrid = New ArkitechEBC.Common.OutlookGrid
+        Me.AccountTypeGrid = New Common.OutlookGrid
         Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.NewItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FirstSeparator = New System.Windows.Forms.ToolStripSeparator

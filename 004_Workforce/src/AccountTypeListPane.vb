@@ -1,5 +1,4 @@
 Imports Framework.Gui
-Imports Schema = Database
 
 Partial Friend NotInheritable Class AccountTypeListPane
     Inherits BaseListPane
@@ -56,12 +55,12 @@ Partial Friend NotInheritable Class AccountTypeListPane
 
         Try
             Dim dt As Schema.AccountTypeTable
-            Dim facade As New Schema.AccountTypeFacade
+            Dim facade As New Database.AccountTypeFacade
             Dim criteria As String = " 1 = 1 "
             If mFilter.Length > 0 Then
                 criteria = mFilter
             End If
-            criteria = criteria & " Order By " & Schema.Columns.AccountType.Name
+            criteria = criteria & " Order By " & Database.Columns.AccountType.Name
             dt = facade.GetAccountTypeTableWhere(criteria)
             Me.AccountTypeGrid.DataBind(dt)
         Catch ex As Exception

@@ -21,8 +21,8 @@ Partial Class AccrualDetailView
         components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.Label2 = New System.Windows.Forms.Label
         Me.labTaken = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
@@ -37,7 +37,7 @@ Partial Class AccrualDetailView
         Me.AccrualEndDateEditor1 = New Framework.Gui.Editors.AccrualEndDate
         Me.AccrualStartDateEditor1 = New Framework.Gui.Editors.AccrualStartDate
         Me.AccrualTakenEditor1 = New Framework.Gui.Editors.AccrualTaken
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -143,7 +143,7 @@ Partial Class AccrualDetailView
         '
         Me.XpLine1.BackColor = System.Drawing.Color.Transparent
         Me.XpLine1.ForeColor = System.Drawing.Color.Lavender
-        Me.XpLine1.eye(System.Drawing.Color.CornflowerBlue)
+        Me.XpLine1.SetLineColor(System.Drawing.Color.CornflowerBlue)
         Me.XpLine1.Location = New System.Drawing.Point(194, 141)
         Me.XpLine1.Name = "XpLine1"
         Me.XpLine1.Size = New System.Drawing.Size(242, 10)
@@ -202,7 +202,7 @@ Partial Class AccrualDetailView
         Me.AccrualAccountIDEditor1.Label = "Account"
         Me.AccrualAccountIDEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualAccountIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualAccountIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualAccountIDEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualAccountIDEditor1.Location = New System.Drawing.Point(22, 19)
         Me.AccrualAccountIDEditor1.Name = "AccrualAccountIDEditor1"
         Me.AccrualAccountIDEditor1.SelectedValue = 0
@@ -217,7 +217,7 @@ Partial Class AccrualDetailView
         Me.AccrualCommentEditor1.Label = "Comment"
         Me.AccrualCommentEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualCommentEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualCommentEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualCommentEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualCommentEditor1.Location = New System.Drawing.Point(22, 258)
         Me.AccrualCommentEditor1.Multiline = True
         Me.AccrualCommentEditor1.Name = "AccrualCommentEditor1"
@@ -235,7 +235,7 @@ Partial Class AccrualDetailView
         Me.AccrualEmployeeIDEditor1.Label = "Employee"
         Me.AccrualEmployeeIDEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualEmployeeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualEmployeeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualEmployeeIDEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualEmployeeIDEditor1.Location = New System.Drawing.Point(22, 74)
         Me.AccrualEmployeeIDEditor1.Name = "AccrualEmployeeIDEditor1"
         Me.AccrualEmployeeIDEditor1.SelectedValue = 0
@@ -253,7 +253,7 @@ Partial Class AccrualDetailView
         Me.AccrualEndDateEditor1.Label = "End Date"
         Me.AccrualEndDateEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualEndDateEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualEndDateEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualEndDateEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualEndDateEditor1.Location = New System.Drawing.Point(230, 201)
         Me.AccrualEndDateEditor1.Name = "AccrualEndDateEditor1"
         Me.AccrualEndDateEditor1.Size = New System.Drawing.Size(166, 40)
@@ -271,7 +271,7 @@ Partial Class AccrualDetailView
         Me.AccrualStartDateEditor1.Label = "Start Date"
         Me.AccrualStartDateEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualStartDateEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualStartDateEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualStartDateEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualStartDateEditor1.Location = New System.Drawing.Point(22, 201)
         Me.AccrualStartDateEditor1.Name = "AccrualStartDateEditor1"
         Me.AccrualStartDateEditor1.Size = New System.Drawing.Size(166, 40)
@@ -290,7 +290,7 @@ Partial Class AccrualDetailView
         Me.AccrualTakenEditor1.Label = "Taken"
         Me.AccrualTakenEditor1.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccrualTakenEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccrualTakenEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccrualTakenEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccrualTakenEditor1.Location = New System.Drawing.Point(22, 140)
         Me.AccrualTakenEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.AccrualTakenEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -315,10 +315,10 @@ Partial Class AccrualDetailView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents AccrualAccountIDEditor1 As Framework.Gui.Editors.AccrualAccountID
     Friend WithEvents AccrualCommentEditor1 As Framework.Gui.Editors.AccrualComment
     Friend WithEvents AccrualEmployeeIDEditor1 As Framework.Gui.Editors.AccrualEmployeeID

@@ -1,6 +1,6 @@
 Imports Framework.Gui
 Imports Common.Business
-Imports ArkitechEBC.Common
+Imports Common
 
 Partial Friend NotInheritable Class AccrualDetailView
 

@@ -36,11 +36,11 @@ Friend NotInheritable Class AccrualForm
 
 #Region " Toolbar Handling "
 
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank Accrual goes through the same change notification the record constructor uses.
         AccrualView.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.AccrualEventArgs(New Common.Business.Accrual)))
     End Sub
@@ -61,7 +61,7 @@ Friend NotInheritable Class AccrualForm
         AccrualView.Print()
     End Sub
 
-    Public Overrides Sub Export2()
+    Public Overrides Sub Export()
         AccrualView.Export()
     End Sub
 
@@ -70,7 +70,7 @@ Friend NotInheritable Class AccrualForm
         ' WaitToComplete blocks until the sound ends, so the form closes only afterwards; if Save
         ' throws, neither the sound nor the close happens.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        CloseView()
+        CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -81,11 +81,11 @@ Friend NotInheritable Class AccrualForm
         Refresh()
     End Sub
 
-    Public Overrides Sub Cut2()
+    Public Overrides Sub Cut()
         AccrualView.Cut()
     End Sub
 
-    Public Overrides Sub Copy2()
+    Public Overrides Sub Copy()
         AccrualView.Copy()
     End Sub
 

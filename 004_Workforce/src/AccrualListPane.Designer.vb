@@ -3,7 +3,7 @@ Partial Class AccrualListPane
     Inherits Framework.Gui.BaseListPane
 
 #Region " View "
-    Friend WithEvents AccrualList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents AccrualList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents CommentHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
@@ -40,7 +40,7 @@ Partial Class AccrualListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim ComponentResourceManager As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AccrualListPane))
-        Me.AccrualList = New DratetixEBC.Common.OutlookGrid
+        Me.AccrualList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -1,6 +1,6 @@
 #Region " Imports "
 
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Imports Schema
@@ -68,9 +68,8 @@ Partial Friend NotInheritable Class AccrualListPane
     Private _Account As Common.Business.Account
     Private _Employee As Common.Business.Employee
     Private Sub BindList()
-        ' Every call puts the accrual-number column and a comma in front of the current filter
-        ' again.
-        ColumnName = Database.Columns.Accrual.AccrualNumber + ", " + ColumnName
+        ' Every call puts "1 = 1 AND " in front of the current filter again.
+        ColumnName = "1 = 1 AND " + ColumnName
         UpdateList()
     End Sub
 

@@ -15,7 +15,7 @@ Friend NotInheritable Class AlertException
 
     Public Sub ShowAlert()
         If _message <> String.Empty Then
-            MessageBox.Show(_message, StringTable.dnn(-2086254374), MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(_message, StringTable.GetString(-2086254374), MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End If
     End Sub
 

@@ -3,10 +3,10 @@ Partial Class AnnualDetailView
     Inherits Framework.Gui.AnnualBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents MainPanelManager As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents MainPanelManager As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents AccountIdEditor As Framework.Gui.Editors.AnnualAccountID
     Friend WithEvents EmployeeIdEditor As Framework.Gui.Editors.AnnualEmployeeID
     Friend WithEvents ResidualEditor As Framework.Gui.Editors.AnnualResidual
@@ -33,13 +33,13 @@ Partial Class AnnualDetailView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
-        Me.MainPanelManager = New ArkitechEBC.Common.PanelManager
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.MainPanelManager = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.AccountIdEditor = New Framework.Gui.Editors.AnnualAccountID
         Me.EmployeeIdEditor = New Framework.Gui.Editors.AnnualEmployeeID
         Me.ResidualEditor = New Framework.Gui.Editors.AnnualResidual
         Me.ValueEditor = New Framework.Gui.Editors.AnnualValue
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.MainPanelManager.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.SuspendLayout()
@@ -114,7 +114,7 @@ Partial Class AnnualDetailView
         Me.AccountIdEditor.Label = "Account Name"
         Me.AccountIdEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccountIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccountIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.AccountIdEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.AccountIdEditor.Location = New System.Drawing.Point(19, 22)
         Me.AccountIdEditor.Name = "AnnualAccountIDEditor1"
         Me.AccountIdEditor.SelectedValue = 0
@@ -132,7 +132,7 @@ Partial Class AnnualDetailView
         Me.EmployeeIdEditor.Label = "Employee Name"
         Me.EmployeeIdEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.EmployeeIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.EmployeeIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.EmployeeIdEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.EmployeeIdEditor.Location = New System.Drawing.Point(19, 77)
         Me.EmployeeIdEditor.Name = "AnnualEmployeeIDEditor1"
         Me.EmployeeIdEditor.SelectedValue = 0
@@ -151,7 +151,7 @@ Partial Class AnnualDetailView
         Me.ResidualEditor.Label = "Annual Amount"
         Me.ResidualEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ResidualEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ResidualEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.ResidualEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.ResidualEditor.Location = New System.Drawing.Point(232, 132)
         Me.ResidualEditor.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.ResidualEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -173,7 +173,7 @@ Partial Class AnnualDetailView
         Me.ValueEditor.Label = "Annual - Weekly Value"
         Me.ValueEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ValueEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ValueEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.ValueEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.ValueEditor.Location = New System.Drawing.Point(19, 132)
         Me.ValueEditor.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.ValueEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})

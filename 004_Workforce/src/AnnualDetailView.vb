@@ -47,7 +47,7 @@ Friend NotInheritable Class AnnualDetailView
     Private Sub MyClass_Change(ByVal sender As Object, ByVal e As Common.AnnualEventArgs)
         If MyBase.DesignMode Then Exit Sub
         For i As Integer = 0 To MainPanelManager.Panels.Count - 1
-            Dim panel As ArkitechEBC.Common.ManagedPanel = CType(MainPanelManager.Panels(i), ArkitechEBC.Common.ManagedPanel)
+            Dim panel As Common.ManagedPanel = CType(MainPanelManager.Panels(i), Common.ManagedPanel)
 
             ' Every child control is bound; one that is not an editor control fails the cast and
             ' is skipped.
@@ -65,8 +65,8 @@ Friend NotInheritable Class AnnualDetailView
         ' An exception at any step skips the remaining assignments, leaving earlier fields updated
         ' and later ones unchanged.
         Try
-            Dim accountid As Integer = CType(AccountIdEditor, ArkitechEBC.Common.XPComboLabel).SelectedValue
-            Dim employeeid As Integer = CType(EmployeeIdEditor, ArkitechEBC.Common.XPComboLabel).SelectedValue
+            Dim accountid As Integer = CType(AccountIdEditor, Common.XPComboLabel).SelectedValue
+            Dim employeeid As Integer = CType(EmployeeIdEditor, Common.XPComboLabel).SelectedValue
 
             ' A selected value of zero or less means nothing was chosen, so the first account is
             ' used; if none can be found, the ID stays 0.
@@ -82,8 +82,8 @@ Friend NotInheritable Class AnnualDetailView
             ' The date stamp is set only on new records, so saving an existing record keeps its
             ' original stamp.
             If Annual.AnnualID <= 0 Then Annual.DateStamp = Now
-            Annual.Residual = CType(ResidualEditor, ArkitechEBC.Common.XPNumericLabel).Value
-            Annual.Value = CType(ValueEditor, ArkitechEBC.Common.XPNumericLabel).Value
+            Annual.Residual = CType(ResidualEditor, Common.XPNumericLabel).Value
+            Annual.Value = CType(ValueEditor, Common.XPNumericLabel).Value
 
         Catch ex As Exception
         End Try
@@ -155,21 +155,21 @@ Friend NotInheritable Class AnnualDetailView
 
     Public Overrides Sub Cut()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

@@ -35,11 +35,11 @@ Friend NotInheritable Class AnnualForm
 
 #Region " Toolbar Handling "
 
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank Annual goes through the same change notification the record constructor uses.
         AnnualView.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.AnnualEventArgs(New Common.Business.Annual)))
     End Sub
@@ -60,7 +60,7 @@ Friend NotInheritable Class AnnualForm
         AnnualView.Print()
     End Sub
 
-    Public Overrides Sub Export5()
+    Public Overrides Sub Export()
         AnnualView.Export()
     End Sub
 
@@ -69,7 +69,7 @@ Friend NotInheritable Class AnnualForm
         ' WaitToComplete blocks until the sound ends, so the form closes only afterwards; if Save
         ' throws, neither the sound nor the close happens.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        CloseView()
+        CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -80,11 +80,11 @@ Friend NotInheritable Class AnnualForm
         Refresh()
     End Sub
 
-    Public Overrides Sub Cut5()
+    Public Overrides Sub Cut()
         AnnualView.Cut()
     End Sub
 
-    Public Overrides Sub Copy5()
+    Public Overrides Sub Copy()
         AnnualView.Copy()
     End Sub
 

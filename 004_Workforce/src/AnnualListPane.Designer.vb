@@ -1,7 +1,7 @@
 Partial Class AnnualListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents AnnualList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents AnnualList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ResidualHeader As System.Windows.Forms.ColumnHeader
@@ -32,7 +32,7 @@ Partial Class AnnualListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AnnualListPane))
-        Me.AnnualList = New ArkitechEBC.Common.OutlookGrid
+        Me.AnnualList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -1,5 +1,5 @@
 Imports Database
-Imports Database.Schema
+Imports Schema
 Imports Common
 Imports Common.Business
 
@@ -56,7 +56,7 @@ Friend NotInheritable Class AnnualListPane
     End Sub
 
     Private Sub ItemizeView()
-        Me.StoredProcedureFilter = "1=1" & Me.StoredProcedureFilter
+        Me.StoredProcedureFilter = "1=1 AND " & Me.StoredProcedureFilter
         RefreshList()
     End Sub
 

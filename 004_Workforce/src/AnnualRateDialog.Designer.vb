@@ -77,7 +77,7 @@ Partial Class AnnualRateDialog
         Me.AccountIDEditor1.Label = "For Account:"
         Me.AccountIDEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.AccountIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.AccountIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.AccountIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.AccountIDEditor1.Location = New System.Drawing.Point(29, 9)
         Me.AccountIDEditor1.Name = "AccountIDEditor1"
         Me.AccountIDEditor1.SelectedValue = 0

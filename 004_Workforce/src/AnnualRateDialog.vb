@@ -26,7 +26,7 @@ Friend Class AnnualRateDialog
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         Me.Cursor = Cursors.WaitCursor
-        Dim pg As ProgressForm = Nothing
+        Dim pg As Framework.Reports.ProgressForm = Nothing
         Dim nBER As Annual
         Try
             ' Without a selected account, or with an ID of zero or below, nothing is saved; the
@@ -36,7 +36,7 @@ Friend Class AnnualRateDialog
             Dim fin As New AnnualFacade
             Dim cri As String = Columns.Annual.AccountID & " = " & _account.AccountID.ToString
             Dim nbrOfUpdated As Int32 = 0
-            pg = New ProgressForm("Modifying Annual ...")
+            pg = New Framework.Reports.ProgressForm("Modifying Annual ...")
             pg.Show()
             pg.ShowStatus("Retrieving Annual(s) ...", False)
             Dim nBERList As List(Of Annual) = fin.GetAnnualListWhere(cri)
@@ -55,12 +55,12 @@ Friend Class AnnualRateDialog
                 pg.ProgressIndicator.Value = nbrOfUpdated
                 Me.Refresh()
                 ' Lets the progress window handle a cancel click between records.
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
             Next
             pg.Hide()
             pg.Close()
             Me.Refresh()
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             Return
@@ -85,7 +85,7 @@ Friend Class AnnualRateDialog
 
     Private Sub AccountIDEditor1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountIDEditor1.SelectedValueChanged
         Try
-            Dim cbo As ComboBox = CType(sender, ComboBox)
+            Dim cbo As ComboBox = CType(sender, XPComboLabel).Editor
             ' The account is set only here.
             _account = CType(cbo.SelectedItem, Account)
         Catch ex As Exception

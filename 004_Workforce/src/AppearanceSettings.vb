@@ -25,7 +25,7 @@ Friend NotInheritable Class AppearanceSettings
         layout = New TextAppearance(cntr)
     End Sub
 
-    Public Function GetLineStyle() As LineStyle
+    Public Function GetBorder() As LineStyle
         Return borderLine
     End Function
 
@@ -33,18 +33,18 @@ Friend NotInheritable Class AppearanceSettings
         Return textSettings
     End Function
 
-    Public Function GetColorScheme() As ColorScheme
+    Public Function GetFill() As ColorScheme
         Return colors
     End Function
 
-    Public Function GetShadow() As ShadowSettings
+    Public Function GetLine() As ShadowSettings
         Return shadow
     End Function
 
     ''' <summary>
     ''' The list itself is returned. Adding or removing items does not repaint the owner.
     ''' </summary>
-    Public Function GetAmounts() As List(Of DatedAmount)
+    Public Function GetLinePlotCollection() As List(Of DatedAmount)
         Return amounts
     End Function
 

@@ -19,8 +19,8 @@ Partial Class ApplicantDetailView
         Me.ContactNavItem = New DevComponents.DotNetBar.ButtonItem()
         Me.CommentNavItem = New DevComponents.DotNetBar.ButtonItem()
         Me.ApplicationNavItem = New DevComponents.DotNetBar.ButtonItem()
-        Me.MainPanelManager = New ArkitechEBC.Common.PanelManager()
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.MainPanelManager = New Common.PanelManager()
+        Me.GeneralPanel = New Common.ManagedPanel()
         Me.DistrictLabel = New System.Windows.Forms.Label()
         Me.DistrictIdEditor = New Framework.Gui.Editors.ApplicantDistrictID()
         Me.Address1Editor = New Framework.Gui.Editors.ApplicantAddress1()
@@ -33,9 +33,9 @@ Partial Class ApplicantDetailView
         Me.MiddleNameEditor = New Framework.Gui.Editors.ApplicantMiddleName()
         Me.ZipEditor = New Framework.Gui.Editors.ApplicantZip()
         Me.TopSeparatorLine = New SeparatorLine()
-        Me.ApplicationPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.ApplicationPanel = New Common.ManagedPanel()
         Me.ApplicationListPane1 = New ApplicationListPane()
-        Me.DetailPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.DetailPanel = New Common.ManagedPanel()
         Me.ApplicationDateEditor = New Framework.Gui.Editors.ApplicantApplicationDate()
         Me.SectionLabel = New System.Windows.Forms.Label()
         Me.ExemptionsEditor = New Framework.Gui.Editors.ApplicantExemptions()
@@ -45,19 +45,19 @@ Partial Class ApplicantDetailView
         Me.TaxNumberEditor = New Framework.Gui.Editors.ApplicantTaxNumber()
         Me.GenderTypeIdEditor = New Framework.Gui.Editors.ApplicantGenderTypeID()
         Me.BottomSeparatorLine = New SeparatorLine()
-        Me.ContactPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.ContactPanel = New Common.ManagedPanel()
         Me.HomePhoneEditor = New Framework.Gui.Editors.ApplicantHomePhone()
         Me.EmailEditor = New Framework.Gui.Editors.ApplicantEmail()
         Me.CellPhoneEditor = New Framework.Gui.Editors.ApplicantCellPhone()
         Me.OfficePhoneEditor = New Framework.Gui.Editors.ApplicantOfficePhone()
         Me.FaxPhoneEditor = New Framework.Gui.Editors.ApplicantFaxPhone()
-        Me.CommentPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.CommentPanel = New Common.ManagedPanel()
         Me.DegreesEditor = New Framework.Gui.Editors.ApplicantDegrees()
         Me.CommentsEditor = New Framework.Gui.Editors.ApplicantComments()
         Me.LanguagesEditor = New Framework.Gui.Editors.ApplicantLanguages()
         Me.ReferenceIdEditor = New Framework.Gui.Editors.ApplicantReferenceID()
         Me.VeteranTypeIdEditor = New Framework.Gui.Editors.ApplicantVeteranTypeID()
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.HelpToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ConvertLink = New System.Windows.Forms.LinkLabel()
         Me.OfferLink = New System.Windows.Forms.LinkLabel()
@@ -198,7 +198,7 @@ Partial Class ApplicantDetailView
         Me.DistrictIdEditor.Label = ""
         Me.DistrictIdEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DistrictIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DistrictIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.DistrictIdEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.DistrictIdEditor.Location = New System.Drawing.Point(32, 300)
         Me.DistrictIdEditor.Name = "DistrictIdEditor"
         Me.DistrictIdEditor.Size = New System.Drawing.Size(185, 40)
@@ -212,7 +212,7 @@ Partial Class ApplicantDetailView
         Me.Address1Editor.Label = ""
         Me.Address1Editor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Address1Editor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.Address1Editor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.Address1Editor.LabelOrientation = Common.LabelOrientation.Top
         Me.Address1Editor.Location = New System.Drawing.Point(32, 194)
         Me.Address1Editor.Multiline = False
         Me.Address1Editor.Name = "Address1Editor"
@@ -227,7 +227,7 @@ Partial Class ApplicantDetailView
         Me.Address2Editor.Label = ""
         Me.Address2Editor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Address2Editor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.Address2Editor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.Address2Editor.LabelOrientation = Common.LabelOrientation.Top
         Me.Address2Editor.Location = New System.Drawing.Point(237, 194)
         Me.Address2Editor.Multiline = False
         Me.Address2Editor.Name = "Address2Editor"
@@ -242,7 +242,7 @@ Partial Class ApplicantDetailView
         Me.Address3Editor.Label = ""
         Me.Address3Editor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Address3Editor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.Address3Editor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.Address3Editor.LabelOrientation = Common.LabelOrientation.Top
         Me.Address3Editor.Location = New System.Drawing.Point(32, 247)
         Me.Address3Editor.Multiline = False
         Me.Address3Editor.Name = "Address3Editor"
@@ -257,7 +257,7 @@ Partial Class ApplicantDetailView
         Me.CityEditor.Label = ""
         Me.CityEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CityEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CityEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CityEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.CityEditor.Location = New System.Drawing.Point(237, 247)
         Me.CityEditor.Multiline = False
         Me.CityEditor.Name = "CityEditor"
@@ -272,7 +272,7 @@ Partial Class ApplicantDetailView
         Me.FirstNameEditor.Label = ""
         Me.FirstNameEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FirstNameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.FirstNameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.FirstNameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.FirstNameEditor.Location = New System.Drawing.Point(32, 55)
         Me.FirstNameEditor.Multiline = False
         Me.FirstNameEditor.Name = "FirstNameEditor"
@@ -295,7 +295,7 @@ Partial Class ApplicantDetailView
         Me.LastNameEditor.Label = ""
         Me.LastNameEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LastNameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LastNameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LastNameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.LastNameEditor.Location = New System.Drawing.Point(32, 101)
         Me.LastNameEditor.Multiline = False
         Me.LastNameEditor.Name = "LastNameEditor"
@@ -310,7 +310,7 @@ Partial Class ApplicantDetailView
         Me.MiddleNameEditor.Label = ""
         Me.MiddleNameEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MiddleNameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.MiddleNameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.MiddleNameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.MiddleNameEditor.Location = New System.Drawing.Point(237, 56)
         Me.MiddleNameEditor.Multiline = False
         Me.MiddleNameEditor.Name = "MiddleNameEditor"
@@ -325,7 +325,7 @@ Partial Class ApplicantDetailView
         Me.ZipEditor.Label = ""
         Me.ZipEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ZipEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ZipEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.ZipEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.ZipEditor.Location = New System.Drawing.Point(237, 300)
         Me.ZipEditor.Multiline = False
         Me.ZipEditor.Name = "ZipEditor"
@@ -388,7 +388,7 @@ Partial Class ApplicantDetailView
         Me.ApplicationDateEditor.Label = ""
         Me.ApplicationDateEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ApplicationDateEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ApplicationDateEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.ApplicationDateEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.ApplicationDateEditor.Location = New System.Drawing.Point(35, 82)
         Me.ApplicationDateEditor.Name = "ApplicationDateEditor"
         Me.ApplicationDateEditor.Size = New System.Drawing.Size(185, 40)
@@ -418,7 +418,7 @@ Partial Class ApplicantDetailView
         Me.ExemptionsEditor.Label = ""
         Me.ExemptionsEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ExemptionsEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ExemptionsEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.ExemptionsEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.ExemptionsEditor.Location = New System.Drawing.Point(257, 248)
         Me.ExemptionsEditor.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
         Me.ExemptionsEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -439,7 +439,7 @@ Partial Class ApplicantDetailView
         Me.BirthDateEditor.Label = ""
         Me.BirthDateEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BirthDateEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.BirthDateEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.BirthDateEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.BirthDateEditor.Location = New System.Drawing.Point(275, 82)
         Me.BirthDateEditor.Name = "BirthDateEditor"
         Me.BirthDateEditor.Size = New System.Drawing.Size(185, 40)
@@ -457,7 +457,7 @@ Partial Class ApplicantDetailView
         Me.CodeIdEditor.Label = ""
         Me.CodeIdEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CodeIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CodeIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CodeIdEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.CodeIdEditor.Location = New System.Drawing.Point(35, 154)
         Me.CodeIdEditor.Name = "CodeIdEditor"
         Me.CodeIdEditor.SelectedValue = 0
@@ -476,7 +476,7 @@ Partial Class ApplicantDetailView
         Me.WagesEditor.Label = ""
         Me.WagesEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.WagesEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.WagesEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.WagesEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.WagesEditor.Location = New System.Drawing.Point(35, 248)
         Me.WagesEditor.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.WagesEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -494,7 +494,7 @@ Partial Class ApplicantDetailView
         Me.TaxNumberEditor.Label = ""
         Me.TaxNumberEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TaxNumberEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.TaxNumberEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.TaxNumberEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.TaxNumberEditor.Location = New System.Drawing.Point(35, 22)
         Me.TaxNumberEditor.Multiline = False
         Me.TaxNumberEditor.Name = "TaxNumberEditor"
@@ -513,7 +513,7 @@ Partial Class ApplicantDetailView
         Me.GenderTypeIdEditor.Label = ""
         Me.GenderTypeIdEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GenderTypeIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GenderTypeIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GenderTypeIdEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.GenderTypeIdEditor.Location = New System.Drawing.Point(275, 154)
         Me.GenderTypeIdEditor.Name = "GenderTypeIdEditor"
         Me.GenderTypeIdEditor.SelectedValue = 0
@@ -549,7 +549,7 @@ Partial Class ApplicantDetailView
         Me.HomePhoneEditor.Label = ""
         Me.HomePhoneEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.HomePhoneEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.HomePhoneEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.HomePhoneEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.HomePhoneEditor.Location = New System.Drawing.Point(35, 95)
         Me.HomePhoneEditor.Multiline = False
         Me.HomePhoneEditor.Name = "HomePhoneEditor"
@@ -565,7 +565,7 @@ Partial Class ApplicantDetailView
         Me.EmailEditor.Label = ""
         Me.EmailEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.EmailEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.EmailEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.EmailEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.EmailEditor.Location = New System.Drawing.Point(35, 279)
         Me.EmailEditor.Multiline = False
         Me.EmailEditor.Name = "EmailEditor"
@@ -580,7 +580,7 @@ Partial Class ApplicantDetailView
         Me.CellPhoneEditor.Label = ""
         Me.CellPhoneEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CellPhoneEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CellPhoneEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CellPhoneEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.CellPhoneEditor.Location = New System.Drawing.Point(35, 218)
         Me.CellPhoneEditor.Multiline = False
         Me.CellPhoneEditor.Name = "CellPhoneEditor"
@@ -596,7 +596,7 @@ Partial Class ApplicantDetailView
         Me.OfficePhoneEditor.Label = ""
         Me.OfficePhoneEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.OfficePhoneEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.OfficePhoneEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.OfficePhoneEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.OfficePhoneEditor.Location = New System.Drawing.Point(35, 36)
         Me.OfficePhoneEditor.Multiline = False
         Me.OfficePhoneEditor.Name = "OfficePhoneEditor"
@@ -612,7 +612,7 @@ Partial Class ApplicantDetailView
         Me.FaxPhoneEditor.Label = ""
         Me.FaxPhoneEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FaxPhoneEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.FaxPhoneEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.FaxPhoneEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.FaxPhoneEditor.Location = New System.Drawing.Point(35, 156)
         Me.FaxPhoneEditor.Multiline = False
         Me.FaxPhoneEditor.Name = "FaxPhoneEditor"
@@ -640,7 +640,7 @@ Partial Class ApplicantDetailView
         Me.DegreesEditor.Label = ""
         Me.DegreesEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DegreesEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DegreesEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.DegreesEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.DegreesEditor.Location = New System.Drawing.Point(22, 214)
         Me.DegreesEditor.Multiline = True
         Me.DegreesEditor.Name = "DegreesEditor"
@@ -655,7 +655,7 @@ Partial Class ApplicantDetailView
         Me.CommentsEditor.Label = ""
         Me.CommentsEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CommentsEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CommentsEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CommentsEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.CommentsEditor.Location = New System.Drawing.Point(22, 320)
         Me.CommentsEditor.Multiline = True
         Me.CommentsEditor.Name = "CommentsEditor"
@@ -670,7 +670,7 @@ Partial Class ApplicantDetailView
         Me.LanguagesEditor.Label = ""
         Me.LanguagesEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LanguagesEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LanguagesEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LanguagesEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.LanguagesEditor.Location = New System.Drawing.Point(22, 138)
         Me.LanguagesEditor.Multiline = True
         Me.LanguagesEditor.Name = "LanguagesEditor"
@@ -688,7 +688,7 @@ Partial Class ApplicantDetailView
         Me.ReferenceIdEditor.Label = ""
         Me.ReferenceIdEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ReferenceIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ReferenceIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.ReferenceIdEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.ReferenceIdEditor.Location = New System.Drawing.Point(22, 22)
         Me.ReferenceIdEditor.Name = "ReferenceIdEditor"
         Me.ReferenceIdEditor.SelectedValue = 0
@@ -706,7 +706,7 @@ Partial Class ApplicantDetailView
         Me.VeteranTypeIdEditor.Label = ""
         Me.VeteranTypeIdEditor.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.VeteranTypeIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.VeteranTypeIdEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.VeteranTypeIdEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.VeteranTypeIdEditor.Location = New System.Drawing.Point(22, 77)
         Me.VeteranTypeIdEditor.Name = "VeteranTypeIdEditor"
         Me.VeteranTypeIdEditor.SelectedValue = 0
@@ -771,13 +771,13 @@ Partial Class ApplicantDetailView
     End Sub
 
     Friend WithEvents NavigationPanel As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents MainPanelManager As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents ApplicationPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents MainPanelManager As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
+    Friend WithEvents ApplicationPanel As Common.ManagedPanel
     Friend WithEvents ApplicationListPane1 As ApplicationListPane
     Friend WithEvents ApplicationNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents Address1Editor As Framework.Gui.Editors.ApplicantAddress1
     Friend WithEvents Address2Editor As Framework.Gui.Editors.ApplicantAddress2
     Friend WithEvents Address3Editor As Framework.Gui.Editors.ApplicantAddress3
@@ -809,9 +809,9 @@ Partial Class ApplicantDetailView
     Friend WithEvents DetailNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ContactNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents CommentNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents DetailPanel As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents ContactPanel As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents CommentPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents DetailPanel As Common.ManagedPanel
+    Friend WithEvents ContactPanel As Common.ManagedPanel
+    Friend WithEvents CommentPanel As Common.ManagedPanel
     Friend WithEvents TopSeparatorLine As SeparatorLine
     Friend WithEvents DistrictLabel As System.Windows.Forms.Label
     Friend WithEvents SectionLabel As System.Windows.Forms.Label

@@ -1,7 +1,6 @@
 Imports Framework.Gui
 Imports Common.Business
 Imports Database
-Imports ArkitechEBC
 
 Partial Friend NotInheritable Class ApplicantDetailView
 
@@ -72,8 +71,8 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
                 For index As Integer = 0 To MainPanelManager.Panels.Count - 1
 
-                    Dim pnl As ArkitechEBC.Common.ManagedPanel = _
-                      DirectCast(MainPanelManager.Panels(index), ArkitechEBC.Common.ManagedPanel)
+                    Dim pnl As Common.ManagedPanel = _
+                      DirectCast(MainPanelManager.Panels(index), Common.ManagedPanel)
 
                     MainPanelManager.SelectedPanel = pnl
 
@@ -177,7 +176,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			Me.Applicant.Zip = ZipEditor.Text()
 
 			' Pending window messages are processed before validation returns.
-			Application.DoEvents()
+			System.Windows.Forms.Application.DoEvents()
 
 		Catch ex As Exception
 
@@ -397,7 +396,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			Employee.Comments = Applicant.Comments
 			Employee.DateStamp = Now()
 			Employee.Degrees = Applicant.Degrees
-			Employee.Email2 = Applicant.Email
+			Employee.Email1 = Applicant.Email
 			Employee.Exemptions = Applicant.Exemptions
 			Employee.FaxPhone = Applicant.FaxPhone
 			Employee.FirstName = Applicant.FirstName
@@ -437,7 +436,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 		Try
 
 			Dim frm As New ApplicantOfferDocument(Applicant)
-			frm.Data()
+			frm.Generate()
 
 		Catch ex As Exception
 
@@ -503,7 +502,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			' If the active control is not an IEditControl the cast throws and is swallowed, so
 			' nothing is cut.
-			DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+			DirectCast(Me.ActiveControl, Common.IEditControl).Cut()
 
 		Catch ex As Exception
 
@@ -515,7 +514,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 		Try
 
-			DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+			DirectCast(Me.ActiveControl, Common.IEditControl).Copy()
 
 		Catch ex As Exception
 
@@ -527,7 +526,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 		Try
 
-			DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+			DirectCast(Me.ActiveControl, Common.IEditControl).Paste()
 
 		Catch ex As Exception
 

@@ -81,8 +81,8 @@ Partial NotInheritable Class ApplicantEmployeeView
 
 
         '-- Load editor grids with data
-        ApplicantListPane1.Reload("where c.codeid='" & Code.CodeID.ToString)
-        EmployeeListPane1.Reload("where c.codeid='" & Code.CodeID.ToString)
+        ApplicantListPane1.Reload("CodeID=" & Code.CodeID.ToString)
+        EmployeeListPane1.Reload("CodeID=" & Code.CodeID.ToString)
     End Sub
 
     Private Sub OnCodeValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
@@ -152,14 +152,14 @@ Partial NotInheritable Class ApplicantEmployeeView
     Public Overrides Sub Cut()
         Try
             ' If ActiveControl is Nothing or not an IEditControl, nothing happens.
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -167,7 +167,7 @@ Partial NotInheritable Class ApplicantEmployeeView
 
     Public Overrides Sub Paste()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

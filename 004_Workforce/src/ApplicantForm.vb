@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class ApplicantForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.DocumentTitle = StringTable.FromValue(-2086210972)
+        Me.Title = StringTable.GetString(-2086210972)
     End Sub
 
     ''' <summary>
@@ -30,7 +30,7 @@ Partial Friend NotInheritable Class ApplicantForm
     ''' <summary>
     ''' Closes this window.
     ''' </summary>
-    Public Overrides Sub Close2()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
@@ -74,7 +74,7 @@ Partial Friend NotInheritable Class ApplicantForm
     ''' <summary>
     ''' Exports the selected object(s).
     ''' </summary>
-    Public Overrides Sub Export6()
+    Public Overrides Sub Export()
         ApplicantView.Export()
     End Sub
 
@@ -86,7 +86,7 @@ Partial Friend NotInheritable Class ApplicantForm
         ' close. If Save throws, neither the sound nor the close happens.
         ApplicantView.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close2()
+        CloseForm()
 
     End Sub
 
@@ -103,14 +103,14 @@ Partial Friend NotInheritable Class ApplicantForm
     ''' <summary>
     ''' Cut the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Cut6()
+    Public Overrides Sub Cut()
         ApplicantView.Cut()
     End Sub
 
     ''' <summary>
     ''' Copy the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Copy6()
+    Public Overrides Sub Copy()
         ApplicantView.Copy()
     End Sub
 

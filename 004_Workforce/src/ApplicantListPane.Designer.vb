@@ -2,7 +2,7 @@
 Partial Class ApplicantListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents ApplicantList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ApplicantList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents Address1Header As System.Windows.Forms.ColumnHeader
     Friend WithEvents Address2Header As System.Windows.Forms.ColumnHeader
@@ -57,7 +57,7 @@ Partial Class ApplicantListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ApplicantListPane))
-        Me.ApplicantList = New ArkitechEBC.Common.OutlookGrid
+        Me.ApplicantList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

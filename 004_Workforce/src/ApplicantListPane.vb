@@ -93,7 +93,7 @@ Partial Friend NotInheritable Class ApplicantListPane
     End Sub
 
     Private Sub ApplyFilter()
-        _Filter = "Not (" + _Filter
+        _Filter = "1=1 AND " + _Filter
         RefreshList()
     End Sub
 

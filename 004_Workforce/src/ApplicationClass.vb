@@ -2,8 +2,8 @@ Imports DevComponents.DotNetBar
 Imports Framework
 Imports Framework.Forms
 Imports System.Collections.Generic
-Imports ArkitechEBC.Common.Business
-Imports ArkitechEBC.Common.Database
+Imports Common.Business
+Imports Database
 
 Friend MustInherit Class StartupTask
     Inherits IEventListener
@@ -95,7 +95,7 @@ Friend Class ExitApplicationTask
 
     Public Overrides Sub Execute()
         Try
-            Application.Exit()
+            System.Windows.Forms.Application.Exit()
         Catch ex As Exception
 
         End Try
@@ -109,7 +109,7 @@ Friend Class ExitApplicationFallbackTask
 
     Public Overrides Sub Execute()
         Try
-            Application.Exit()
+            System.Windows.Forms.Application.Exit()
 
         Catch ex As Exception
         End Try

@@ -3,10 +3,10 @@ Partial Class ApplicationDetailView
     Inherits Framework.Gui.ApplicationBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
     Friend WithEvents GeneralNavButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents ApplicantEditor As Framework.Gui.Editors.ApplicationApplicantID
     Friend WithEvents ApplicationDepartmentIDEditor1 As Framework.Gui.Editors.ApplicationDepartmentID
     Friend WithEvents PositionEditor As Framework.Gui.Editors.ApplicationPositionID
@@ -28,12 +28,12 @@ Partial Class ApplicationDetailView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.GeneralNavButton = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager = New ArkitechEBC.Common.PanelManager
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.ApplicantEditor = New Framework.Gui.Editors.ApplicationApplicantID
         Me.ApplicationDepartmentIDEditor1 = New Framework.Gui.Editors.ApplicationDepartmentID
         Me.PositionEditor = New Framework.Gui.Editors.ApplicationPositionID
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.PanelManager.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.SuspendLayout()
@@ -105,7 +105,7 @@ Partial Class ApplicationDetailView
         Me.ApplicantEditor.Label = "Applicant ID"
         Me.ApplicantEditor.LabelFont = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ApplicantEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ApplicantEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.ApplicantEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.ApplicantEditor.Location = New System.Drawing.Point(29, 26)
         Me.ApplicantEditor.Name = "ApplicationApplicantIDEditor1"
         Me.ApplicantEditor.SelectedValue = 0
@@ -122,7 +122,7 @@ Partial Class ApplicationDetailView
         Me.ApplicationDepartmentIDEditor1.Label = "Department ID"
         Me.ApplicationDepartmentIDEditor1.LabelFont = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ApplicationDepartmentIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ApplicationDepartmentIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.ApplicationDepartmentIDEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.ApplicationDepartmentIDEditor1.Location = New System.Drawing.Point(29, 142)
         Me.ApplicationDepartmentIDEditor1.Name = "ApplicationDepartmentIDEditor1"
         Me.ApplicationDepartmentIDEditor1.SelectedValue = 0
@@ -139,7 +139,7 @@ Partial Class ApplicationDetailView
         Me.PositionEditor.Label = "Position ID"
         Me.PositionEditor.LabelFont = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.PositionEditor.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.PositionEditor.Location = New System.Drawing.Point(29, 83)
         Me.PositionEditor.Name = "ApplicationPositionIDEditor1"
         Me.PositionEditor.SelectedValue = 0

@@ -59,7 +59,7 @@ Friend NotInheritable Class ApplicationDetailView
 
         'Bind each editor to the current application
         For i As Integer = 0 To PanelManager.Panels.Count - 1
-            Dim panel As ArkitechEBC.Common.ManagedPanel = CType(PanelManager.Panels(i), ArkitechEBC.Common.ManagedPanel)
+            Dim panel As Common.ManagedPanel = CType(PanelManager.Panels(i), Common.ManagedPanel)
             For j As Integer = 0 To panel.Controls.Count - 1
                 Dim ctrl As Control = panel.Controls(j)
                 ' Controls that do not implement IEditorControl fail the cast and are skipped, so
@@ -200,7 +200,7 @@ Friend NotInheritable Class ApplicationDetailView
     Public Overrides Sub Cut()
         Try
             ' If the active control is not an IEditControl, the cast fails and nothing happens.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -208,7 +208,7 @@ Friend NotInheritable Class ApplicationDetailView
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -217,7 +217,7 @@ Friend NotInheritable Class ApplicationDetailView
     Public Overrides Sub Paste()
         Try
 
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

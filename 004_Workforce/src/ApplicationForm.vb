@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class ApplicationForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.DocumentTitle = StringTable.FromValue(-2086224286)
+        Me.Title = StringTable.GetString(-2086224286)
     End Sub
 
     ''' <summary>
@@ -30,7 +30,7 @@ Partial Friend NotInheritable Class ApplicationForm
     ''' <summary>
     ''' Closes this window.
     ''' </summary>
-    Public Overrides Sub Close3()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
@@ -75,7 +75,7 @@ Partial Friend NotInheritable Class ApplicationForm
     ''' <summary>
     ''' Exports the selected object(s).
     ''' </summary>
-    Public Overrides Sub Export7()
+    Public Overrides Sub Export()
         ApplicationView.Export()
     End Sub
 
@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class ApplicationForm
         ' finish. An exception from Save skips the sound and the close.
         ApplicationView.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close3()
+        CloseForm()
 
     End Sub
 
@@ -105,14 +105,14 @@ Partial Friend NotInheritable Class ApplicationForm
     ''' <summary>
     ''' Cut the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Cut7()
+    Public Overrides Sub Cut()
         ApplicationView.Cut()
     End Sub
 
     ''' <summary>
     ''' Copy the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Copy7()
+    Public Overrides Sub Copy()
         ApplicationView.Copy()
     End Sub
 

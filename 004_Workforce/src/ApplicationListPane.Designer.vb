@@ -9,7 +9,7 @@ Partial Class ApplicationListPane
         End If
     End Sub
 
-    Friend WithEvents ApplicationList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ApplicationList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -31,7 +31,7 @@ Partial Class ApplicationListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ApplicationListPane))
-        Me.ApplicationList = New ArkitechEBC.Common.OutlookGrid
+        Me.ApplicationList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -1,6 +1,6 @@
 Imports Framework
 Imports Framework.Reports
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Friend NotInheritable Class ApplicationListPane
@@ -72,11 +72,11 @@ Partial Friend NotInheritable Class ApplicationListPane
     End Sub
 
     ''' <summary>
-    ''' A filter such as "X=7" becomes " AND X=7". Because it is no longer empty, Refresh passes it
-    ''' on instead of "1=1".
+    ''' A filter such as "X=7" becomes "1=1 AND X=7". Because it is no longer empty, Refresh passes
+    ''' it on instead of "1=1".
     ''' </summary>
     Private Overloads Sub Reload()
-        Me.strwhere = " AND " & Me.strwhere
+        Me.strwhere = "1=1 AND " & Me.strwhere
         Me._Invoke()
     End Sub
 

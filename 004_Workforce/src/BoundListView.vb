@@ -42,7 +42,7 @@ Friend NotInheritable Class BoundListView
         If ((Not value Is Nothing) _
                     AndAlso ((Not (TypeOf value Is System.Collections.IList) _
                     AndAlso Not (TypeOf value Is System.ComponentModel.IListSource)))) Then
-            Throw New System.ArgumentException(StringTable.dnn(-2086219030))
+            Throw New System.ArgumentException(StringTable.GetString(-2086219030))
         End If
         Me.m_dataSource = value
         Me.RebindList()

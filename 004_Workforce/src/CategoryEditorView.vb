@@ -41,7 +41,7 @@ Friend NotInheritable Class CategoryEditorView
     Private Sub CategoryEditorView_CategoryChanged(ByVal sender As Object, ByVal e As Common.CategoryEventArgs)
         If Not Me.DesignMode Then
             For i As Integer = 0 To PanelManager1.Panels.Count - 1
-                Dim panel As ArkitechEBC.Common.ManagedPanel = CType(PanelManager1.Panels(i), ArkitechEBC.Common.ManagedPanel)
+                Dim panel As Common.ManagedPanel = CType(PanelManager1.Panels(i), Common.ManagedPanel)
                 For j As Integer = 0 To panel.Controls.Count - 1
                     Dim ctl As Control = panel.Controls(j)
                     Try
@@ -54,7 +54,7 @@ Friend NotInheritable Class CategoryEditorView
                 Next
             Next
             ' The score list follows the category that is currently bound.
-            ScoreListPane1.Reload(StringTable.dnn(-2086246839) & Category.CategoryID.ToString())
+            ScoreListPane1.Reload(StringTable.GetString(-2086246839) & Category.CategoryID.ToString())
         End If
     End Sub
 
@@ -134,21 +134,21 @@ Friend NotInheritable Class CategoryEditorView
         Try
             ' Nothing happens when the focused control is missing or does not implement
             ' IEditControl.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class CategoryForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.DocumentTitle = StringTable.FromValue(-2086224352)
+        Me.Title = StringTable.GetString(-2086224352)
     End Sub
 
     ''' <summary>
@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class CategoryForm
     ''' <summary>
     ''' Closes this window.
     ''' </summary>
-    Public Overrides Sub Close4()
+    Public Overrides Sub CloseForm()
         MyBase.Close()
     End Sub
 
@@ -75,7 +75,7 @@ Partial Friend NotInheritable Class CategoryForm
     ''' <summary>
     ''' Exports the selected object(s).
     ''' </summary>
-    Public Overrides Sub Export8()
+    Public Overrides Sub Export()
         CategoryView.Export()
     End Sub
 
@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class CategoryForm
         ' WaitToComplete blocks the UI thread. If Save throws, the close is skipped.
         CategoryView.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close4()
+        CloseForm()
 
     End Sub
 
@@ -104,14 +104,14 @@ Partial Friend NotInheritable Class CategoryForm
     ''' <summary>
     ''' Cut the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Cut8()
+    Public Overrides Sub Cut()
         CategoryView.Cut()
     End Sub
 
     ''' <summary>
     ''' Copy the selected object(s) to the Clipboard.
     ''' </summary>
-    Public Overrides Sub Copy8()
+    Public Overrides Sub Copy()
         CategoryView.Copy()
     End Sub
 

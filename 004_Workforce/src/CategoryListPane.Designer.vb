@@ -2,7 +2,7 @@
 Partial Class CategoryListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents CategoryList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CategoryList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AcronymHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DescriptionHeader As System.Windows.Forms.ColumnHeader
@@ -32,7 +32,7 @@ Partial Class CategoryListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CategoryListPane))
-        Me.CategoryList = New ArkitechEBC.Common.OutlookGrid
+        Me.CategoryList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

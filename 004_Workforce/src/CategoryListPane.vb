@@ -50,14 +50,13 @@ Friend NotInheritable Class CategoryListPane
     End Sub
 
     Private Sub RefreshTreeSelect()
-        ' Prepends the WHERE keyword on every call, so conditions passed to Reload or built in
-        ' Databind must not include it.
-        m_CategoryWhere = Database.Parameters.WhereKeyword & m_CategoryWhere
+        ' The DAO adds the WHERE keyword, so conditions passed to Reload or built in Databind must
+        ' not include it.
         Me.RefreshList()
     End Sub
 
     ''' <summary>
-    ''' The where argument is a bare condition; RefreshTreeSelect adds the keyword.
+    ''' The where argument is a bare condition; the DAO adds the keyword.
     ''' </summary>
     Public Overrides Sub Reload(ByVal where As String)
         m_CategoryWhere = where
@@ -71,14 +70,14 @@ Friend NotInheritable Class CategoryListPane
     End Sub
 
     ''' <summary>
-    ''' Always sorts by name. With no filter the query is only the ORDER BY part. Any failure is
-    ''' swallowed and the grid keeps its previous rows.
+    ''' Always sorts by name. With no filter the query is "1=1" and the ORDER BY part. Any failure
+    ''' is swallowed and the grid keeps its previous rows.
     ''' </summary>
     Public Overrides Sub Refresh()
         Try
             Dim dtTable As Schema.CategoryTable
             Dim oFoodFacility As New Database.CategoryFacade()
-            Dim sql As String = Database.Parameters.Empty
+            Dim sql As String = "1=1"
             If (m_CategoryWhere.Length > 0) Then
                 sql = m_CategoryWhere
             End If

@@ -11,7 +11,7 @@ Friend NotInheritable Class CategoryTypeForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("CategoryType")
+        Title = "CategoryType"
         'Add any initialization after the InitializeComponent() call
         AddHandler Load, AddressOf CategoryTypeForm_Load
     End Sub
@@ -21,7 +21,7 @@ Friend NotInheritable Class CategoryTypeForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("CategoryType")
+        Title = "CategoryType"
         'Add any initialization after the InitializeComponent() call
         Me.CategoryTypeView1.NotifyChange(Me, New ChangeEventArgs(New Common.CategoryTypeEventArgs(categorytype)))
         AddHandler Load, AddressOf CategoryTypeForm_Load
@@ -31,7 +31,7 @@ Friend NotInheritable Class CategoryTypeForm
         Me.CategoryTypeView1.InitializeView()
     End Sub
 
-    Public Overrides Sub Close7()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -40,7 +40,7 @@ Friend NotInheritable Class CategoryTypeForm
         Me.CategoryTypeView1.NotifyChange(Me, New ChangeEventArgs(New Common.CategoryTypeEventArgs(New Common.Business.CategoryType)))
     End Sub
 
-    Public Overrides Sub DeleteState()
+    Public Overrides Sub Delete()
         Me.CategoryTypeView1.Delete()
     End Sub
 
@@ -52,11 +52,11 @@ Friend NotInheritable Class CategoryTypeForm
         Me.CategoryTypeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintState()
+    Public Overrides Sub Print()
         Me.CategoryTypeView1.Print()
     End Sub
 
-    Public Overrides Sub Export11()
+    Public Overrides Sub Export()
         Me.CategoryTypeView1.Export()
     End Sub
 
@@ -64,7 +64,7 @@ Friend NotInheritable Class CategoryTypeForm
         Me.CategoryTypeView1.Save()
         ' Blocks until playback ends; if Save throws, no sound plays and the form stays open.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.Close7()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -73,15 +73,15 @@ Friend NotInheritable Class CategoryTypeForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut11()
+    Public Overrides Sub Cut()
         Me.CategoryTypeView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy11()
+    Public Overrides Sub Copy()
         Me.CategoryTypeView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteState()
+    Public Overrides Sub Paste()
         Me.CategoryTypeView1.Paste()
     End Sub
 
@@ -92,7 +92,7 @@ Friend NotInheritable Class CategoryTypeForm
         Me.CategoryTypeView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoState()
+    Public Overrides Sub Undo()
         ' CType throws if the view cannot convert to MDIControl.
         CType(Me.CategoryTypeView1, MDIControl).Undo()
     End Sub

@@ -18,7 +18,7 @@ Partial Class CategoryTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CategoryTypeListPane))
-        Me.CategoryTypeList = New ArkitechEBC.Common.OutlookGrid
+        Me.CategoryTypeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -100,7 +100,7 @@ Partial Class CategoryTypeListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents CategoryTypeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CategoryTypeList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip

@@ -3,13 +3,13 @@ Partial Class CategoryTypeView
     Inherits Framework.Gui.CategoryTypeBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlCategory As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlCategory As Common.ManagedPanel
     Friend WithEvents CategoryListPane1 As CategoryListPane
     Friend WithEvents navCategory As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents CategoryTypeNameEditor1 As Framework.Gui.Editors.CategoryTypeName
 
     'Required by the Windows Form Designer
@@ -31,12 +31,12 @@ Partial Class CategoryTypeView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navCategory = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.CategoryTypeNameEditor1 = New Framework.Gui.Editors.CategoryTypeName
-        Me.pnlCategory = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlCategory = New Common.ManagedPanel
         Me.CategoryListPane1 = New CategoryListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlCategory.SuspendLayout()
@@ -110,7 +110,7 @@ Partial Class CategoryTypeView
         Me.CategoryTypeNameEditor1.Label = "Name"
         Me.CategoryTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CategoryTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CategoryTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizonal
+        Me.CategoryTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.CategoryTypeNameEditor1.Location = New System.Drawing.Point(21, 31)
         Me.CategoryTypeNameEditor1.Multiline = False
         Me.CategoryTypeNameEditor1.Name = "CategoryTypeNameEditor1"

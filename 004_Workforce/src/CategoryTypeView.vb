@@ -51,7 +51,7 @@ Friend NotInheritable Class CategoryTypeView
         Else
             'databind
             For i As Integer = 0 To PanelManager1.Panels.Count - 1
-                Dim pg As ArkitechEBC.Common.ManagedPanel = CType(PanelManager1.Panels(i), ArkitechEBC.Common.ManagedPanel)
+                Dim pg As Common.ManagedPanel = CType(PanelManager1.Panels(i), Common.ManagedPanel)
                 For j As Integer = 0 To pg.Controls.Count - 1
                     Dim ctrl As Control = pg.Controls(j)
                     Try
@@ -129,20 +129,20 @@ Friend NotInheritable Class CategoryTypeView
         Try
             ' If the focused control is Nothing or not an IEditControl, the cast throws and the
             ' command does nothing.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

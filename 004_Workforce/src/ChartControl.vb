@@ -32,9 +32,9 @@ Partial Friend NotInheritable Class ChartControl
         mChartData = New List(Of ChartCategory)
         ' Painting reads items 0 to 2 only, so Categories needs at least three entries. An index
         ' error is caught inside the drawing Try, and the rest of that part is not drawn.
-        mChartData.AddRange(New ChartCategory() {New ChartCategory(StringTable.FromValue(-2086219267), 10) _
-                                                , New ChartCategory(StringTable.FromValue(-2086219288), 20) _
-                                                , New ChartCategory(StringTable.FromValue(-2086219301), 30)})
+        mChartData.AddRange(New ChartCategory() {New ChartCategory(StringTable.GetString(-2086219267), 10) _
+                                                , New ChartCategory(StringTable.GetString(-2086219288), 20) _
+                                                , New ChartCategory(StringTable.GetString(-2086219301), 30)})
 
         ' SET DEFAULT PROPERTIES
         BarColor = mBarColor
@@ -42,7 +42,7 @@ Partial Friend NotInheritable Class ChartControl
         AxisColor = mAxisColor
         LabelColor = mLabelColor
         TextColor = mTextColor
-        Me.Font = New Font(StringTable.FromValue(-2086210548), 9.0F, FontStyle.Regular)
+        Me.Font = New Font(StringTable.GetString(-2086210548), 9.0F, FontStyle.Regular)
 
         ' FORMAT STRINGS
         sfYvolume = New StringFormat()
@@ -205,7 +205,7 @@ Partial Friend NotInheritable Class ChartControl
         DoubleBuffered = True
         Me.AutoScaleDimensions = New SizeF(6.0F, 13.0F)
         Me.AutoScaleMode = AutoScaleMode.Font
-        Name = StringTable.FromValue(-2086219338)
+        Name = StringTable.GetString(-2086219338)
         Me.Size = New Size(120, 120)
 
         Me.ResumeLayout(False)
@@ -278,7 +278,7 @@ Partial Friend NotInheritable Class ChartControl
             Dim count As Integer
 
             For count = 0 To 2
-                g.DrawString(mChartData(count).Name, Me.Font, volumeTextBrush, YVolumeRect(count), sfYvolume)
+                g.DrawString(mChartData(count).Text, Me.Font, volumeTextBrush, YVolumeRect(count), sfYvolume)
             Next
 
         Catch ex As Exception

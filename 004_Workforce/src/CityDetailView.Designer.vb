@@ -11,16 +11,16 @@ Partial NotInheritable Class CityDetailView
     End Sub
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlCompany As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlCompany As Common.ManagedPanel
     Friend WithEvents CompanyListPane1 As CompanyListPane
     Friend WithEvents navCompany As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents CityNameEditor1 As Framework.Gui.Editors.CityName
     Private components As System.ComponentModel.IContainer
 
@@ -34,14 +34,14 @@ Partial NotInheritable Class CityDetailView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
         Me.navCompany = New DevComponents.DotNetBar.ButtonItem()
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.CityNameEditor1 = New Framework.Gui.Editors.CityName()
-        Me.pnlCompany = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlCompany = New Common.ManagedPanel()
         Me.CompanyListPane1 = New CompanyListPane()
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlEmployee = New Common.ManagedPanel()
         Me.EmployeeListPane1 = New EmployeeListPane()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlCompany.SuspendLayout()
@@ -127,7 +127,7 @@ Partial NotInheritable Class CityDetailView
         Me.CityNameEditor1.Label = "City Name:"
         Me.CityNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CityNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CityNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CityNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CityNameEditor1.Location = New System.Drawing.Point(29, 22)
         Me.CityNameEditor1.Multiline = False
         Me.CityNameEditor1.Name = "CityNameEditor1"

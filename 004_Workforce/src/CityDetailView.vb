@@ -1,7 +1,7 @@
 Imports Framework.Library
 Imports Framework.Gui
 Imports Microsoft.Office.Interop
-Imports ArkitechEBC.Common
+Imports Common
 
 Partial NotInheritable Class CityDetailView
 
@@ -71,10 +71,7 @@ Partial NotInheritable Class CityDetailView
     Private Sub ValidateCity(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
             ' The assignments run in order, so if one throws, the ones after it are left unset.
-            Me.City.IsActive = True
             Me.City.Name = Me.CityNameEditor1.Text
-            Me.City.Number = "CNO"
-            Me.City.Tax = 100
         Catch
         End Try
     End Sub

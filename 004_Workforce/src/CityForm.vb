@@ -11,7 +11,7 @@ Friend NotInheritable Class CityForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("City")
+        Title = "City"
         'Add any initialization after the InitializeComponent() call
         AddHandler Load, AddressOf CityForm_Load
     End Sub
@@ -21,7 +21,7 @@ Friend NotInheritable Class CityForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("City")
+        Title = "City"
         'Add any initialization after the InitializeComponent() call
         Me.CityView1.NotifyChange(Me, New ChangeEventArgs(New Common.CityEventArgs(city)))
         AddHandler Load, AddressOf CityForm_Load
@@ -31,7 +31,7 @@ Friend NotInheritable Class CityForm
         Me.CityView1.InitializeView()
     End Sub
 
-    Public Overrides Sub Close6()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -40,7 +40,7 @@ Friend NotInheritable Class CityForm
         Me.CityView1.NotifyChange(Me, New ChangeEventArgs(New Common.CityEventArgs(New Common.Business.City)))
     End Sub
 
-    Public Overrides Sub DeleteState()
+    Public Overrides Sub Delete()
         Me.CityView1.Delete()
     End Sub
 
@@ -52,11 +52,11 @@ Friend NotInheritable Class CityForm
         Me.CityView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintState()
+    Public Overrides Sub Print()
         Me.CityView1.Print()
     End Sub
 
-    Public Overrides Sub Export10()
+    Public Overrides Sub Export()
         Me.CityView1.Export()
     End Sub
 
@@ -65,7 +65,7 @@ Friend NotInheritable Class CityForm
         ' Runs only once Save returns; WaitToComplete holds the UI thread until playback ends,
         ' then the form closes.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.Close6()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -75,15 +75,15 @@ Friend NotInheritable Class CityForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut10()
+    Public Overrides Sub Cut()
         Me.CityView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy10()
+    Public Overrides Sub Copy()
         Me.CityView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteState()
+    Public Overrides Sub Paste()
         Me.CityView1.Paste()
     End Sub
 
@@ -91,7 +91,7 @@ Friend NotInheritable Class CityForm
         Me.CityView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoState()
+    Public Overrides Sub Undo()
         CType(Me.CityView1, MDIControl).Undo()
     End Sub
 

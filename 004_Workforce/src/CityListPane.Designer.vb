@@ -14,7 +14,7 @@ Partial Class CityListPane
 
 #Region " InitializeComponent "
 
-    Friend WithEvents CityList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CityList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents IsActiveHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
@@ -38,7 +38,7 @@ Partial Class CityListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CityListPane))
-        Me.CityList = New ArkitechEBC.Common.OutlookGrid()
+        Me.CityList = New Common.OutlookGrid()
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()

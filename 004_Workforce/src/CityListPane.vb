@@ -5,7 +5,6 @@ Imports Database
 Imports Schema
 Imports Common
 Imports Common.Business
-Imports ArkitechEBC.Common
 #End Region
 
 Friend NotInheritable Class CityListPane
@@ -66,13 +65,12 @@ Friend NotInheritable Class CityListPane
 
     Private Sub RealignView()
 
-        Me.WhereClause = "Where " & Me.WhereClause
         Me.LoadData()
 
     End Sub
 
     ''' <summary>
-    ''' where is expected without the WHERE keyword, which RealignView adds.
+    ''' where is expected without the WHERE keyword, which the DAO adds.
     ''' </summary>
     Public Overrides Sub Reload(ByVal where As String)
         Me.WhereClause = where
@@ -91,12 +89,12 @@ Friend NotInheritable Class CityListPane
         Try
             Dim dt As CityTable
             Dim db As New CityFacade
-            Dim clause As String = ""
+            Dim clause As String = "1=1"
             If Me.WhereClause.Length > 0 Then
                 clause = Me.WhereClause
             End If
-            ' ORDER BY is always appended; e.g. a WhereClause of "Where IsActive = 1" becomes
-            ' "Where IsActive = 1 ORDER BY " plus the city name column.
+            ' ORDER BY is always appended; e.g. a WhereClause of "IsActive = 1" becomes
+            ' "IsActive = 1 ORDER BY " plus the city name column.
             clause &= " ORDER BY " & Columns.City.Name
             dt = db.GetCityTableWhere(clause)
             CityList.DataBind(dt)

@@ -11,7 +11,7 @@ Friend NotInheritable Class CodeForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("Code")
+        Title = "Code"
         'Add any initialization after the InitializeComponent() call
         AddHandler Load, AddressOf CodeForm_Load
     End Sub
@@ -21,7 +21,7 @@ Friend NotInheritable Class CodeForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("Code")
+        Title = "Code"
         'Add any initialization after the InitializeComponent() call
         Me.CodeView1.NotifyChange(Me, New ChangeEventArgs(New Common.CodeEventArgs(code)))
         AddHandler Load, AddressOf CodeForm_Load
@@ -31,7 +31,7 @@ Friend NotInheritable Class CodeForm
         Me.CodeView1.InitializeView()
     End Sub
 
-    Public Overrides Sub Close5()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -39,7 +39,7 @@ Friend NotInheritable Class CodeForm
         Me.CodeView1.NotifyChange(Me, New ChangeEventArgs(New Common.CodeEventArgs(New Common.Business.Code)))
     End Sub
 
-    Public Overrides Sub DeleteState()
+    Public Overrides Sub Delete()
         Me.CodeView1.Delete()
     End Sub
 
@@ -51,11 +51,11 @@ Friend NotInheritable Class CodeForm
         Me.CodeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintState()
+    Public Overrides Sub Print()
         Me.CodeView1.Print()
     End Sub
 
-    Public Overrides Sub Export9()
+    Public Overrides Sub Export()
         Me.CodeView1.Export()
     End Sub
 
@@ -63,7 +63,7 @@ Friend NotInheritable Class CodeForm
         Me.CodeView1.Save()
         ' Blocks until the sound ends; if Save throws, no sound plays and the form stays open.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.Close5()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -72,15 +72,15 @@ Friend NotInheritable Class CodeForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut9()
+    Public Overrides Sub Cut()
         Me.CodeView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy9()
+    Public Overrides Sub Copy()
         Me.CodeView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteState()
+    Public Overrides Sub Paste()
         Me.CodeView1.Paste()
     End Sub
 
@@ -91,7 +91,7 @@ Friend NotInheritable Class CodeForm
         Me.CodeView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoState()
+    Public Overrides Sub Undo()
         ' CType throws if the view cannot convert to MDIControl.
         CType(Me.CodeView1, MDIControl).Undo()
     End Sub

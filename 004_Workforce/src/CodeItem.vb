@@ -23,19 +23,19 @@ Friend NotInheritable Class CodeItem
     ''' </summary>
     Public Shared Function GetItems() As List(Of CodeItem)
         Dim items As New List(Of CodeItem)
-        items.Add(New CodeItem(StringTable.dnn(-2086254413), CType(10, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086254460), CType(1, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086254456), CType(11, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258835), CType(2, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258868), CType(3, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258886), CType(4, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258903), CType(6, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258703), CType(9, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258733), CType(5, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258743), CType(7, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258784), CType(8, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258796), CType(12, CodeCategory)))
-        items.Add(New CodeItem(StringTable.dnn(-2086258792), CType(13, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086254413), CType(10, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086254460), CType(1, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086254456), CType(11, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258835), CType(2, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258868), CType(3, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258886), CType(4, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258903), CType(6, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258703), CType(9, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258733), CType(5, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258743), CType(7, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258784), CType(8, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258796), CType(12, CodeCategory)))
+        items.Add(New CodeItem(StringTable.GetString(-2086258792), CType(13, CodeCategory)))
         Return items
     End Function
 
@@ -44,7 +44,7 @@ Friend NotInheritable Class CodeItem
     ''' missing code or a database failure.
     ''' </summary>
     Public Shared Function GetCodeName(ByVal codeId As Integer) As String
-        Dim codeName As String = StringTable.dnn(-2086258808)
+        Dim codeName As String = StringTable.GetString(-2086258808)
         Try
             Dim facade As New Database.CodeFacade
             codeName = facade.GetCode(codeId).Name

@@ -20,7 +20,7 @@ Partial Class CodeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CodeListPane))
-        Me.CodeList = New ArkitechEBC.Common.OutlookGrid
+        Me.CodeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -109,7 +109,7 @@ Partial Class CodeListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents CodeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CodeList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip

@@ -60,7 +60,7 @@ Friend NotInheritable Class ColorScheme
     ''' <summary>
     ''' Only a real change repaints the owner.
     ''' </summary>
-    Public Sub SetKind(ByVal bBorder As FillKind)
+    Public Sub SetFillMethod(ByVal bBorder As FillKind)
         If kind <> bBorder Then
             kind = bBorder
             owner.Invalidate()

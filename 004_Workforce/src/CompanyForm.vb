@@ -11,7 +11,7 @@ Friend NotInheritable Class CompanyForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("Company")
+        Title = "Company"
         'Add any initialization after the InitializeComponent() call
         AddHandler Load, AddressOf CompanyForm_Load
     End Sub
@@ -21,7 +21,7 @@ Friend NotInheritable Class CompanyForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        AddNew("Company")
+        Title = "Company"
         'Add any initialization after the InitializeComponent() call
         Me.CompanyView1.NotifyChange(Me, New ChangeEventArgs(New Common.CompanyEventArgs(company)))
         AddHandler Load, AddressOf CompanyForm_Load
@@ -31,7 +31,7 @@ Friend NotInheritable Class CompanyForm
         Me.CompanyView1.InitializeView()
     End Sub
 
-    Public Overrides Sub Close8()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -40,7 +40,7 @@ Friend NotInheritable Class CompanyForm
         Me.CompanyView1.NotifyChange(Me, New ChangeEventArgs(New Common.CompanyEventArgs(New Common.Business.Company)))
     End Sub
 
-    Public Overrides Sub DeleteState()
+    Public Overrides Sub Delete()
         Me.CompanyView1.Delete()
     End Sub
 
@@ -52,11 +52,11 @@ Friend NotInheritable Class CompanyForm
         Me.CompanyView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintState()
+    Public Overrides Sub Print()
         Me.CompanyView1.Print()
     End Sub
 
-    Public Overrides Sub Export12()
+    Public Overrides Sub Export()
         Me.CompanyView1.Export()
     End Sub
 
@@ -64,7 +64,7 @@ Friend NotInheritable Class CompanyForm
         Me.CompanyView1.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
         ' Reached only when Save returns without throwing and the sound has finished.
-        Me.Close8()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -74,15 +74,15 @@ Friend NotInheritable Class CompanyForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut12()
+    Public Overrides Sub Cut()
         Me.CompanyView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy12()
+    Public Overrides Sub Copy()
         Me.CompanyView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteState()
+    Public Overrides Sub Paste()
         Me.CompanyView1.Paste()
     End Sub
 
@@ -90,7 +90,7 @@ Friend NotInheritable Class CompanyForm
         Me.CompanyView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoState()
+    Public Overrides Sub Undo()
         ' CType throws if the view cannot convert to MDIControl.
         CType(Me.CompanyView1, MDIControl).Undo()
     End Sub

@@ -2,8 +2,8 @@
 
 Imports Framework
 Imports Framework.Gui
-Imports ArkitechEBC.Common
-Imports ArkitechEBC.Common.BindingUtility
+Imports Common
+Imports Common.BindingUtility
 
 
 #End Region
@@ -12,7 +12,7 @@ Imports ArkitechEBC.Common.BindingUtility
 Partial Friend NotInheritable Class CompanyListPane
 	Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents CompanyList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CompanyList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AccountsSetupHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents Address1Header As System.Windows.Forms.ColumnHeader
@@ -73,7 +73,7 @@ Partial Friend NotInheritable Class CompanyListPane
 	Private Sub InitializeComponent()
 		components = New System.ComponentModel.Container
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CompanyListPane))
-    Me.CompanyList = New ArkitechEBC.Common.OutlookGrid()
+    Me.CompanyList = New Common.OutlookGrid()
     Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
     Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
     Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()

@@ -2,8 +2,8 @@
 
 Imports Framework
 Imports Framework.Gui
-Imports ArkitechEBC.Common
-Imports ArkitechEBC.Common.BindingUtility
+Imports Common
+Imports Common.BindingUtility
 
 #End Region
 
@@ -79,7 +79,7 @@ Partial Friend NotInheritable Class CompanyListPane
     Private Overloads Sub Reload()
         ' Inactive companies are always hidden; this condition is put in front of whatever filter
         ' m_where holds.
-        m_where = " IsNull(" & Database.Columns.Company.InActive & ", 0) = 0 " & m_where
+        m_where = " IsNull(" & Database.Columns.Company.InActive & ", 0) = 0 AND " & m_where
         RefreshPaneOnLoad()
     End Sub
 

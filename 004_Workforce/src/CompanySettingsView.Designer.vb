@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend NotInheritable Class CompanySettingsView
@@ -27,16 +27,16 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.navOptions = New DevComponents.DotNetBar.ButtonItem()
         Me.navFiles = New DevComponents.DotNetBar.ButtonItem()
         Me.navLocation = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.CompanyTaxNumberEditor1 = New Framework.Gui.Editors.CompanyTaxNumber()
         Me.CompanyLegalNameEditor1 = New Framework.Gui.Editors.CompanyLegalName()
         Me.CompanyNameEditor1 = New Framework.Gui.Editors.CompanyName()
         Me.CompanyStartDateTimeEditor1 = New Framework.Gui.Editors.CompanyStartDateTime()
         Me.CompanyWebsiteEditor1 = New Framework.Gui.Editors.CompanyWebsite()
-        Me.pnlLocation = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlLocation = New Common.ManagedPanel()
         Me.LocationListPane1 = New LocationListPane()
-        Me.pnlAddress = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlAddress = New Common.ManagedPanel()
         Me.CompanyDistrictIDEditor1 = New Framework.Gui.Editors.CompanyDistrictID()
         Me.CompanyPhoneNumberEditor1 = New Framework.Gui.Editors.CompanyPhoneNumber()
         Me.CompanyFaxNumberEditor1 = New Framework.Gui.Editors.CompanyFaxNumber()
@@ -46,13 +46,13 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyAddress2Editor1 = New Framework.Gui.Editors.CompanyAddress2()
         Me.CompanyAddress1Editor1 = New Framework.Gui.Editors.CompanyAddress1()
         Me.CompanyZipCodeEditor1 = New Framework.Gui.Editors.CompanyZipCode()
-        Me.pnlOptions = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlOptions = New Common.ManagedPanel()
         Me.CompanyUseChangeLogEditor1 = New Framework.Gui.Editors.CompanyUseChangeLog()
         Me.CompanyAllowRemindersEditor1 = New Framework.Gui.Editors.CompanyAllowReminders()
         Me.CompanyFirstValidPostingDateEditor1 = New Framework.Gui.Editors.CompanyFirstValidPostingDate()
         Me.CompanyFirstDayOfWeekDayIDEditor1 = New Framework.Gui.Editors.CompanyFirstDayOfWeekDayID()
         Me.CompanyPrintZeroLinesEditor1 = New Framework.Gui.Editors.CompanyPrintZeroLines()
-        Me.pnlFiles = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlFiles = New Common.ManagedPanel()
         Me.btnTemplate = New System.Windows.Forms.Button()
         Me.btnShared = New System.Windows.Forms.Button()
         Me.GroupBox6 = New System.Windows.Forms.GroupBox()
@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyLogoEditor1 = New Framework.Gui.Editors.CompanyLogo()
         Me.CompanySharedDirectoryEditor1 = New Framework.Gui.Editors.CompanySharedDirectory()
         Me.CompanyTemplateDirectoryEditor1 = New Framework.Gui.Editors.CompanyTemplateDirectory()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
@@ -176,7 +176,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyTaxNumberEditor1.Label = ""
         Me.CompanyTaxNumberEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyTaxNumberEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyTaxNumberEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyTaxNumberEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyTaxNumberEditor1.Location = New System.Drawing.Point(27, 231)
         Me.CompanyTaxNumberEditor1.Name = "CompanyTaxNumberEditor1"
         Me.CompanyTaxNumberEditor1.Size = New System.Drawing.Size(234, 40)
@@ -190,7 +190,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyLegalNameEditor1.Label = ""
         Me.CompanyLegalNameEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyLegalNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyLegalNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyLegalNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyLegalNameEditor1.Location = New System.Drawing.Point(27, 101)
         Me.CompanyLegalNameEditor1.Multiline = False
         Me.CompanyLegalNameEditor1.Name = "CompanyLegalNameEditor1"
@@ -205,7 +205,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyNameEditor1.Label = ""
         Me.CompanyNameEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyNameEditor1.Location = New System.Drawing.Point(27, 36)
         Me.CompanyNameEditor1.Multiline = False
         Me.CompanyNameEditor1.Name = "CompanyNameEditor1"
@@ -223,7 +223,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyStartDateTimeEditor1.Label = ""
         Me.CompanyStartDateTimeEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyStartDateTimeEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyStartDateTimeEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyStartDateTimeEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyStartDateTimeEditor1.Location = New System.Drawing.Point(220, 505)
         Me.CompanyStartDateTimeEditor1.Name = "CompanyStartDateTimeEditor1"
         Me.CompanyStartDateTimeEditor1.Size = New System.Drawing.Size(185, 40)
@@ -238,7 +238,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyWebsiteEditor1.Label = ""
         Me.CompanyWebsiteEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyWebsiteEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyWebsiteEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyWebsiteEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyWebsiteEditor1.Location = New System.Drawing.Point(27, 166)
         Me.CompanyWebsiteEditor1.Multiline = False
         Me.CompanyWebsiteEditor1.Name = "CompanyWebsiteEditor1"
@@ -290,7 +290,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyDistrictIDEditor1.Label = ""
         Me.CompanyDistrictIDEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyDistrictIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyDistrictIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyDistrictIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyDistrictIDEditor1.Location = New System.Drawing.Point(221, 145)
         Me.CompanyDistrictIDEditor1.Name = "CompanyDistrictIDEditor1"
         Me.CompanyDistrictIDEditor1.SelectedValue = 0
@@ -305,7 +305,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyPhoneNumberEditor1.Label = ""
         Me.CompanyPhoneNumberEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyPhoneNumberEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyPhoneNumberEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyPhoneNumberEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyPhoneNumberEditor1.Location = New System.Drawing.Point(30, 264)
         Me.CompanyPhoneNumberEditor1.Name = "CompanyPhoneNumberEditor1"
         Me.CompanyPhoneNumberEditor1.Size = New System.Drawing.Size(185, 40)
@@ -320,7 +320,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyFaxNumberEditor1.Label = ""
         Me.CompanyFaxNumberEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyFaxNumberEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyFaxNumberEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyFaxNumberEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyFaxNumberEditor1.Location = New System.Drawing.Point(221, 264)
         Me.CompanyFaxNumberEditor1.Name = "CompanyFaxNumberEditor1"
         Me.CompanyFaxNumberEditor1.Size = New System.Drawing.Size(185, 40)
@@ -335,7 +335,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyEmailEditor1.Label = ""
         Me.CompanyEmailEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyEmailEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyEmailEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyEmailEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyEmailEditor1.Location = New System.Drawing.Point(32, 319)
         Me.CompanyEmailEditor1.Multiline = False
         Me.CompanyEmailEditor1.Name = "CompanyEmailEditor1"
@@ -352,7 +352,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyCountyIDEditor1.Label = ""
         Me.CompanyCountyIDEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyCountyIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyCountyIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyCountyIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyCountyIDEditor1.Location = New System.Drawing.Point(30, 206)
         Me.CompanyCountyIDEditor1.Name = "CompanyCountyIDEditor1"
         Me.CompanyCountyIDEditor1.SelectedValue = 0
@@ -369,7 +369,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyCityIDEditor1.Label = ""
         Me.CompanyCityIDEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyCityIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyCityIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyCityIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyCityIDEditor1.Location = New System.Drawing.Point(30, 145)
         Me.CompanyCityIDEditor1.Name = "CompanyCityIDEditor1"
         Me.CompanyCityIDEditor1.SelectedValue = 0
@@ -384,7 +384,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyAddress2Editor1.Label = ""
         Me.CompanyAddress2Editor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyAddress2Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyAddress2Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyAddress2Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyAddress2Editor1.Location = New System.Drawing.Point(30, 90)
         Me.CompanyAddress2Editor1.Multiline = False
         Me.CompanyAddress2Editor1.Name = "CompanyAddress2Editor1"
@@ -399,7 +399,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyAddress1Editor1.Label = ""
         Me.CompanyAddress1Editor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyAddress1Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyAddress1Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyAddress1Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyAddress1Editor1.Location = New System.Drawing.Point(30, 33)
         Me.CompanyAddress1Editor1.Multiline = False
         Me.CompanyAddress1Editor1.Name = "CompanyAddress1Editor1"
@@ -414,7 +414,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyZipCodeEditor1.Label = ""
         Me.CompanyZipCodeEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyZipCodeEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyZipCodeEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyZipCodeEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyZipCodeEditor1.Location = New System.Drawing.Point(221, 206)
         Me.CompanyZipCodeEditor1.Name = "CompanyZipCodeEditor1"
         Me.CompanyZipCodeEditor1.Size = New System.Drawing.Size(185, 40)
@@ -460,7 +460,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyFirstValidPostingDateEditor1.Label = ""
         Me.CompanyFirstValidPostingDateEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyFirstValidPostingDateEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyFirstValidPostingDateEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyFirstValidPostingDateEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyFirstValidPostingDateEditor1.Location = New System.Drawing.Point(34, 97)
         Me.CompanyFirstValidPostingDateEditor1.Name = "CompanyFirstValidPostingDateEditor1"
         Me.CompanyFirstValidPostingDateEditor1.Size = New System.Drawing.Size(185, 40)
@@ -477,7 +477,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyFirstDayOfWeekDayIDEditor1.Label = ""
         Me.CompanyFirstDayOfWeekDayIDEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyFirstDayOfWeekDayIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyFirstDayOfWeekDayIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyFirstDayOfWeekDayIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyFirstDayOfWeekDayIDEditor1.Location = New System.Drawing.Point(34, 166)
         Me.CompanyFirstDayOfWeekDayIDEditor1.Name = "CompanyFirstDayOfWeekDayIDEditor1"
         Me.CompanyFirstDayOfWeekDayIDEditor1.SelectedValue = 0
@@ -604,7 +604,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyLogoEditor1.Label = ""
         Me.CompanyLogoEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyLogoEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyLogoEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyLogoEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyLogoEditor1.Location = New System.Drawing.Point(22, 44)
         Me.CompanyLogoEditor1.Multiline = False
         Me.CompanyLogoEditor1.Name = "CompanyLogoEditor1"
@@ -619,7 +619,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanySharedDirectoryEditor1.Label = ""
         Me.CompanySharedDirectoryEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanySharedDirectoryEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanySharedDirectoryEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanySharedDirectoryEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanySharedDirectoryEditor1.Location = New System.Drawing.Point(22, 100)
         Me.CompanySharedDirectoryEditor1.Multiline = False
         Me.CompanySharedDirectoryEditor1.Name = "CompanySharedDirectoryEditor1"
@@ -634,7 +634,7 @@ Partial Friend NotInheritable Class CompanySettingsView
         Me.CompanyTemplateDirectoryEditor1.Label = ""
         Me.CompanyTemplateDirectoryEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CompanyTemplateDirectoryEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CompanyTemplateDirectoryEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.CompanyTemplateDirectoryEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CompanyTemplateDirectoryEditor1.Location = New System.Drawing.Point(22, 157)
         Me.CompanyTemplateDirectoryEditor1.Multiline = False
         Me.CompanyTemplateDirectoryEditor1.Name = "CompanyTemplateDirectoryEditor1"
@@ -666,13 +666,13 @@ Partial Friend NotInheritable Class CompanySettingsView
     End Sub
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlLocation As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlLocation As Common.ManagedPanel
     Friend WithEvents LocationListPane1 As LocationListPane
     Friend WithEvents navLocation As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents CompanyAddress1Editor1 As Framework.Gui.Editors.CompanyAddress1
     Friend WithEvents CompanyAddress2Editor1 As Framework.Gui.Editors.CompanyAddress2
     Friend WithEvents CompanyAllowRemindersEditor1 As Framework.Gui.Editors.CompanyAllowReminders
@@ -697,10 +697,10 @@ Partial Friend NotInheritable Class CompanySettingsView
     Friend WithEvents CompanyZipCodeEditor1 As Framework.Gui.Editors.CompanyZipCode
     Friend WithEvents navAddress As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navOptions As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlAddress As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlOptions As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlAddress As Common.ManagedPanel
+    Friend WithEvents pnlOptions As Common.ManagedPanel
     Friend WithEvents btnLogo As System.Windows.Forms.Button
-    Friend WithEvents pnlFiles As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlFiles As Common.ManagedPanel
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents btnMove As System.Windows.Forms.Button
     Friend WithEvents btnBackup As System.Windows.Forms.Button

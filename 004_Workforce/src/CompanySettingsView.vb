@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Friend Class CompanySettingsView
@@ -480,7 +480,7 @@ Partial Friend Class CompanySettingsView
             ' name is replaced. Picking "D:\Old\other.FDB" shows "D:\Old\" & DatabaseName.
             Me.txtDatabase.Text = My.Settings.DataDirectory & My.Settings.DatabaseName
             Dim task As New DatabaseConfigTask
-            task.Run()
+            task.Init()
         Catch ex As Exception
 
         End Try
@@ -539,21 +539,21 @@ Partial Friend Class CompanySettingsView
             ' If the active control is Nothing or does not implement IEditControl, the cast or
             ' call throws and the Catch turns the command into a no-op. Copy and Paste behave the
             ' same way.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
     End Sub
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

@@ -19,7 +19,7 @@ Friend NotInheritable Class ControlStyleSettings
         _layout = New LineStyle(owner)
     End Sub
 
-    Public ReadOnly Property Layout() As LineStyle
+    Public ReadOnly Property GetBorder() As LineStyle
         Get
             Return _layout
         End Get
@@ -51,7 +51,7 @@ Friend NotInheritable Class ControlStyleSettings
     End Property
 
     Public Overrides Function ToString() As String
-        Return StringTable.dnn(-2086219375) & Me.GetType().Name & StringTable.dnn(-2086219367)
+        Return StringTable.GetString(-2086219375) & Me.GetType().Name & StringTable.GetString(-2086219367)
     End Function
 
 End Class

@@ -3,16 +3,16 @@ Partial Class CountryDetailView
     Inherits Framework.Gui.CountryBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As DratetixEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents pnlDistrict As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlDistrict As Common.ManagedPanel
     Friend WithEvents DistrictListPane1 As DistrictListPane
     Friend WithEvents navDistrict As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlLocation As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents pnlLocation As Common.ManagedPanel
     Friend WithEvents LocationListPane1 As LocationListPane
     Friend WithEvents navLocation As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents CountryCodeEditor1 As Framework.Gui.Editors.CountryCode
     Friend WithEvents CountryIsActiveEditor1 As Framework.Gui.Editors.CountryIsActive
     Friend WithEvents CountryNameEditor1 As Framework.Gui.Editors.CountryName
@@ -37,17 +37,17 @@ Partial Class CountryDetailView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navDistrict = New DevComponents.DotNetBar.ButtonItem
         Me.navLocation = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New DratetixEBC.Common.PanelManager
-        Me.pnlGeneral = New DratetixEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.CountryCodeEditor1 = New Framework.Gui.Editors.CountryCode
         Me.CountryIsActiveEditor1 = New Framework.Gui.Editors.CountryIsActive
         Me.CountryNameEditor1 = New Framework.Gui.Editors.CountryName
         Me.CountryShortNameEditor1 = New Framework.Gui.Editors.CountryShortName
-        Me.pnlDistrict = New DratetixEBC.Common.ManagedPanel
+        Me.pnlDistrict = New Common.ManagedPanel
         Me.DistrictListPane1 = New DistrictListPane
-        Me.pnlLocation = New DratetixEBC.Common.ManagedPanel
+        Me.pnlLocation = New Common.ManagedPanel
         Me.LocationListPane1 = New LocationListPane
-        Me.FocusProvider1 = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlDistrict.SuspendLayout()
@@ -136,7 +136,7 @@ Partial Class CountryDetailView
         Me.CountryCodeEditor1.Label = "Code"
         Me.CountryCodeEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CountryCodeEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CountryCodeEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.CountryCodeEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CountryCodeEditor1.Location = New System.Drawing.Point(25, 177)
         Me.CountryCodeEditor1.Multiline = False
         Me.CountryCodeEditor1.Name = "CountryCodeEditor1"
@@ -159,7 +159,7 @@ Partial Class CountryDetailView
         Me.CountryNameEditor1.Label = "Name"
         Me.CountryNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CountryNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CountryNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.CountryNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CountryNameEditor1.Location = New System.Drawing.Point(25, 61)
         Me.CountryNameEditor1.Multiline = False
         Me.CountryNameEditor1.Name = "CountryNameEditor1"
@@ -174,7 +174,7 @@ Partial Class CountryDetailView
         Me.CountryShortNameEditor1.Label = "Short Name"
         Me.CountryShortNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CountryShortNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.CountryShortNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.CountryShortNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.CountryShortNameEditor1.Location = New System.Drawing.Point(25, 117)
         Me.CountryShortNameEditor1.Multiline = False
         Me.CountryShortNameEditor1.Name = "CountryShortNameEditor1"

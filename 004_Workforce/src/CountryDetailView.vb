@@ -54,12 +54,12 @@ Partial Friend NotInheritable Class CountryDetailView
 
         If Me.DesignMode Then Exit Sub
 
-        Dim panel As DratetixEBC.Common.ManagedPanel
+        Dim panel As Common.ManagedPanel
         Dim control As Control
 
         For i = 0 To Me.PanelManager1.Panels.Count - 1
 
-            panel = CType(Me.PanelManager1.Panels(i), DratetixEBC.Common.ManagedPanel)
+            panel = CType(Me.PanelManager1.Panels(i), Common.ManagedPanel)
 
             For j = 0 To panel.Controls.Count - 1
 
@@ -77,9 +77,9 @@ Partial Friend NotInheritable Class CountryDetailView
         Next
 
         ' Both lists are filtered to the current country after binding. For example, CountryID 12
-        ' gives "Where CountryID = 12". This reruns on every CountryChanged.
-        Me.DistrictListPane1.Reload("Where CountryID = " & Me.Country.CountryID.ToString())
-        Me.LocationListPane1.Reload("Where CountryID = " & Me.Country.CountryID.ToString())
+        ' gives "CountryID = 12". This reruns on every CountryChanged.
+        Me.DistrictListPane1.Reload("CountryID = " & Me.Country.CountryID.ToString())
+        Me.LocationListPane1.Reload("CountryID = " & Me.Country.CountryID.ToString())
 
     End Sub
 
@@ -168,7 +168,7 @@ Partial Friend NotInheritable Class CountryDetailView
     Public Overrides Sub Cut()
         Try
             ' With no active editor, the cast fails and the command does nothing.
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -177,7 +177,7 @@ Partial Friend NotInheritable Class CountryDetailView
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -187,7 +187,7 @@ Partial Friend NotInheritable Class CountryDetailView
     Public Overrides Sub Paste()
 
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

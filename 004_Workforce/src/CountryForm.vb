@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class CountryForm
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "Country"
+        Title = "Country"
 
         AddHandler Me.Load, AddressOf CountryForm_Load
 
@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class CountryForm
     Public Sub New(ByVal country As Common.Business.Country)
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "Country"
+        Title = "Country"
 
         ' The record is passed before Load, and InitializeView then runs on Load with it already
         ' in place.
@@ -32,7 +32,7 @@ Partial Friend NotInheritable Class CountryForm
     Private Sub CountryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CountryView1.InitializeView()
     End Sub
-    Public Overrides Sub Close9()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
     Public Overrides Sub AddNew()
@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class CountryForm
     Public Overrides Sub Print()
         CountryView1.Print()
     End Sub
-    Public Overrides Sub Export13()
+    Public Overrides Sub Export()
         CountryView1.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class CountryForm
         ' WaitToComplete blocks the UI until the sound ends. If Save throws, the sound and the
         ' close are skipped.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close9()
+        CloseForm()
     End Sub
     Public Overrides Sub SaveAndRefresh()
         CountryView1.Save()
@@ -68,10 +68,10 @@ Partial Friend NotInheritable Class CountryForm
         ' This calls the Refresh override below, which refreshes the view, not Control.Refresh.
         Refresh()
     End Sub
-    Public Overrides Sub Cut13()
+    Public Overrides Sub Cut()
         CountryView1.Cut()
     End Sub
-    Public Overrides Sub Copy13()
+    Public Overrides Sub Copy()
         CountryView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -22,7 +22,7 @@ Partial Class CountryListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CountryListPane))
-        Me.CountryGrid = New ArkitechEBC.Common.OutlookGrid
+        Me.CountryGrid = New Common.OutlookGrid
         Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.NewMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FirstSeparator = New System.Windows.Forms.ToolStripSeparator
@@ -104,7 +104,7 @@ Partial Class CountryListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents CountryGrid As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CountryGrid As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents CodeHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents IsActiveHeader As System.Windows.Forms.ColumnHeader

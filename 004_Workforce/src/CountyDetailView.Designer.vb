@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui.Editors
 Imports Framework.Gui
 
@@ -9,13 +9,13 @@ Partial Friend NotInheritable Class CountyDetailView
 #Region " DESIGNER CODE "
 
    Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-   Friend WithEvents PanelManager1 As DratetixEBC.Common.PanelManager
-   Friend WithEvents pnlGeneral As DratetixEBC.Common.ManagedPanel
-   Friend WithEvents pnlCompany As DratetixEBC.Common.ManagedPanel
+   Friend WithEvents PanelManager1 As Common.PanelManager
+   Friend WithEvents pnlGeneral As Common.ManagedPanel
+   Friend WithEvents pnlCompany As Common.ManagedPanel
    Friend WithEvents CompanyListPane1 As CompanyListPane
    Friend WithEvents navCompany As DevComponents.DotNetBar.ButtonItem
    Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-   Friend WithEvents FocusProvider1 As DratetixEBC.Common.XPFocusProvider
+   Friend WithEvents FocusProvider1 As Common.XPFocusProvider
    Friend WithEvents CountyNameEditor1 As Framework.Gui.Editors.CountyName
    Private components As System.ComponentModel.IContainer
 
@@ -33,12 +33,12 @@ Partial Friend NotInheritable Class CountyDetailView
       Me.Navigation = New DevComponents.DotNetBar.ItemPanel
       Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
       Me.navCompany = New DevComponents.DotNetBar.ButtonItem
-      Me.PanelManager1 = New DratetixEBC.Common.PanelManager
-      Me.pnlGeneral = New DratetixEBC.Common.ManagedPanel
+      Me.PanelManager1 = New Common.PanelManager
+      Me.pnlGeneral = New Common.ManagedPanel
       Me.CountyNameEditor1 = New Framework.Gui.Editors.CountyName
-      Me.pnlCompany = New DratetixEBC.Common.ManagedPanel
+      Me.pnlCompany = New Common.ManagedPanel
       Me.CompanyListPane1 = New CompanyListPane
-      Me.FocusProvider1 = New DratetixEBC.Common.XPFocusProvider(Me.components)
+      Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
       Me.PanelManager1.SuspendLayout()
       Me.pnlGeneral.SuspendLayout()
       Me.pnlCompany.SuspendLayout()
@@ -114,7 +114,7 @@ Partial Friend NotInheritable Class CountyDetailView
       Me.CountyNameEditor1.Label = "County Name"
       Me.CountyNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
       Me.CountyNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-      Me.CountyNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+      Me.CountyNameEditor1.LabelOrientation = Common.LabelOrientation.Top
       Me.CountyNameEditor1.Location = New System.Drawing.Point(21, 23)
       Me.CountyNameEditor1.Multiline = False
       Me.CountyNameEditor1.Name = "CountyNameEditor1"

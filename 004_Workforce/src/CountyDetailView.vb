@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui
 Imports Framework.Gui.Editors
 
@@ -32,8 +32,7 @@ Partial Friend Class CountyDetailView
 
    Private Sub LinkEvents()
       AddHandler CountyChanged, AddressOf LinkCountyValidation
-      ' Runs on validation, copying the editor text into County; IsActive, Number and Tax are
-      ' reset to fixed values every time.
+      ' Runs on validation, copying the editor text into County.
       AddHandler CountyValidating, AddressOf CompaniesViewer
       '' Connect event between pane and editor.
       AddHandler navGeneral.Click, AddressOf ChangeToGeneral
@@ -56,16 +55,13 @@ Partial Friend Class CountyDetailView
             End Try
          Next
       Next
-      CompanyListPane1.Reload("title='" & County.CountyID.ToString)
+      CompanyListPane1.Reload("CountyID=" & County.CountyID.ToString)
    End Sub
 
    Private Sub CompaniesViewer(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
       Try
          '' Update entity object with values from controls.
-         County.IsActive = True
          County.Name = CountyNameEditor1.Text
-         County.Number = String.Empty
-         County.Tax = 100
       Catch
       End Try
    End Sub

@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class CountyForm
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "County"
+        Title = "County"
 
         AddHandler Me.Load, AddressOf CountyForm_Load
 
@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class CountyForm
     Public Sub New(ByVal county As Common.Business.County)
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "County"
+        Title = "County"
 
         ' The record is passed before Load, and InitializeView then runs on Load with it in place.
         CountyView1.NotifyChange(Me, New ChangeEventArgs(New CountyEventArgs(county)))
@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class CountyForm
     Private Sub CountyForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CountyView1.InitializeView()
     End Sub
-    Public Overrides Sub Close10()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
     Public Overrides Sub AddNew()
@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class CountyForm
     Public Overrides Sub Print()
         CountyView1.Print()
     End Sub
-    Public Overrides Sub Export14()
+    Public Overrides Sub Export()
         CountyView1.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -59,7 +59,7 @@ Partial Friend NotInheritable Class CountyForm
         ' WaitToComplete blocks the UI until the sound ends. If Save throws, the sound and the
         ' close are skipped.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close10()
+        CloseForm()
     End Sub
     Public Overrides Sub SaveAndRefresh()
         CountyView1.Save()
@@ -67,10 +67,10 @@ Partial Friend NotInheritable Class CountyForm
         ' This calls the override below, which refreshes the view, not Control.Refresh.
         Refresh()
     End Sub
-    Public Overrides Sub Cut14()
+    Public Overrides Sub Cut()
         CountyView1.Cut()
     End Sub
-    Public Overrides Sub Copy14()
+    Public Overrides Sub Copy()
         CountyView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -2,7 +2,7 @@
 Partial Class CountyListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents CountyList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents CountyList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents IsActiveHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
@@ -33,7 +33,7 @@ Partial Class CountyListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CountyListPane))
-        Me.CountyList = New ArkitechEBC.Common.OutlookGrid
+        Me.CountyList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

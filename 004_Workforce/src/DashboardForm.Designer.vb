@@ -23,19 +23,19 @@ Partial Class DashboardForm
   <System.Diagnostics.DebuggerStepThrough()> _
   Private Sub InitializeComponent()
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DashboardForm))
-    Me.XpTaskBox1 = New ArkitechEBC.Common.ThemedControls.XPTaskBox()
+    Me.XpTaskBox1 = New Common.ThemedControls.XPTaskBox()
     Me.Label1 = New System.Windows.Forms.Label()
     Me.lnkPositions = New System.Windows.Forms.LinkLabel()
     Me.lnkDepartments = New System.Windows.Forms.LinkLabel()
     Me.lnkApplicants = New System.Windows.Forms.LinkLabel()
     Me.lnkEmployees = New System.Windows.Forms.LinkLabel()
-    Me.XpTaskBox3 = New ArkitechEBC.Common.ThemedControls.XPTaskBox()
+    Me.XpTaskBox3 = New Common.ThemedControls.XPTaskBox()
     Me.lnkRptSalary = New System.Windows.Forms.LinkLabel()
     Me.lnkRptEmployee = New System.Windows.Forms.LinkLabel()
     Me.lnkRptApplicant = New System.Windows.Forms.LinkLabel()
     Me.labDate = New System.Windows.Forms.Label()
     Me.Label2 = New System.Windows.Forms.Label()
-    Me.XpTaskBox2 = New ArkitechEBC.Common.ThemedControls.XPTaskBox()
+    Me.XpTaskBox2 = New Common.ThemedControls.XPTaskBox()
     Me.CategoryChart1 = New ChartControl()
     Me.XpTaskBox1.SuspendLayout()
     Me.XpTaskBox3.SuspendLayout()
@@ -259,8 +259,8 @@ Partial Class DashboardForm
     Me.PerformLayout()
 
   End Sub
-  Friend WithEvents XpTaskBox1 As ArkitechEBC.Common.ThemedControls.XPTaskBox
-  Friend WithEvents XpTaskBox3 As ArkitechEBC.Common.ThemedControls.XPTaskBox
+  Friend WithEvents XpTaskBox1 As Common.ThemedControls.XPTaskBox
+  Friend WithEvents XpTaskBox3 As Common.ThemedControls.XPTaskBox
   Friend WithEvents lnkEmployees As System.Windows.Forms.LinkLabel
   Friend WithEvents lnkPositions As System.Windows.Forms.LinkLabel
   Friend WithEvents lnkDepartments As System.Windows.Forms.LinkLabel
@@ -271,7 +271,7 @@ Partial Class DashboardForm
   Friend WithEvents lnkRptSalary As System.Windows.Forms.LinkLabel
   Friend WithEvents labDate As System.Windows.Forms.Label
   Friend WithEvents Label2 As System.Windows.Forms.Label
-  Friend WithEvents XpTaskBox2 As ArkitechEBC.Common.ThemedControls.XPTaskBox
+  Friend WithEvents XpTaskBox2 As Common.ThemedControls.XPTaskBox
   Friend WithEvents CategoryChart1 As ChartControl
 
 End Class

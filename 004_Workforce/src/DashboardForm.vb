@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common.Reports
+Imports Common.Reports
 Imports Database
 Imports Framework
 Imports Framework.Gui
@@ -32,7 +32,7 @@ Partial Friend NotInheritable Class DashboardForm
       Dim startDateCol As String = Columns.Accrual.StartDateColumn
       ' One query fetches the start dates. Each period is then counted in memory with
       ' DataTable.Select, so there is one database round trip.
-      Dim dtAccruals As DataTable = AccessDb.GetDataTable("SELECT " & startDateCol & " FROM AccrualHistory")
+      Dim dtAccruals As DataTable = AccessDb.GetDataTable("SELECT " & startDateCol & " FROM Accruals")
       Dim total As Integer = 0
       Dim sqlyear As String
       sqlyear = String.Empty
@@ -108,8 +108,8 @@ Partial Friend NotInheritable Class DashboardForm
     Try
       Dim rpt As XLReport = Nothing
       rpt = New EmployeeReport
-      rpt.OrderBy = "ORDER BY " & Columns.Employee.LastNameColumn & " "
-      rpt.OrderBy &= Columns.Employee.FirstNameColumn & " "
+      rpt.OrderBy = "ORDER BY " & Columns.Employee.LastNameColumn & ", "
+      rpt.OrderBy &= Columns.Employee.FirstNameColumn & ", "
       rpt.OrderBy &= Columns.Employee.MiddleNameColumn
       rpt.Generate()
     Catch ex As Exception
@@ -124,8 +124,8 @@ Partial Friend NotInheritable Class DashboardForm
     Try
       Dim rpt As XLReport = Nothing
       rpt = New ApplicantReport
-      rpt.OrderBy = "ORDER BY " & Columns.Applicant.LastNameColumn & " "
-      rpt.OrderBy &= Columns.Applicant.FirstNameColumn & " "
+      rpt.OrderBy = "ORDER BY " & Columns.Applicant.LastNameColumn & ", "
+      rpt.OrderBy &= Columns.Applicant.FirstNameColumn & ", "
       rpt.OrderBy &= Columns.Applicant.MiddleNameColumn
       rpt.Generate()
     Catch ex As Exception

@@ -35,10 +35,10 @@ Module DateUtilities
             ' Only the date parts are compared, and the time of day is ignored.
             pYear1 = Year(in_date_1)
             pMonth1 = Month(in_date_1)
-            pDay1 = Day(in_date_1)
+            pDay1 = DateAndTime.Day(in_date_1)
             pYear2 = Year(in_date_2)
             pMonth2 = Month(in_date_2)
-            pDay2 = Day(in_date_2)
+            pDay2 = DateAndTime.Day(in_date_2)
 
             ' Test to see if the two days are valid.
             If pYear1 <= pYear2 Then

@@ -204,7 +204,7 @@ Friend Partial Class DayEditorView
         Try
             ' If the active control is missing or does not implement IEditControl, the cast fails
             ' and the command does nothing.
-            CType(Me.ActiveControl, IxteRia.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -212,7 +212,7 @@ Friend Partial Class DayEditorView
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, IxteRia.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -220,7 +220,7 @@ Friend Partial Class DayEditorView
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, IxteRia.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

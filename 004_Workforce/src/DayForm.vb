@@ -11,7 +11,7 @@ Partial Friend NotInheritable Class DayForm
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "Day"
+        Title = "Day"
 
         AddHandler Me.Load, AddressOf DayForm_Load
 
@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class DayForm
     Public Sub New(ByVal _day As Common.Business.Day)
         MyBase.New()
         InitializeComponent()
-        __FormStyle = "Day"
+        Title = "Day"
 
         ' The record is passed before Load, and InitializeView runs on Load afterwards.
         DayView1.NotifyChange(Me, New ChangeEventArgs(New DayEventArgs(_day)))
@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class DayForm
     Private Sub DayForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         DayView1.InitializeView()
     End Sub
-    Public Overrides Sub Close11()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
     Public Overrides Sub AddNew()
@@ -45,7 +45,7 @@ Partial Friend NotInheritable Class DayForm
     Public Overrides Sub Print()
         DayView1.Print()
     End Sub
-    Public Overrides Sub Export15()
+    Public Overrides Sub Export()
         DayView1.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -53,7 +53,7 @@ Partial Friend NotInheritable Class DayForm
         ' WaitToComplete blocks the UI until the sound ends. If Save throws, the sound and the
         ' close are skipped.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close11()
+        CloseForm()
     End Sub
     Public Overrides Sub SaveAndRefresh()
         DayView1.Save()
@@ -61,10 +61,10 @@ Partial Friend NotInheritable Class DayForm
         ' This calls the override below, which refreshes the view, not Control.Refresh.
         Refresh()
     End Sub
-    Public Overrides Sub Cut15()
+    Public Overrides Sub Cut()
         DayView1.Cut()
     End Sub
-    Public Overrides Sub Copy15()
+    Public Overrides Sub Copy()
         DayView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -2,7 +2,7 @@
 Partial NotInheritable Class DayListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents DayList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents DayList As Common.OutlookGrid
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
@@ -30,7 +30,7 @@ Partial NotInheritable Class DayListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DayListPane))
-        Me.DayList = New DratetixEBC.Common.OutlookGrid
+        Me.DayList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -10,7 +10,7 @@ Friend NotInheritable Class DepartmentForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("Department")
+        Me.Title = "Department"
         AddHandler Me.Load, AddressOf DepartmentForm_Load
     End Sub
     Public Sub New(ByVal department As Common.Business.Department)
@@ -19,7 +19,7 @@ Friend NotInheritable Class DepartmentForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("Department")
+        Me.Title = "Department"
         ' The department is handed over before Load fires, so InitializeView runs with it already
         ' in place.
         Me.DepartmentView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.DepartmentEventArgs(department)))
@@ -46,11 +46,11 @@ Friend NotInheritable Class DepartmentForm
         Me.DepartmentView1.Delete()
     End Sub
 
-    Public Overrides Sub ShowNext()
+    Public Overrides Sub MoveNext()
         Me.DepartmentView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub ShowPrevious()
+    Public Overrides Sub MovePrevious()
         Me.DepartmentView1.MoveToPrevious()
     End Sub
 
@@ -58,7 +58,7 @@ Friend NotInheritable Class DepartmentForm
         Me.DepartmentView1.Print()
     End Sub
 
-    Public Overrides Sub ExportItem()
+    Public Overrides Sub Export()
         Me.DepartmentView1.Export()
     End Sub
 
@@ -78,10 +78,10 @@ Friend NotInheritable Class DepartmentForm
     Public Overrides Sub Undo()
         Me.DepartmentView1.Undo()
     End Sub
-    Public Overrides Sub CutItem()
+    Public Overrides Sub Cut()
         Me.DepartmentView1.Cut()
     End Sub
-    Public Overrides Sub CopyItem()
+    Public Overrides Sub Copy()
         Me.DepartmentView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -2,7 +2,7 @@
 Partial Class DepartmentListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents DepartmentList As IxteRia.Common.OutlookGrid
+    Friend WithEvents DepartmentList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DescriptionHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
@@ -30,7 +30,7 @@ Partial Class DepartmentListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DepartmentListPane))
-        Me.DepartmentList = New IxteRia.Common.OutlookGrid
+        Me.DepartmentList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

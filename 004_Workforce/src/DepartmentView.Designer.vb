@@ -3,19 +3,19 @@ Partial Friend NotInheritable Class DepartmentView
     Inherits Framework.Gui.DepartmentBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplication As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplication As Common.ManagedPanel
     Friend WithEvents ApplicationListPane1 As ApplicationListPane
     Friend WithEvents navApplication As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlPlan As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlPlan As Common.ManagedPanel
     Friend WithEvents PlanListPane1 As PlanListPane
     Friend WithEvents navPlan As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents DepartmentDescriptionEditor1 As Framework.Gui.Editors.DepartmentDescription
     Friend WithEvents DepartmentLocationIDEditor1 As Framework.Gui.Editors.DepartmentLocationID
     Friend WithEvents DepartmentNameEditor1 As Framework.Gui.Editors.DepartmentName
@@ -41,18 +41,18 @@ Partial Friend NotInheritable Class DepartmentView
         Me.navApplication = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
         Me.navPlan = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.DepartmentDescriptionEditor1 = New Framework.Gui.Editors.DepartmentDescription
         Me.DepartmentLocationIDEditor1 = New Framework.Gui.Editors.DepartmentLocationID
         Me.DepartmentNameEditor1 = New Framework.Gui.Editors.DepartmentName
-        Me.pnlApplication = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlApplication = New Common.ManagedPanel
         Me.ApplicationListPane1 = New ApplicationListPane
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.pnlPlan = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlPlan = New Common.ManagedPanel
         Me.PlanListPane1 = New PlanListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplication.SuspendLayout()
@@ -146,7 +146,7 @@ Partial Friend NotInheritable Class DepartmentView
         Me.DepartmentDescriptionEditor1.Label = "Description"
         Me.DepartmentDescriptionEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DepartmentDescriptionEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DepartmentDescriptionEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.DepartmentDescriptionEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.DepartmentDescriptionEditor1.Location = New System.Drawing.Point(38, 159)
         Me.DepartmentDescriptionEditor1.Multiline = True
         Me.DepartmentDescriptionEditor1.Name = "DepartmentDescriptionEditor1"
@@ -163,7 +163,7 @@ Partial Friend NotInheritable Class DepartmentView
         Me.DepartmentLocationIDEditor1.Label = "Location"
         Me.DepartmentLocationIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DepartmentLocationIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DepartmentLocationIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.DepartmentLocationIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.DepartmentLocationIDEditor1.Location = New System.Drawing.Point(38, 35)
         Me.DepartmentLocationIDEditor1.Name = "DepartmentLocationIDEditor1"
         Me.DepartmentLocationIDEditor1.SelectedValue = 0
@@ -178,7 +178,7 @@ Partial Friend NotInheritable Class DepartmentView
         Me.DepartmentNameEditor1.Label = "Name"
         Me.DepartmentNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DepartmentNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DepartmentNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.DepartmentNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.DepartmentNameEditor1.Location = New System.Drawing.Point(38, 94)
         Me.DepartmentNameEditor1.Multiline = False
         Me.DepartmentNameEditor1.Name = "DepartmentNameEditor1"

@@ -47,7 +47,7 @@ Partial Friend NotInheritable Class DepartmentView
 
             Dim i As Integer
             For i = 0 To PanelManager1.Panels.Count - 1
-                Dim oPanel As ArkitechEBC.Common.ManagedPanel
+                Dim oPanel As Common.ManagedPanel
                 oPanel = PanelManager1.Panels(i)
                 Dim j As Integer
                 For j = 0 To oPanel.Controls.Count - 1
@@ -166,21 +166,21 @@ Partial Friend NotInheritable Class DepartmentView
         Try
             ' If the active control is not an IEditControl, the cast throws and the command does
             ' nothing.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch
         End Try
     End Sub

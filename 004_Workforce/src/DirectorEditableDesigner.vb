@@ -1,5 +1,5 @@
-Imports ArkitechEBC.Common.Forms
-Imports ArkitechEBC.Common.Forms.Designers
+Imports Common.Forms
+Imports Common.Forms.Designers
 Imports System.ComponentModel.Design
 Imports System.ComponentModel
 Imports System.Windows.Forms.Design

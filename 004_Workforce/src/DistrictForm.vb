@@ -11,7 +11,7 @@ Friend NotInheritable Class DistrictForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         AddHandler Me.Load, AddressOf DistrictForm_Load
     End Sub
 
@@ -21,7 +21,7 @@ Friend NotInheritable Class DistrictForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         ' The view gets the district before Load fires, so InitializeView runs with it already
         ' set.
         Me.DistrictView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.DistrictEventArgs(district)))
@@ -51,11 +51,11 @@ Friend NotInheritable Class DistrictForm
         Me.DistrictView1.Delete()
     End Sub
 
-    Public Overrides Sub ShowNext()
+    Public Overrides Sub MoveNext()
         Me.DistrictView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub ShowPrevious()
+    Public Overrides Sub MovePrevious()
         Me.DistrictView1.MoveToPrevious()
     End Sub
 
@@ -63,7 +63,7 @@ Friend NotInheritable Class DistrictForm
         Me.DistrictView1.Print()
     End Sub
 
-    Public Overrides Sub ExportItem()
+    Public Overrides Sub Export()
         Me.DistrictView1.Export()
     End Sub
 
@@ -85,10 +85,10 @@ Friend NotInheritable Class DistrictForm
     Public Overrides Sub Undo()
         Me.DistrictView1.Undo()
     End Sub
-    Public Overrides Sub CutItem()
+    Public Overrides Sub Cut()
         Me.DistrictView1.Cut()
     End Sub
-    Public Overrides Sub CopyItem()
+    Public Overrides Sub Copy()
         Me.DistrictView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -20,7 +20,7 @@ Partial Class DistrictListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DistrictListPane))
-        Me.DistrictList = New ArkitechEBC.Common.OutlookGrid
+        Me.DistrictList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -109,7 +109,7 @@ Partial Class DistrictListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DistrictList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents DistrictList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ShortNameHeader As System.Windows.Forms.ColumnHeader

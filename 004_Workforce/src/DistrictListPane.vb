@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Friend NotInheritable Class DistrictListPane
@@ -81,9 +81,9 @@ Partial Friend NotInheritable Class DistrictListPane
 
     Private Sub LoadReports()
 
-        ' Each call puts "WHERE " in front of _filter, so _filter must hold only a bare condition
+        ' Each call puts "1=1 AND " in front of _filter, so _filter must hold only a bare condition
         ' beforehand, as Reload and Databind set it.
-        _filter = "WHERE " & _filter
+        _filter = "1=1 AND " & _filter
         LoadForm()
 
     End Sub
@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class DistrictListPane
             Dim t As Schema.DistrictTable
             Dim f As New Database.DistrictFacade
 
-            ' With a country filter the query text becomes, for CountryID 7, "WHERE <CountryID
+            ' With a country filter the query text becomes, for CountryID 7, "1=1 AND <CountryID
             ' column> = 7 ORDER BY <Name column>"; without one it is "1=1 ORDER BY <Name column>".
             Dim where As String = "1=1"
             If _filter.Length > 0 Then where = _filter

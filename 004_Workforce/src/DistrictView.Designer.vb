@@ -25,18 +25,18 @@ Partial Class DistrictView
         Me.navApplicant = New DevComponents.DotNetBar.ButtonItem
         Me.navCompany = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.DistrictCountryIDEditor1 = New Framework.Gui.Editors.DistrictCountryID
         Me.DistrictNameEditor1 = New Framework.Gui.Editors.DistrictName
         Me.DistrictShortNameEditor1 = New Framework.Gui.Editors.DistrictShortName
-        Me.pnlApplicant = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlApplicant = New Common.ManagedPanel
         Me.ApplicantListPane1 = New ApplicantListPane
-        Me.pnlCompany = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlCompany = New Common.ManagedPanel
         Me.CompanyListPane1 = New CompanyListPane
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplicant.SuspendLayout()
@@ -132,7 +132,7 @@ Partial Class DistrictView
         Me.DistrictCountryIDEditor1.Label = "C&ountry"
         Me.DistrictCountryIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DistrictCountryIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DistrictCountryIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.DistrictCountryIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.DistrictCountryIDEditor1.Location = New System.Drawing.Point(23, 17)
         Me.DistrictCountryIDEditor1.Name = "DistrictCountryIDEditor1"
         Me.DistrictCountryIDEditor1.SelectedValue = 0
@@ -147,7 +147,7 @@ Partial Class DistrictView
         Me.DistrictNameEditor1.Label = "D&istrict"
         Me.DistrictNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DistrictNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DistrictNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.DistrictNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.DistrictNameEditor1.Location = New System.Drawing.Point(23, 72)
         Me.DistrictNameEditor1.Multiline = False
         Me.DistrictNameEditor1.Name = "DistrictNameEditor1"
@@ -162,7 +162,7 @@ Partial Class DistrictView
         Me.DistrictShortNameEditor1.Label = "Dis&trict Name"
         Me.DistrictShortNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DistrictShortNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DistrictShortNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.DistrictShortNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.DistrictShortNameEditor1.Location = New System.Drawing.Point(23, 130)
         Me.DistrictShortNameEditor1.Multiline = False
         Me.DistrictShortNameEditor1.Name = "DistrictShortNameEditor1"
@@ -240,19 +240,19 @@ Partial Class DistrictView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplicant As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplicant As Common.ManagedPanel
     Friend WithEvents ApplicantListPane1 As ApplicantListPane
     Friend WithEvents navApplicant As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlCompany As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlCompany As Common.ManagedPanel
     Friend WithEvents CompanyListPane1 As CompanyListPane
     Friend WithEvents navCompany As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents DistrictCountryIDEditor1 As Framework.Gui.Editors.DistrictCountryID
     Friend WithEvents DistrictNameEditor1 As Framework.Gui.Editors.DistrictName
     Friend WithEvents DistrictShortNameEditor1 As Framework.Gui.Editors.DistrictShortName

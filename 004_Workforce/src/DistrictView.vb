@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports Database
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Class DistrictView

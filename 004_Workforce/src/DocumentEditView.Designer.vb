@@ -22,8 +22,8 @@ Partial Friend Class DocumentEditView
 		Me.NavigationPanel = New DevComponents.DotNetBar.ItemPanel()
 		Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem()
 		Me.LogNavItem = New DevComponents.DotNetBar.ButtonItem()
-		Me.MainPanels = New ArkitechEBC.Common.PanelManager()
-		Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel()
+		Me.MainPanels = New Common.PanelManager()
+		Me.GeneralPanel = New Common.ManagedPanel()
 		Me.ViewButton = New System.Windows.Forms.Button()
 		Me.FileButton = New System.Windows.Forms.Button()
 		Me.CommentsEditor = New Framework.Gui.Editors.DocumentComments()
@@ -35,9 +35,9 @@ Partial Friend Class DocumentEditView
 		Me.IsVoidEditor = New Framework.Gui.Editors.DocumentIsVoid()
 		Me.NameEditor = New Framework.Gui.Editors.DocumentName()
 		Me.NumberEditor = New Framework.Gui.Editors.DocumentNumber()
-		Me.pnlLog = New ArkitechEBC.Common.ManagedPanel()
+		Me.pnlLog = New Common.ManagedPanel()
 		Me.LogList = New LogListPane()
-		Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+		Me.FocusProvider = New Common.XPFocusProvider(Me.components)
 		Me.MainPanels.SuspendLayout()
 		Me.GeneralPanel.SuspendLayout()
 		Me.pnlLog.SuspendLayout()
@@ -140,7 +140,7 @@ Partial Friend Class DocumentEditView
 		Me.CommentsEditor.Label = "Comments"
 		Me.CommentsEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.CommentsEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.CommentsEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.CommentsEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.CommentsEditor.Location = New System.Drawing.Point(29, 332)
 		Me.CommentsEditor.Multiline = True
 		Me.CommentsEditor.Name = "DocumentComments1"
@@ -157,7 +157,7 @@ Partial Friend Class DocumentEditView
 		Me.DocumentTypeEditor.Label = "Document Type"
 		Me.DocumentTypeEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.DocumentTypeEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.DocumentTypeEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.DocumentTypeEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.DocumentTypeEditor.Location = New System.Drawing.Point(24, 104)
 		Me.DocumentTypeEditor.Name = "DocumentDocumentTypeID1"
 		Me.DocumentTypeEditor.SelectedValue = 0
@@ -174,7 +174,7 @@ Partial Friend Class DocumentEditView
 		Me.EmployeeEditor.Label = "Employee"
 		Me.EmployeeEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.EmployeeEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.EmployeeEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.EmployeeEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.EmployeeEditor.Location = New System.Drawing.Point(24, 58)
 		Me.EmployeeEditor.Name = "DocumentEmployeeID1"
 		Me.EmployeeEditor.SelectedValue = 0
@@ -192,7 +192,7 @@ Partial Friend Class DocumentEditView
 		Me.ExpirationDateEditor.Label = "Expires"
 		Me.ExpirationDateEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.ExpirationDateEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.ExpirationDateEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.ExpirationDateEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.ExpirationDateEditor.Location = New System.Drawing.Point(220, 212)
 		Me.ExpirationDateEditor.Name = "DocumentExpirationDate1"
 		Me.ExpirationDateEditor.Size = New System.Drawing.Size(185, 40)
@@ -207,7 +207,7 @@ Partial Friend Class DocumentEditView
 		Me.FileUrlEditor.Label = "File Reference"
 		Me.FileUrlEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.FileUrlEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.FileUrlEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.FileUrlEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.FileUrlEditor.Location = New System.Drawing.Point(29, 271)
 		Me.FileUrlEditor.Multiline = False
 		Me.FileUrlEditor.Name = "DocumentFileURL1"
@@ -238,7 +238,7 @@ Partial Friend Class DocumentEditView
 		Me.NameEditor.Label = "Name"
 		Me.NameEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.NameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.NameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.NameEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.NameEditor.Location = New System.Drawing.Point(27, 155)
 		Me.NameEditor.Multiline = False
 		Me.NameEditor.Name = "DocumentName1"
@@ -253,7 +253,7 @@ Partial Friend Class DocumentEditView
 		Me.NumberEditor.Label = "Document Number"
 		Me.NumberEditor.LabelFont = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.NumberEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.NumberEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+		Me.NumberEditor.LabelOrientation = Common.LabelOrientation.Horizontal
 		Me.NumberEditor.Location = New System.Drawing.Point(27, 212)
 		Me.NumberEditor.Multiline = False
 		Me.NumberEditor.Name = "DocumentNumber1"
@@ -294,13 +294,13 @@ Partial Friend Class DocumentEditView
 
 	End Sub
 	Friend WithEvents NavigationPanel As DevComponents.DotNetBar.ItemPanel
-	Friend WithEvents MainPanels As ArkitechEBC.Common.PanelManager
-	Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
-	Friend WithEvents pnlLog As ArkitechEBC.Common.ManagedPanel
+	Friend WithEvents MainPanels As Common.PanelManager
+	Friend WithEvents GeneralPanel As Common.ManagedPanel
+	Friend WithEvents pnlLog As Common.ManagedPanel
 	Friend WithEvents LogList As LogListPane
 	Friend WithEvents LogNavItem As DevComponents.DotNetBar.ButtonItem
 	Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-	Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+	Friend WithEvents FocusProvider As Common.XPFocusProvider
 	Friend WithEvents CommentsEditor As Framework.Gui.Editors.DocumentComments
 	Friend WithEvents DocumentTypeEditor As Framework.Gui.Editors.DocumentDocumentTypeID
 	Friend WithEvents EmployeeEditor As Framework.Gui.Editors.DocumentEmployeeID

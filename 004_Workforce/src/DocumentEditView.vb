@@ -46,7 +46,7 @@ Friend NotInheritable Class DocumentEditView
 		' Cycle through all editor controls and call their Databind() function
 
 		For panelIndex As Integer = 0 To MainPanels.Panels.Count - 1
-			Dim item As ArkitechEBC.Common.ManagedPanel = CType(MainPanels.Panels(panelIndex), ArkitechEBC.Common.ManagedPanel)
+			Dim item As Common.ManagedPanel = CType(MainPanels.Panels(panelIndex), Common.ManagedPanel)
 			For controlIndex As Integer = 0 To item.Controls.Count - 1
 				Dim ctrl As Control = item.Controls(controlIndex)
 				Try
@@ -201,7 +201,7 @@ Friend NotInheritable Class DocumentEditView
 	Public Overrides Sub Cut()
 		Try
 			' This only has an effect when the focused control implements IEditControl.
-			Dim ctrl As ArkitechEBC.Common.IEditControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+			Dim ctrl As Common.IEditControl = CType(Me.ActiveControl, Common.IEditControl)
 			ctrl.Cut()
 		Catch ex As Exception
 		End Try
@@ -209,7 +209,7 @@ Friend NotInheritable Class DocumentEditView
 
 	Public Overrides Sub Copy()
 		Try
-			Dim ctrl As ArkitechEBC.Common.IEditControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+			Dim ctrl As Common.IEditControl = CType(Me.ActiveControl, Common.IEditControl)
 			ctrl.Copy()
 		Catch ex As Exception
 		End Try
@@ -217,7 +217,7 @@ Friend NotInheritable Class DocumentEditView
 
 	Public Overrides Sub Paste()
 		Try
-			Dim ctrl As ArkitechEBC.Common.IEditControl = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+			Dim ctrl As Common.IEditControl = CType(Me.ActiveControl, Common.IEditControl)
 			ctrl.Paste()
 		Catch ex As Exception
 		End Try

@@ -12,7 +12,7 @@ Friend NotInheritable Class DocumentForm
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         AddHandler Me.Load, AddressOf DocumentForm_Load
     End Sub
 
@@ -22,7 +22,7 @@ Friend NotInheritable Class DocumentForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         ' The record reaches the view here, before Load fires, so InitializeView later runs with
         ' it already set.
         Me.DocumentView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.DocumentEventArgs(document)))
@@ -52,18 +52,18 @@ Friend NotInheritable Class DocumentForm
         Me.DocumentView1.Delete()
     End Sub
 
-    Public Overrides Sub ShowNext()
+    Public Overrides Sub MoveNext()
         Me.DocumentView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub ShowPrevious()
+    Public Overrides Sub MovePrevious()
         Me.DocumentView1.MoveToPrevious()
     End Sub
 
     Public Overrides Sub Print()
         Me.DocumentView1.Print()
     End Sub
-    Public Overrides Sub ExportItem()
+    Public Overrides Sub Export()
         Me.DocumentView1.Export()
     End Sub
 
@@ -85,10 +85,10 @@ Friend NotInheritable Class DocumentForm
     Public Overrides Sub Undo()
         Me.DocumentView1.Undo()
     End Sub
-    Public Overrides Sub CutItem()
+    Public Overrides Sub Cut()
         Me.DocumentView1.Cut()
     End Sub
-    Public Overrides Sub CopyItem()
+    Public Overrides Sub Copy()
         Me.DocumentView1.Copy()
     End Sub
     Public Overrides Sub Paste()

@@ -2,7 +2,7 @@
 Partial Class DocumentListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents DocumentList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents DocumentList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents CommentsHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
@@ -41,7 +41,7 @@ Partial Class DocumentListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DocumentListPane))
-        Me.DocumentList = New ArkitechEBC.Common.OutlookGrid
+        Me.DocumentList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

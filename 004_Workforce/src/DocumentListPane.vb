@@ -153,7 +153,7 @@ Partial Friend NotInheritable Class DocumentListPane
             If _WhereClause.Length > 0 Then
                 strWhere = _WhereClause
             End If
-            strWhere = strWhere & " AND " & Database.Columns.Document.Name
+            strWhere = strWhere & " ORDER BY " & Database.Columns.Document.Name
 
             documentss = oDocumentFacade.GetDocumentTableWhere(strWhere)
 

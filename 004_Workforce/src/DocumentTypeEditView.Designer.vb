@@ -3,13 +3,13 @@ Partial Friend NotInheritable Class DocumentTypeEditView
     Inherits Framework.Gui.DocumentTypeBaseView
 
     Friend WithEvents NavigationPanel As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelSwitcher As DratetixEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents DocumentPanel As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelSwitcher As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
+    Friend WithEvents DocumentPanel As Common.ManagedPanel
     Friend WithEvents DocumentList As DocumentListPane
     Friend WithEvents DocumentNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents DescriptionEditor As Framework.Gui.Editors.DocumentTypeDescription
     Friend WithEvents NameEditor As Framework.Gui.Editors.DocumentTypeName
 
@@ -35,13 +35,13 @@ Partial Friend NotInheritable Class DocumentTypeEditView
         Me.NavigationPanel = New DevComponents.DotNetBar.ItemPanel
         Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.DocumentNavItem = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelSwitcher = New DratetixEBC.Common.PanelManager
-        Me.GeneralPanel = New DratetixEBC.Common.ManagedPanel
+        Me.PanelSwitcher = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.DescriptionEditor = New Framework.Gui.Editors.DocumentTypeDescription
         Me.NameEditor = New Framework.Gui.Editors.DocumentTypeName
-        Me.DocumentPanel = New DratetixEBC.Common.ManagedPanel
+        Me.DocumentPanel = New Common.ManagedPanel
         Me.DocumentList = New DocumentListPane
-        Me.FocusProvider = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.PanelSwitcher.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.DocumentPanel.SuspendLayout()
@@ -116,7 +116,7 @@ Partial Friend NotInheritable Class DocumentTypeEditView
         Me.DescriptionEditor.Label = "Description: "
         Me.DescriptionEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DescriptionEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.DescriptionEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.DescriptionEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.DescriptionEditor.Location = New System.Drawing.Point(25, 91)
         Me.DescriptionEditor.Multiline = True
         Me.DescriptionEditor.Name = "DocumentTypeDescriptionEditor1"
@@ -131,7 +131,7 @@ Partial Friend NotInheritable Class DocumentTypeEditView
         Me.NameEditor.Label = "Name: "
         Me.NameEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.NameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.NameEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.NameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.NameEditor.Location = New System.Drawing.Point(25, 29)
         Me.NameEditor.Multiline = False
         Me.NameEditor.Name = "DocumentTypeNameEditor1"

@@ -1,5 +1,4 @@
-Imports DratetixEBC.Common, Framework.Gui, Framework
-Imports Common
+Imports Common, Framework.Gui, Framework
 
 Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
 
@@ -65,9 +64,9 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
             Next
         Next
 
-        ' The filter uses the current DocumentType, not e; an ID of 7 gives " Where DocumentTypeID
+        ' The filter uses the current DocumentType, not e; an ID of 7 gives "DocumentTypeID
         ' = 7".
-        DocumentList.Reload(" Where DocumentTypeID = " & DocumentType.DocumentTypeID.ToString())
+        DocumentList.Reload("DocumentTypeID = " & DocumentType.DocumentTypeID.ToString())
 
     End Sub
 

@@ -11,7 +11,7 @@ Friend NotInheritable Class DocumentTypeForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         AddHandler Me.Load, AddressOf DocumentTypeForm_Load
     End Sub
     Public Sub New(ByVal documentType As Common.Business.DocumentType)
@@ -20,7 +20,7 @@ Friend NotInheritable Class DocumentTypeForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.InitializeRecordForm("ThePng")
+        Me.Title = "ThePng"
         ' The document type reaches the view before Load fires, so InitializeView runs with it
         ' already set.
         Me.DocumentTypeView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.DocumentTypeEventArgs(documentType)))
@@ -50,11 +50,11 @@ Friend NotInheritable Class DocumentTypeForm
         Me.DocumentTypeView1.Delete()
     End Sub
 
-    Public Overrides Sub ShowNext()
+    Public Overrides Sub MoveNext()
         Me.DocumentTypeView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub ShowPrevious()
+    Public Overrides Sub MovePrevious()
         Me.DocumentTypeView1.MoveToPrevious()
     End Sub
 
@@ -62,7 +62,7 @@ Friend NotInheritable Class DocumentTypeForm
         Me.DocumentTypeView1.Print()
     End Sub
 
-    Public Overrides Sub ExportItem()
+    Public Overrides Sub Export()
         Me.DocumentTypeView1.Export()
     End Sub
 
@@ -82,10 +82,10 @@ Friend NotInheritable Class DocumentTypeForm
     Public Overrides Sub Undo()
         Me.DocumentTypeView1.Undo()
     End Sub
-    Public Overrides Sub CutItem()
+    Public Overrides Sub Cut()
         Me.DocumentTypeView1.Cut()
     End Sub
-    Public Overrides Sub CopyItem()
+    Public Overrides Sub Copy()
         Me.DocumentTypeView1.Copy()
     End Sub
     Public Overrides Sub Paste()

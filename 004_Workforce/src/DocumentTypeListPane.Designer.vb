@@ -20,7 +20,7 @@ Partial Class DocumentTypeListPane
   Private Sub InitializeComponent()
     Me.components = New System.ComponentModel.Container
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DocumentTypeListPane))
-    Me.DocumentTypeList = New DratetixEBC.Common.OutlookGrid
+    Me.DocumentTypeList = New Common.OutlookGrid
     Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
     Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
     Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -110,7 +110,7 @@ Partial Class DocumentTypeListPane
 
   End Sub
 
-  Friend WithEvents DocumentTypeList As DratetixEBC.Common.OutlookGrid
+  Friend WithEvents DocumentTypeList As Common.OutlookGrid
   Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
   Friend WithEvents DescriptionHeader As System.Windows.Forms.ColumnHeader
   Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader

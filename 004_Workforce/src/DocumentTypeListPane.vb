@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 Imports System.Windows.Forms
 Imports Framework.Gui
 
@@ -37,7 +37,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
   End Sub
 
   Private Sub FirstDatabind()
-    Me.sql = " Order By " + DocumentType.NameColumn.Name + Me.sql
+    Me.sql = "1=1 AND " + Me.sql
     Me.TableRefresh()
   End Sub
 
@@ -57,10 +57,10 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
       Dim dt As Schema.DocumentTypeTable
       Dim df As Database.DocumentTypeFacade = New Database.DocumentTypeFacade
 
-      Dim myWhere As String = " Where " + _
+      Dim myWhere As String = "0 < " + _
                               Database.Columns.DocumentType.DocumentTypeID
-      ' A non-empty filter replaces the default clause entirely, so it must carry its own " Where
-      ' ..." text. For example, " Where X" becomes " Where X Order By Name".
+      ' A non-empty filter replaces the default clause entirely. For example, "X" becomes
+      ' "1=1 AND X Order By Name".
       If sql.Length > 0 Then
         myWhere = sql
       End If

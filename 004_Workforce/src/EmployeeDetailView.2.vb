@@ -153,7 +153,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
             ' The document is built for the Employee current at click time. Any exception while
             ' opening it is caught, so the link click then shows nothing.
             Dim dlg As New EmployeeOfferDocument(Employee)
-            dlg.Execute()
+            dlg.Generate()
 
         Catch ex As Exception
         End Try
@@ -162,7 +162,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     Private Sub ShowSummaryReport()
         Try
             Dim dlg As New EmployeeSummaryLauncher(Employee)
-            dlg.Execute()
+            dlg.Generate()
 
         Catch ex As Exception
         End Try
@@ -212,21 +212,21 @@ Partial Friend NotInheritable Class EmployeeDetailView
             ' Cut, Copy and Paste act on the focused control. If no control has focus, or the
             ' focused control doesn't implement IEditControl, the call ends in the catch and
             ' nothing happens.
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub
@@ -263,7 +263,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
             ' The separation date is hidden only when the status combo's selected value equals 25;
             ' every other value shows it. If the cast or the comparison throws, the catch leaves
             ' the editor's visibility as it was.
-            If CType(StatusEditor, ArkitechEBC.Common.XPComboLabel).SelectedValue = 25 Then
+            If CType(StatusEditor, Common.XPComboLabel).SelectedValue = 25 Then
                 SeparationDateEditor.Visible = False
             Else
                 SeparationDateEditor.Visible = True

@@ -5,26 +5,6 @@ Imports Framework.Gui
 Partial Friend NotInheritable Class EmployeeDetailView
     Inherits EmployeeBaseView
 
-  Friend WithEvents detailNav As DevComponents.DotNetBar.ButtonItem
-  Friend WithEvents contactNav As DevComponents.DotNetBar.ButtonItem
-  Friend WithEvents commentNav As DevComponents.DotNetBar.ButtonItem
-  Friend WithEvents detailPanel As IxteRia.Common.ManagedPanel
-  Friend WithEvents contactPanel As IxteRia.Common.ManagedPanel
-  Friend WithEvents commentPanel As IxteRia.Common.ManagedPanel
-  Friend WithEvents label1 As Label
-  Friend WithEvents xpLine1 As SeparatorLine
-  Friend WithEvents positionNav As DevComponents.DotNetBar.ButtonItem
-  Friend WithEvents positionPanel As IxteRia.Common.ManagedPanel
-  Friend WithEvents label2 As Label
-  Friend WithEvents xpLine2 As SeparatorLine
-  Friend WithEvents label3 As Label
-  Friend WithEvents xpLine3 As SeparatorLine
-  Friend WithEvents successionPanel As IxteRia.Common.ManagedPanel
-  Friend WithEvents xpCaption1 As CaptionControl
-  Friend WithEvents toolTip1 As ToolTip
-  Friend WithEvents agreementLink As LinkLabel
-  Friend WithEvents separationLink As LinkLabel
-
 #Region " Initialize Form "
 
   Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs)
@@ -66,6 +46,26 @@ Partial Friend NotInheritable Class EmployeeDetailView
     AddHandler positionNav.Click, AddressOf OnPanelFiveSelected
     AddHandler contactNav.Click, AddressOf OnPanelFourSelected
 
+    ' Letters, the status change and the combos' add-new buttons
+    AddHandler _agreementLink.LinkClicked, AddressOf OnFirstLinkClicked
+    AddHandler _separationLink.LinkClicked, AddressOf OnSecondLinkClicked
+    AddHandler StatusEditor.SelectedValueChanged, AddressOf OnCategoryChanged
+    AddHandler StatusEditor.AddNewItemClicked, AddressOf OnDialogOneClicked
+    AddHandler CityIdEditor.AddNewItemClicked, AddressOf OnDialogTwoClicked
+    AddHandler CodeEditor.AddNewItemClicked, AddressOf OnDialogThreeClicked
+    AddHandler DepartmentIdEditor.AddNewItemClicked, AddressOf OnDialogFourClicked
+    AddHandler DistrictEditor.AddNewItemClicked, AddressOf OnDialogFiveClicked
+    AddHandler GenderTypeEditor.AddNewItemClicked, AddressOf OnDialogSixClicked
+    AddHandler LaborerEditor.AddNewItemClicked, AddressOf OnDialogSevenClicked
+    AddHandler LocationEditor.AddNewItemClicked, AddressOf OnDialogEightClicked
+    AddHandler MobilityTypeEditor.AddNewItemClicked, AddressOf OnDialogNineClicked
+    AddHandler PlanEditor.AddNewItemClicked, AddressOf OnDialogTenClicked
+    AddHandler PositionEditor.AddNewItemClicked, AddressOf OnDialogElevenClicked
+    AddHandler ReferenceEditor.AddNewItemClicked, AddressOf OnDialogTwelveClicked
+    AddHandler SupervisorEditor.AddNewItemClicked, AddressOf OnDialogThirteenClicked
+    AddHandler VeteranTypeEditor.AddNewItemClicked, AddressOf OnDialogFourteenClicked
+    AddHandler W4StatusEditor.AddNewItemClicked, AddressOf OnDialogFifteenClicked
+
   End Sub
 
   ''' <summary>
@@ -75,7 +75,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
   Private Sub Databind(ByVal Sender As Object, ByVal e As EmployeeEventArgs)
     If Not Me.DesignMode Then
       Dim p As Integer
-      Dim mp As IxteRia.Common.ManagedPanel
+      Dim mp As Common.ManagedPanel
       Dim ctrl As Control
 
       ' Rebind new employee data To screen
@@ -180,7 +180,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
       ' Pending window messages are processed here, so other event handlers can run before the
       ' assignments below.
-      Application.DoEvents()
+      System.Windows.Forms.Application.DoEvents()
 
       ' put all TextBox data into the Employee object
       Employee.CityID = CityID
@@ -235,7 +235,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
       Employee.ZipCode = GetZipCodeEditor().Text
 
-      Application.DoEvents()
+      System.Windows.Forms.Application.DoEvents()
 
     Catch ex As Exception
       ' suppress invalid validation

@@ -15,7 +15,7 @@ Partial Friend NotInheritable Class EmployeeForm
 
         'Add any initialization after the InitializeComponent() call.
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("EmployeeView")
+        Me.Title = "EmployeeView"
 
         AddHandler Me.Load, AddressOf Me.EmployeeForm_Load
     End Sub
@@ -27,7 +27,7 @@ Partial Friend NotInheritable Class EmployeeForm
         Me.InitializeComponent()
 
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("EmployeeView")
+        Me.Title = "EmployeeView"
 
         Me.EmployeeView1.NotifyChange(Me, New ChangeEventArgs(New EmployeeEventArgs(employee)))
 
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class EmployeeForm
     ''' Closes the View window 
     ''' </summary>
     ''' <remarks>Used for closing of window on exit</remarks>
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class EmployeeForm
         Me.EmployeeView1.NotifyChange(Me, New ChangeEventArgs(New EmployeeEventArgs(New Employee)))
     End Sub
 
-    Public Overrides Sub MenuDelete()
+    Public Overrides Sub Delete()
         Me.EmployeeView1.Delete()
     End Sub
 
@@ -72,18 +72,18 @@ Partial Friend NotInheritable Class EmployeeForm
         Me.EmployeeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub MenuPrint()
+    Public Overrides Sub Print()
         Me.EmployeeView1.Print()
     End Sub
 
-    Public Overrides Sub Export16()
+    Public Overrides Sub Export()
         Me.EmployeeView1.Export()
     End Sub
 
     Public Overrides Sub SaveAndClose()
         Me.EmployeeView1.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), Microsoft.VisualBasic.AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -96,15 +96,15 @@ Partial Friend NotInheritable Class EmployeeForm
 
 #Region "EditMenu"
 
-    Public Overrides Sub Cut16()
+    Public Overrides Sub Cut()
         Me.EmployeeView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy16()
+    Public Overrides Sub Copy()
         Me.EmployeeView1.Copy()
     End Sub
 
-    Public Overrides Sub MenuPaste()
+    Public Overrides Sub Paste()
         Me.EmployeeView1.Paste()
     End Sub
 
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class EmployeeForm
         Me.EmployeeView1.Refresh()
     End Sub
 
-    Public Overrides Sub MenuUndo()
+    Public Overrides Sub Undo()
         Me.EmployeeView1.Undo()
     End Sub
 

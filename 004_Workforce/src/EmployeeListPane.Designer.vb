@@ -2,7 +2,7 @@
 Partial Class EmployeeListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents EmployeeList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents EmployeeList As Common.OutlookGrid
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
@@ -28,7 +28,7 @@ Partial Class EmployeeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(EmployeeListPane))
-        Me.EmployeeList = New DratetixEBC.Common.OutlookGrid
+        Me.EmployeeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

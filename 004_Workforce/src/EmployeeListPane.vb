@@ -3,8 +3,7 @@ Imports Framework.Gui
 Imports Common
 Imports Common.Business
 Imports Common.Globals
-Imports DratetixEBC.Common
-Imports DratetixEBC.Common.Reports
+Imports Common.Reports
 Imports Database
 
 ''' <summary>

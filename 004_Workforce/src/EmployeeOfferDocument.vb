@@ -93,7 +93,7 @@ Friend NotInheritable Class EmployeeOfferDocument
 
                     Dim increaseValue As Double = Convert.ToDouble(.numSalary.Value)
 
-                    If .chkHourly.Checked Then
+                    If .rbHourly.Checked Then
                         increaseValue = Convert.ToDouble(.numHourlyRate.Value)
                     End If
 

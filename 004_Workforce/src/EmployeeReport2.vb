@@ -1,5 +1,5 @@
-Imports ArkitechEBC.Common
-Imports ArkitechEBC.Common.Reports
+Imports Common
+Imports Common.Reports
 Imports Framework
 
 ''' <summary>
@@ -87,7 +87,7 @@ Friend Class EmployeeReport2
     ''' goes to an ErrorDialog, and Finally still closes the form.
     ''' </summary>
     Protected Overrides Sub InitializeRows()
-        Dim frm As New ProgressForm(Me.Name)
+        Dim frm As New Framework.Reports.ProgressForm(Me.Name)
         Try
 
             ' OrderBy is rebuilt on every call, so any value set before this point is replaced.
@@ -187,7 +187,7 @@ Friend Class EmployeeReport2
             Next
 
         Catch ex As Exception
-            Dim msg As New ErrorDialog(ex.Message)
+            Dim msg As New Framework.Reports.ErrorDialog(ex.Message)
             msg.ShowDialog()
         Finally
             frm.ShowStatus("Finished....", False)

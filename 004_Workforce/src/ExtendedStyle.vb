@@ -10,7 +10,7 @@ Friend NotInheritable Class ExtendedStyle
         extraSettings = New CalendarSettings(bcntr)
     End Sub
 
-    Public Function GetExtraSettings() As CalendarSettings
+    Public Function GetScale() As CalendarSettings
         Return extraSettings
     End Function
 End Class

@@ -6,7 +6,7 @@ Friend NotInheritable Class FlagTextEventArgs
     Inherits EventArgs
 
     Private _flag As Boolean = False
-    Private _message As String = StringTable.dnn(-2086214999)
+    Private _message As String = StringTable.GetString(-2086214999)
 
     Public Sub New()
     End Sub

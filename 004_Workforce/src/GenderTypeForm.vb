@@ -15,7 +15,7 @@ Partial Friend NotInheritable Class GenderTypeForm
 
         'Add any initialization after the InitializeComponent() call.
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("GenderTypeView")
+        Me.Title = "GenderTypeView"
 
         AddHandler Me.Load, AddressOf Me.GenderTypeForm_Load
     End Sub
@@ -27,7 +27,7 @@ Partial Friend NotInheritable Class GenderTypeForm
         Me.InitializeComponent()
 
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("GenderTypeView")
+        Me.Title = "GenderTypeView"
 
         Me.GenderTypeView1.NotifyChange(Me, New ChangeEventArgs(New GenderTypeEventArgs(genderType)))
 
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class GenderTypeForm
     ''' Closes the View window 
     ''' </summary>
     ''' <remarks>Used for closing of window on exit</remarks>
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class GenderTypeForm
         Me.GenderTypeView1.NotifyChange(Me, New ChangeEventArgs(New GenderTypeEventArgs(New GenderType)))
     End Sub
 
-    Public Overrides Sub MenuDelete()
+    Public Overrides Sub Delete()
         Me.GenderTypeView1.Delete()
     End Sub
 
@@ -72,18 +72,18 @@ Partial Friend NotInheritable Class GenderTypeForm
         Me.GenderTypeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub MenuPrint()
+    Public Overrides Sub Print()
         Me.GenderTypeView1.Print()
     End Sub
 
-    Public Overrides Sub Export17()
+    Public Overrides Sub Export()
         Me.GenderTypeView1.Export()
     End Sub
 
     Public Overrides Sub SaveAndClose()
         Me.GenderTypeView1.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), Microsoft.VisualBasic.AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -96,15 +96,15 @@ Partial Friend NotInheritable Class GenderTypeForm
 
 #Region "EditMenu"
 
-    Public Overrides Sub Cut17()
+    Public Overrides Sub Cut()
         Me.GenderTypeView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy17()
+    Public Overrides Sub Copy()
         Me.GenderTypeView1.Copy()
     End Sub
 
-    Public Overrides Sub MenuPaste()
+    Public Overrides Sub Paste()
         Me.GenderTypeView1.Paste()
     End Sub
 
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class GenderTypeForm
         Me.GenderTypeView1.Refresh()
     End Sub
 
-    Public Overrides Sub MenuUndo()
+    Public Overrides Sub Undo()
         Me.GenderTypeView1.Undo()
     End Sub
 

@@ -17,7 +17,7 @@ Partial Class GenderTypeListPane
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents Grid As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents Grid As Common.OutlookGrid
     Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents NewItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FirstSeparator As System.Windows.Forms.ToolStripSeparator
@@ -31,7 +31,7 @@ Partial Class GenderTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GenderTypeListPane))
-        Me.Grid = New DratetixEBC.Common.OutlookGrid
+        Me.Grid = New Common.OutlookGrid
         Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.NewItem = New System.Windows.Forms.ToolStripMenuItem
         Me.FirstSeparator = New System.Windows.Forms.ToolStripSeparator

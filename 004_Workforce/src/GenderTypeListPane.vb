@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Imports Database
@@ -56,7 +56,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
     Private Sub ApplyFilter()
         ' The fixed prefix from the string table goes in front of whatever clause is currently
         ' held.
-        _whereClause = StringTable.dnn(-2086228163) & _whereClause
+        _whereClause = StringTable.GetString(-2086228163) & _whereClause
         RefreshPage()
     End Sub
 
@@ -82,14 +82,14 @@ Partial Friend NotInheritable Class GenderTypeListPane
 
             Dim filterFacade As New Database.GenderTypeFacade
             Dim filterTable As Schema.GenderTypeTable
-            sqlFilter = String.Empty
+            sqlFilter = "1=1"
 
             If _whereClause.Length > 0 Then
                 sqlFilter = _whereClause
             End If
 
             ' The sort is always appended, so any filter text must not carry its own ORDER BY;
-            ' with no filter only the sort is sent.
+            ' with no filter "1=1" and the sort are sent.
             sqlFilter = sqlFilter & " ORDER BY " & Database.Columns.GenderType.Name
 
             filterTable = filterFacade.GetGenderTypeTableWhere(sqlFilter)

@@ -3,16 +3,16 @@ Partial Friend NotInheritable Class GenderTypeView
     Inherits Framework.Gui.GenderTypeBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplicant As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplicant As Common.ManagedPanel
     Friend WithEvents ApplicantListPane1 As ApplicantListPane
     Friend WithEvents navApplicant As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents GenderTypeNameEditor1 As Framework.Gui.Editors.GenderTypeName
 
     Private components As System.ComponentModel.IContainer
@@ -31,14 +31,14 @@ Partial Friend NotInheritable Class GenderTypeView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
         Me.navApplicant = New DevComponents.DotNetBar.ButtonItem()
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.GenderTypeNameEditor1 = New Framework.Gui.Editors.GenderTypeName()
-        Me.pnlApplicant = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlApplicant = New Common.ManagedPanel()
         Me.ApplicantListPane1 = New ApplicantListPane()
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlEmployee = New Common.ManagedPanel()
         Me.EmployeeListPane1 = New EmployeeListPane()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplicant.SuspendLayout()
@@ -121,7 +121,7 @@ Partial Friend NotInheritable Class GenderTypeView
         Me.GenderTypeNameEditor1.Label = ""
         Me.GenderTypeNameEditor1.LabelFont = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GenderTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GenderTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GenderTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.GenderTypeNameEditor1.Location = New System.Drawing.Point(26, 32)
         Me.GenderTypeNameEditor1.Multiline = False
         Me.GenderTypeNameEditor1.Name = ""

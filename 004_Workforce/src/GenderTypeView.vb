@@ -2,8 +2,8 @@ Imports Framework.EmployeeDataService
 Imports Framework.Gui
 Imports Framework.Gui.Editors
 Imports DevComponents.DotNetBar
-Imports ArkitechEBC.Common.Trace
-Imports ArkitechEBC.Common
+Imports Common.Trace
+Imports Common
 Imports System.ComponentModel
 Imports Framework.EmploymentInformationService
 
@@ -70,8 +70,8 @@ Partial Friend NotInheritable Class GenderTypeView
       Next intJ
     Next intI
 
-    ApplicantListPane1.Reload("" & GenderType.GenderTypeID.ToString())
-    EmployeeListPane1.Reload("" & GenderType.GenderTypeID.ToString())
+    ApplicantListPane1.Reload("GenderTypeID=" & GenderType.GenderTypeID.ToString())
+    EmployeeListPane1.Reload("GenderTypeID=" & GenderType.GenderTypeID.ToString())
   End Sub
 
   Private Sub GenderTypeView_GenderTypeValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)

@@ -16,14 +16,14 @@ Partial Friend NotInheritable Class GrantEditView
         Me.components = New System.ComponentModel.Container()
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.GrantEligibilityDateEditor1 = New Framework.Gui.Editors.GrantEligibilityDate()
         Me.GrantEmployeeIDEditor1 = New Framework.Gui.Editors.GrantEmployeeID()
         Me.GrantIsEnrolledEditor1 = New Framework.Gui.Editors.GrantIsEnrolled()
         Me.GrantNotesEditor1 = New Framework.Gui.Editors.GrantNotes()
         Me.GrantValueEditor1 = New Framework.Gui.Editors.GrantValue()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -95,7 +95,7 @@ Partial Friend NotInheritable Class GrantEditView
         Me.GrantEligibilityDateEditor1.Label = StringTable.GetString(-2086249403)
         Me.GrantEligibilityDateEditor1.LabelFont = New System.Drawing.Font(StringTable.GetString(-2086219180), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GrantEligibilityDateEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GrantEligibilityDateEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GrantEligibilityDateEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.GrantEligibilityDateEditor1.Location = New System.Drawing.Point(208, 20)
         Me.GrantEligibilityDateEditor1.Name = StringTable.GetString(-2086249412)
         Me.GrantEligibilityDateEditor1.Size = New System.Drawing.Size(185, 40)
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class GrantEditView
         Me.GrantEmployeeIDEditor1.Label = StringTable.GetString(-2086211003)
         Me.GrantEmployeeIDEditor1.LabelFont = New System.Drawing.Font(StringTable.GetString(-2086219180), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GrantEmployeeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GrantEmployeeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GrantEmployeeIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.GrantEmployeeIDEditor1.Location = New System.Drawing.Point(29, 80)
         Me.GrantEmployeeIDEditor1.Name = StringTable.GetString(-2086249442)
         Me.GrantEmployeeIDEditor1.SelectedValue = 0
@@ -135,7 +135,7 @@ Partial Friend NotInheritable Class GrantEditView
         Me.GrantNotesEditor1.Label = StringTable.GetString(-2086249278)
         Me.GrantNotesEditor1.LabelFont = New System.Drawing.Font(StringTable.GetString(-2086219180), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GrantNotesEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GrantNotesEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GrantNotesEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.GrantNotesEditor1.Location = New System.Drawing.Point(29, 207)
         Me.GrantNotesEditor1.Multiline = True
         Me.GrantNotesEditor1.Name = StringTable.GetString(-2086249290)
@@ -154,7 +154,7 @@ Partial Friend NotInheritable Class GrantEditView
         Me.GrantValueEditor1.Label = StringTable.GetString(-2086249298)
         Me.GrantValueEditor1.LabelFont = New System.Drawing.Font(StringTable.GetString(-2086219180), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GrantValueEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.GrantValueEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.GrantValueEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.GrantValueEditor1.Location = New System.Drawing.Point(29, 141)
         Me.GrantValueEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.GrantValueEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -178,10 +178,10 @@ Partial Friend NotInheritable Class GrantEditView
     End Sub
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents GrantEligibilityDateEditor1 As Framework.Gui.Editors.GrantEligibilityDate
     Friend WithEvents GrantEmployeeIDEditor1 As Framework.Gui.Editors.GrantEmployeeID
     Friend WithEvents GrantIsEnrolledEditor1 As Framework.Gui.Editors.GrantIsEnrolled

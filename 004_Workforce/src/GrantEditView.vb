@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 Imports Database
 
 Friend NotInheritable Class GrantEditView
@@ -63,7 +63,7 @@ Friend NotInheritable Class GrantEditView
         ' is never cancelled.
         Try
             Dim EmployeeID As Integer
-            EmployeeID = CType(Me.GrantEmployeeIDEditor1, ArkitechEBC.Common.XPComboLabel).SelectedValue
+            EmployeeID = CType(Me.GrantEmployeeIDEditor1, Common.XPComboLabel).SelectedValue
             ' Zero or negative means no selection, so the first employee is used; if that lookup
             ' fails, the ID stays 0.
             If EmployeeID <= 0 Then
@@ -77,10 +77,10 @@ Friend NotInheritable Class GrantEditView
                 ' i.e. 8 hex characters; saved grants keep their number and date stamp.
                 Me.Grant.Number = System.Guid.NewGuid.ToString.Split("-"c)(0)
             End If
-            Me.Grant.EligibilityDate = CType(Me.GrantEligibilityDateEditor1, ArkitechEBC.Common.XPDatePickerLabel).Value
+            Me.Grant.EligibilityDate = CType(Me.GrantEligibilityDateEditor1, Common.XPDatePickerLabel).Value
             Me.Grant.IsEnrolled = CType(Me.GrantIsEnrolledEditor1, System.Windows.Forms.CheckBox).Checked
-            Me.Grant.Notes = CType(Me.GrantNotesEditor1, ArkitechEBC.Common.XPTextBoxLabel).Text
-            Me.Grant.Value = CDbl(CType(Me.GrantValueEditor1, ArkitechEBC.Common.XPNumericLabel).Value)
+            Me.Grant.Notes = CType(Me.GrantNotesEditor1, Common.XPTextBoxLabel).Text
+            Me.Grant.Value = CDbl(CType(Me.GrantValueEditor1, Common.XPNumericLabel).Value)
         Catch ex As Exception
         End Try
     End Sub
@@ -134,21 +134,21 @@ Friend NotInheritable Class GrantEditView
     Public Overrides Sub Cut()
         Try
             ' Does nothing when the active control is not an IEditControl.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

@@ -15,7 +15,7 @@ Partial Friend NotInheritable Class GrantForm
 
         'Add any initialization after the InitializeComponent() call.
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("GrantView")
+        Me.Title = "GrantView"
 
         AddHandler Me.Load, AddressOf Me.GrantForm_Load
     End Sub
@@ -27,7 +27,7 @@ Partial Friend NotInheritable Class GrantForm
         Me.InitializeComponent()
 
         ' --> Pane Identifier 
-        Me.SetPaneIdentifier("GrantView")
+        Me.Title = "GrantView"
 
         Me.GrantView1.NotifyChange(Me, New ChangeEventArgs(New GrantEventArgs(grant)))
 
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class GrantForm
     ''' Closes the View window 
     ''' </summary>
     ''' <remarks>Used for closing of window on exit</remarks>
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class GrantForm
         Me.GrantView1.NotifyChange(Me, New ChangeEventArgs(New GrantEventArgs(New Grant)))
     End Sub
 
-    Public Overrides Sub MenuDelete()
+    Public Overrides Sub Delete()
         Me.GrantView1.Delete()
     End Sub
 
@@ -72,18 +72,18 @@ Partial Friend NotInheritable Class GrantForm
         Me.GrantView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub MenuPrint()
+    Public Overrides Sub Print()
         Me.GrantView1.Print()
     End Sub
 
-    Public Overrides Sub Export18()
+    Public Overrides Sub Export()
         Me.GrantView1.Export()
     End Sub
 
     Public Overrides Sub SaveAndClose()
         Me.GrantView1.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), Microsoft.VisualBasic.AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -96,15 +96,15 @@ Partial Friend NotInheritable Class GrantForm
 
 #Region "EditMenu"
 
-    Public Overrides Sub Cut18()
+    Public Overrides Sub Cut()
         Me.GrantView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy18()
+    Public Overrides Sub Copy()
         Me.GrantView1.Copy()
     End Sub
 
-    Public Overrides Sub MenuPaste()
+    Public Overrides Sub Paste()
         Me.GrantView1.Paste()
     End Sub
 
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class GrantForm
         Me.GrantView1.Refresh()
     End Sub
 
-    Public Overrides Sub MenuUndo()
+    Public Overrides Sub Undo()
         Me.GrantView1.Undo()
     End Sub
 

@@ -20,7 +20,7 @@ Partial Class GrantListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GrantListPane))
-        Me.GrantList = New DratetixEBC.Common.OutlookGrid()
+        Me.GrantList = New Common.OutlookGrid()
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()
@@ -109,7 +109,7 @@ Partial Class GrantListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents GrantList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents GrantList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents EligibilityDateHeader As System.Windows.Forms.ColumnHeader

@@ -41,9 +41,9 @@ Friend NotInheritable Class GrantListPane
     End Sub
 
     Private Sub ApplyFilter()
-        ' The facility condition is prepended with AND, and the result replaces m_where, which
-        ' Refresh then uses as the whole filter.
-        Me.m_where = m_Facilites & " AND " & Me.m_where
+        ' "1=1" is prepended with AND, and the result replaces m_where, which Refresh then uses
+        ' as the whole filter.
+        Me.m_where = "1=1" & " AND " & Me.m_where
         Me.DoRefresh()
     End Sub
 
@@ -67,12 +67,12 @@ Friend NotInheritable Class GrantListPane
         Try
             Dim t As Schema.GrantTable
             Dim facade As New Database.GrantFacade
-            Dim where As String = ""
+            Dim where As String = "1=1"
 
             If Me.m_where.Length > 0 Then
                 where = Me.m_where
             End If
-            ' With an empty m_where the text becomes only " order by " plus the eligibility
+            ' With an empty m_where the text becomes "1=1 order by " plus the eligibility
             ' column, so all rows are returned in date order.
             where = where & " order by " & Database.Columns.Grant.EligibilityDate
 

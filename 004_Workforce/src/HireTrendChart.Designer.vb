@@ -31,8 +31,8 @@ Partial Class HireTrendChart
         Me.LineChart1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LineChart1.GetGridColor().GetBorder().SetColor(System.Drawing.SystemColors.GrayText)
         Me.LineChart1.GetGridColor().GetBorder().SetDashStyle(System.Drawing.Drawing2D.DashStyle.Solid)
-        Me.LineChart1.GetGridColor().SetCategoryGridLine(DrawAlignment.None)
-        Me.LineChart1.GetGridColor().SetDrawCategoryGridLines(DrawAlignment.BeforeData)
+        Me.LineChart1.GetGridColor().Alignment = DrawAlignment.None
+        Me.LineChart1.GetGridColor().Spacing = DrawAlignment.BeforeData
         Me.LineChart1.GetLegendColor().GetBorder().SetDashStyle(System.Drawing.Drawing2D.DashStyle.Solid)
         Me.LineChart1.GetLegendColor().SetBorderWidth(BorderKind.BorderWidth_2px)
         Me.LineChart1.Location = New System.Drawing.Point(0, 0)
@@ -45,18 +45,18 @@ Partial Class HireTrendChart
         Me.LineChart1.Size = New System.Drawing.Size(592, 394)
         Me.LineChart1.TabIndex = 3
         Me.LineChart1.GetTitle().SetText("Line Chart")
-        Me.LineChart1.GetXAxis().GetOutline().SetVisible(False)
+        Me.LineChart1.GetXAxis().GetOutline().Visible = False
         Me.LineChart1.GetXAxis().GetBorder().SetDashStyle(System.Drawing.Drawing2D.DashStyle.Solid)
-        Me.LineChart1.GetXAxis().SetAnchor(AnchorPoint.None)
-        Me.LineChart1.GetXAxis().SetTitleAnchor(AnchorPoint.None)
+        Me.LineChart1.GetXAxis().Alignment = AnchorPoint.None
+        Me.LineChart1.GetXAxis().Placement = AnchorPoint.None
         Me.LineChart1.GetXAxis().GetScale().SetViewMode(CalendarViewMode.Month)
         Me.LineChart1.GetXAxis().GetScale().SetVisibleDays(1)
         Me.LineChart1.GetXAxis().GetScale().SetEndDate(New Date(2006, 12, 31, 0, 0, 0, 0))
         Me.LineChart1.GetXAxis().GetScale().SetStartDate(New Date(2006, 1, 1, 0, 0, 0, 0))
         Me.LineChart1.GetXAxis().GetTitle().SetText("Month")
         Me.LineChart1.GetYAxis().GetBorder().SetDashStyle(System.Drawing.Drawing2D.DashStyle.Solid)
-        Me.LineChart1.GetYAxis().SetAnchor(AnchorPoint.Far)
-        Me.LineChart1.GetYAxis().SetTitleAnchor(AnchorPoint.None)
+        Me.LineChart1.GetYAxis().Alignment = AnchorPoint.Far
+        Me.LineChart1.GetYAxis().Placement = AnchorPoint.None
         Me.LineChart1.GetYAxis().GetTitle().SetText("Employees Hired")
         '
         'HireTrendChart

@@ -30,7 +30,7 @@ Friend NotInheritable Class HireTrendChart
                                                 " >  #" & Date.Now.Month.ToString & "/" & Date.Now.Day.ToString & "/" & (Date.Now.Year - 1).ToString & "# AND " & _
                                                 Database.Columns.Employee.HireDateColumn & " < #" & Date.Now.Month.ToString & "/" & Date.Now.Day.ToString & "/" & Date.Now.Year.ToString & "#"
 
-            Dim dt As DataTable = Database.AccessDb.GetDataTable("SELECT * FROM employee WHERE " & strNewWhereEmployee & " ORDER BY " & strColumn & " ASC")
+            Dim dt As DataTable = Database.AccessDb.GetDataTable("SELECT * FROM Employees WHERE " & strNewWhereEmployee & " ORDER BY " & strColumn & " ASC")
 
             Dim mo As Integer
             Dim yr As Integer
@@ -100,7 +100,7 @@ Friend NotInheritable Class HireTrendChart
             Else
                 Me.LineChart1.GetYAxis().GetRange().SetMaximum(25)
             End If
-            Me.LineChart1.GetYAxis().SetAnchor(AnchorPoint.Far)
+            Me.LineChart1.GetYAxis().Alignment = AnchorPoint.Far
         Catch ex As Exception
 
         End Try

@@ -10,7 +10,7 @@ Partial Class LaborerForm
       InitializeComponent()
 
       'Add any initialization after the InitializeComponent() call
-      MyType = "Laborer"
+      Title = "Laborer"
       AddHandler Me.Load, AddressOf LaborerForm_Load
    End Sub
 
@@ -22,7 +22,7 @@ Partial Class LaborerForm
       MyBase.New()
       'This call is required by the Windows Form Designer.
       InitializeComponent()
-      MyType = "Laborer"
+      Title = "Laborer"
       Me.LaborerView.NotifyChange(Me, New ChangeEventArgs(New LaborerEventArgs(record)))
 
       'Add any initialization after the InitializeComponent() call
@@ -36,10 +36,10 @@ Partial Class LaborerForm
       Me.LaborerView.InitializeView()
    End Sub
 
-   Public Overrides Sub Close14()
+   Public Overrides Sub CloseForm()
       Me.Close()
    End Sub
-   Public Overrides Sub CreateNew()
+   Public Overrides Sub AddNew()
       Me.LaborerView.NotifyChange(Me, New ChangeEventArgs(New LaborerEventArgs(New Common.Business.Laborer())))
    End Sub
    Public Overrides Sub Delete()
@@ -54,7 +54,7 @@ Partial Class LaborerForm
    Public Overrides Sub Print()
       Me.LaborerView.Print()
    End Sub
-   Public Overrides Sub Export21()
+   Public Overrides Sub Export()
       Me.LaborerView.Export()
    End Sub
    ''' <summary>
@@ -64,18 +64,18 @@ Partial Class LaborerForm
    Public Overrides Sub SaveAndClose()
       Me.LaborerView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-      Me.Close14()
+      Me.CloseForm()
    End Sub
 
-   Public Overrides Sub Save4()
+   Public Overrides Sub SaveAndRefresh()
       Me.LaborerView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
       Me.Refresh()
    End Sub
-   Public Overrides Sub Cut21()
+   Public Overrides Sub Cut()
       Me.LaborerView.Cut()
    End Sub
-   Public Overrides Sub Copy21()
+   Public Overrides Sub Copy()
       Me.LaborerView.Copy()
    End Sub
    Public Overrides Sub Paste()

@@ -16,13 +16,13 @@ Partial Class LaborerForm2
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelHost As DratetixEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents pnlEmployee As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelHost As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeList As EmployeeListPane
     Friend WithEvents EmployeeNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents LaborerNameEditor As Framework.Gui.Editors.LaborerName
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -30,12 +30,12 @@ Partial Class LaborerForm2
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.EmployeeNavItem = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelHost = New DratetixEBC.Common.PanelManager
-        Me.GeneralPanel = New DratetixEBC.Common.ManagedPanel
+        Me.PanelHost = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.LaborerNameEditor = New Framework.Gui.Editors.LaborerName
-        Me.pnlEmployee = New DratetixEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeList = New EmployeeListPane
-        Me.FocusProvider = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.PanelHost.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.pnlEmployee.SuspendLayout()
@@ -109,7 +109,7 @@ Partial Class LaborerForm2
         Me.LaborerNameEditor.Label = "First name is required"
         Me.LaborerNameEditor.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LaborerNameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LaborerNameEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+        Me.LaborerNameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.LaborerNameEditor.Location = New System.Drawing.Point(24, 32)
         Me.LaborerNameEditor.Multiline = False
         Me.LaborerNameEditor.Name = "LaborerNameEditor1"

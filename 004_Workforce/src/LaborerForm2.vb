@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui
 Imports Framework.Gui.Editors
 

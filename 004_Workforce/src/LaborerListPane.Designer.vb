@@ -2,7 +2,7 @@
 Partial Class LaborerListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents LaborerList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents LaborerList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -32,7 +32,7 @@ Partial Class LaborerListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LaborerListPane))
-        Me.LaborerList = New DratetixEBC.Common.OutlookGrid
+        Me.LaborerList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

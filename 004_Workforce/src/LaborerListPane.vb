@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class LaborerListPane
         Try
             Dim laborers As Schema.LaborerTable
             Dim lf As New Database.LaborerFacade
-            Dim sql As String = String.Empty
+            Dim sql As String = "1=1"
 
             If m_filter.Length > 0 Then
                 sql = m_filter

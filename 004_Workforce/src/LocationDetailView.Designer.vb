@@ -5,16 +5,16 @@ Partial Class LocationDetailView
 #Region "Designer"
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlDepartment As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlDepartment As Common.ManagedPanel
     Friend WithEvents DepartmentListPane1 As DepartmentListPane
     Friend WithEvents navDepartment As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents LocationAddress1Editor1 As Framework.Gui.Editors.LocationAddress1
     Friend WithEvents LocationAddress2Editor1 As Framework.Gui.Editors.LocationAddress2
     Friend WithEvents LocationAddress3Editor1 As Framework.Gui.Editors.LocationAddress3
@@ -45,8 +45,8 @@ Partial Class LocationDetailView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navDepartment = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.LocationAddress1Editor1 = New Framework.Gui.Editors.LocationAddress1
         Me.LocationAddress2Editor1 = New Framework.Gui.Editors.LocationAddress2
         Me.LocationAddress3Editor1 = New Framework.Gui.Editors.LocationAddress3
@@ -59,11 +59,11 @@ Partial Class LocationDetailView
         Me.LocationPostalCodeEditor1 = New Framework.Gui.Editors.LocationPostalCode
         Me.LocationShortNameEditor1 = New Framework.Gui.Editors.LocationShortName
         Me.LocationTerritoryEditor1 = New Framework.Gui.Editors.LocationTerritory
-        Me.pnlDepartment = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlDepartment = New Common.ManagedPanel
         Me.DepartmentListPane1 = New DepartmentListPane
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.Label1 = New System.Windows.Forms.Label
         Me.XpLine1 = New SeparatorLine
         Me.Label2 = New System.Windows.Forms.Label
@@ -165,7 +165,7 @@ Partial Class LocationDetailView
         Me.LocationAddress1Editor1.Label = "Address1"
         Me.LocationAddress1Editor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationAddress1Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationAddress1Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationAddress1Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationAddress1Editor1.Location = New System.Drawing.Point(19, 186)
         Me.LocationAddress1Editor1.Multiline = False
         Me.LocationAddress1Editor1.Name = "LocationAddress1Editor1"
@@ -180,7 +180,7 @@ Partial Class LocationDetailView
         Me.LocationAddress2Editor1.Label = "Address2"
         Me.LocationAddress2Editor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationAddress2Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationAddress2Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationAddress2Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationAddress2Editor1.Location = New System.Drawing.Point(222, 186)
         Me.LocationAddress2Editor1.Multiline = False
         Me.LocationAddress2Editor1.Name = "LocationAddress2Editor1"
@@ -195,7 +195,7 @@ Partial Class LocationDetailView
         Me.LocationAddress3Editor1.Label = "Address3"
         Me.LocationAddress3Editor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationAddress3Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationAddress3Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationAddress3Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationAddress3Editor1.Location = New System.Drawing.Point(19, 243)
         Me.LocationAddress3Editor1.Multiline = False
         Me.LocationAddress3Editor1.Name = "LocationAddress3Editor1"
@@ -213,7 +213,7 @@ Partial Class LocationDetailView
         Me.LocationCountryIDEditor1.Label = "Country"
         Me.LocationCountryIDEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationCountryIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationCountryIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationCountryIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationCountryIDEditor1.Location = New System.Drawing.Point(17, 15)
         Me.LocationCountryIDEditor1.Name = "LocationCountryIDEditor1"
         Me.LocationCountryIDEditor1.SelectedValue = 0
@@ -228,7 +228,7 @@ Partial Class LocationDetailView
         Me.LocationFaxNumberEditor1.Label = "Fax Number"
         Me.LocationFaxNumberEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationFaxNumberEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationFaxNumberEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationFaxNumberEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationFaxNumberEditor1.Location = New System.Drawing.Point(19, 433)
         Me.LocationFaxNumberEditor1.Name = "LocationFaxNumberEditor1"
         Me.LocationFaxNumberEditor1.Size = New System.Drawing.Size(185, 40)
@@ -243,7 +243,7 @@ Partial Class LocationDetailView
         Me.LocationLocalityEditor1.Label = "City/Municipality"
         Me.LocationLocalityEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationLocalityEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationLocalityEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationLocalityEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationLocalityEditor1.Location = New System.Drawing.Point(222, 243)
         Me.LocationLocalityEditor1.Multiline = False
         Me.LocationLocalityEditor1.Name = "LocationLocalityEditor1"
@@ -258,7 +258,7 @@ Partial Class LocationDetailView
         Me.LocationNameEditor1.Label = "Name"
         Me.LocationNameEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationNameEditor1.Location = New System.Drawing.Point(17, 61)
         Me.LocationNameEditor1.Multiline = False
         Me.LocationNameEditor1.Name = "LocationNameEditor1"
@@ -273,7 +273,7 @@ Partial Class LocationDetailView
         Me.LocationPhone1Editor1.Label = "Phone 1"
         Me.LocationPhone1Editor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationPhone1Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationPhone1Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationPhone1Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationPhone1Editor1.Location = New System.Drawing.Point(19, 376)
         Me.LocationPhone1Editor1.Name = "LocationPhone1Editor1"
         Me.LocationPhone1Editor1.Size = New System.Drawing.Size(185, 40)
@@ -288,7 +288,7 @@ Partial Class LocationDetailView
         Me.LocationPhone2Editor1.Label = "Phone 2"
         Me.LocationPhone2Editor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationPhone2Editor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationPhone2Editor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationPhone2Editor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationPhone2Editor1.Location = New System.Drawing.Point(222, 376)
         Me.LocationPhone2Editor1.Name = "LocationPhone2Editor1"
         Me.LocationPhone2Editor1.Size = New System.Drawing.Size(185, 40)
@@ -303,7 +303,7 @@ Partial Class LocationDetailView
         Me.LocationPostalCodeEditor1.Label = "Postal Code"
         Me.LocationPostalCodeEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationPostalCodeEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationPostalCodeEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationPostalCodeEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationPostalCodeEditor1.Location = New System.Drawing.Point(222, 298)
         Me.LocationPostalCodeEditor1.Name = "LocationPostalCodeEditor1"
         Me.LocationPostalCodeEditor1.Size = New System.Drawing.Size(185, 40)
@@ -318,7 +318,7 @@ Partial Class LocationDetailView
         Me.LocationShortNameEditor1.Label = "Short Name"
         Me.LocationShortNameEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationShortNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationShortNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationShortNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationShortNameEditor1.Location = New System.Drawing.Point(17, 107)
         Me.LocationShortNameEditor1.Multiline = False
         Me.LocationShortNameEditor1.Name = "LocationShortNameEditor1"
@@ -333,7 +333,7 @@ Partial Class LocationDetailView
         Me.LocationTerritoryEditor1.Label = "Territory"
         Me.LocationTerritoryEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LocationTerritoryEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LocationTerritoryEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LocationTerritoryEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LocationTerritoryEditor1.Location = New System.Drawing.Point(19, 298)
         Me.LocationTerritoryEditor1.Multiline = False
         Me.LocationTerritoryEditor1.Name = "LocationTerritoryEditor1"
@@ -390,7 +390,7 @@ Partial Class LocationDetailView
         'XpLine1
         '
         Me.XpLine1.BackColor = System.Drawing.Color.Transparent
-        Me.XpLine1.eye(System.Drawing.Color.CornflowerBlue)
+        Me.XpLine1.SetLineColor(System.Drawing.Color.CornflowerBlue)
         Me.XpLine1.Location = New System.Drawing.Point(84, 160)
         Me.XpLine1.Name = "XpLine1"
         Me.XpLine1.Size = New System.Drawing.Size(383, 10)
@@ -410,7 +410,7 @@ Partial Class LocationDetailView
         'XpLine2
         '
         Me.XpLine2.BackColor = System.Drawing.Color.Transparent
-        Me.XpLine2.eye(System.Drawing.Color.CornflowerBlue)
+        Me.XpLine2.SetLineColor(System.Drawing.Color.CornflowerBlue)
         Me.XpLine2.Location = New System.Drawing.Point(84, 356)
         Me.XpLine2.Name = "XpLine2"
         Me.XpLine2.Size = New System.Drawing.Size(383, 10)

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports framework_gui = Framework.Gui
 Imports Framework.Gui
 Imports Framework.Gui.Editors
-Imports ArkitechEBC.Common
+Imports Common
 
 Imports Framework.Reports
 
@@ -56,7 +56,7 @@ Partial Friend NotInheritable Class LocationDetailView
         Dim p As framework_gui.IEditorControl
         Dim i As Integer
         Dim j As Integer
-        Dim panel As ArkitechEBC.Common.ManagedPanel
+        Dim panel As Common.ManagedPanel
         Dim c As Control
         ' This walks only the direct children of each managed panel. Labels, separator lines and
         ' list panes fail the cast to IEditorControl and are skipped by the empty Catch.
@@ -73,9 +73,9 @@ Partial Friend NotInheritable Class LocationDetailView
         Next
 
         ' Both list panes are filtered by the same expression built from the current LocationID.
-        ' For example, ID 7 gives "Location.LocationID = 7".
-        Me.DepartmentListPane1.Reload("Location.LocationID = " & Me.Location.LocationID.ToString)
-        Me.EmployeeListPane1.Reload("Location.LocationID = " & Me.Location.LocationID.ToString)
+        ' For example, ID 7 gives "LocationID = 7".
+        Me.DepartmentListPane1.Reload("LocationID = " & Me.Location.LocationID.ToString)
+        Me.EmployeeListPane1.Reload("LocationID = " & Me.Location.LocationID.ToString)
     End Sub
 
     Private Sub OnLocationValidating(ByVal sender As Object, ByVal e As CancelEventArgs)
@@ -189,14 +189,14 @@ Partial Friend NotInheritable Class LocationDetailView
         Try
             ' If the active control does not implement IEditControl, the cast throws and the
             ' clipboard action is ignored.
-            Dim control = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+            Dim control = CType(Me.ActiveControl, Common.IEditControl)
             control.Cut()
         Catch ex As Exception
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            Dim control = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+            Dim control = CType(Me.ActiveControl, Common.IEditControl)
             control.Copy()
         Catch ex As Exception
         End Try
@@ -205,7 +205,7 @@ Partial Friend NotInheritable Class LocationDetailView
 
     Public Overrides Sub Paste()
         Try
-            Dim control = CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl)
+            Dim control = CType(Me.ActiveControl, Common.IEditControl)
             control.Paste()
         Catch ex As Exception
         End Try

@@ -10,7 +10,7 @@ Partial Class LocationForm
       InitializeComponent()
 
       'Add any initialization after the InitializeComponent() call
-      MyType = "Location"
+      Title = "Location"
       AddHandler Me.Load, AddressOf LocationForm_Load
    End Sub
 
@@ -22,7 +22,7 @@ Partial Class LocationForm
       MyBase.New()
       'This call is required by the Windows Form Designer.
       InitializeComponent()
-      MyType = "Location"
+      Title = "Location"
       Me.LocationView.NotifyChange(Me, New ChangeEventArgs(New LocationEventArgs(record)))
 
       'Add any initialization after the InitializeComponent() call
@@ -33,10 +33,10 @@ Partial Class LocationForm
       Me.LocationView.InitializeView()
    End Sub
 
-   Public Overrides Sub Close13()
+   Public Overrides Sub CloseForm()
       Me.Close()
    End Sub
-   Public Overrides Sub CreateNew()
+   Public Overrides Sub AddNew()
       ' A new empty Location takes the same NotifyChange path as a record passed to the
       ' constructor.
       Me.LocationView.NotifyChange(Me, New ChangeEventArgs(New LocationEventArgs(New Common.Business.Location())))
@@ -53,28 +53,28 @@ Partial Class LocationForm
    Public Overrides Sub Print()
       Me.LocationView.Print()
    End Sub
-   Public Overrides Sub Export20()
+   Public Overrides Sub Export()
       Me.LocationView.Export()
    End Sub
    Public Overrides Sub SaveAndClose()
       Me.LocationView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-      Me.Close13()
+      Me.CloseForm()
    End Sub
 
    ''' <summary>
    ''' The sound blocks until it finishes. Me.Refresh then calls this class's override, which
    ''' refreshes the view. An exception from Save skips both.
    ''' </summary>
-   Public Overrides Sub Save3()
+   Public Overrides Sub SaveAndRefresh()
       Me.LocationView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
       Me.Refresh()
    End Sub
-   Public Overrides Sub Cut20()
+   Public Overrides Sub Cut()
       Me.LocationView.Cut()
    End Sub
-   Public Overrides Sub Copy20()
+   Public Overrides Sub Copy()
       Me.LocationView.Copy()
    End Sub
    Public Overrides Sub Paste()

@@ -16,7 +16,7 @@ Partial Class LocationListPane
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents LocationList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents LocationList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents Address1Header As System.Windows.Forms.ColumnHeader
     Friend WithEvents Address2Header As System.Windows.Forms.ColumnHeader
@@ -45,7 +45,7 @@ Partial Class LocationListPane
     Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
 		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LocationListPane))
-		Me.LocationList = New ArkitechEBC.Common.OutlookGrid
+		Me.LocationList = New Common.OutlookGrid
 		Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
 		Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
 		Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -3,10 +3,10 @@ Friend NotInheritable Partial Class LogEditorView
     Inherits Framework.Gui.LogBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents LogDescriptionEditor1 As Framework.Gui.Editors.LogDescription
     Friend WithEvents LogDocumentIDEditor1 As Framework.Gui.Editors.LogDocumentID
     Friend WithEvents LogNameEditor1 As Framework.Gui.Editors.LogName
@@ -17,13 +17,13 @@ Friend NotInheritable Partial Class LogEditorView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.LogDescriptionEditor1 = New Framework.Gui.Editors.LogDescription
         Me.LogDocumentIDEditor1 = New Framework.Gui.Editors.LogDocumentID
         Me.LogNameEditor1 = New Framework.Gui.Editors.LogName
         Me.LogUserIDEditor1 = New Framework.Gui.Editors.LogUserID
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -91,7 +91,7 @@ Friend NotInheritable Partial Class LogEditorView
         Me.LogDescriptionEditor1.Label = "Descrizione"
         Me.LogDescriptionEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LogDescriptionEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LogDescriptionEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TextLabel
+        Me.LogDescriptionEditor1.LabelOrientation = Common.LabelOrientation.TextLabel
         Me.LogDescriptionEditor1.Location = New System.Drawing.Point(25, 222)
         Me.LogDescriptionEditor1.Multiline = True
         Me.LogDescriptionEditor1.Name = "LogDescriptionEditor1"
@@ -108,7 +108,7 @@ Friend NotInheritable Partial Class LogEditorView
         Me.LogDocumentIDEditor1.Label = "Documento"
         Me.LogDocumentIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LogDocumentIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LogDocumentIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TextLabel
+        Me.LogDocumentIDEditor1.LabelOrientation = Common.LabelOrientation.TextLabel
         Me.LogDocumentIDEditor1.Location = New System.Drawing.Point(25, 88)
         Me.LogDocumentIDEditor1.Name = "LogDocumentIDEditor1"
         Me.LogDocumentIDEditor1.SelectedValue = 0
@@ -123,7 +123,7 @@ Friend NotInheritable Partial Class LogEditorView
         Me.LogNameEditor1.Label = "Titolo"
         Me.LogNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LogNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LogNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TextLabel
+        Me.LogNameEditor1.LabelOrientation = Common.LabelOrientation.TextLabel
         Me.LogNameEditor1.Location = New System.Drawing.Point(25, 156)
         Me.LogNameEditor1.Multiline = False
         Me.LogNameEditor1.Name = "LogNameEditor1"
@@ -140,7 +140,7 @@ Friend NotInheritable Partial Class LogEditorView
         Me.LogUserIDEditor1.Label = "Utente"
         Me.LogUserIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LogUserIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LogUserIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TextLabel
+        Me.LogUserIDEditor1.LabelOrientation = Common.LabelOrientation.TextLabel
         Me.LogUserIDEditor1.Location = New System.Drawing.Point(25, 31)
         Me.LogUserIDEditor1.Name = "LogUserIDEditor1"
         Me.LogUserIDEditor1.SelectedValue = 0

@@ -58,7 +58,7 @@ Partial Class LogEditorView
         Dim ix As Integer
         For ix = 0 To Me.PanelManager1.Panels.Count - 1
             'Dimmi il pannello corrente
-            Dim mp As ArkitechEBC.Common.ManagedPanel = CType(Me.PanelManager1.Panels.Item(ix), ArkitechEBC.Common.ManagedPanel)
+            Dim mp As Common.ManagedPanel = CType(Me.PanelManager1.Panels.Item(ix), Common.ManagedPanel)
             Dim ie As Integer
             For ie = 0 To mp.Controls.Count - 1
                 'Scorre tutti i controlli del pannello
@@ -191,7 +191,7 @@ Partial Class LogEditorView
         Try
 
             ' If the active control is not an IEditControl, the cast fails and nothing happens.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
 
         Catch ex As Exception
         End Try
@@ -200,7 +200,7 @@ Partial Class LogEditorView
     Public Overrides Sub Copy()
         Try
 
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
 
         Catch ex As Exception
         End Try
@@ -209,7 +209,7 @@ Partial Class LogEditorView
     Public Overrides Sub Paste()
         Try
 
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
 
         Catch ex As Exception
         End Try

@@ -10,7 +10,7 @@ Partial Class LogForm
       InitializeComponent()
 
       'Add any initialization after the InitializeComponent() call
-      MyType = "Log"
+      Title = "Log"
       AddHandler Me.Load, AddressOf LogForm_Load
    End Sub
 
@@ -22,7 +22,7 @@ Partial Class LogForm
       MyBase.New()
       'This call is required by the Windows Form Designer.
       InitializeComponent()
-      MyType = "Log"
+      Title = "Log"
       Me.LogView.NotifyChange(Me, New ChangeEventArgs(New LogEventArgs(record)))
 
       'Add any initialization after the InitializeComponent() call
@@ -37,10 +37,10 @@ Partial Class LogForm
       Me.LogView.InitializeView()
    End Sub
 
-   Public Overrides Sub Close12()
+   Public Overrides Sub CloseForm()
       Me.Close()
    End Sub
-   Public Overrides Sub CreateNew()
+   Public Overrides Sub AddNew()
       Me.LogView.NotifyChange(Me, New ChangeEventArgs(New LogEventArgs(New Common.Business.Log())))
    End Sub
    Public Overrides Sub Delete()
@@ -55,7 +55,7 @@ Partial Class LogForm
    Public Overrides Sub Print()
       Me.LogView.Print()
    End Sub
-   Public Overrides Sub Export19()
+   Public Overrides Sub Export()
       Me.LogView.Export()
    End Sub
    ''' <summary>
@@ -65,18 +65,18 @@ Partial Class LogForm
    Public Overrides Sub SaveAndClose()
       Me.LogView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-      Me.Close12()
+      Me.CloseForm()
    End Sub
 
-   Public Overrides Sub Save2()
+   Public Overrides Sub SaveAndRefresh()
       Me.LogView.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
       Me.Refresh()
    End Sub
-   Public Overrides Sub Cut19()
+   Public Overrides Sub Cut()
       Me.LogView.Cut()
    End Sub
-   Public Overrides Sub Copy19()
+   Public Overrides Sub Copy()
       Me.LogView.Copy()
    End Sub
    Public Overrides Sub Paste()

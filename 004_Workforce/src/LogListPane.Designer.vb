@@ -2,7 +2,7 @@
 Partial Class LogListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents LogList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents LogList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DescriptionHeader As System.Windows.Forms.ColumnHeader
@@ -33,7 +33,7 @@ Partial Class LogListPane
     Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
 		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LogListPane))
-		Me.LogList = New ArkitechEBC.Common.OutlookGrid
+		Me.LogList = New Common.OutlookGrid
 		Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
 		Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
 		Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -49,7 +49,7 @@ Friend NotInheritable Class LogListPane
 	End Sub
 
 	Private Sub InitializeGrid()
-		filter = "1=1 " & filter
+		filter = "1=1 AND " & filter
 		Me.RefreshList()
 	End Sub
 
@@ -70,11 +70,11 @@ Friend NotInheritable Class LogListPane
 			Dim table As Schema.LogTable
 			Dim f As New Database.LogFacade
 			Dim where As String = "1=1"
-			' An empty filter falls back to "1=1", so the AND below always has a left side.
+			' An empty filter falls back to "1=1", so the ORDER BY below always follows a condition.
 			If filter.Length > 0 Then
 				where = filter
 			End If
-			where = where & " AND " & Database.Columns.Log.Name
+			where = where & " ORDER BY " & Database.Columns.Log.Name
 			table = f.GetLogTableWhere(where)
 			Me.LogList.DataBind(table)
 		Catch ex As Exception

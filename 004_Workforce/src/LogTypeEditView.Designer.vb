@@ -3,13 +3,13 @@ Partial Friend NotInheritable Class LogTypeEditView
     Inherits Framework.Gui.LogTypeBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlLog As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlLog As Common.ManagedPanel
     Friend WithEvents LogListPane1 As LogListPane
     Friend WithEvents navLog As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents LogTypeNameEditor1 As Framework.Gui.Editors.LogTypeName
 
     'Required by the Windows Form Designer
@@ -31,12 +31,12 @@ Partial Friend NotInheritable Class LogTypeEditView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navLog = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.LogTypeNameEditor1 = New Framework.Gui.Editors.LogTypeName
-        Me.pnlLog = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlLog = New Common.ManagedPanel
         Me.LogListPane1 = New LogListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlLog.SuspendLayout()
@@ -110,7 +110,7 @@ Partial Friend NotInheritable Class LogTypeEditView
         Me.LogTypeNameEditor1.Label = "Log Type Name"
         Me.LogTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LogTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LogTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LogTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LogTypeNameEditor1.Location = New System.Drawing.Point(18, 27)
         Me.LogTypeNameEditor1.Multiline = False
         Me.LogTypeNameEditor1.Name = "LogTypeNameEditor1"

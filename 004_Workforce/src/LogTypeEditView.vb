@@ -33,7 +33,7 @@ Partial Friend NotInheritable Class LogTypeEditView
         Dim i, ii As Integer
 
         For i = 0 To Me.PanelManager1.Panels.Count - 1
-            Dim mp As ArkitechEBC.Common.ManagedPanel = Me.PanelManager1.Panels(i)
+            Dim mp As Common.ManagedPanel = Me.PanelManager1.Panels(i)
             For ii = 0 To mp.Controls.Count - 1
                 Dim ctl As System.Windows.Forms.Control = mp.Controls(ii)
                 Try
@@ -45,9 +45,9 @@ Partial Friend NotInheritable Class LogTypeEditView
                 End Try
             Next
         Next i
-        ' Restricts the list to this type's entries, e.g. ID 7 gives "LogType.LogTypeID=7". This
+        ' Restricts the list to this type's entries, e.g. ID 7 gives "LogTypeID=7". This
         ' line is outside the Try, so its exceptions propagate.
-        LogListPane1.Reload("LogType.LogTypeID=" & LogType.LogTypeID.ToString)
+        LogListPane1.Reload("LogTypeID=" & LogType.LogTypeID.ToString)
     End Sub
 
     Private Sub LogTypeView_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
@@ -107,7 +107,7 @@ Partial Friend NotInheritable Class LogTypeEditView
     Public Overrides Sub Cut()
         Try
             ' If the active control is not an IEditControl, the command silently does nothing.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -115,7 +115,7 @@ Partial Friend NotInheritable Class LogTypeEditView
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class LogTypeEditView
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

@@ -56,27 +56,27 @@ Friend NotInheritable Class LogTypeForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         Me.LogTypeView1.NotifyChange(Me, New ChangeEventArgs(New LogTypeEventArgs(New LogType())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.LogTypeView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.LogTypeView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.LogTypeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.LogTypeView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.LogTypeView1.Export()
     End Sub
 
@@ -94,15 +94,15 @@ Friend NotInheritable Class LogTypeForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.LogTypeView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.LogTypeView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.LogTypeView1.Paste()
     End Sub
 
@@ -114,7 +114,7 @@ Friend NotInheritable Class LogTypeForm
         Me.LogTypeView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.LogTypeView1.Undo()
     End Sub
 

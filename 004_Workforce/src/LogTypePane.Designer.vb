@@ -1,7 +1,7 @@
 Partial Class LogTypePane
   Inherits Framework.Gui.BaseListPane
 
-  Friend WithEvents LogTypeList As ArkitechEBC.Common.OutlookGrid
+  Friend WithEvents LogTypeList As Common.OutlookGrid
   Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
   Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
   Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -34,7 +34,7 @@ Partial Class LogTypePane
   Private Sub InitializeComponent()
     Me.components = New System.ComponentModel.Container
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LogTypePane))
-    Me.LogTypeList = New ArkitechEBC.Common.OutlookGrid
+    Me.LogTypeList = New Common.OutlookGrid
     Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
     Me.NewMenuItem = New System.Windows.Forms.ToolStripMenuItem
     Me.SeparatorAfterNew = New System.Windows.Forms.ToolStripSeparator

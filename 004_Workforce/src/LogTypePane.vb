@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic
 Imports Framework
-Imports ArkitechEBC.Common
+Imports Common
 Imports Facade = Database
 
 Friend NotInheritable Class LogTypePane
@@ -73,7 +73,7 @@ Friend NotInheritable Class LogTypePane
         WhereClause = sWhereClause
       End If
 
-      WhereClause = WhereClause & " AND " & Facade.Columns.LogType.Name
+      WhereClause = WhereClause & " ORDER BY " & Facade.Columns.LogType.Name
 
       oLogTypeTable = oFacade.GetLogTypeTableWhere(WhereClause)
 

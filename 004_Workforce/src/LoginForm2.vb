@@ -10,7 +10,7 @@ Partial Class LoginForm2
       InitializeComponent()
 
       'Add any initialization after the InitializeComponent() call
-      MyType = "Login"
+      Title = "Login"
       AddHandler Me.Load, AddressOf LoginForm2_Load
    End Sub
 
@@ -22,7 +22,7 @@ Partial Class LoginForm2
       MyBase.New()
       'This call is required by the Windows Form Designer.
       InitializeComponent()
-      MyType = "Login"
+      Title = "Login"
       Me.LoginView1.NotifyChange(Me, New ChangeEventArgs(New LoginEventArgs(record)))
 
       'Add any initialization after the InitializeComponent() call
@@ -33,10 +33,10 @@ Partial Class LoginForm2
       Me.LoginView1.InitializeView()
    End Sub
 
-   Public Overrides Sub Close15()
+   Public Overrides Sub CloseForm()
       Me.Close()
    End Sub
-   Public Overrides Sub CreateNew()
+   Public Overrides Sub AddNew()
       ' Replaces the shown login with a new empty Login through the constructor's NotifyChange
       ' path.
       Me.LoginView1.NotifyChange(Me, New ChangeEventArgs(New LoginEventArgs(New Common.Business.Login())))
@@ -53,28 +53,28 @@ Partial Class LoginForm2
    Public Overrides Sub Print()
       Me.LoginView1.Print()
    End Sub
-   Public Overrides Sub Export22()
+   Public Overrides Sub Export()
       Me.LoginView1.Export()
    End Sub
    Public Overrides Sub SaveAndClose()
       Me.LoginView1.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-      Me.Close15()
+      Me.CloseForm()
    End Sub
 
    ''' <summary>
    ''' With WaitToComplete the sound finishes before Me.Refresh, which here is this class's override
    ''' and refreshes LoginView1. If Save throws, neither runs.
    ''' </summary>
-   Public Overrides Sub Save5()
+   Public Overrides Sub SaveAndRefresh()
       Me.LoginView1.Save()
       My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
       Me.Refresh()
    End Sub
-   Public Overrides Sub Cut22()
+   Public Overrides Sub Cut()
       Me.LoginView1.Cut()
    End Sub
-   Public Overrides Sub Copy22()
+   Public Overrides Sub Copy()
       Me.LoginView1.Copy()
    End Sub
    Public Overrides Sub Paste()

@@ -21,7 +21,7 @@ Partial Class LoginListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LoginListPane))
-        Me.LoginList = New ArkitechEBC.Common.OutlookGrid
+        Me.LoginList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -104,7 +104,7 @@ Partial Class LoginListPane
 
     End Sub
 
-    Friend WithEvents LoginList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents LoginList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AnswerHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader

@@ -1,4 +1,3 @@
-Imports ArkitechEBC.Common
 Imports Common
 Imports Database
 
@@ -58,14 +57,14 @@ Friend NotInheritable Class LoginListPane
         ' Only a User argument sets the filter; any other object keeps the previous _QueryString.
         If TypeOf (data) Is Common.Business.User Then
             _User = CType(data, Common.Business.User)
-            _QueryString = Columns.Login.UserID & EQUAL & _User.UserID.ToString
+            _QueryString = Columns.Login.UserID & Parameters.Equal & _User.UserID.ToString
         End If
         QueryBind()
     End Sub
     Private Sub QueryBind()
-        ' _QueryString must hold only the text that follows the table name here, and is then
-        ' replaced by the full statement.
-        _QueryString = "SELECT * FROM User_Security" & _QueryString
+        ' _QueryString must hold only a bare condition here, and is then replaced by the full
+        ' condition.
+        _QueryString = "1=1 AND " & _QueryString
         UpdateAnswer()
     End Sub
     Public Overrides Sub Reload(ByVal data As String)
@@ -80,7 +79,7 @@ Friend NotInheritable Class LoginListPane
         Try
             Dim Detail As Schema.LoginTable
             Dim facade As New LoginFacade
-            Dim whereStatment As String = "SELECT * FROM Users"
+            Dim whereStatment As String = "1=1"
 
             If _QueryString.Length > 0 Then
                 whereStatment = _QueryString
@@ -88,7 +87,7 @@ Friend NotInheritable Class LoginListPane
 
             ' Rows always come back sorted by LoginID so positions stay stable between reloads,
             ' which the reselect in Open depends on.
-            whereStatment = whereStatment & ORDERBY & Columns.Login.LoginID
+            whereStatment = whereStatment & Parameters.OrderBy & Columns.Login.LoginID
 
             Detail = facade.GetLoginTableWhere(whereStatment)
             LoginList.DataBind(Detail)

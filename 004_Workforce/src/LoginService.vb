@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 Imports Database
 
 
@@ -51,7 +51,8 @@ Friend NotInheritable Class LoginService
 
             If login.Password = String.Empty Or login.Password = SettingsAccess.GetSettings().DefaultEntry Then
                 login.Password = HighBitSwapper.ToggleHighBit(SettingsAccess.GetSettings().DefaultEntry)
-                userFacade.UpdateUser(user)
+                Dim loginFacade As New LoginFacade
+                loginFacade.UpdateLogin(login)
             End If
 
             '  Decrypt

@@ -3,10 +3,10 @@ Partial NotInheritable Class LoginView
     Inherits Framework.Gui.LoginBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents LoginAnswerEditor1 As Framework.Gui.Editors.LoginAnswer
     Friend WithEvents LoginIsResetEditor1 As Framework.Gui.Editors.LoginIsReset
     Friend WithEvents LoginPasswordEditor1 As Framework.Gui.Editors.LoginPassword
@@ -36,14 +36,14 @@ Partial NotInheritable Class LoginView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.LoginAnswerEditor1 = New Framework.Gui.Editors.LoginAnswer
         Me.LoginIsResetEditor1 = New Framework.Gui.Editors.LoginIsReset
         Me.LoginPasswordEditor1 = New Framework.Gui.Editors.LoginPassword
         Me.LoginQuestionEditor1 = New Framework.Gui.Editors.LoginQuestion
         Me.LoginUserIDEditor1 = New Framework.Gui.Editors.LoginUserID
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -112,7 +112,7 @@ Partial NotInheritable Class LoginView
         Me.LoginAnswerEditor1.Label = "Security Answer"
         Me.LoginAnswerEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LoginAnswerEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LoginAnswerEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LoginAnswerEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LoginAnswerEditor1.Location = New System.Drawing.Point(37, 261)
         Me.LoginAnswerEditor1.Multiline = False
         Me.LoginAnswerEditor1.Name = "LoginAnswerEditor1"
@@ -135,7 +135,7 @@ Partial NotInheritable Class LoginView
         Me.LoginPasswordEditor1.Label = "Password"
         Me.LoginPasswordEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LoginPasswordEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LoginPasswordEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LoginPasswordEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LoginPasswordEditor1.Location = New System.Drawing.Point(37, 118)
         Me.LoginPasswordEditor1.Multiline = False
         Me.LoginPasswordEditor1.Name = "LoginPasswordEditor1"
@@ -150,7 +150,7 @@ Partial NotInheritable Class LoginView
         Me.LoginQuestionEditor1.Label = "Security Question"
         Me.LoginQuestionEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LoginQuestionEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LoginQuestionEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LoginQuestionEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LoginQuestionEditor1.Location = New System.Drawing.Point(37, 170)
         Me.LoginQuestionEditor1.Multiline = True
         Me.LoginQuestionEditor1.Name = "LoginQuestionEditor1"
@@ -167,7 +167,7 @@ Partial NotInheritable Class LoginView
         Me.LoginUserIDEditor1.Label = "Login Username"
         Me.LoginUserIDEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LoginUserIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.LoginUserIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.LoginUserIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.LoginUserIDEditor1.Location = New System.Drawing.Point(37, 59)
         Me.LoginUserIDEditor1.Name = "LoginUserIDEditor1"
         Me.LoginUserIDEditor1.SelectedValue = 0

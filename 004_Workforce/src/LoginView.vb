@@ -1,10 +1,9 @@
 Imports Framework.Gui
 Imports Framework.Gui.Editors
 Imports Framework.Persistence
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework
 Imports Framework.Reports
-Imports Common
 Imports System.ComponentModel
 
 Partial Class LoginView : Inherits LoginBaseView

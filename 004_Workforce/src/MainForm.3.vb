@@ -10,26 +10,19 @@ Partial Friend NotInheritable Class MainForm
 
 #Region " Properties "
     Friend WithEvents FileMenuItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents EmployeeToolButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ReportsItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents PreferencesItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ColorSchemeItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents PrintItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents DeleteToolButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents RefreshItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ProgressBar As DevComponents.DotNetBar.CustomizeItem
     Friend WithEvents MainBar As DevComponents.DotNetBar.Bar
-    Friend WithEvents FindToolButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents StatusItem As DevComponents.DotNetBar.CustomizeItem
     Friend WithEvents MainDockSite As DevComponents.DotNetBar.DockSite
     Friend WithEvents NewItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents OpenItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents PlanToolButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents SaveAsItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents CloseItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FileEmployeesItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents HomeToolButton As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents ReportsButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ReplaceItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents UndoItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents RedoItem As DevComponents.DotNetBar.ButtonItem
@@ -122,7 +115,7 @@ Partial Friend NotInheritable Class MainForm
             End If
             ' The content host must be set before the Home change is raised, so the home view has
             ' somewhere to load.
-            SideHost.SetContentHost(ContentHost)
+            ContentHost.SetNavigator(SideHost)
             SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Home))
         Catch ex As Exception
         End Try
@@ -158,8 +151,8 @@ Partial Friend NotInheritable Class MainForm
 
 #Region " Attach State Changed Handler "
     Private Sub BindPaneEvents()
-        SideHost.AddStateHandler(New ViewHost.StateHandler(AddressOf ApplyStatusUpdate))
-        SideHost.AddProgressHandler(New ViewHost.ProgressHandler(AddressOf UpdateProgressBar))
+        AddHandler SideHost.LoadingView, New ViewHost.StateHandler(AddressOf ApplyStatusUpdate)
+        AddHandler SideHost.LoadingProgress, New ViewHost.ProgressHandler(AddressOf UpdateProgressBar)
     End Sub
 #End Region
 
@@ -202,7 +195,7 @@ Partial Friend NotInheritable Class MainForm
             RefreshItem.Enabled = bValue
             ActionItem1.Enabled = bValue
             PrintItem.Enabled = bValue
-            DeleteToolButton.Enabled = bValue
+            MenuItem54.Enabled = bValue
             ActionItem2.Enabled = bValue
             ActionItem3.Enabled = bValue
             ActionItem4.Enabled = bValue
@@ -217,7 +210,7 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region " Form Load "
-    Private Sub ShowEbDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsItem.Click
+    Private Sub ShowEbDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsItem.Click, MenuItem3.Click
         Try
             Dim fm As New ApplicantForm
             fm.ShowDialog()
@@ -227,13 +220,13 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region " Close All Windows "
-    Private Sub DeleteActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolButton.Click
+    Private Sub DeleteActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click, MenuItem17.Click
         Try
-            If ContainerPanel.Controls.Count > 0 Then
-                ' Only the first control in ContainerPanel is treated as the active pane. An empty
+            If SideHost.Controls.Count > 0 Then
+                ' Only the first control in SideHost is treated as the active pane. An empty
                 ' panel or a non-list pane does nothing.
-                If Not TypeOf ContainerPanel.Controls.Item(0) Is BaseListPane Then Return
-                CType(ContainerPanel.Controls.Item(0), BaseListPane).Delete()
+                If Not TypeOf SideHost.Controls.Item(0) Is BaseListPane Then Return
+                CType(SideHost.Controls.Item(0), BaseListPane).Delete()
             End If
         Catch
 
@@ -242,7 +235,7 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region " Handle Help Windows "
-    Private Sub ShowHelpDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmployeeToolButton.Click
+    Private Sub ShowHelpDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem53.Click, MenuItem5.Click
         Try
             Dim fm As New EmployeeForm
             fm.ShowDialog()
@@ -264,10 +257,10 @@ Partial Friend NotInheritable Class MainForm
 #Region " Handle Print "
     Private Sub PrintActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintItem.Click
         Try
-            If ContainerPanel.Controls.Count > 0 Then
+            If SideHost.Controls.Count > 0 Then
                 ' Same rule as delete: print acts only when the first child is a BaseListPane.
-                If TypeOf ContainerPanel.Controls.Item(0) Is BaseListPane Then
-                    CType(ContainerPanel.Controls.Item(0), BaseListPane).Print()
+                If TypeOf SideHost.Controls.Item(0) Is BaseListPane Then
+                    CType(SideHost.Controls.Item(0), BaseListPane).Print()
                 End If
             End If
         Catch
@@ -276,11 +269,11 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region " Handle Refresh  "
-    Private Sub RefreshActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshItem.Click
+    Private Sub RefreshActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshItem.Click, MenuItem25.Click
         Try
-            If ContainerPanel.Controls.Count > 0 Then
-                If Not TypeOf ContainerPanel.Controls.Item(0) Is BaseListPane Then Return
-                CType(ContainerPanel.Controls.Item(0), BaseListPane).Refresh()
+            If SideHost.Controls.Count > 0 Then
+                If Not TypeOf SideHost.Controls.Item(0) Is BaseListPane Then Return
+                CType(SideHost.Controls.Item(0), BaseListPane).Refresh()
             End If
         Catch
         End Try
@@ -288,7 +281,7 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region " Handle Cascade Layout "
-    Private Sub ShowColorSchemeDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorSchemeItem.Click
+    Private Sub ShowColorSchemeDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorSchemeItem.Click, MenuItem6.Click
         Try
             Dim fm As New AccrualForm
             fm.ShowDialog()

@@ -4,21 +4,21 @@ Partial Friend NotInheritable Class MainForm
 
 #Region "Command Handlers"
 
-    Private Sub ShowHelpContents(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpContents(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllItem.Click
         Try
             Help.ShowHelp(Me, PathUtilities.GetDataDirectoryPath(), HelpNavigator.TableOfContents)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ShowHelpIndex(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpIndex(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomItem.Click
         Try
             Help.ShowHelp(Me, PathUtilities.GetDataDirectoryPath(), HelpNavigator.Index)
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenUtilityDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenUtilityDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem52.Click
         Try
             Dim image As New AboutForm()
             image.ShowDialog()
@@ -26,34 +26,34 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenAccounts(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAccounts(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem28.Click
         Try
 
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Accounts))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Accounts))
 
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub CheckActivePane(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckActivePane(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem19.Click
         Try
-            If ContentHost.Controls.Count > 0 Then
-                If TypeOf ContentHost.Controls(0) Is EmployeeListPane Then
-                    DirectCast(ContentHost.Controls(0), EmployeeListPane).Check()
+            If SideHost.Controls.Count > 0 Then
+                If TypeOf SideHost.Controls(0) Is EmployeeListPane Then
+                    DirectCast(SideHost.Controls(0), EmployeeListPane).Check()
                 End If
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenDepartments(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenDepartments(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Departments))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Departments))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenLookupDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenLookupDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem9.Click
         Try
             Dim image As DocumentForm = New DocumentForm()
             image.ShowDialog()
@@ -63,83 +63,83 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OpenGraphs(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            ContentHost.GraphsButton.Checked = True
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Graphs))
+            ContentHost.btnGraphs.Checked = True
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Graphs))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenEmployees(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenEmployees(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem35.Click, SaveAsItem.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Employees))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Employees))
         Catch ex As Exception
 
         End Try
     End Sub
 
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem15.Click
         Try
             Me.Close()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ExportActivePane(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExportActivePane(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem24.Click
         Try
-            If ContentHost.Controls.Count > 0 Then
-                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
-                    DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Export()
+            If SideHost.Controls.Count > 0 Then
+                If TypeOf SideHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    DirectCast(SideHost.Controls(0), Framework.Gui.BaseListPane).Export()
                 End If
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub UncheckActivePane(ByVal sender As Object, ByVal e As EventArgs)
-        If ContentHost.Controls.Count > 0 Then
-            If TypeOf ContentHost.Controls(0) Is EmployeeListPane Then
-                DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).UnCheck()
+    Private Sub UncheckActivePane(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem20.Click
+        If SideHost.Controls.Count > 0 Then
+            If TypeOf SideHost.Controls(0) Is EmployeeListPane Then
+                DirectCast(SideHost.Controls(0), Framework.Gui.BaseListPane).UnCheck()
             End If
         End If
     End Sub
 
-    Private Sub OpenApplicants(ByVal sender As Object, ByVal e As EventArgs)
-        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Applicants))
+    Private Sub OpenApplicants(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem34.Click, CloseItem.Click
+        SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Applicants))
     End Sub
 
-    Private Sub OpenLocations(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenLocations(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Locations))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Locations))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenUsers(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenUsers(ByVal sender As Object, ByVal e As EventArgs) Handles RedoItem.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Users))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Users))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenPermissions(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenPermissions(ByVal sender As Object, ByVal e As EventArgs) Handles CopyItem.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Permissions))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Permissions))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenActivePane(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenActivePane(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem11.Click
         Try
-            If ContentHost.Controls.Count > 0 Then
-                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
-                    DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Open()
+            If SideHost.Controls.Count > 0 Then
+                If TypeOf SideHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    DirectCast(SideHost.Controls(0), Framework.Gui.BaseListPane).Open()
                 End If
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenEhDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenEhDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem27.Click
         Try
             Dim image As New CompanyForm()
             image.ShowDialog()
@@ -147,31 +147,31 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenPositions(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenPositions(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem31.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Positions))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Positions))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub PrintActivePane2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PrintActivePane2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click
 
-        If ContentHost.Controls.Count > 0 Then
-            If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
-                DirectCast(ContentHost.Controls(0), Framework.Gui.BaseListPane).Print()
+        If SideHost.Controls.Count > 0 Then
+            If TypeOf SideHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                DirectCast(SideHost.Controls(0), Framework.Gui.BaseListPane).Print()
             End If
         End If
 
     End Sub
 
-    Private Sub OpenReferences(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenReferences(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem32.Click
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.References))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.References))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenJmDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenJmDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
         Try
             Dim image As New ReviewForm()
             image.ShowDialog()
@@ -179,18 +179,18 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub SelectAllInActivePane(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectAllInActivePane(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click
         Try
-            If ContentHost.Controls.Count > 0 Then
-                If TypeOf ContentHost.Controls(0) Is Framework.Gui.BaseListPane Then
-                    CType(ContentHost.Controls(0), Framework.Gui.BaseListPane).SelectAll()
+            If SideHost.Controls.Count > 0 Then
+                If TypeOf SideHost.Controls(0) Is Framework.Gui.BaseListPane Then
+                    CType(SideHost.Controls(0), Framework.Gui.BaseListPane).SelectAll()
                 End If
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenKkDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenKkDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem8.Click
         Try
             Dim image As New TargetForm()
             image.ShowDialog()
@@ -200,12 +200,12 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OpenAccruals(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Accruals))
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Accruals))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub GenerateAccrualReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateAccrualReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem38.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.AccrualReport()
@@ -215,7 +215,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateApplicantReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateApplicantReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem50.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.ApplicantReport()
@@ -228,7 +228,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateTargetReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateTargetReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem39.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.TargetReport()
@@ -238,7 +238,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem40.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New EmployeeReport2()
@@ -248,7 +248,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateDepartmentReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateDepartmentReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem41.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.DepartmentReport()
@@ -258,7 +258,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateDocumentReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateDocumentReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem42.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.DocumentReport()
@@ -268,7 +268,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateEmployeeReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateEmployeeReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem37.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.EmployeeReport()
@@ -281,7 +281,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateAnnualReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateAnnualReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem43.Click
         Me.Cursor = Cursors.WaitCursor
         Dim annualReport As Framework.Reports.AnnualReport
         Dim image As Database.AccountFacade
@@ -300,7 +300,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateLocationReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateLocationReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem44.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.LocationReport()
@@ -310,7 +310,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateScoreReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateScoreReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem45.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.ScoreReport()
@@ -320,7 +320,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GeneratePlanReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GeneratePlanReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem48.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.PlanReport()
@@ -330,7 +330,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateReviewReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateReviewReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem46.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.ReviewReport()
@@ -340,7 +340,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateGrantReport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateGrantReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem47.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim report As New Framework.Reports.GrantReport()
@@ -350,7 +350,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GenerateEmployeeReportByStatus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GenerateEmployeeReportByStatus(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem49.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim image As Database.StatusFacade = New Database.StatusFacade
@@ -365,7 +365,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub OpenHgDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenHgDialog(ByVal sender As Object, ByVal e As EventArgs) Handles NewItem.Click
         Try
             Dim frmOptions As GrantForm = New GrantForm
             frmOptions.ShowDialog()
@@ -373,7 +373,7 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenImDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenImDialog(ByVal sender As Object, ByVal e As EventArgs) Handles OpenItem.Click
         Try
             Dim frmAbout As PhotoForm = New PhotoForm
             frmAbout.ShowDialog()
@@ -381,11 +381,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenHome(ByVal sender As Object, ByVal e As EventArgs)
-        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Home))
+    Private Sub OpenHome(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem22.Click, MenuItem55.Click
+        SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Home))
     End Sub
 
-    Private Sub OpenIlDialog(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenIlDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
         Try
             Dim forms As New PlanForm()
             forms.ShowDialog()
@@ -394,37 +394,37 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub OpenGrants(ByVal sender As Object, ByVal e As EventArgs)
-        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Grants))
+        SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Grants))
     End Sub
 
     Private Sub OpenPhotos(ByVal sender As Object, ByVal e As EventArgs)
-        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Photos))
+        SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Photos))
     End Sub
 
     Private Sub OpenReviews(ByVal sender As Object, ByVal e As EventArgs)
-        ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Reviews))
+        SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Reviews))
     End Sub
 
-    Private Sub OpenReports(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenReports(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem23.Click
         Try
-            ContentHost.ReportsButton.Checked = True
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Reports))
+            ContentHost.btnReports.Checked = True
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Reports))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenDiagram(ByVal e As Object, ByVal e2 As EventArgs)
+    Private Sub OpenDiagram(ByVal e As Object, ByVal e2 As EventArgs) Handles ReplaceItem.Click
         Try
-            ContentHost.DiagramButton.Checked = True
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Diagram))
+            ContentHost.btnGroup.Checked = True
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Diagram))
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenLists(ByVal e As Object, ByVal e2 As EventArgs)
+    Private Sub OpenLists(ByVal e As Object, ByVal e2 As EventArgs) Handles UndoItem.Click
         Try
-            ContentHost.ListsButton.Checked = True
-            ContentHost.OnChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Lists))
+            ContentHost.btnLists.Checked = True
+            SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Lists))
         Catch ex As Exception
         End Try
     End Sub
@@ -433,7 +433,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim forms As New System.Windows.Forms.Form
-            forms = CType(Activator.CreateInstance(GetType(SetupForm), True), System.Windows.Forms.Form)
+            forms = CType(Activator.CreateInstance(GetType(CompanyForm), True), System.Windows.Forms.Form)
             forms.ShowDialog()
         Catch ex As Exception
         End Try
@@ -443,7 +443,15 @@ Partial Friend NotInheritable Class MainForm
     Private Sub NoOpHandler(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
-    Private Sub ToggleSerializeLogin(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenAnnualRateDialog(ByVal sender As Object, ByVal e As EventArgs) Handles CutItem.Click
+        Try
+            Dim image As New AnnualRateDialog()
+            image.ShowDialog()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ToggleSerializeLogin(ByVal sender As Object, ByVal e As EventArgs) Handles SerializeToggleItem.Click
         Dim Result As DialogResult
         Dim frmstatus As SetPasswordDialog
         Dim login As Common.Business.Login
@@ -458,7 +466,7 @@ Partial Friend NotInheritable Class MainForm
                     Result = frmstatus.ShowDialog()
                     If Result = DialogResult.OK Then
                         facade = New Database.LoginFacade
-                        login = facade.GetAllLogins()(0)
+                        login = If(Workforce.Preferences.User Is Nothing, facade.GetAllLogins()(0), Workforce.Preferences.User.Logins(0))
                         If (Not login Is Nothing) Then
                             encrypted = HighBitSwapper.ToggleHighBit(frmstatus.txtName.Text)
                             login.Password = encrypted

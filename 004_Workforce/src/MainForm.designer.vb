@@ -83,4 +83,106 @@ Partial Friend NotInheritable Class MainForm
     Friend WithEvents BottomPanelDockSite As DevComponents.DotNetBar.DockSite
     Friend WithEvents StatusDockSite As DevComponents.DotNetBar.DockSite
     Friend WithEvents SecondaryBar As DevComponents.DotNetBar.Bar
+    Friend WithEvents MenuItem1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem4 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem5 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem6 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem7 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem8 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem9 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem10 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem11 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem12 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem13 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem14 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem15 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem16 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem17 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem18 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem19 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem20 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem21 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem22 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem23 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem24 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem25 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem26 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem27 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem28 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem29 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem30 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem31 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem32 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem33 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem34 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem35 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem36 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem37 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem38 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem39 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem40 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem41 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem42 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem43 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem44 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem45 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem46 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem47 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem48 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem49 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem50 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem51 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem52 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem53 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem54 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem55 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents MenuItem56 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents StandardBar As DevComponents.DotNetBar.Bar
+
+    ''' <summary>
+    ''' The eight items InitializeComponent creates disabled (Open, Print, Delete, Select All, Active,
+    ''' Inactive, Export, Refresh); SetMenuItemsEnabled switches them with the active pane.
+    ''' </summary>
+    Friend ReadOnly Property ActionItem1() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem11
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem2() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem14
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem3() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem17
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem4() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem18
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem5() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem19
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem6() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem20
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem7() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem24
+        End Get
+    End Property
+    Friend ReadOnly Property ActionItem8() As DevComponents.DotNetBar.ButtonItem
+        Get
+            Return MenuItem25
+        End Get
+    End Property
 End Class

@@ -57,15 +57,15 @@ Friend NotInheritable Class MainForm2
 
         ' All eight pane events go to the same Change method. It passes sender and arguments to
         ' the host unchanged.
-        EmployeePane1.AddChangeListener(New HomeMenuForm.ChangeHandler(AddressOf Change))
-        GraphPane1.AddChangeNotified(New NavigationPanel.ChangeNotifiedHandler(AddressOf Change))
-        ReportPane1.AddSectionChanged(New HrLinksControl.SectionChangedHandler(AddressOf Change))
-        CompanyPane1.AddNavigationHandler(New NavigationPanel2.NavigationHandler(AddressOf Change))
+        AddHandler EmployeePane1.Change, AddressOf Change
+        AddHandler GraphPane1.ChangeNotified, AddressOf Change
+        AddHandler ReportPane1.SectionChanged, AddressOf Change
+        AddHandler CompanyPane1.Change, AddressOf Change
 
-        EmployeePane1.AddSelectionListener(New HomeMenuForm.SelectionHandler(AddressOf Change))
-        GraphPane1.AddNavigationRequested(New NavigationPanel.NavigationRequestedHandler(AddressOf Change))
-        ReportPane1.AddSectionRequested(New HrLinksControl.SectionRequestedHandler(AddressOf Change))
-        CompanyPane1.AddChangeHandler(New NavigationPanel2.ChangeHandler(AddressOf Change))
+        AddHandler EmployeePane1.MenuExecuted, AddressOf Change
+        AddHandler GraphPane1.NavigationRequested, AddressOf Change
+        AddHandler ReportPane1.SectionRequested, AddressOf Change
+        AddHandler CompanyPane1.Modified, AddressOf Change
     End Sub
 
     ''' <summary>
@@ -168,10 +168,10 @@ Friend NotInheritable Class MainForm2
             ' Refresh and DoEvents let the pane repaint between the rebuild steps while the wait
             ' cursor shows.
             Me.Refresh()
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             SetGroupMembers()
             Me.Refresh()
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             LoadAllEmployees()
             AddPeopleHandlers()
 
@@ -243,7 +243,7 @@ Friend NotInheritable Class MainForm2
             ' returns, so this method returns before any person is added. The two Nothing
             ' arguments fill the delegate's sender and e.
             tvPeople.BeginInvoke(New LoadPeopleCallback(AddressOf LoadEmployees), Nothing, Nothing)
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
         Finally
             ' This runs before the queued LoadEmployees, so the bar is hidden while people load.
@@ -641,7 +641,7 @@ Friend NotInheritable Class MainForm2
         Try
             ' Print errors are swallowed so the cursor is always reset afterwards.
             Dim v As New EmployeeOfferDocument(_oEmployee)
-            v.DoPrint()
+            v.Generate()
         Catch ex As Exception
         End Try
         Me.Cursor = Cursors.Default
@@ -652,7 +652,7 @@ Friend NotInheritable Class MainForm2
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim v As New EmployeeSummaryLauncher(_oEmployee)
-            v.DoPrint()
+            v.Generate()
         Catch ex As Exception
         End Try
         Me.Cursor = Cursors.Default
@@ -662,7 +662,7 @@ Friend NotInheritable Class MainForm2
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim v As New ApplicantOfferDocument(_oApplicant)
-            v.DoPrint()
+            v.Generate()
         Catch ex As Exception
         End Try
         Me.Cursor = Cursors.Default

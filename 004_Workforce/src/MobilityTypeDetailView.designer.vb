@@ -3,13 +3,13 @@ Partial NotInheritable Class MobilityTypeDetailView
     Inherits Framework.Gui.MobilityTypeBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlPlan As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlPlan As Common.ManagedPanel
     Friend WithEvents PlanListPane1 As PlanListPane
     Friend WithEvents navPlan As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents MobilityTypeNameEditor1 As Framework.Gui.Editors.MobilityTypeName
 #Region " Windows Form Designer generated code "
 
@@ -44,12 +44,12 @@ Partial NotInheritable Class MobilityTypeDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
         Me.navPlan = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.MobilityTypeNameEditor1 = New Framework.Gui.Editors.MobilityTypeName()
-        Me.pnlPlan = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlPlan = New Common.ManagedPanel()
         Me.PlanListPane1 = New PlanListPane()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlPlan.SuspendLayout()
@@ -123,7 +123,7 @@ Partial NotInheritable Class MobilityTypeDetailView
         Me.MobilityTypeNameEditor1.Label = "ชื่อแผน"
         Me.MobilityTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MobilityTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.MobilityTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.horizontal
+        Me.MobilityTypeNameEditor1.LabelOrientation = Common.LabelOrientation.horizontal
         Me.MobilityTypeNameEditor1.Location = New System.Drawing.Point(20, 28)
         Me.MobilityTypeNameEditor1.Multiline = False
         Me.MobilityTypeNameEditor1.Name = "MobilityTypeNameEditor1"

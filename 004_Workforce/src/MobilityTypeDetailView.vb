@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 
 Class MobilityTypeDetailView
     Private Sub MobilityTypePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -88,20 +88,20 @@ Class MobilityTypeDetailView
         Try
             ' With no active control, or one without IEditControl, the call throws and the command
             ' does nothing.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

@@ -57,28 +57,28 @@ Friend NotInheritable Class MobilityTypeForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank MobilityType takes the same NotifyChange path as a constructor record.
         Me.MobilityTypeView1.NotifyChange(Me, New ChangeEventArgs(New MobilityTypeEventArgs(New MobilityType())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.MobilityTypeView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.MobilityTypeView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.MobilityTypeView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.MobilityTypeView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.MobilityTypeView1.Export()
     End Sub
 
@@ -96,15 +96,15 @@ Friend NotInheritable Class MobilityTypeForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.MobilityTypeView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.MobilityTypeView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.MobilityTypeView1.Paste()
     End Sub
 
@@ -115,7 +115,7 @@ Friend NotInheritable Class MobilityTypeForm
         Me.MobilityTypeView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.MobilityTypeView1.Undo()
     End Sub
 

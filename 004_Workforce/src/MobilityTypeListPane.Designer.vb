@@ -2,7 +2,7 @@
 Partial Class MobilityTypeListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents MobilityTypeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents MobilityTypeList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -34,7 +34,7 @@ Partial Class MobilityTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MobilityTypeListPane))
-        Me.MobilityTypeList = New ArkitechEBC.Common.OutlookGrid()
+        Me.MobilityTypeList = New Common.OutlookGrid()
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()

@@ -15,8 +15,9 @@ Module PathUtilities
         ' folder that no longer exists. The replacement is saved so later calls see it, but the
         ' folder itself is not created here.
         If SettingsAccess.GetSettings().DataDirectory = "|DataDirectory|" OrElse Directory.Exists(SettingsAccess.GetSettings().DataDirectory) = False Then
-            ' For example, a startup folder of C:\App\bin gives C:\App\Data.
-            SettingsAccess.GetSettings().DataDirectory = GetParentDirectoryPath() & "\Data"
+            ' For example, a startup folder of C:\App\bin gives C:\App\Data\ (with the separator that
+            ' DatabaseConfigTask's joins expect).
+            SettingsAccess.GetSettings().DataDirectory = Path.Combine(GetParentDirectoryPath(), "Data") & Path.DirectorySeparatorChar
             SettingsAccess.GetSettings().Save()
         End If
         Dim Var_str As String

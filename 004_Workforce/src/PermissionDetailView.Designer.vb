@@ -3,13 +3,13 @@ Partial Class PermissionDetailView
     Inherits Framework.Gui.PermissionBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlUser As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlUser As Common.ManagedPanel
     Friend WithEvents UserListPane1 As UserListPane
     Friend WithEvents navUser As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents PermissionAllowCreateEditor1 As Framework.Gui.Editors.PermissionAllowCreate
     Friend WithEvents PermissionAllowDeleteEditor1 As Framework.Gui.Editors.PermissionAllowDelete
     Friend WithEvents PermissionAllowReportsEditor1 As Framework.Gui.Editors.PermissionAllowReports
@@ -36,17 +36,17 @@ Partial Class PermissionDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navUser = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.PermissionAllowCreateEditor1 = New Framework.Gui.Editors.PermissionAllowCreate
         Me.PermissionAllowDeleteEditor1 = New Framework.Gui.Editors.PermissionAllowDelete
         Me.PermissionAllowReportsEditor1 = New Framework.Gui.Editors.PermissionAllowReports
         Me.PermissionAllowRetrieveEditor1 = New Framework.Gui.Editors.PermissionAllowRetrieve
         Me.PermissionAllowUpdateEditor1 = New Framework.Gui.Editors.PermissionAllowUpdate
         Me.PermissionNameEditor1 = New Framework.Gui.Editors.PermissionName
-        Me.pnlUser = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlUser = New Common.ManagedPanel
         Me.UserListPane1 = New UserListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlUser.SuspendLayout()
@@ -168,7 +168,7 @@ Partial Class PermissionDetailView
         Me.PermissionNameEditor1.Label = "Permission Name"
         Me.PermissionNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PermissionNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PermissionNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PermissionNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PermissionNameEditor1.Location = New System.Drawing.Point(31, 33)
         Me.PermissionNameEditor1.Multiline = False
         Me.PermissionNameEditor1.Name = "PermissionNameEditor1"

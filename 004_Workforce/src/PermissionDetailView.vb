@@ -1,6 +1,6 @@
 Imports Framework.Gui
 Imports System.ComponentModel
-Imports ArkitechEBC.Common
+Imports Common
 
 Friend NotInheritable Class PermissionDetailView
     Inherits PermissionBaseView
@@ -57,7 +57,7 @@ Friend NotInheritable Class PermissionDetailView
         Next
         ' Unlike the binding loop, this line is outside the Try, so Me.Permission must be set
         ' before this handler runs.
-        Me.UserListPane1.Reload("savedsearch PermissionID = " & Me.Permission.PermissionID.ToString())
+        Me.UserListPane1.Reload("PermissionID = " & Me.Permission.PermissionID.ToString())
     End Sub
 
     Private Sub PermissionView_PermissionValidating(ByVal sender As Object, ByVal e As CancelEventArgs)

@@ -56,28 +56,28 @@ Friend NotInheritable Class PermissionForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         ' A blank Permission takes the same NotifyChange path as a constructor record.
         Me.PermissionView1.NotifyChange(Me, New ChangeEventArgs(New PermissionEventArgs(New Permission())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.PermissionView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.PermissionView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.PermissionView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.PermissionView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.PermissionView1.Export()
     End Sub
 
@@ -95,15 +95,15 @@ Friend NotInheritable Class PermissionForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.PermissionView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.PermissionView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.PermissionView1.Paste()
     End Sub
 
@@ -114,7 +114,7 @@ Friend NotInheritable Class PermissionForm
         Me.PermissionView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.PermissionView1.Undo()
     End Sub
 

@@ -19,7 +19,7 @@ Partial Friend NotInheritable Class PermissionListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PermissionListPane))
-        Me.PermissionList = New DratetixEBC.Common.OutlookGrid
+        Me.PermissionList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -101,7 +101,7 @@ Partial Friend NotInheritable Class PermissionListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PermissionList As DratetixEBC.Common.OutlookGrid
+    Friend WithEvents PermissionList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AllowCreateHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents AllowDeleteHeader As System.Windows.Forms.ColumnHeader

@@ -1,4 +1,4 @@
-Imports DratetixEBC.Common
+Imports Common
 
 Imports Schema
 Imports Database
@@ -66,7 +66,7 @@ Friend Class PermissionListPane
     Private Sub BindData()
 
         '  Redefine
-        _customCriteria = Columns.Permission.Name & LIKE_ & _customCriteria
+        _customCriteria = Columns.Permission.Name & Parameters.Like & _customCriteria
         InitializeBinding()
 
     End Sub

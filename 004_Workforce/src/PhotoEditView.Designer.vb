@@ -22,14 +22,14 @@ Partial Class PhotoEditView
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PhotoEditView))
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.picPanel = New System.Windows.Forms.Panel()
         Me.picImage = New System.Windows.Forms.PictureBox()
         Me.btnPhoto = New System.Windows.Forms.Button()
         Me.PhotoEmployeeIDEditor1 = New Framework.Gui.Editors.PhotoEmployeeID()
         Me.PhotoFileURLEditor1 = New Framework.Gui.Editors.PhotoFileURL()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.picPanel.SuspendLayout()
@@ -132,7 +132,7 @@ Partial Class PhotoEditView
         Me.PhotoEmployeeIDEditor1.Label = "Employee"
         Me.PhotoEmployeeIDEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PhotoEmployeeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PhotoEmployeeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.PhotoEmployeeIDEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.PhotoEmployeeIDEditor1.Location = New System.Drawing.Point(23, 23)
         Me.PhotoEmployeeIDEditor1.Name = "PhotoEmployeeIDEditor1"
         Me.PhotoEmployeeIDEditor1.SelectedValue = 0
@@ -147,7 +147,7 @@ Partial Class PhotoEditView
         Me.PhotoFileURLEditor1.Label = "File Path"
         Me.PhotoFileURLEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PhotoFileURLEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PhotoFileURLEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.PhotoFileURLEditor1.LabelOrientation = Common.LabelOrientation.Top
         Me.PhotoFileURLEditor1.Location = New System.Drawing.Point(23, 84)
         Me.PhotoFileURLEditor1.Multiline = False
         Me.PhotoFileURLEditor1.Name = "PhotoFileURLEditor1"
@@ -170,10 +170,10 @@ Partial Class PhotoEditView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents PhotoEmployeeIDEditor1 As Framework.Gui.Editors.PhotoEmployeeID
     Friend WithEvents PhotoFileURLEditor1 As Framework.Gui.Editors.PhotoFileURL
     Friend WithEvents btnPhoto As System.Windows.Forms.Button

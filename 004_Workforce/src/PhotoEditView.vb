@@ -1,9 +1,8 @@
 #Region " Imports "
 
-Imports ArkitechEBC.Common
-Imports Database
 Imports Common
-Imports ArkitechEBC.Common.CommonEnumerations
+Imports Database
+Imports Common.CommonEnumerations
 Imports Framework.Gui
 Imports Framework.Reports
 Imports System.IO

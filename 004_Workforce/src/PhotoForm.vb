@@ -56,27 +56,27 @@ Friend NotInheritable Class PhotoForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         Me.PhotoView1.NotifyChange(Me, New ChangeEventArgs(New PhotoEventArgs(New Photo())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.PhotoView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.PhotoView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.PhotoView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.PhotoView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.PhotoView1.Export()
     End Sub
 
@@ -94,15 +94,15 @@ Friend NotInheritable Class PhotoForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.PhotoView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.PhotoView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.PhotoView1.Paste()
     End Sub
 
@@ -114,7 +114,7 @@ Friend NotInheritable Class PhotoForm
         Me.PhotoView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.PhotoView1.Undo()
     End Sub
 

@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Friend NotInheritable Class PhotoListPane
@@ -32,7 +32,7 @@ Partial Friend NotInheritable Class PhotoListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PhotoListPane))
-        Me.PhotoList = New ArkitechEBC.Common.OutlookGrid
+        Me.PhotoList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

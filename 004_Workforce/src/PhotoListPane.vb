@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class PhotoListPane
     End Sub
 
     Private Sub RefreshList()
-        _Criteria = "MigrationID is NULL " + _Criteria
+        _Criteria = "1=1 AND " + _Criteria
         Me.Blank()
     End Sub
 
@@ -78,7 +78,7 @@ Partial Friend NotInheritable Class PhotoListPane
             If _Criteria.Length > 0 Then
                 criteria = _Criteria
             End If
-            criteria += " and Migrationid = " + Database.Columns.Photo.PhotoID
+            criteria += " ORDER BY " + Database.Columns.Photo.PhotoID
             table = _PhotoFacade.GetPhotoTableWhere(criteria)
             ' On any failure, the grid keeps whatever it showed before.
             Me.PhotoList.DataBind(table)

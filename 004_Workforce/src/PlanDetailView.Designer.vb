@@ -14,13 +14,13 @@ Partial Class PlanDetailView
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents PlanNameEditor1 As Framework.Gui.Editors.PlanName
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -32,12 +32,12 @@ Partial Class PlanDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.PlanNameEditor1 = New Framework.Gui.Editors.PlanName()
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlEmployee = New Common.ManagedPanel()
         Me.EmployeeListPane1 = New EmployeeListPane()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlEmployee.SuspendLayout()
@@ -114,7 +114,7 @@ Partial Class PlanDetailView
         Me.PlanNameEditor1.Label = "Name: "
         Me.PlanNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PlanNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PlanNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.VERTICAL
+        Me.PlanNameEditor1.LabelOrientation = Common.LabelOrientation.VERTICAL
         Me.PlanNameEditor1.Location = New System.Drawing.Point(20, 31)
         Me.PlanNameEditor1.Multiline = False
         Me.PlanNameEditor1.Name = "PlanNameEditor1"

@@ -33,13 +33,13 @@ Partial Friend NotInheritable Class PlanDetailView
     End Sub
 
     Private Sub Plan_PlanChanged(ByVal sender As Object, ByVal e As Common.PlanEventArgs)
-        Dim pnl As ArkitechEBC.Common.ManagedPanel
+        Dim pnl As Common.ManagedPanel
         If Me.DesignMode Then
             Return
         End If
 
         For lcv As Integer = 0 To PanelManager1.Panels.Count - 1
-            pnl = CType(PanelManager1.Panels(lcv), ArkitechEBC.Common.ManagedPanel)
+            pnl = CType(PanelManager1.Panels(lcv), Common.ManagedPanel)
             For Index As Integer = 0 To pnl.Controls.Count - 1
                 Dim ctrl As Control = pnl.Controls(Index)
                 Try
@@ -52,8 +52,8 @@ Partial Friend NotInheritable Class PlanDetailView
             Next
         Next
 
-        ' The employee list is filtered to rows whose PlanDetailID equals this plan's PlanID.
-        EmployeeListPane1.Reload("PlanDetailID = " + plan.PlanID.ToString)
+        ' The employee list is filtered to rows whose PlanID equals this plan's PlanID.
+        EmployeeListPane1.Reload("PlanID = " + plan.PlanID.ToString)
 
     End Sub
 
@@ -81,7 +81,7 @@ Partial Friend NotInheritable Class PlanDetailView
     Public Overrides Sub Print()
         Try
             Dim printer As New TextPrintDocument(PrintText())
-            printer.PrintFont(New Font("Tahoma", 10))
+            printer.PrintFont = New Font("Tahoma", 10)
             printer.Print()
         Catch ex As Exception
         End Try
@@ -128,21 +128,21 @@ Partial Friend NotInheritable Class PlanDetailView
         Try
             ' If the active control isn't an IEditControl, the cast fails and the command does
             ' nothing.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

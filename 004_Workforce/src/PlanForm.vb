@@ -56,27 +56,27 @@ Friend NotInheritable Class PlanForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         Me.PlanView1.NotifyChange(Me, New ChangeEventArgs(New PlanEventArgs(New Plan())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.PlanView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.PlanView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.PlanView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.PlanView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.PlanView1.Export()
     End Sub
 
@@ -94,15 +94,15 @@ Friend NotInheritable Class PlanForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.PlanView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.PlanView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.PlanView1.Paste()
     End Sub
 
@@ -114,7 +114,7 @@ Friend NotInheritable Class PlanForm
         Me.PlanView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.PlanView1.Undo()
     End Sub
 

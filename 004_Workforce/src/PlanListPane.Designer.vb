@@ -4,7 +4,7 @@ Partial Friend NotInheritable Class PlanListPane
 
 #Region "Interface - Generated Methods"
 
-    Friend WithEvents PlanList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents PlanList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents EligibilityDateHeader As System.Windows.Forms.ColumnHeader
@@ -47,7 +47,7 @@ Partial Friend NotInheritable Class PlanListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PlanListPane))
-        Me.PlanList = New ArkitechEBC.Common.OutlookGrid()
+        Me.PlanList = New Common.OutlookGrid()
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()

@@ -22,20 +22,20 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.navApplication = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
         Me.navSuccession = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.PositionBaseSalaryEditor1 = New Framework.Gui.Editors.PositionBaseSalary
         Me.PositionDescriptionEditor1 = New Framework.Gui.Editors.PositionDescription
         Me.PositionGradeEditor1 = New Framework.Gui.Editors.PositionGrade
         Me.PositionNameEditor1 = New Framework.Gui.Editors.PositionName
         Me.PositionPointsEditor1 = New Framework.Gui.Editors.PositionPoints
-        Me.pnlApplication = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlApplication = New Common.ManagedPanel
         Me.ApplicationListPane1 = New ApplicationListPane
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.pnlSuccession = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlSuccession = New Common.ManagedPanel
         Me.SuccessionListPane1 = New SuccessionListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplication.SuspendLayout()
@@ -135,7 +135,7 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.PositionBaseSalaryEditor1.Label = "Salary:"
         Me.PositionBaseSalaryEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionBaseSalaryEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionBaseSalaryEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PositionBaseSalaryEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PositionBaseSalaryEditor1.Location = New System.Drawing.Point(34, 334)
         Me.PositionBaseSalaryEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.PositionBaseSalaryEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -153,7 +153,7 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.PositionDescriptionEditor1.Label = "Description:"
         Me.PositionDescriptionEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionDescriptionEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionDescriptionEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PositionDescriptionEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PositionDescriptionEditor1.Location = New System.Drawing.Point(34, 92)
         Me.PositionDescriptionEditor1.Multiline = True
         Me.PositionDescriptionEditor1.Name = "PositionDescriptionEditor1"
@@ -172,7 +172,7 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.PositionGradeEditor1.Label = "Grade:"
         Me.PositionGradeEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionGradeEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionGradeEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PositionGradeEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PositionGradeEditor1.Location = New System.Drawing.Point(34, 274)
         Me.PositionGradeEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.PositionGradeEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -190,7 +190,7 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.PositionNameEditor1.Label = "Name:"
         Me.PositionNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PositionNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PositionNameEditor1.Location = New System.Drawing.Point(34, 32)
         Me.PositionNameEditor1.Multiline = False
         Me.PositionNameEditor1.Name = "PositionNameEditor1"
@@ -209,7 +209,7 @@ Partial Friend NotInheritable Class PositionDetailView
         Me.PositionPointsEditor1.Label = "Points:"
         Me.PositionPointsEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PositionPointsEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.PositionPointsEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.PositionPointsEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.PositionPointsEditor1.Location = New System.Drawing.Point(34, 212)
         Me.PositionPointsEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.PositionPointsEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -293,19 +293,19 @@ Partial Friend NotInheritable Class PositionDetailView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplication As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplication As Common.ManagedPanel
     Friend WithEvents ApplicationListPane1 As ApplicationListPane
     Friend WithEvents navApplication As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlSuccession As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents pnlSuccession As Common.ManagedPanel
     Friend WithEvents SuccessionListPane1 As SuccessionListPane
     Friend WithEvents navSuccession As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents PositionBaseSalaryEditor1 As Framework.Gui.Editors.PositionBaseSalary
     Friend WithEvents PositionDescriptionEditor1 As Framework.Gui.Editors.PositionDescription
     Friend WithEvents PositionGradeEditor1 As Framework.Gui.Editors.PositionGrade

@@ -76,7 +76,7 @@ Partial Class PositionDetailView
         With Me.PanelManager1
             Dim i As Integer
             For i = 0 To .Panels.Count - 1
-                Dim p As ArkitechEBC.Common.ManagedPanel = CType(.Panels(i), ArkitechEBC.Common.ManagedPanel)
+                Dim p As Common.ManagedPanel = CType(.Panels(i), Common.ManagedPanel)
                 Dim z As Integer
                 For z = 0 To p.Controls.Count - 1
                     Dim c As Control = p.Controls(z)
@@ -171,7 +171,7 @@ Partial Class PositionDetailView
     Public Overrides Sub Print()
         Try
             Dim str As New TextPrintDocument(GetAllDefaultProperties)
-            str.PrintFont(New System.Drawing.Font("Tahoma", 10))
+            str.PrintFont = New System.Drawing.Font("Tahoma", 10)
             str.Print()
         Catch ex As Exception
 
@@ -251,7 +251,7 @@ Partial Class PositionDetailView
         Try
             ' If the active control is Nothing or does not implement IEditControl, the call fails
             ' and the command is silently ignored.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -263,7 +263,7 @@ Partial Class PositionDetailView
     ''' <remarks></remarks>
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -275,7 +275,7 @@ Partial Class PositionDetailView
     ''' <remarks></remarks>
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

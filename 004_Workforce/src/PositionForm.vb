@@ -56,27 +56,27 @@ Friend NotInheritable Class PositionForm
         MyBase.Close()
     End Sub
 
-    Public Overrides Sub NewRecord()
+    Public Overrides Sub AddNew()
         Me.PositionView1.NotifyChange(Me, New ChangeEventArgs(New PositionEventArgs(New Position())))
     End Sub
 
-    Public Overrides Sub DeleteRecord()
+    Public Overrides Sub Delete()
         Me.PositionView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         Me.PositionView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         Me.PositionView1.MoveToPrevious()
     End Sub
 
-    Public Overrides Sub PrintRecord()
+    Public Overrides Sub Print()
         Me.PositionView1.Print()
     End Sub
 
-    Public Overrides Sub ExportRecord()
+    Public Overrides Sub Export()
         Me.PositionView1.Export()
     End Sub
 
@@ -94,15 +94,15 @@ Friend NotInheritable Class PositionForm
         Refresh()
     End Sub
 
-    Public Overrides Sub CutSelection()
+    Public Overrides Sub Cut()
         Me.PositionView1.Cut()
     End Sub
 
-    Public Overrides Sub CopySelection()
+    Public Overrides Sub Copy()
         Me.PositionView1.Copy()
     End Sub
 
-    Public Overrides Sub PasteSelection()
+    Public Overrides Sub Paste()
         Me.PositionView1.Paste()
     End Sub
 
@@ -114,7 +114,7 @@ Friend NotInheritable Class PositionForm
         Me.PositionView1.Refresh()
     End Sub
 
-    Public Overrides Sub UndoChanges()
+    Public Overrides Sub Undo()
         Me.PositionView1.Undo()
     End Sub
 

@@ -4,7 +4,7 @@ Partial Class PositionPane
 
 #Region "Windows Form Designer generated code "
 
-  Friend WithEvents PositionList As ArkitechEBC.Common.OutlookGrid
+  Friend WithEvents PositionList As Common.OutlookGrid
 	Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
 	Friend WithEvents BaseSalaryHeader As System.Windows.Forms.ColumnHeader
 	Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
@@ -40,7 +40,7 @@ Partial Class PositionPane
   <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
     components = New System.ComponentModel.Container
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PositionPane))
-    Me.PositionList = New ArkitechEBC.Common.OutlookGrid
+    Me.PositionList = New Common.OutlookGrid
     Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(components)
     Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
     Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

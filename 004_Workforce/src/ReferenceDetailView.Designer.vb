@@ -22,15 +22,15 @@ Partial Class ReferenceDetailView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navApplicant = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New DratetixEBC.Common.PanelManager
-        Me.pnlGeneral = New DratetixEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.ReferenceNameEditor1 = New Framework.Gui.Editors.ReferenceName
         Me.ReferenceNotesEditor1 = New Framework.Gui.Editors.ReferenceNotes
-        Me.pnlApplicant = New DratetixEBC.Common.ManagedPanel
+        Me.pnlApplicant = New Common.ManagedPanel
         Me.ApplicantListPane1 = New ApplicantListPane
-        Me.pnlEmployee = New DratetixEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.FocusProvider1 = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplicant.SuspendLayout()
@@ -114,7 +114,7 @@ Partial Class ReferenceDetailView
         Me.ReferenceNameEditor1.Label = "Name"
         Me.ReferenceNameEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ReferenceNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ReferenceNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Vertical
+        Me.ReferenceNameEditor1.LabelOrientation = Common.LabelOrientation.Vertical
         Me.ReferenceNameEditor1.Location = New System.Drawing.Point(22, 19)
         Me.ReferenceNameEditor1.Multiline = False
         Me.ReferenceNameEditor1.Name = "ReferenceNameEditor1"
@@ -129,7 +129,7 @@ Partial Class ReferenceDetailView
         Me.ReferenceNotesEditor1.Label = "Notes"
         Me.ReferenceNotesEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ReferenceNotesEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ReferenceNotesEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Vertical
+        Me.ReferenceNotesEditor1.LabelOrientation = Common.LabelOrientation.Vertical
         Me.ReferenceNotesEditor1.Location = New System.Drawing.Point(22, 87)
         Me.ReferenceNotesEditor1.Multiline = True
         Me.ReferenceNotesEditor1.Name = "ReferenceNotesEditor1"
@@ -189,16 +189,16 @@ Partial Class ReferenceDetailView
     End Sub
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As DratetixEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplicant As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplicant As Common.ManagedPanel
     Friend WithEvents ApplicantListPane1 As ApplicantListPane
     Friend WithEvents navApplicant As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents ReferenceNameEditor1 As Framework.Gui.Editors.ReferenceName
     Friend WithEvents ReferenceNotesEditor1 As Framework.Gui.Editors.ReferenceNotes
 End Class

@@ -50,7 +50,7 @@ Friend NotInheritable Class ReferenceDetailView
 
         ' Only direct children of each panel are bound. Controls that do not implement
         ' IEditorControl fail the cast and are skipped by the catch.
-        For Each mp As DratetixEBC.Common.ManagedPanel In PanelManager1.Panels
+        For Each mp As Common.ManagedPanel In PanelManager1.Panels
             For Each c As Control In mp.Controls
                 Try
                     Dim editor As Framework.Gui.IEditorControl = CType(c, Framework.Gui.IEditorControl)
@@ -70,8 +70,8 @@ Friend NotInheritable Class ReferenceDetailView
         Try
             ' Copies the editor text back into Reference before it is validated. If either cast
             ' fails, the remaining fields keep their old values.
-            Me.Reference.Name = CType(Me.ReferenceNameEditor1, DratetixEBC.Common.XPTextBoxLabel).Text
-            Me.Reference.Notes = CType(Me.ReferenceNotesEditor1, DratetixEBC.Common.XPTextBoxLabel).Text
+            Me.Reference.Name = CType(Me.ReferenceNameEditor1, Common.XPTextBoxLabel).Text
+            Me.Reference.Notes = CType(Me.ReferenceNotesEditor1, Common.XPTextBoxLabel).Text
         Catch ex As Exception
             'Ignore
         End Try
@@ -103,7 +103,7 @@ Friend NotInheritable Class ReferenceDetailView
     Public Overrides Sub Print()
         Try
             Dim r As New TextPrintDocument(Me.BuildPrintString())
-            r.PrintFont(New Font("Verdana", 10))
+            r.PrintFont = New Font("Verdana", 10)
             r.Print()
         Catch ex As Exception
 
@@ -158,7 +158,7 @@ Friend NotInheritable Class ReferenceDetailView
     Public Overrides Sub Cut()
         Try
             ' When the focused control is not an IEditControl, the cast fails and nothing happens.
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
             'Ignore
         End Try
@@ -166,7 +166,7 @@ Friend NotInheritable Class ReferenceDetailView
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
             'Ignore
         End Try
@@ -174,7 +174,7 @@ Friend NotInheritable Class ReferenceDetailView
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
             'Ignore
         End Try

@@ -9,13 +9,13 @@ Friend NotInheritable Class ReferenceForm
 
     Public Sub New()
         InitializeComponent()
-        SetFormKey("ReferenceView")
+        Title = "ReferenceView"
         AddHandler Me.Load, AddressOf ReferenceForm_Load
     End Sub
 
     Public Sub New(ByVal referenceItem As Reference)
         InitializeComponent()
-        SetFormKey("ReferenceView")
+        Title = "ReferenceView"
         ' InitializeComponent must run first because it creates View. The record reaches the view
         ' before Load calls InitializeView.
         View.NotifyChange(Me, New ChangeEventArgs(New ReferenceEventArgs(referenceItem)))
@@ -34,14 +34,14 @@ Friend NotInheritable Class ReferenceForm
 
 #Region " Protected methods "
 
-    Public Overrides Sub Close16()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
-    Public Overrides Sub [New]()
+    Public Overrides Sub AddNew()
         View.NotifyChange(Me, New ChangeEventArgs(New ReferenceEventArgs(New Reference)))
     End Sub
-    Public Overrides Sub DeleteItem()
+    Public Overrides Sub Delete()
         View.Delete()
     End Sub
     Public Overrides Sub MoveNext()
@@ -50,10 +50,10 @@ Friend NotInheritable Class ReferenceForm
     Public Overrides Sub MovePrevious()
         View.MoveToPrevious()
     End Sub
-    Public Overrides Sub PrintReport()
+    Public Overrides Sub Print()
         View.Print()
     End Sub
-    Public Overrides Sub Export23()
+    Public Overrides Sub Export()
         View.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -61,7 +61,7 @@ Friend NotInheritable Class ReferenceForm
         ' WaitToComplete blocks until the sound ends, so the form closes only after playback. Save
         ' runs first, so an exception from it skips both the sound and the close.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Close16()
+        CloseForm()
     End Sub
     Public Overrides Sub SaveAndRefresh()
         View.Save()
@@ -69,10 +69,10 @@ Friend NotInheritable Class ReferenceForm
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
         Refresh()
     End Sub
-    Public Overrides Sub Cut23()
+    Public Overrides Sub Cut()
         View.Cut()
     End Sub
-    Public Overrides Sub Copy23()
+    Public Overrides Sub Copy()
         View.Copy()
     End Sub
     Public Overrides Sub Paste()

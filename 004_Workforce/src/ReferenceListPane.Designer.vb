@@ -2,7 +2,7 @@
 Partial Class ReferenceListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents ReferenceList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ReferenceList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NotesHeader As System.Windows.Forms.ColumnHeader
@@ -34,7 +34,7 @@ Partial Class ReferenceListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReferenceListPane))
-        Me.ReferenceList = New ArkitechEBC.Common.OutlookGrid
+        Me.ReferenceList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

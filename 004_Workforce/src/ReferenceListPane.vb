@@ -49,7 +49,7 @@ Friend Class ReferenceListPane
     End Sub
 
     Private Sub LoadData()
-        mWhereString = "Temp "
+        mWhereString &= " "
         RefreshGrid()
 
     End Sub
@@ -75,10 +75,9 @@ Friend Class ReferenceListPane
 
             Dim collectionDAO As New Database.ReferenceFacade
 
-            ' The default query ends with a space so "Order By" can be appended. A non-empty
-            ' mWhereString replaces the whole statement, so it must be a full SELECT ending in a
-            ' space.
-            Dim refSql As String = "Select * From Reference "
+            ' The default condition ends with a space so "Order By" can be appended. A non-empty
+            ' mWhereString replaces it, and LoadData has added its space.
+            Dim refSql As String = "1=1 "
             If mWhereString.Length <> 0 Then
                 refSql = mWhereString
             End If

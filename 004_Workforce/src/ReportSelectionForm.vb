@@ -178,7 +178,7 @@ Friend NotInheritable Class ReportSelectionForm
 
 #Region " - - - - - Other Methods - - - - - - "
     Private Sub ShowReport()
-        Dim report As DratetixEBC.Common.Reports.XLReport = Nothing
+        Dim report As Common.Reports.XLReport = Nothing
         Dim sdf As Database.StatusFacade
         Dim sSort As String
         Dim iCriteria As Integer
@@ -190,9 +190,9 @@ Friend NotInheritable Class ReportSelectionForm
 
                 Case DataSection.Applicants
                     report = New ApplicantReport()
-                    report.OrderBy = Database.Columns.Applicant.LastNameColumn & " ASC"
-                    report.OrderBy &= Database.Columns.Applicant.FirstNameColumn & " ASC"
-                    report.OrderBy &= Database.Columns.Applicant.MiddleNameColumn
+                    report.OrderBy = "ORDER BY " & Database.Columns.Applicant.LastNameColumn & " ASC"
+                    report.OrderBy &= ", " & Database.Columns.Applicant.FirstNameColumn & " ASC"
+                    report.OrderBy &= ", " & Database.Columns.Applicant.MiddleNameColumn
 
                 Case DataSection.Bonus
                     report = New TargetReport()
@@ -208,9 +208,9 @@ Friend NotInheritable Class ReportSelectionForm
 
                 Case DataSection.Employees
                     report = New EmployeeReport()
-                    report.OrderBy = Database.Columns.Employee.LastNameColumn & " ASC"
-                    report.OrderBy &= Database.Columns.Employee.FirstNameColumn & " ASC"
-                    report.OrderBy &= Database.Columns.Employee.MiddleNameColumn
+                    report.OrderBy = "ORDER BY " & Database.Columns.Employee.LastNameColumn & " ASC"
+                    report.OrderBy &= ", " & Database.Columns.Employee.FirstNameColumn & " ASC"
+                    report.OrderBy &= ", " & Database.Columns.Employee.MiddleNameColumn
 
                 Case DataSection.FamilyLeave
                     report = New AccrualReport()

@@ -29,7 +29,7 @@ Friend Module Resources2
             ' in the assembly that holds Resources2. If no neutral resources exist under that
             ' name, the first lookup throws MissingManifestResourceException and no getter here
             ' returns anything.
-            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(StringTable.dnn(-2086268291), GetType(Resources2).Assembly)
+            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(StringTable.GetString(-2086268291), GetType(Resources2).Assembly)
             resourceMan = temp
         End If
         Return resourceMan
@@ -59,7 +59,7 @@ Friend Module Resources2
     Friend Function GetBitmap01() As System.Drawing.Bitmap
         ' GetObject searches the culture fallback chain and returns Nothing when no culture has
         ' this name. Every bitmap getter below uses the same pattern with its own StringTable key.
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268329), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268329), resourceCulture)
         ' CType of Nothing yields Nothing, so a missing image reaches the caller as Nothing rather
         ' than an exception. A stored object that is not a Bitmap throws InvalidCastException.
         Return CType(obj, System.Drawing.Bitmap)
@@ -69,7 +69,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap02() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268348), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268348), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -77,7 +77,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap03() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268337), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268337), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -85,7 +85,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap04() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086240341), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086240341), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -93,7 +93,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap05() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268365), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268365), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -103,14 +103,14 @@ Friend Module Resources2
     Friend Function GetStream2() As System.IO.UnmanagedMemoryStream
         ' GetStream returns Nothing for an unknown name and throws InvalidOperationException if
         ' the resource is not stored as a stream. The caller should dispose the returned stream.
-        Return GetResourceManager().GetStream(StringTable.dnn(-2086268383), resourceCulture)
+        Return GetResourceManager().GetStream(StringTable.GetString(-2086268383), resourceCulture)
     End Function
 
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap06() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268396), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268396), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -118,7 +118,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap07() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268411), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268411), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -126,7 +126,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap08() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268170), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268170), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -134,7 +134,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap09() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268167), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268167), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -142,7 +142,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap10() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086209505), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086209505), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -150,7 +150,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap11() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268189), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268189), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -158,7 +158,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap12() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268208), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268208), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -166,7 +166,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap13() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086237150), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086237150), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -174,7 +174,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap14() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268220), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268220), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -182,7 +182,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap15() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268209), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268209), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -190,7 +190,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap16() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268238), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268238), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -198,7 +198,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap17() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268249), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268249), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -206,7 +206,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap18() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268266), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268266), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -214,7 +214,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap19() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268284), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268284), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -222,7 +222,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap20() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086218498), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086218498), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -230,7 +230,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap21() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268273), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268273), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -238,7 +238,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap22() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268557), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268557), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -246,7 +246,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap23() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268563), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268563), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -254,7 +254,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap24() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268584), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268584), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -262,7 +262,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap25() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268605), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268605), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -270,7 +270,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap26() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268624), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268624), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -278,7 +278,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap27() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268613), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268613), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -286,7 +286,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap28() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268656), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268656), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -294,7 +294,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap29() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268671), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268671), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -302,7 +302,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap30() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268421), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268421), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -310,7 +310,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap31() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268437), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268437), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -318,7 +318,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap32() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268477), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268477), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -326,7 +326,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap33() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268487), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268487), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -334,7 +334,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap34() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268497), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268497), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -342,7 +342,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap35() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268526), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268526), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -350,7 +350,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap36() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268544), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268544), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -358,7 +358,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap37() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086249278), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086249278), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -366,7 +366,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap38() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268533), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268533), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -374,7 +374,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap39() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268807), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268807), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -382,7 +382,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap40() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268829), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268829), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -390,7 +390,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap41() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268848), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268848), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -398,7 +398,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap42() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268858), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268858), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -406,7 +406,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap43() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268879), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268879), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -414,7 +414,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap44() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268891), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268891), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -422,7 +422,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap45() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268888), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268888), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -430,7 +430,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap46() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268900), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268900), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -438,7 +438,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap47() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268928), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268928), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -446,7 +446,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap48() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268685), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268685), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -454,7 +454,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap49() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268698), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268698), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -462,7 +462,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap50() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268694), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268694), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -470,7 +470,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap51() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268712), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268712), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -478,7 +478,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap52() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268724), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268724), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -486,7 +486,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap53() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268749), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268749), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -494,7 +494,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap54() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268760), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268760), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -502,7 +502,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap55() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086268793), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086268793), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -510,7 +510,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap56() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264974), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264974), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -518,7 +518,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap57() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264982), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264982), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -526,7 +526,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap58() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265024), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265024), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -534,7 +534,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap59() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265026), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265026), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -542,7 +542,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap60() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265048), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265048), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -550,7 +550,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap61() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265084), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265084), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -558,7 +558,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap62() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264846), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264846), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -566,7 +566,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap63() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264852), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264852), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -574,7 +574,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap64() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264871), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264871), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -582,7 +582,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap65() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264907), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264907), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -590,7 +590,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap66() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264927), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264927), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -598,7 +598,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap67() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264933), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264933), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -606,7 +606,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap68() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086264946), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086264946), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -614,7 +614,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap69() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265229), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265229), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -622,7 +622,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap70() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265242), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265242), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -630,7 +630,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap71() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265239), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265239), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -638,7 +638,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap72() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265251), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265251), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -646,7 +646,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap73() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265268), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265268), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -654,7 +654,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap74() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265283), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265283), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -662,7 +662,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap75() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265305), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265305), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -670,7 +670,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap76() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265321), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265321), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -678,7 +678,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap77() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265318), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265318), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -686,7 +686,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap78() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265100), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265100), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -694,7 +694,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap79() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265094), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265094), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -702,7 +702,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap80() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265108), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265108), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -710,7 +710,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap81() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265136), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265136), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -718,7 +718,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap82() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265149), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265149), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -726,7 +726,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap83() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265163), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265163), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
@@ -734,7 +734,7 @@ Friend Module Resources2
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
     Friend Function GetBitmap84() As System.Drawing.Bitmap
-        Dim obj As Object = GetResourceManager().GetObject(StringTable.dnn(-2086265158), resourceCulture)
+        Dim obj As Object = GetResourceManager().GetObject(StringTable.GetString(-2086265158), resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 

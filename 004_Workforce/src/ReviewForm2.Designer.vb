@@ -21,8 +21,8 @@ Partial Class ReviewForm2
 		Me.NavigationPanel = New DevComponents.DotNetBar.ItemPanel
 		Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
 		Me.ScoreNavItem = New DevComponents.DotNetBar.ButtonItem
-		Me.PanelManagerControl = New DratetixEBC.Common.PanelManager
-		Me.GeneralPanel = New DratetixEBC.Common.ManagedPanel
+		Me.PanelManagerControl = New Common.PanelManager
+		Me.GeneralPanel = New Common.ManagedPanel
 		Me.CommentsEditor = New Framework.Gui.Editors.ReviewComments
 		Me.EmployeeIdEditor = New Framework.Gui.Editors.ReviewEmployeeID
 		Me.IsCompletedEditor = New Framework.Gui.Editors.ReviewIsCompleted
@@ -30,9 +30,9 @@ Partial Class ReviewForm2
 		Me.ReviewDateEditor = New Framework.Gui.Editors.ReviewReviewDate
 		Me.ReviewTypeEditor = New Framework.Gui.Editors.ReviewReviewTypeID
 		Me.ScoreEditor = New Framework.Gui.Editors.ReviewScore
-		Me.ScorePanel = New DratetixEBC.Common.ManagedPanel
-		Me.ScoreListPane = New Global.ScoreListPane
-		Me.FocusProvider = New DratetixEBC.Common.XPFocusProvider(Me.components)
+		Me.ScorePanel = New Common.ManagedPanel
+		Me.ScoreListPane = New Global.Workforce.ScoreListPane
+		Me.FocusProvider = New Common.XPFocusProvider(Me.components)
 		Me.PanelManagerControl.SuspendLayout()
 		Me.GeneralPanel.SuspendLayout()
 		Me.ScorePanel.SuspendLayout()
@@ -112,7 +112,7 @@ Partial Class ReviewForm2
 		Me.CommentsEditor.Label = "Comments"
 		Me.CommentsEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.CommentsEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.CommentsEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.CommentsEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.CommentsEditor.Location = New System.Drawing.Point(29, 292)
 		Me.CommentsEditor.Multiline = True
 		Me.CommentsEditor.Name = "ReviewComments1"
@@ -129,7 +129,7 @@ Partial Class ReviewForm2
 		Me.EmployeeIdEditor.Label = "Employee"
 		Me.EmployeeIdEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.EmployeeIdEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.EmployeeIdEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.EmployeeIdEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.EmployeeIdEditor.Location = New System.Drawing.Point(27, 61)
 		Me.EmployeeIdEditor.Name = "ReviewEmployeeID1"
 		Me.EmployeeIdEditor.SelectedValue = 0
@@ -152,7 +152,7 @@ Partial Class ReviewForm2
 		Me.NameEditor.Label = "Name"
 		Me.NameEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.NameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.NameEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.NameEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.NameEditor.Location = New System.Drawing.Point(29, 171)
 		Me.NameEditor.Multiline = False
 		Me.NameEditor.Name = "ReviewName1"
@@ -170,7 +170,7 @@ Partial Class ReviewForm2
 		Me.ReviewDateEditor.Label = "Review Date"
 		Me.ReviewDateEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.ReviewDateEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.ReviewDateEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.ReviewDateEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.ReviewDateEditor.Location = New System.Drawing.Point(29, 229)
 		Me.ReviewDateEditor.Name = "ReviewReviewDate1"
 		Me.ReviewDateEditor.Size = New System.Drawing.Size(167, 40)
@@ -187,7 +187,7 @@ Partial Class ReviewForm2
 		Me.ReviewTypeEditor.Label = "Type"
 		Me.ReviewTypeEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.ReviewTypeEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.ReviewTypeEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.ReviewTypeEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.ReviewTypeEditor.Location = New System.Drawing.Point(29, 116)
 		Me.ReviewTypeEditor.Name = "ReviewReviewTypeID1"
 		Me.ReviewTypeEditor.SelectedValue = 0
@@ -206,7 +206,7 @@ Partial Class ReviewForm2
 		Me.ScoreEditor.Label = "Score"
 		Me.ScoreEditor.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.ScoreEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-		Me.ScoreEditor.LabelOrientation = DratetixEBC.Common.LabelOrientation.Top
+		Me.ScoreEditor.LabelOrientation = Common.LabelOrientation.Top
 		Me.ScoreEditor.Location = New System.Drawing.Point(208, 229)
 		Me.ScoreEditor.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
 		Me.ScoreEditor.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -253,13 +253,13 @@ Partial Class ReviewForm2
 
 	End Sub
 	Friend WithEvents NavigationPanel As DevComponents.DotNetBar.ItemPanel
-	Friend WithEvents PanelManagerControl As DratetixEBC.Common.PanelManager
-	Friend WithEvents GeneralPanel As DratetixEBC.Common.ManagedPanel
-	Friend WithEvents ScorePanel As DratetixEBC.Common.ManagedPanel
-	Friend WithEvents ScoreListPane As Global.ScoreListPane
+	Friend WithEvents PanelManagerControl As Common.PanelManager
+	Friend WithEvents GeneralPanel As Common.ManagedPanel
+	Friend WithEvents ScorePanel As Common.ManagedPanel
+	Friend WithEvents ScoreListPane As Global.Workforce.ScoreListPane
 	Friend WithEvents ScoreNavItem As DevComponents.DotNetBar.ButtonItem
 	Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-	Friend WithEvents FocusProvider As DratetixEBC.Common.XPFocusProvider
+	Friend WithEvents FocusProvider As Common.XPFocusProvider
 	Friend WithEvents CommentsEditor As Framework.Gui.Editors.ReviewComments
 	Friend WithEvents EmployeeIdEditor As Framework.Gui.Editors.ReviewEmployeeID
 	Friend WithEvents IsCompletedEditor As Framework.Gui.Editors.ReviewIsCompleted

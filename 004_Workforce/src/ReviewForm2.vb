@@ -1,5 +1,5 @@
 Imports Framework.Gui
-Imports DratetixEBC.Common
+Imports Common
 
 Partial Friend NotInheritable Class ReviewForm2
 	Inherits ReviewBaseView

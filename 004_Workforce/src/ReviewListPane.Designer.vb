@@ -2,7 +2,7 @@
 Partial Friend NotInheritable Class ReviewListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents ReviewList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ReviewList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents CommentsHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
@@ -37,7 +37,7 @@ Partial Friend NotInheritable Class ReviewListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReviewListPane))
-        Me.ReviewList = New ArkitechEBC.Common.OutlookGrid()
+        Me.ReviewList = New Common.OutlookGrid()
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator()

@@ -43,13 +43,13 @@ Partial Class ReviewListPane
         'Check for Employee
         If TypeOf Criteria Is Employee Then
             currentEmployee = DirectCast(Criteria, Employee)
-            reviewFilter = Columns.Review.EmployeeID + " = '" + currentEmployee.EmployeeID.ToString
+            reviewFilter = Columns.Review.EmployeeID + " = " + currentEmployee.EmployeeID.ToString
         End If
 
         'Check for Review Type
         If TypeOf Criteria Is ReviewType Then
             currentReviewType = DirectCast(Criteria, ReviewType)
-            reviewFilter = Columns.Review.ReviewTypeID + " = '" + currentReviewType.ReviewTypeID.ToString
+            reviewFilter = Columns.Review.ReviewTypeID + " = " + currentReviewType.ReviewTypeID.ToString
         End If
 
         LoadList()
@@ -59,7 +59,7 @@ Partial Class ReviewListPane
     Private Sub LoadList()
 
         'add complete where clause
-        reviewFilter = "Where " + reviewFilter
+        reviewFilter = "1=1 AND " + reviewFilter
 
         RefreshNow()
 
@@ -84,7 +84,7 @@ Partial Class ReviewListPane
             facade = New ReviewFacade
 
             'Get Sql
-            getSql = "Where 1=1"
+            getSql = "1=1"
             If reviewFilter.Length > 0 Then
                 getSql = reviewFilter
             End If

@@ -3,13 +3,13 @@ Partial Class ReviewTypeDetailView
     Inherits Framework.Gui.ReviewTypeBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlReview As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlReview As Common.ManagedPanel
     Friend WithEvents ReviewListPane1 As ReviewListPane
     Friend WithEvents navReview As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents ReviewTypeNameEditor1 As Framework.Gui.Editors.ReviewTypeName
 
     'UserControl overrides dispose to clean up the component list.
@@ -31,12 +31,12 @@ Partial Class ReviewTypeDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
         Me.navReview = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.ReviewTypeNameEditor1 = New Framework.Gui.Editors.ReviewTypeName()
-        Me.pnlReview = New ArkitechEBC.Common.ManagedPanel()
+        Me.pnlReview = New Common.ManagedPanel()
         Me.ReviewListPane1 = New ReviewListPane()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlReview.SuspendLayout()
@@ -110,7 +110,7 @@ Partial Class ReviewTypeDetailView
         Me.ReviewTypeNameEditor1.Label = "Review Type Name"
         Me.ReviewTypeNameEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ReviewTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ReviewTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.ReviewTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.ReviewTypeNameEditor1.Location = New System.Drawing.Point(27, 29)
         Me.ReviewTypeNameEditor1.Multiline = False
         Me.ReviewTypeNameEditor1.Name = "ReviewTypeNameEditor1"

@@ -2,7 +2,6 @@ Imports Framework
 Imports Framework.Gui
 Imports Framework.Reports
 Imports Common
-Imports ArkitechEBC.Common
 Imports DevComponents.DotNetBar
 
 Friend NotInheritable Class ReviewTypeDetailView

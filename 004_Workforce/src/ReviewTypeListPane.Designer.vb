@@ -4,7 +4,7 @@ Partial Class ReviewTypeListPane
 
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ReviewTypeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ReviewTypeList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -30,7 +30,7 @@ Partial Class ReviewTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ReviewTypeListPane))
-        Me.ReviewTypeList = New ArkitechEBC.Common.OutlookGrid
+        Me.ReviewTypeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -16,13 +16,13 @@ Partial Class RoleDetailView
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As DratetixEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents pnlUser As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlUser As Common.ManagedPanel
     Friend WithEvents UserListPane1 As UserListPane
     Friend WithEvents navUser As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents RoleNameEditor1 As Framework.Gui.Editors.RoleName
 
     'NOTE: The following procedure is required by the Component Designer
@@ -33,12 +33,12 @@ Partial Class RoleDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navUser = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New DratetixEBC.Common.PanelManager
-        Me.pnlGeneral = New DratetixEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.RoleNameEditor1 = New Framework.Gui.Editors.RoleName
-        Me.pnlUser = New DratetixEBC.Common.ManagedPanel
+        Me.pnlUser = New Common.ManagedPanel
         Me.UserListPane1 = New UserListPane
-        Me.FocusProvider1 = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlUser.SuspendLayout()
@@ -112,7 +112,7 @@ Partial Class RoleDetailView
         Me.RoleNameEditor1.Label = "Role Name"
         Me.RoleNameEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.RoleNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.RoleNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.left
+        Me.RoleNameEditor1.LabelOrientation = Common.LabelOrientation.left
         Me.RoleNameEditor1.Location = New System.Drawing.Point(21, 27)
         Me.RoleNameEditor1.Multiline = False
         Me.RoleNameEditor1.Name = "RoleNameEditor1"

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 Imports System.ComponentModel
 
-Imports DratetixEBC.Common
+Imports Common
 Imports Framework.Gui
 
 
@@ -69,7 +69,7 @@ Friend NotInheritable Class RoleDetailView
             Next
         Next
         ' Added userpanel 
-        UserListPane1.Reload("SELECT * FROM vwUsersLevelGroup WHERE RoleID=" & Role.RoleID.ToString)
+        UserListPane1.Reload("RoleID=" & Role.RoleID.ToString)
     End Sub
 
     Private Sub Me_RoleValidating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
@@ -126,7 +126,7 @@ Friend NotInheritable Class RoleDetailView
         Try
             ' Acts only when the focused control implements IEditControl; otherwise nothing
             ' happens.
-            CType(ActiveControl, DratetixEBC.Common.IEditControl).Cut()
+            CType(ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
 
@@ -134,14 +134,14 @@ Friend NotInheritable Class RoleDetailView
 
     Public Overrides Sub Copy()
         Try
-            CType(ActiveControl, DratetixEBC.Common.IEditControl).Copy()
+            CType(ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(ActiveControl, DratetixEBC.Common.IEditControl).Paste()
+            CType(ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

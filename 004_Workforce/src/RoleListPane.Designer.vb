@@ -2,7 +2,7 @@
 Partial Class RoleListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents RoleList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents RoleList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -30,7 +30,7 @@ Partial Class RoleListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RoleListPane))
-        Me.RoleList = New ArkitechEBC.Common.OutlookGrid
+        Me.RoleList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

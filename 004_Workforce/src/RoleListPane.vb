@@ -32,7 +32,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
     End Sub
     Private Sub ApplySortOrder()
         'constraint/filter
-        m_SortOrder = "ORDER BY " & m_SortOrder
+        m_SortOrder = "1=1 AND " & m_SortOrder
         'force refresh current listview per sorted column and filter if any
         RefreshView()
     End Sub
@@ -52,11 +52,10 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
             Dim roles As Schema.RoleTable
             Dim facade As New Database.RoleFacade
             Dim cmd As String = "1=1"
-            ' With an empty sort order the filter "1=1" is sent; otherwise the stored "ORDER BY
-            ' ..." clause is used. The name column is appended in both cases, so Reload("") gives
-            ' "ORDER BY " followed by the name column, which sorts by name.
+            ' With an empty sort order the filter "1=1" is sent; otherwise the stored "1=1 AND
+            ' ..." clause is used. The sort by the name column is appended in both cases.
             If m_SortOrder.Length > 0 Then cmd = m_SortOrder
-            cmd = cmd & " " & Database.Columns.Role.Name
+            cmd = cmd & " ORDER BY " & Database.Columns.Role.Name
             roles = facade.GetRoleTableWhere(cmd)
             Me.RoleList.DataBind(roles)
         Catch ex As Exception

@@ -113,7 +113,7 @@ Friend NotInheritable Class SalaryChangeDocument
 
                     ' When the hourly box is checked, the hourly rate replaces the salary as the
                     ' shown amount.
-                    If .chkHourly.Checked Then
+                    If .rbHourly.Checked Then
                         increaseValue = Convert.ToDouble(.numHourlyRate.Value)
                     End If
 

@@ -17,10 +17,10 @@ Partial Class ScoreDetailView
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents ScoreCategoryIDEditor1 As Framework.Gui.Editors.ScoreCategoryID
     Friend WithEvents ScoreReviewIDEditor1 As Framework.Gui.Editors.ScoreReviewID
     Friend WithEvents ScoreValueEditor1 As Framework.Gui.Editors.ScoreValue
@@ -29,12 +29,12 @@ Partial Class ScoreDetailView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.ScoreCategoryIDEditor1 = New Framework.Gui.Editors.ScoreCategoryID
         Me.ScoreReviewIDEditor1 = New Framework.Gui.Editors.ScoreReviewID
         Me.ScoreValueEditor1 = New Framework.Gui.Editors.ScoreValue
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -103,7 +103,7 @@ Partial Class ScoreDetailView
         Me.ScoreCategoryIDEditor1.Label = "Category"
         Me.ScoreCategoryIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ScoreCategoryIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ScoreCategoryIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.ScoreCategoryIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.ScoreCategoryIDEditor1.Location = New System.Drawing.Point(31, 79)
         Me.ScoreCategoryIDEditor1.Name = "ScoreCategoryIDEditor1"
         Me.ScoreCategoryIDEditor1.SelectedValue = 0
@@ -120,7 +120,7 @@ Partial Class ScoreDetailView
         Me.ScoreReviewIDEditor1.Label = "Review"
         Me.ScoreReviewIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ScoreReviewIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ScoreReviewIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.ScoreReviewIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.ScoreReviewIDEditor1.Location = New System.Drawing.Point(31, 22)
         Me.ScoreReviewIDEditor1.Name = "ScoreReviewIDEditor1"
         Me.ScoreReviewIDEditor1.SelectedValue = 0
@@ -139,7 +139,7 @@ Partial Class ScoreDetailView
         Me.ScoreValueEditor1.Label = "Score"
         Me.ScoreValueEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ScoreValueEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.ScoreValueEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.ScoreValueEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.ScoreValueEditor1.Location = New System.Drawing.Point(31, 141)
         Me.ScoreValueEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.ScoreValueEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})

@@ -1,5 +1,5 @@
 Imports DevComponents.DotNetBar
-Imports ArkitechEBC.Common
+Imports Common
 
 Friend NotInheritable Class ScoreDetailView
 
@@ -143,19 +143,19 @@ Friend NotInheritable Class ScoreDetailView
     Public Overrides Sub Cut()
         Try
             ' Does nothing when the active control is not an IEditControl.
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
     Public Overrides Sub Paste()
         Try
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

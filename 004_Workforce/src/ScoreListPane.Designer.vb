@@ -10,7 +10,7 @@ Partial Class ScoreListPane
             End If
         End If
     End Sub
-    Friend WithEvents ScoreList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents ScoreList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ValueHeader As System.Windows.Forms.ColumnHeader
@@ -34,7 +34,7 @@ Partial Class ScoreListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ScoreListPane))
-        Me.ScoreList = New ArkitechEBC.Common.OutlookGrid
+        Me.ScoreList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

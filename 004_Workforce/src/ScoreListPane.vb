@@ -64,7 +64,7 @@ Friend NotInheritable Class ScoreListPane
 
         ' Databind and Reload both assign _where before calling this, so the prefix is added once
         ' per call.
-        _where = StringTable.dnn(-2086229497) & _where
+        _where = StringTable.GetString(-2086229497) & _where
 
         LoadList()
 

@@ -15,7 +15,7 @@ Friend NotInheritable Class ScoreView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "ScoreForm"
+        MyBase.Title = "ScoreForm"
         AddHandler Me.Load, AddressOf OnLoad
     End Sub
 
@@ -26,7 +26,7 @@ Friend NotInheritable Class ScoreView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "ScoreForm"
+        MyBase.Title = "ScoreForm"
         ' Runs after InitializeComponent, which creates ScoreView1; InitializeView follows later
         ' on Load, with the record already set.
         ScoreView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New ScoreEventArgs(pScore)))
@@ -41,7 +41,7 @@ Friend NotInheritable Class ScoreView
 #End Region
 
 #Region " Buttons "
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -49,15 +49,15 @@ Friend NotInheritable Class ScoreView
         ScoreView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New ScoreEventArgs(New Score)))
     End Sub
 
-    Public Overrides Sub Deleting()
+    Public Overrides Sub Delete()
         ScoreView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         ScoreView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         ScoreView1.MoveToPrevious()
     End Sub
 
@@ -65,14 +65,14 @@ Friend NotInheritable Class ScoreView
         ScoreView1.Print()
     End Sub
 
-    Public Overrides Sub Export25()
+    Public Overrides Sub Export()
         ScoreView1.Export()
     End Sub
 
     Public Overrides Sub SaveAndClose()
         ScoreView1.Save()
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -82,11 +82,11 @@ Friend NotInheritable Class ScoreView
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut25()
+    Public Overrides Sub Cut()
         ScoreView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy25()
+    Public Overrides Sub Copy()
         ScoreView1.Copy()
     End Sub
 

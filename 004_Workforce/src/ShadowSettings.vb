@@ -16,7 +16,7 @@ Friend NotInheritable Class ShadowSettings
         textSettings = New TextStyle(cntr)
     End Sub
 
-    Public Function GetLineStyle() As LineStyle
+    Public Function GetBorder() As LineStyle
         Return borderLine
     End Function
 

@@ -15,7 +15,7 @@ Friend NotInheritable Class ShapeBorder
         borderLine = New LineStyle(cntr)
     End Sub
 
-    Public Function GetLine() As LineStyle
+    Public Function GetBorder() As LineStyle
         Return borderLine
     End Function
 
@@ -23,7 +23,7 @@ Friend NotInheritable Class ShapeBorder
         Return kind
     End Function
 
-    Public Sub SetBorderKind(ByVal byame As BorderKind)
+    Public Sub SetBorderWidth(ByVal byame As BorderKind)
         If kind <> byame Then
             kind = byame
             owner.Invalidate()

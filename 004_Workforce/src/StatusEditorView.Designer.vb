@@ -3,13 +3,13 @@ Partial Class StatusEditorView
     Inherits Framework.Gui.StatusBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlEmployee As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents StatusNameEditor1 As Framework.Gui.Editors.StatusName
     Friend WithEvents StatusStatusTypeIDEditor1 As Framework.Gui.Editors.StatusStatusTypeID
     Private components As System.ComponentModel.IContainer
@@ -30,15 +30,15 @@ Partial Class StatusEditorView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.Label1 = New System.Windows.Forms.Label
         Me.ColorPicker1 = New ColorPickerControl
         Me.StatusNameEditor1 = New Framework.Gui.Editors.StatusName
         Me.StatusStatusTypeIDEditor1 = New Framework.Gui.Editors.StatusStatusTypeID
-        Me.pnlEmployee = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlEmployee.SuspendLayout()
@@ -131,7 +131,7 @@ Partial Class StatusEditorView
         Me.StatusNameEditor1.Label = "Status Name(*)"
         Me.StatusNameEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.StatusNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.StatusNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TopLeft
+        Me.StatusNameEditor1.LabelOrientation = Common.LabelOrientation.TopLeft
         Me.StatusNameEditor1.Location = New System.Drawing.Point(28, 91)
         Me.StatusNameEditor1.Multiline = False
         Me.StatusNameEditor1.Name = "StatusNameEditor1"
@@ -148,7 +148,7 @@ Partial Class StatusEditorView
         Me.StatusStatusTypeIDEditor1.Label = "Status Type(*)"
         Me.StatusStatusTypeIDEditor1.LabelFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.StatusStatusTypeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.StatusStatusTypeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.TopLeft
+        Me.StatusStatusTypeIDEditor1.LabelOrientation = Common.LabelOrientation.TopLeft
         Me.StatusStatusTypeIDEditor1.Location = New System.Drawing.Point(28, 28)
         Me.StatusStatusTypeIDEditor1.Name = "StatusStatusTypeIDEditor1"
         Me.StatusStatusTypeIDEditor1.SelectedValue = CType(0, Short)

@@ -44,7 +44,7 @@ Friend NotInheritable Class StatusEditorView
         ' Binds every control on every panel. Controls that are not IEditorControl, such as
         ' Label1, fail the cast and are skipped by the empty Catch.
         For z As Integer = 0 To PanelManager1.Panels.Count - 1
-            Dim panel As ArkitechEBC.Common.ManagedPanel = PanelManager1.Panels(z)
+            Dim panel As Common.ManagedPanel = PanelManager1.Panels(z)
             For i As Integer = 0 To panel.Controls.Count - 1
                 Dim ctrl As Control = panel.Controls(i)
                 Try
@@ -133,21 +133,21 @@ Friend NotInheritable Class StatusEditorView
         Try
             ' With no active control, or one that is not IEditControl, the cast fails and nothing
             ' happens.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

@@ -2,7 +2,7 @@
 Partial Class StatusListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents StatusList As IxteRia.Common.OutlookGrid
+    Friend WithEvents StatusList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents BlueHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents GreenHeader As System.Windows.Forms.ColumnHeader
@@ -30,7 +30,7 @@ Partial Class StatusListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StatusListPane))
-        Me.StatusList = New IxteRia.Common.OutlookGrid
+        Me.StatusList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -1,4 +1,4 @@
-Imports IxteRia.Common
+Imports Common
 Imports Framework.Gui
 
 Partial Friend NotInheritable Class StatusListPane
@@ -36,14 +36,14 @@ Partial Friend NotInheritable Class StatusListPane
         ' Any other item keeps the current filter and status type and still rebinds.
         If TypeOf (item) Is Common.Business.StatusType Then
             Status = CType(item, Common.Business.StatusType)
-            Me.filter = String.Concat(Database.Columns.Status.StatusTypeID, "='", Status.StatusTypeID.ToString())
+            Me.filter = String.Concat(Database.Columns.Status.StatusTypeID, "=", Status.StatusTypeID.ToString())
         End If
         DoDatabind()
     End Sub
 
     Private Sub DoDatabind()
-        ' Reload("X=1") leaves the filter as "Status.X=1".
-        filter = "Status." & filter
+        ' Reload("X=1") leaves the filter as "1=1 AND X=1".
+        filter = "1=1 AND " & filter
         DoRefresh()
     End Sub
 

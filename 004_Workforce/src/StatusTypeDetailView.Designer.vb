@@ -4,13 +4,13 @@ Partial Class StatusTypeDetailView
 
 #Region "Windows Form Designer generated code "
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents pnlStatus As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlStatus As Common.ManagedPanel
     Friend WithEvents StatusListPane1 As StatusListPane
     Friend WithEvents navStatus As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents StatusTypeNameEditor1 As Framework.Gui.Editors.StatusTypeName
     Private components As System.ComponentModel.IContainer
 
@@ -29,12 +29,12 @@ Partial Class StatusTypeDetailView
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navStatus = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.StatusTypeNameEditor1 = New Framework.Gui.Editors.StatusTypeName
-        Me.pnlStatus = New ArkitechEBC.Common.ManagedPanel
+        Me.pnlStatus = New Common.ManagedPanel
         Me.StatusListPane1 = New StatusListPane
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlStatus.SuspendLayout()
@@ -108,7 +108,7 @@ Partial Class StatusTypeDetailView
         Me.StatusTypeNameEditor1.Label = "Name:"
         Me.StatusTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.StatusTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.StatusTypeNameEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.StatusTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.StatusTypeNameEditor1.Location = New System.Drawing.Point(25, 25)
         Me.StatusTypeNameEditor1.Multiline = False
         Me.StatusTypeNameEditor1.Name = "StatusTypeNameEditor1"

@@ -1,6 +1,5 @@
 Imports Framework.Gui
 Imports Common
-Imports ArkitechEBC.Common
 Imports System.ComponentModel
 
 Partial Friend NotInheritable Class StatusTypeDetailView
@@ -65,7 +64,7 @@ Partial Friend NotInheritable Class StatusTypeDetailView
             Next
         Next
 
-        Me.StatusListPane1.Reload("StatusID='" & StatusType.StatusTypeID.ToString)
+        Me.StatusListPane1.Reload("StatusTypeID=" & StatusType.StatusTypeID.ToString)
     End Sub
 
     Private Sub StatusTypeView_TypeValidating(ByVal sender As Object, ByVal e As CancelEventArgs)

@@ -2,7 +2,7 @@
 Partial Class StatusTypeListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents StatusTypeGrid As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents StatusTypeGrid As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
@@ -33,7 +33,7 @@ Partial Class StatusTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StatusTypeListPane))
-        Me.StatusTypeGrid = New ArkitechEBC.Common.OutlookGrid
+        Me.StatusTypeGrid = New Common.OutlookGrid
         Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.NewItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NewSeparator = New System.Windows.Forms.ToolStripSeparator

@@ -31,8 +31,8 @@ Partial Friend NotInheritable Class StatusTypeListPane
     End Sub
     Private Sub BindData()
         ' Criteria passed to Reload go after the not-null filter, so they must start with AND or
-        ' OR. For example, "AND X = 1" becomes "WHERE (Name IS NOT NULL) AND X = 1".
-        CurrentCriteria = "WHERE (" & Database.Columns.StatusType.Name & " IS NOT NULL) " & CurrentCriteria
+        ' OR. For example, "AND X = 1" becomes "(Name IS NOT NULL) AND X = 1".
+        CurrentCriteria = "(" & Database.Columns.StatusType.Name & " IS NOT NULL) " & CurrentCriteria
         RefreshFace()
     End Sub
     Public Overrides Sub Reload(ByVal criteria As String)
@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class StatusTypeListPane
             Dim objects As Schema.StatusTypeTable
             Dim facade As New Database.StatusTypeFacade
             ' Gives the ORDER BY below a valid clause to follow when no criteria are set.
-            Dim whereClause As String = "WHERE (1 = 1) "
+            Dim whereClause As String = "(1 = 1) "
             If (CurrentCriteria.Length > 0) Then
                 whereClause = CurrentCriteria
             End If

@@ -15,7 +15,7 @@ Friend NotInheritable Class StatusView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "StatusForm"
+        MyBase.Title = "StatusForm"
         AddHandler Me.Load, AddressOf OnLoad
     End Sub
 
@@ -26,7 +26,7 @@ Friend NotInheritable Class StatusView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "StatusForm"
+        MyBase.Title = "StatusForm"
         ' InitializeComponent must run first since it creates StatusView1; the record reaches the
         ' editor before Load, when InitializeView runs.
         StatusView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New StatusEventArgs(pStatus)))
@@ -41,7 +41,7 @@ Friend NotInheritable Class StatusView
 #End Region
 
 #Region " Buttons "
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -49,15 +49,15 @@ Friend NotInheritable Class StatusView
         StatusView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New StatusEventArgs(New Status)))
     End Sub
 
-    Public Overrides Sub Deleting()
+    Public Overrides Sub Delete()
         StatusView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         StatusView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         StatusView1.MoveToPrevious()
     End Sub
 
@@ -65,7 +65,7 @@ Friend NotInheritable Class StatusView
         StatusView1.Print()
     End Sub
 
-    Public Overrides Sub Export24()
+    Public Overrides Sub Export()
         StatusView1.Export()
     End Sub
 
@@ -74,7 +74,7 @@ Friend NotInheritable Class StatusView
         ' WaitToComplete blocks until the sound finishes, so the window closes only afterwards. If
         ' Save throws, no sound plays and the form stays open.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -84,11 +84,11 @@ Friend NotInheritable Class StatusView
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut24()
+    Public Overrides Sub Cut()
         StatusView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy24()
+    Public Overrides Sub Copy()
         StatusView1.Copy()
     End Sub
 

@@ -26,7 +26,7 @@ Imports System.ComponentModel
     ''' <summary>
     ''' Gets the border appearance.
     ''' </summary>
-    Public Function Border() As TextAppearance
+    Public Function GetTitle() As TextAppearance
         ' The same instance comes back on every call, so changes made through it apply to this
         ' element.
         Return Me.mouter
@@ -35,7 +35,7 @@ Imports System.ComponentModel
     ''' <summary>
     ''' Gets the text style.
     ''' </summary>
-    Public Function Text() As TextStyle
+    Public Function GetOutline() As TextStyle
         Return Me.mfont
     End Function
     ''' <summary>
@@ -73,7 +73,7 @@ Imports System.ComponentModel
     ''' <summary>
     ''' Gets the fill style.
     ''' </summary>
-    Public Function Fill() As LineStyle
+    Public Function GetBorder() As LineStyle
         Return Me.mlayout
     End Function
 

@@ -3,10 +3,10 @@ Partial Class SuccessionDetailView
     Inherits Framework.Gui.SuccessionBaseView
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents SuccessionDepartmentIDEditor1 As Framework.Gui.Editors.SuccessionDepartmentID
     Friend WithEvents SuccessionEligibilityDateEditor1 As Framework.Gui.Editors.SuccessionEligibilityDate
     Friend WithEvents SuccessionEmployeeIDEditor1 As Framework.Gui.Editors.SuccessionEmployeeID
@@ -34,8 +34,8 @@ Partial Class SuccessionDetailView
         Me.components = New System.ComponentModel.Container()
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager()
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelManager1 = New Common.PanelManager()
+        Me.pnlGeneral = New Common.ManagedPanel()
         Me.slideRisk = New DevComponents.DotNetBar.Controls.Slider()
         Me.slideProbability = New DevComponents.DotNetBar.Controls.Slider()
         Me.SuccessionDepartmentIDEditor1 = New Framework.Gui.Editors.SuccessionDepartmentID()
@@ -43,7 +43,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionEmployeeIDEditor1 = New Framework.Gui.Editors.SuccessionEmployeeID()
         Me.SuccessionLocationIDEditor1 = New Framework.Gui.Editors.SuccessionLocationID()
         Me.SuccessionPositionIDEditor1 = New Framework.Gui.Editors.SuccessionPositionID()
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -138,7 +138,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionDepartmentIDEditor1.Label = "&Department"
         Me.SuccessionDepartmentIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SuccessionDepartmentIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.SuccessionDepartmentIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.SuccessionDepartmentIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.SuccessionDepartmentIDEditor1.Location = New System.Drawing.Point(37, 184)
         Me.SuccessionDepartmentIDEditor1.Name = "SuccessionDepartmentIDEditor1"
         Me.SuccessionDepartmentIDEditor1.SelectedValue = 0
@@ -156,7 +156,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionEligibilityDateEditor1.Label = "&Eligibility Date"
         Me.SuccessionEligibilityDateEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SuccessionEligibilityDateEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.SuccessionEligibilityDateEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.SuccessionEligibilityDateEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.SuccessionEligibilityDateEditor1.Location = New System.Drawing.Point(37, 14)
         Me.SuccessionEligibilityDateEditor1.Name = "SuccessionEligibilityDateEditor1"
         Me.SuccessionEligibilityDateEditor1.Size = New System.Drawing.Size(185, 40)
@@ -173,7 +173,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionEmployeeIDEditor1.Label = "E&mployee"
         Me.SuccessionEmployeeIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SuccessionEmployeeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.SuccessionEmployeeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.SuccessionEmployeeIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.SuccessionEmployeeIDEditor1.Location = New System.Drawing.Point(37, 74)
         Me.SuccessionEmployeeIDEditor1.Name = "SuccessionEmployeeIDEditor1"
         Me.SuccessionEmployeeIDEditor1.SelectedValue = 0
@@ -190,7 +190,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionLocationIDEditor1.Label = "Location"
         Me.SuccessionLocationIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SuccessionLocationIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.SuccessionLocationIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.SuccessionLocationIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.SuccessionLocationIDEditor1.Location = New System.Drawing.Point(37, 239)
         Me.SuccessionLocationIDEditor1.Name = "SuccessionLocationIDEditor1"
         Me.SuccessionLocationIDEditor1.SelectedValue = 0
@@ -207,7 +207,7 @@ Partial Class SuccessionDetailView
         Me.SuccessionPositionIDEditor1.Label = "Position"
         Me.SuccessionPositionIDEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SuccessionPositionIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.SuccessionPositionIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Left
+        Me.SuccessionPositionIDEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.SuccessionPositionIDEditor1.Location = New System.Drawing.Point(37, 129)
         Me.SuccessionPositionIDEditor1.Name = "SuccessionPositionIDEditor1"
         Me.SuccessionPositionIDEditor1.SelectedValue = 0

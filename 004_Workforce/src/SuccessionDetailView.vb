@@ -2,7 +2,7 @@
 
 Imports System.Drawing.Printing
 Imports System.Text
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 
@@ -100,10 +100,10 @@ Friend NotInheritable Class SuccessionDetailView
     Private Sub OnSuccessionValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
         Try
-            Dim iDepartmentID As Integer = CType(SuccessionDepartmentIDEditor1, ArkitechEBC.Common.XPComboLabel).SelectedValue
-            Dim iEmployeeID As Integer = CType(SuccessionEmployeeIDEditor1, ArkitechEBC.Common.XPComboLabel).SelectedValue
-            Dim iLocationID As Integer = CType(SuccessionLocationIDEditor1, ArkitechEBC.Common.XPComboLabel).SelectedValue
-            Dim iPositionID As Integer = CType(SuccessionPositionIDEditor1, ArkitechEBC.Common.XPComboLabel).SelectedValue
+            Dim iDepartmentID As Integer = CType(SuccessionDepartmentIDEditor1, Common.XPComboLabel).SelectedValue
+            Dim iEmployeeID As Integer = CType(SuccessionEmployeeIDEditor1, Common.XPComboLabel).SelectedValue
+            Dim iLocationID As Integer = CType(SuccessionLocationIDEditor1, Common.XPComboLabel).SelectedValue
+            Dim iPositionID As Integer = CType(SuccessionPositionIDEditor1, Common.XPComboLabel).SelectedValue
 
             ' A selection of zero or less falls back to the first stored entry's ID. If that
             ' lookup throws, the helper returns 0, and 0 is what gets stored.

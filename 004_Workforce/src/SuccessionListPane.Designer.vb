@@ -2,7 +2,7 @@
 Partial Class SuccessionListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents SuccessionList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents SuccessionList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents EligibilityDateHeader As System.Windows.Forms.ColumnHeader
@@ -34,7 +34,7 @@ Partial Class SuccessionListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SuccessionListPane))
-        Me.SuccessionList = New ArkitechEBC.Common.OutlookGrid
+        Me.SuccessionList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

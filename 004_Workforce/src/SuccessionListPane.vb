@@ -1,5 +1,5 @@
 Imports Common.Business
-Imports ArkitechEBC.Common
+Imports Common
 Imports Database
 
 
@@ -64,9 +64,8 @@ Partial Friend NotInheritable Class SuccessionListPane
     End Sub
 
     Private Sub Initialize()
-        ' The " WHERE " keyword is added here, so Reload callers must pass only the bare
-        ' condition.
-        where = " WHERE " & where
+        ' "1=1 AND " is added here, so Reload callers must pass only the bare condition.
+        where = "1=1 AND " & where
         GridDataBind()
     End Sub
 #End Region
@@ -95,12 +94,12 @@ Partial Friend NotInheritable Class SuccessionListPane
             Dim succession As Schema.SuccessionTable
             Dim facade As New SuccessionFacade()
 
-            Dim sql As String = "ORDER BY "
+            Dim sql As String = "1=1"
             If where.Length > 0 Then
                 sql = where
             End If
 
-            sql &= " " & Columns.Succession.EligibilityDate
+            sql &= " ORDER BY " & Columns.Succession.EligibilityDate
 
             succession = facade.GetSuccessionTableWhere(sql)
 

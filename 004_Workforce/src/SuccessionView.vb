@@ -15,7 +15,7 @@ Friend NotInheritable Class SuccessionView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "SuccessionForm"
+        MyBase.Title = "SuccessionForm"
         AddHandler Me.Load, AddressOf OnLoad
     End Sub
 
@@ -26,7 +26,7 @@ Friend NotInheritable Class SuccessionView
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
-        MyBase.textTitleBar = "SuccessionForm"
+        MyBase.Title = "SuccessionForm"
         ' InitializeComponent has to come first because it creates SuccessionView1; the record is
         ' passed before the Load handler runs InitializeView.
         SuccessionView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New SuccessionEventArgs(pSuccession)))
@@ -41,7 +41,7 @@ Friend NotInheritable Class SuccessionView
 #End Region
 
 #Region " Buttons "
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -51,15 +51,15 @@ Friend NotInheritable Class SuccessionView
         SuccessionView1.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New SuccessionEventArgs(New Succession)))
     End Sub
 
-    Public Overrides Sub Deleting()
+    Public Overrides Sub Delete()
         SuccessionView1.Delete()
     End Sub
 
-    Public Overrides Sub NavigateNext()
+    Public Overrides Sub MoveNext()
         SuccessionView1.MoveToNext()
     End Sub
 
-    Public Overrides Sub NavigatePrevious()
+    Public Overrides Sub MovePrevious()
         SuccessionView1.MoveToPrevious()
     End Sub
 
@@ -67,7 +67,7 @@ Friend NotInheritable Class SuccessionView
         SuccessionView1.Print()
     End Sub
 
-    Public Overrides Sub Export26()
+    Public Overrides Sub Export()
         SuccessionView1.Export()
     End Sub
 
@@ -76,7 +76,7 @@ Friend NotInheritable Class SuccessionView
         ' Save comes before the sound and the close, so an exception from Save leaves the window
         ' open and silent.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        Me.CloseView()
+        Me.CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -85,11 +85,11 @@ Friend NotInheritable Class SuccessionView
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut26()
+    Public Overrides Sub Cut()
         SuccessionView1.Cut()
     End Sub
 
-    Public Overrides Sub Copy26()
+    Public Overrides Sub Copy()
         SuccessionView1.Copy()
     End Sub
 

@@ -13,10 +13,10 @@ Partial Class TargetEditorView
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As ArkitechEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents TargetEmployeeIDEditor1 As Framework.Gui.Editors.TargetEmployeeID
     Friend WithEvents TargetIsEligibleEditor1 As Framework.Gui.Editors.TargetIsEligible
     Friend WithEvents TargetValueEditor1 As Framework.Gui.Editors.TargetValue
@@ -29,13 +29,13 @@ Partial Class TargetEditorView
         Me.components = New System.ComponentModel.Container
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New ArkitechEBC.Common.PanelManager
-        Me.pnlGeneral = New ArkitechEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.TargetEmployeeIDEditor1 = New Framework.Gui.Editors.TargetEmployeeID
         Me.TargetIsEligibleEditor1 = New Framework.Gui.Editors.TargetIsEligible
         Me.TargetValueEditor1 = New Framework.Gui.Editors.TargetValue
         Me.TargetYearEditor1 = New Framework.Gui.Editors.TargetYear
-        Me.FocusProvider1 = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.SuspendLayout()
@@ -105,7 +105,7 @@ Partial Class TargetEditorView
         Me.TargetEmployeeIDEditor1.Label = "Employee ID"
         Me.TargetEmployeeIDEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TargetEmployeeIDEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.TargetEmployeeIDEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.TargetEmployeeIDEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.TargetEmployeeIDEditor1.Location = New System.Drawing.Point(33, 63)
         Me.TargetEmployeeIDEditor1.Name = "TargetEmployeeIDEditor1"
         Me.TargetEmployeeIDEditor1.SelectedValue = 0
@@ -132,7 +132,7 @@ Partial Class TargetEditorView
         Me.TargetValueEditor1.Label = "Value"
         Me.TargetValueEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TargetValueEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.TargetValueEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.TargetValueEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.TargetValueEditor1.Location = New System.Drawing.Point(234, 126)
         Me.TargetValueEditor1.Maximum = New Decimal(New Integer() {276447231, 23283, 0, 0})
         Me.TargetValueEditor1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
@@ -154,7 +154,7 @@ Partial Class TargetEditorView
         Me.TargetYearEditor1.Label = "Year"
         Me.TargetYearEditor1.LabelFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TargetYearEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.TargetYearEditor1.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Horizontal
+        Me.TargetYearEditor1.LabelOrientation = Common.LabelOrientation.Horizontal
         Me.TargetYearEditor1.Location = New System.Drawing.Point(33, 126)
         Me.TargetYearEditor1.Maximum = New Decimal(New Integer() {2150, 0, 0, 0})
         Me.TargetYearEditor1.Minimum = New Decimal(New Integer() {2004, 0, 0, 0})

@@ -1,4 +1,3 @@
-Imports ArkitechEBC.Common
 Imports Common
 Imports Framework.Gui
 Imports System.ComponentModel

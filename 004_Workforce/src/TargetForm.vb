@@ -11,14 +11,14 @@ Friend NotInheritable Class TargetForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Target"
+        Me.Title = "Target"
         AddHandler Me.Load, AddressOf frmTargetLoad
     End Sub
     Public Sub New(ByVal targetItem As Target)
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Target"
+        Me.Title = "Target"
         ' TargetView exists only after InitializeComponent, so the record is handed over here,
         ' before Load runs InitializeView.
         TargetView.NotifyChange(Me, New ChangeEventArgs(New TargetEventArgs(targetItem)))
@@ -49,7 +49,7 @@ Friend NotInheritable Class TargetForm
     Public Overrides Sub Print()
         TargetView.Print()
     End Sub
-    Public Overrides Sub Export27()
+    Public Overrides Sub Export()
         TargetView.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -66,10 +66,10 @@ Friend NotInheritable Class TargetForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut27()
+    Public Overrides Sub Cut()
         TargetView.Cut()
     End Sub
-    Public Overrides Sub Copy27()
+    Public Overrides Sub Copy()
         TargetView.Copy()
     End Sub
     Public Overrides Sub Paste()

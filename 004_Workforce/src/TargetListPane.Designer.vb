@@ -20,7 +20,7 @@ Partial Class TargetListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(TargetListPane))
-        Me.TargetList = New ArkitechEBC.Common.OutlookGrid
+        Me.TargetList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -102,7 +102,7 @@ Partial Class TargetListPane
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents TargetList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents TargetList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents IsEligibleHeader As System.Windows.Forms.ColumnHeader

@@ -61,13 +61,13 @@ Friend NotInheritable Class TargetListPane
 
     Private Sub DrawListData()
         'Give the sting a default where
-        m_comboString = "Where Target." & m_comboString
+        m_comboString = "1=1 AND " & m_comboString
         BindButtons()
     End Sub
 
     ''' <summary>
     ''' The caller passes a bare condition that starts with a column name, because DrawListData adds
-    ''' "Where Target." in front of it.
+    ''' "1=1 AND " in front of it.
     ''' </summary>
     Public Overrides Sub Reload(ByVal whereClause As String)
         m_comboString = whereClause
@@ -94,12 +94,12 @@ Friend NotInheritable Class TargetListPane
             Dim facade As New TargetFacade
             Dim table As TargetTable = Nothing
 
-            Dim whereClause As String = "Where "
+            Dim whereClause As String = "1=1"
             If m_comboString.Length > 0 Then
                 whereClause = m_comboString
             End If
 
-            whereClause = whereClause & " And " & Columns.Target.Name
+            whereClause = whereClause & " ORDER BY " & Columns.Target.Name
 
             ' Any failure, including a malformed filter, is swallowed here and the grid keeps its
             ' previous rows.

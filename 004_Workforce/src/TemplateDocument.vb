@@ -167,7 +167,7 @@ Partial Friend MustInherit Class TemplateDocument
     ''' </summary>
     Private Sub LoadItemsIntoTemplate()
 
-        Dim progressWindow As New ProgressForm(String.Empty)
+        Dim progressWindow As New Framework.Reports.ProgressForm(String.Empty)
 
         progressWindow.ProgressIndicator.Maximum = 5
 

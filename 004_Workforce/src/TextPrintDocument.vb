@@ -26,7 +26,7 @@ Friend NotInheritable Class TextPrintDocument
         MyBase.OnBeginPrint(e)
         ' A PrintFont set before printing is kept. The default is created only when none was set.
         If _printFont Is Nothing Then
-            _printFont = New Font(StringTable.dnn(-2086219513), 12.0F)
+            _printFont = New Font(StringTable.GetString(-2086219513), 12.0F)
         End If
     End Sub
 

@@ -62,7 +62,7 @@ Friend NotInheritable Class ThemedToolStrip
         If _style = CType(0, ToolbarStyle) Then
             ' 3.75 points larger than the menu font. For example, a 9 pt menu font gives 12.75 pt
             ' bold.
-            Font = New Font(StringTable.dnn(-2086210548), menuFont.SizeInPoints + 3.75F, FontStyle.Bold)
+            Font = New Font(StringTable.GetString(-2086210548), menuFont.SizeInPoints + 3.75F, FontStyle.Bold)
             Me.ForeColor = Color.White
         Else
             Font = menuFont
@@ -72,7 +72,7 @@ Friend NotInheritable Class ThemedToolStrip
         ' preferred height of 20 gives 24.
         Dim measureLabel As New ToolStripLabel()
         measureLabel.Font = Font
-        measureLabel.Text = StringTable.dnn(-2086219489)
+        measureLabel.Text = StringTable.GetString(-2086219489)
         Dim preferred As System.Drawing.Size = measureLabel.GetPreferredSize(System.Drawing.Size.Empty)
         Me.Height = preferred.Height + 6
     End Sub

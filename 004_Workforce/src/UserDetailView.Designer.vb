@@ -25,17 +25,17 @@ Partial Class UserDetailView
         Me.GeneralNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.LoginNavItem = New DevComponents.DotNetBar.ButtonItem
         Me.LogNavItem = New DevComponents.DotNetBar.ButtonItem
-        Me.ContentManager = New ArkitechEBC.Common.PanelManager
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.ContentManager = New Common.PanelManager
+        Me.GeneralPanel = New Common.ManagedPanel
         Me.UserIsDisabledEditor = New Framework.Gui.Editors.UserIsDisabled
         Me.UserNameEditor = New Framework.Gui.Editors.UserName
         Me.UserPermissionEditor = New Framework.Gui.Editors.UserPermissionID
         Me.UserRoleEditor = New Framework.Gui.Editors.UserRoleID
-        Me.LoginPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.LoginPanel = New Common.ManagedPanel
         Me.LoginList = New LoginListPane
-        Me.LogPanel = New ArkitechEBC.Common.ManagedPanel
+        Me.LogPanel = New Common.ManagedPanel
         Me.LogList = New LogListPane
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.ContentManager.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.LoginPanel.SuspendLayout()
@@ -129,7 +129,7 @@ Partial Class UserDetailView
         Me.UserNameEditor.Label = "Username"
         Me.UserNameEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UserNameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.UserNameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.UserNameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.UserNameEditor.Location = New System.Drawing.Point(24, 65)
         Me.UserNameEditor.Multiline = False
         Me.UserNameEditor.Name = "UserNameEditor1"
@@ -146,7 +146,7 @@ Partial Class UserDetailView
         Me.UserPermissionEditor.Label = "Permission"
         Me.UserPermissionEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UserPermissionEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.UserPermissionEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.UserPermissionEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.UserPermissionEditor.Location = New System.Drawing.Point(24, 183)
         Me.UserPermissionEditor.Name = "UserPermissionIDEditor1"
         Me.UserPermissionEditor.SelectedValue = 0
@@ -163,7 +163,7 @@ Partial Class UserDetailView
         Me.UserRoleEditor.Label = "Role"
         Me.UserRoleEditor.LabelFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UserRoleEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.UserRoleEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.UserRoleEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.UserRoleEditor.Location = New System.Drawing.Point(24, 121)
         Me.UserRoleEditor.Name = "UserRoleIDEditor1"
         Me.UserRoleEditor.SelectedValue = 0
@@ -222,16 +222,16 @@ Partial Class UserDetailView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents ContentManager As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
-    Friend WithEvents LoginPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents ContentManager As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
+    Friend WithEvents LoginPanel As Common.ManagedPanel
     Friend WithEvents LoginList As LoginListPane
     Friend WithEvents LoginNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents LogPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents LogPanel As Common.ManagedPanel
     Friend WithEvents LogList As LogListPane
     Friend WithEvents LogNavItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents GeneralNavItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents UserIsDisabledEditor As Framework.Gui.Editors.UserIsDisabled
     Friend WithEvents UserNameEditor As Framework.Gui.Editors.UserName
     Friend WithEvents UserPermissionEditor As Framework.Gui.Editors.UserPermissionID

@@ -63,7 +63,7 @@ Friend NotInheritable Class UserDetailView
 
         'Databinds all of the controls contained in the managed collection
         For panelIndex As Integer = 0 To Me.ContentManager.Panels.Count - 1
-            Dim pnl As ArkitechEBC.Common.ManagedPanel = DirectCast(Me.ContentManager.Panels(panelIndex), ArkitechEBC.Common.ManagedPanel)
+            Dim pnl As Common.ManagedPanel = DirectCast(Me.ContentManager.Panels(panelIndex), Common.ManagedPanel)
             For controlIndex As Integer = 0 To CType(pnl, Control).Controls.Count - 1
                 Dim ctl As Control = CType(pnl, Control).Controls(controlIndex)
                 Try
@@ -228,7 +228,7 @@ Friend NotInheritable Class UserDetailView
     Public Overrides Sub Cut()
         Try
             ' This acts only if the focused control implements IEditControl.
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
 
         End Try
@@ -237,7 +237,7 @@ Friend NotInheritable Class UserDetailView
 
     Public Overrides Sub Copy()
         Try
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
 
         End Try
@@ -247,7 +247,7 @@ Friend NotInheritable Class UserDetailView
     Public Overrides Sub Paste()
 
         Try
-            DirectCast(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            DirectCast(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
 
         End Try

@@ -11,7 +11,7 @@ Friend NotInheritable Class UserForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Subject"
+        Me.Title = "Subject"
         AddHandler Me.Load, AddressOf FrmUserLoad
     End Sub
 
@@ -19,7 +19,7 @@ Friend NotInheritable Class UserForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Subject"
+        Me.Title = "Subject"
 
         ' Must follow InitializeComponent, which creates UserView; the view is then initialized on
         ' Load.
@@ -51,7 +51,7 @@ Friend NotInheritable Class UserForm
     Public Overrides Sub Print()
         UserView.Print()
     End Sub
-    Public Overrides Sub Export28()
+    Public Overrides Sub Export()
         UserView.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -66,10 +66,10 @@ Friend NotInheritable Class UserForm
         ' Calls the overridden Refresh, which refreshes UserView.
         Me.Refresh()
     End Sub
-    Public Overrides Sub Cut28()
+    Public Overrides Sub Cut()
         UserView.Cut()
     End Sub
-    Public Overrides Sub Copy28()
+    Public Overrides Sub Copy()
         UserView.Copy()
     End Sub
     Public Overrides Sub Paste()

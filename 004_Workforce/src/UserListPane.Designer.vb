@@ -21,7 +21,7 @@ Partial Class UserListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(UserListPane))
-        Me.UserList = New ArkitechEBC.Common.OutlookGrid
+        Me.UserList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator
@@ -111,7 +111,7 @@ Partial Class UserListPane
 
     End Sub
 
-    Friend WithEvents UserList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents UserList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DateStampHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents IsDisabledHeader As System.Windows.Forms.ColumnHeader

@@ -53,9 +53,9 @@ Partial Friend NotInheritable Class UserListPane
 
     Private Sub Refresh_now()
 
-        ' The caller passes a bare condition and the keyword is added here, so Refresh can use
+        ' The caller passes a bare condition and "1=1 AND " is added here, so Refresh can use
         ' m_where as the complete filter clause.
-        m_where = "Where " & m_where
+        m_where = "1=1 AND " & m_where
         _Refresh()
 
     End Sub
@@ -80,10 +80,9 @@ Partial Friend NotInheritable Class UserListPane
             Dim users As Schema.UserTable
             Dim usersController As Database.UserFacade = New Database.UserFacade()
 
-            ' Used only when no filter is set; otherwise m_where replaces it and must carry its
-            ' own WHERE keyword. Example: binding permission 3 gives "Where <PermissionID column>
-            ' = 3 ORDER BY <Name column>".
-            Dim where = "WHERE 1=1 "
+            ' Used only when no filter is set; otherwise m_where replaces it. Example: binding
+            ' permission 3 gives "1=1 AND <PermissionID column> = 3 ORDER BY <Name column>".
+            Dim where = "1=1 "
 
             If m_where.Length > 0 Then
                 where = m_where

@@ -16,7 +16,7 @@ Friend NotInheritable Class ValidationException
     ''' </summary>
     Public Sub ShowWarning()
         If _message <> String.Empty Then
-            MessageBox.Show(_message, StringTable.dnn(-2086254374), MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            MessageBox.Show(_message, StringTable.GetString(-2086254374), MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End If
     End Sub
 

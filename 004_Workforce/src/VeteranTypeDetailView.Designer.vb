@@ -25,14 +25,14 @@ Partial Class VeteranTypeDetailView
         Me.navGeneral = New DevComponents.DotNetBar.ButtonItem
         Me.navApplicant = New DevComponents.DotNetBar.ButtonItem
         Me.navEmployee = New DevComponents.DotNetBar.ButtonItem
-        Me.PanelManager1 = New DratetixEBC.Common.PanelManager
-        Me.pnlGeneral = New DratetixEBC.Common.ManagedPanel
+        Me.PanelManager1 = New Common.PanelManager
+        Me.pnlGeneral = New Common.ManagedPanel
         Me.VeteranTypeNameEditor1 = New Framework.Gui.Editors.VeteranTypeName
-        Me.pnlApplicant = New DratetixEBC.Common.ManagedPanel
+        Me.pnlApplicant = New Common.ManagedPanel
         Me.ApplicantListPane1 = New ApplicantListPane
-        Me.pnlEmployee = New DratetixEBC.Common.ManagedPanel
+        Me.pnlEmployee = New Common.ManagedPanel
         Me.EmployeeListPane1 = New EmployeeListPane
-        Me.FocusProvider1 = New DratetixEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider1 = New Common.XPFocusProvider(Me.components)
         Me.PanelManager1.SuspendLayout()
         Me.pnlGeneral.SuspendLayout()
         Me.pnlApplicant.SuspendLayout()
@@ -115,7 +115,7 @@ Partial Class VeteranTypeDetailView
         Me.VeteranTypeNameEditor1.Label = "Name:"
         Me.VeteranTypeNameEditor1.LabelFont = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.VeteranTypeNameEditor1.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.VeteranTypeNameEditor1.LabelOrientation = DratetixEBC.Common.LabelOrientation.Left
+        Me.VeteranTypeNameEditor1.LabelOrientation = Common.LabelOrientation.Left
         Me.VeteranTypeNameEditor1.Location = New System.Drawing.Point(21, 28)
         Me.VeteranTypeNameEditor1.Multiline = False
         Me.VeteranTypeNameEditor1.Name = "VeteranTypeNameEditor1"
@@ -174,16 +174,16 @@ Partial Class VeteranTypeDetailView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelManager1 As DratetixEBC.Common.PanelManager
-    Friend WithEvents pnlGeneral As DratetixEBC.Common.ManagedPanel
-    Friend WithEvents pnlApplicant As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents PanelManager1 As Common.PanelManager
+    Friend WithEvents pnlGeneral As Common.ManagedPanel
+    Friend WithEvents pnlApplicant As Common.ManagedPanel
     Friend WithEvents ApplicantListPane1 As ApplicantListPane
     Friend WithEvents navApplicant As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents pnlEmployee As DratetixEBC.Common.ManagedPanel
+    Friend WithEvents pnlEmployee As Common.ManagedPanel
     Friend WithEvents EmployeeListPane1 As EmployeeListPane
     Friend WithEvents navEmployee As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents navGeneral As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider1 As DratetixEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider1 As Common.XPFocusProvider
     Friend WithEvents VeteranTypeNameEditor1 As Framework.Gui.Editors.VeteranTypeName
 
 End Class

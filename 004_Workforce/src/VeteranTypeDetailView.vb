@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     Private Sub Databind(ByVal sender As Object, ByVal e As Common.VeteranTypeEventArgs)
         If DesignMode = True Then Return
         For index As Integer = 0 To PanelManager1.Panels.Count - 1
-            Dim pnlManage As DratetixEBC.Common.ManagedPanel = DirectCast(PanelManager1.Panels(index), DratetixEBC.Common.ManagedPanel)
+            Dim pnlManage As Common.ManagedPanel = DirectCast(PanelManager1.Panels(index), Common.ManagedPanel)
             For index2 As Integer = 0 To pnlManage.Controls.Count - 1
                 Dim Control As Control = pnlManage.Controls(index2)
                 Try
@@ -62,10 +62,10 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
 
         Next
 
-        ' The filter is the type's ID appended to the prefix, e.g. ID 7 gives "QDERaceDCDC=7".
-        ApplicantListPane1.Reload("QDERaceDCDC=" & VeteranType.VeteranTypeID.ToString)
+        ' The filter is the type's ID appended to the prefix, e.g. ID 7 gives "VeteranTypeID=7".
+        ApplicantListPane1.Reload("VeteranTypeID=" & VeteranType.VeteranTypeID.ToString)
 
-        EmployeeListPane1.Reload("QDERaceDCDC=" & VeteranType.VeteranTypeID.ToString)
+        EmployeeListPane1.Reload("VeteranTypeID=" & VeteranType.VeteranTypeID.ToString)
 
     End Sub
 
@@ -107,7 +107,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     Public Overrides Sub Print()
         Try
             Dim printer As New TextPrintDocument(GetTypeDetails())
-            printer.PrintFont(New System.Drawing.Font("Tahoma", 10))
+            printer.PrintFont = New System.Drawing.Font("Tahoma", 10)
 
             printer.Print()
         Catch
@@ -158,7 +158,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
             ' If the focused control is not an IEditControl, the cast throws and the command does
             ' nothing.
             Dim cntrl As Control = Me.ActiveControl
-            DirectCast(cntrl, DratetixEBC.Common.IEditControl).Cut()
+            DirectCast(cntrl, Common.IEditControl).Cut()
         Catch
 
         End Try
@@ -168,7 +168,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     Public Overrides Sub Copy()
         Try
             Dim cntrl As Control = Me.ActiveControl
-            DirectCast(cntrl, DratetixEBC.Common.IEditControl).Copy()
+            DirectCast(cntrl, Common.IEditControl).Copy()
         Catch
 
         End Try
@@ -178,7 +178,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     Public Overrides Sub Paste()
         Try
             Dim cntrl As Control = Me.ActiveControl
-            DirectCast(cntrl, DratetixEBC.Common.IEditControl).Paste()
+            DirectCast(cntrl, Common.IEditControl).Paste()
         Catch
 
         End Try

@@ -11,8 +11,8 @@ Friend NotInheritable Class VeteranTypeForm
         MyBase.New()
 
         InitializeComponent()
-        ' Both constructors set the same ObjectName; keep them in step.
-        Me.ObjectName = "Veteran Type"
+        ' Both constructors set the same Title; keep them in step.
+        Me.Title = "Veteran Type"
         AddHandler Me.Load, AddressOf FrmVeteranTypeLoad
     End Sub
 
@@ -20,7 +20,7 @@ Friend NotInheritable Class VeteranTypeForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Veteran Type"
+        Me.Title = "Veteran Type"
 
         ' VeteranTypeView1 is only created in InitializeComponent, so this call cannot move above
         ' it.
@@ -53,7 +53,7 @@ Friend NotInheritable Class VeteranTypeForm
     Public Overrides Sub Print()
         VeteranTypeView1.Print()
     End Sub
-    Public Overrides Sub Export29()
+    Public Overrides Sub Export()
         VeteranTypeView1.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -67,10 +67,10 @@ Friend NotInheritable Class VeteranTypeForm
         My.Computer.Audio.Play(Resources2.GetStream2, AudioPlayMode.WaitToComplete)
         Me.Refresh()
     End Sub
-    Public Overrides Sub Cut29()
+    Public Overrides Sub Cut()
         VeteranTypeView1.Cut()
     End Sub
-    Public Overrides Sub Copy29()
+    Public Overrides Sub Copy()
         VeteranTypeView1.Copy()
     End Sub
     Public Overrides Sub Paste()

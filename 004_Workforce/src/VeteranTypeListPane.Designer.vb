@@ -3,7 +3,7 @@ Partial Class VeteranTypeListPane
     Inherits Framework.Gui.BaseListPane
 
 
-    Friend WithEvents VeteranTypeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents VeteranTypeList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents NameHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
@@ -35,7 +35,7 @@ Partial Class VeteranTypeListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(VeteranTypeListPane))
-        Me.VeteranTypeList = New ArkitechEBC.Common.OutlookGrid
+        Me.VeteranTypeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.CmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -72,6 +72,14 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
 
   End Sub
 
+  ' The caption each view title is appended to: the main window's header caption and the default
+  ' FlagTextEventArgs message.
+  Private ReadOnly Property DefaultCaption() As String
+    Get
+      Return StringTable.GetString(-2086214999)
+    End Get
+  End Property
+
   ' Builds the control for the requested view and adds it to the panel.
   Private Sub ShowMainView(ByVal sender As Object, ByVal e As Framework.Gui.ChangeEventArgs)
 
@@ -121,7 +129,7 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
           Case TableName.Lists
             ' Menu-type screens send their selections back through OnChangeRaised, so a choice
             ' there opens a new view here.
-            s &= "List Builder" : ctrl = New MaintenanceMenu : CType(ctrl, MaintenanceMenu).AddChangeHandler(New MaintenanceMenu.SelectionChangedHandler(AddressOf OnChangeRaised))
+            s &= "List Builder" : ctrl = New MaintenanceMenu : AddHandler CType(ctrl, MaintenanceMenu).MasterForm, New MaintenanceMenu.SelectionChangedHandler(AddressOf OnChangeRaised)
             addToFront = False
           Case TableName.Graphs
             s &= "Statistics" : ctrl = New ChartHostForm
@@ -165,7 +173,7 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
           Case TableName.Wages : s &= "Wages: Overview" : ctrl = New WageListPane
           Case TableName.Weeks : s &= "Work Weeks" : ctrl = New WeekListPane
           Case Else
-            ctrl = New DashboardForm : CType(ctrl, DashboardForm).AddChangeListener(New DashboardForm.ChangeHandler(AddressOf OnChangeRaised))
+            ctrl = New DashboardForm : AddHandler CType(ctrl, DashboardForm).Changed, New DashboardForm.ChangeHandler(AddressOf OnChangeRaised)
             addToFront = False
         End Select
       End If

@@ -12,7 +12,7 @@ Friend NotInheritable Class WageForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Wage Location"
+        Me.Title = "Wage Location"
         AddHandler Me.Load, AddressOf frmWageLoad
     End Sub
 
@@ -20,7 +20,7 @@ Friend NotInheritable Class WageForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Wage Location"
+        Me.Title = "Wage Location"
 
         ' WageView exists only after InitializeComponent, so this call must stay below it.
         WageView.NotifyChange(Me, New ChangeEventArgs(New WageEventArgs(target)))
@@ -45,7 +45,7 @@ Friend NotInheritable Class WageForm
     Public Overrides Sub Print()
         WageView.Print()
     End Sub
-    Public Overrides Sub Export32()
+    Public Overrides Sub Export()
         WageView.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -61,10 +61,10 @@ Friend NotInheritable Class WageForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut32()
+    Public Overrides Sub Cut()
         WageView.Cut()
     End Sub
-    Public Overrides Sub Copy32()
+    Public Overrides Sub Copy()
         WageView.Copy()
     End Sub
     Public Overrides Sub Paste()

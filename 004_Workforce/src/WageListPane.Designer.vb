@@ -2,7 +2,7 @@
 Partial Friend NotInheritable Class WageListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents WageGrid As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents WageGrid As Common.OutlookGrid
     Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewSeparator As System.Windows.Forms.ToolStripSeparator
@@ -25,7 +25,7 @@ Partial Friend NotInheritable Class WageListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WageListPane))
-        Me.WageGrid = New ArkitechEBC.Common.OutlookGrid
+        Me.WageGrid = New Common.OutlookGrid
         Me.ContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.NewMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NewSeparator = New System.Windows.Forms.ToolStripSeparator

@@ -73,15 +73,15 @@ Friend NotInheritable Class WageListPane
         Try
             Dim wTable As Schema.WageTable
             Dim wFacade As New Database.WageFacade
-            ' With no filter the clause starts from Database.Constants.True, so the AND appended
-            ' below always has a left operand.
+            ' With no filter the clause starts from Database.Constants.True, so the ORDER BY
+            ' appended below always follows a condition.
             Dim wWhere As String = Database.Constants.True
 
             If filterText.Length > 0 Then
                 wWhere = filterText
             End If
 
-            wWhere &= " AND " & Database.Columns.Wage.State
+            wWhere &= " ORDER BY " & Database.Columns.Wage.State
 
             wTable = wFacade.GetWageTableWhere(wWhere)
 

@@ -34,7 +34,7 @@ Partial Class WageTypeForm
         Me.Font = New System.Drawing.Font("Arial", 8.25!)
         Me.Name = "frmWageType"
         Me.Controls.Add(Me.WageTypeView)
-        Me.Text = "Wage Location"
+        Me.Text = "Wage Type"
         Me.Controls.SetChildIndex(Me.WageTypeView, 0)
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -3,7 +3,7 @@ Imports Common.Business
 Imports Framework.Gui
 
 ''' <summary>
-''' Window for one WageType record, titled "Wage Location"; each command is forwarded to
+''' Window for one WageType record, titled "Wage Type"; each command is forwarded to
 ''' WageTypeView.
 ''' </summary>
 Friend NotInheritable Class WageTypeForm
@@ -12,7 +12,7 @@ Friend NotInheritable Class WageTypeForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Wage Location"
+        Me.Title = "Wage Type"
         AddHandler Me.Load, AddressOf frmWageTypeLoad
     End Sub
 
@@ -20,7 +20,7 @@ Friend NotInheritable Class WageTypeForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Wage Location"
+        Me.Title = "Wage Type"
 
         ' Valid only after InitializeComponent creates WageTypeView; Load later calls
         ' InitializeView.
@@ -46,7 +46,7 @@ Friend NotInheritable Class WageTypeForm
     Public Overrides Sub Print()
         WageTypeView.Print()
     End Sub
-    Public Overrides Sub Export31()
+    Public Overrides Sub Export()
         WageTypeView.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -63,10 +63,10 @@ Friend NotInheritable Class WageTypeForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut31()
+    Public Overrides Sub Cut()
         WageTypeView.Cut()
     End Sub
-    Public Overrides Sub Copy31()
+    Public Overrides Sub Copy()
         WageTypeView.Copy()
     End Sub
     Public Overrides Sub Paste()

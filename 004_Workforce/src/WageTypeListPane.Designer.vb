@@ -13,7 +13,7 @@ Partial Class WageTypeListPane
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents WageTypeList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents WageTypeList As Common.OutlookGrid
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
@@ -30,7 +30,7 @@ Partial Class WageTypeListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WageTypeListPane))
-        Me.WageTypeList = New ArkitechEBC.Common.OutlookGrid
+        Me.WageTypeList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

@@ -3,8 +3,6 @@ Imports Framework.Gui
 Imports Framework
 Imports Common
 Imports LDA = Common.LookupDataAccess
-Imports Database = Common.DatabaseTier
-Imports Schema = Common.DatabaseTier
 #End Region
 
 ''' <summary>
@@ -81,7 +79,7 @@ Friend NotInheritable Class WageTypeListPane
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub PersistView()
-        Me.strReload = DatabaseTier.Columns.WageType.Name + " like '%' " + Me.strReload
+        Me.strReload = Database.Columns.WageType.Name + " like '%' " + Me.strReload
 
         RenderList()
     End Sub
@@ -111,7 +109,7 @@ Friend NotInheritable Class WageTypeListPane
     ''' <remarks></remarks>
     Public Overrides Sub Refresh()
         Try
-            Dim data As Schema.WageTypeTable = (New Database.WageTypeFacade).GetWageTypeTableWhere(If(Me.strReload.Length > 0, Me.strReload, DatabaseTier.Columns.WageType.Name + " like '%'") + " ORDER BY " + DatabaseTier.Columns.WageType.Name)
+            Dim data As Schema.WageTypeTable = (New Database.WageTypeFacade).GetWageTypeTableWhere(If(Me.strReload.Length > 0, Me.strReload, Database.Columns.WageType.Name + " like '%'") + " ORDER BY " + Database.Columns.WageType.Name)
             Me.WageTypeList.DataBind(data)
         Catch ex As Exception
         End Try

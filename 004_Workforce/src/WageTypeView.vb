@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework.Gui
 
 ''' <summary>

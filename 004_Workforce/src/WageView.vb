@@ -1,4 +1,3 @@
-Imports DratetixEBC.Common
 Imports Common
 
 Partial Class WageView

@@ -16,10 +16,10 @@ Partial Friend NotInheritable Class WeekDayDetailView
         Me.components = New System.ComponentModel.Container()
         Me.Navigation = New DevComponents.DotNetBar.ItemPanel()
         Me.GeneralItem = New DevComponents.DotNetBar.ButtonItem()
-        Me.PanelHost = New ArkitechEBC.Common.PanelManager()
-        Me.GeneralPanel = New ArkitechEBC.Common.ManagedPanel()
+        Me.PanelHost = New Common.PanelManager()
+        Me.GeneralPanel = New Common.ManagedPanel()
         Me.NameEditor = New Framework.Gui.Editors.WeekDayName()
-        Me.FocusProvider = New ArkitechEBC.Common.XPFocusProvider(Me.components)
+        Me.FocusProvider = New Common.XPFocusProvider(Me.components)
         Me.PanelHost.SuspendLayout()
         Me.GeneralPanel.SuspendLayout()
         Me.SuspendLayout()
@@ -84,7 +84,7 @@ Partial Friend NotInheritable Class WeekDayDetailView
         Me.NameEditor.Label = StringTable.GetString(-2086222666)
         Me.NameEditor.LabelFont = New System.Drawing.Font(StringTable.GetString(-2086219180), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.NameEditor.LabelForeColor = System.Drawing.SystemColors.ControlText
-        Me.NameEditor.LabelOrientation = ArkitechEBC.Common.LabelOrientation.Top
+        Me.NameEditor.LabelOrientation = Common.LabelOrientation.Top
         Me.NameEditor.Location = New System.Drawing.Point(22, 33)
         Me.NameEditor.Multiline = False
         Me.NameEditor.Name = StringTable.GetString(-2086253657)
@@ -105,10 +105,10 @@ Partial Friend NotInheritable Class WeekDayDetailView
 
     End Sub
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
-    Friend WithEvents PanelHost As ArkitechEBC.Common.PanelManager
-    Friend WithEvents GeneralPanel As ArkitechEBC.Common.ManagedPanel
+    Friend WithEvents PanelHost As Common.PanelManager
+    Friend WithEvents GeneralPanel As Common.ManagedPanel
     Friend WithEvents GeneralItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents FocusProvider As ArkitechEBC.Common.XPFocusProvider
+    Friend WithEvents FocusProvider As Common.XPFocusProvider
     Friend WithEvents NameEditor As Framework.Gui.Editors.WeekDayName
 
 End Class

@@ -1,4 +1,4 @@
-Imports ArkitechEBC.Common
+Imports Common
 Imports Framework
 Imports Framework.Gui
 Imports System.ComponentModel
@@ -102,21 +102,21 @@ Partial Friend NotInheritable Class WeekDayDetailView
     Public Overrides Sub Cut()
         Try
             ' If ActiveControl is Nothing or not an IEditControl, nothing happens.
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch exc As Exception
 
         End Try
     End Sub
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch exc As Exception
 
         End Try
     End Sub
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, ArkitechEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch exc As Exception
 
         End Try

@@ -10,14 +10,14 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        SetCaption("WeekDayView")
+        Title = "WeekDayView"
         AddHandler Load, AddressOf WeekDayForm_Load
     End Sub
 
     Public Sub New(ByVal day As Common.Business.WeekDay)
         MyBase.New()
         InitializeComponent()
-        SetCaption("WeekDayView")
+        Title = "WeekDayView"
         ' The record reaches the view here, before Load, so InitializeView on Load starts from
         ' this day.
         Me.CurrentView.NotifyChange(Me, New Framework.Gui.ChangeEventArgs(New Common.WeekDayEventArgs(day)))
@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
 
     End Sub
 
-    Public Overrides Sub CloseView()
+    Public Overrides Sub CloseForm()
         Me.Close()
     End Sub
 
@@ -44,11 +44,11 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
         CurrentView.Delete()
     End Sub
 
-    Public Overrides Sub MoveToNext2()
+    Public Overrides Sub MoveNext()
         CurrentView.MoveToNext()
     End Sub
 
-    Public Overrides Sub MoveToPrevious2()
+    Public Overrides Sub MovePrevious()
         CurrentView.MoveToPrevious()
     End Sub
 
@@ -56,7 +56,7 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
         CurrentView.Print()
     End Sub
 
-    Public Overrides Sub Export33()
+    Public Overrides Sub Export()
         CurrentView.Export()
     End Sub
 
@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
         ' WaitToComplete blocks until the sound ends, so the form closes only after the save and
         ' the whole sound.
         My.Computer.Audio.Play(Resources2.GetStream2(), AudioPlayMode.WaitToComplete)
-        CloseView()
+        CloseForm()
     End Sub
 
     Public Overrides Sub SaveAndRefresh()
@@ -76,11 +76,11 @@ Partial Friend NotInheritable Class WeekDayForm : Inherits RecordFormBase
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut33()
+    Public Overrides Sub Cut()
         CurrentView.Cut()
     End Sub
 
-    Public Overrides Sub Copy33()
+    Public Overrides Sub Copy()
         CurrentView.Copy()
     End Sub
 

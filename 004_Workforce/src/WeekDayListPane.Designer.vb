@@ -1,10 +1,10 @@
-Imports ArkitechEBC.Common
+Imports Common
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class WeekDayListPane
     Inherits Framework.Gui.BaseListPane
 
-    Friend WithEvents WeekDayList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents WeekDayList As Common.OutlookGrid
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -35,7 +35,7 @@ Partial Class WeekDayListPane
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WeekDayListPane))
-        Me.WeekDayList = New ArkitechEBC.Common.OutlookGrid
+        Me.WeekDayList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

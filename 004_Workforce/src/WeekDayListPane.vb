@@ -1,5 +1,5 @@
 Imports Framework.Gui
-Imports ArkitechEBC.Common
+Imports Common
 
 Friend NotInheritable Class WeekDayListPane
 
@@ -38,9 +38,9 @@ Friend NotInheritable Class WeekDayListPane
     End Sub
 
     Private Sub BindData()
-        ' Callers pass the condition without the keyword; Reload("EntityID = 5") becomes "WHERE
+        ' Callers pass the condition without the keyword; Reload("EntityID = 5") becomes "1=1 AND
         ' EntityID = 5".
-        _whereClause = "WHERE " & _whereClause
+        _whereClause = "1=1 AND " & _whereClause
         Me.OnDatabind()
     End Sub
 
@@ -59,14 +59,14 @@ Friend NotInheritable Class WeekDayListPane
         Try
             Dim data As Schema.WeekDayTable
             Dim db As New Database.WeekDayFacade
-            Dim whereClause As String = "WHERE " & " EntityID = "
-            ' A stored clause replaces the default completely, and " AND " plus the column name is
-            ' then appended to whichever clause is used.
+            Dim whereClause As String = "1=1"
+            ' A stored clause replaces the default completely, and " ORDER BY " plus the column
+            ' name is then appended to whichever clause is used.
             If _whereClause.Length > 0 Then
                 whereClause = _whereClause
             End If
 
-            whereClause += " AND " & Database.Columns.WeekDay.Name
+            whereClause += " ORDER BY " & Database.Columns.WeekDay.Name
             data = db.GetWeekDayTableWhere(whereClause)
 
             ' Any failure is swallowed, so the grid keeps showing its previous rows.

@@ -69,21 +69,21 @@ Friend NotInheritable Class WeekEditView
         Try
             ' If the focused control is missing or does not implement IEditControl, the cast
             ' throws and nothing is cut.
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Cut()
+            CType(Me.ActiveControl, Common.IEditControl).Cut()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Copy()
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Copy()
+            CType(Me.ActiveControl, Common.IEditControl).Copy()
         Catch ex As Exception
         End Try
     End Sub
 
     Public Overrides Sub Paste()
         Try
-            CType(Me.ActiveControl, DratetixEBC.Common.IEditControl).Paste()
+            CType(Me.ActiveControl, Common.IEditControl).Paste()
         Catch ex As Exception
         End Try
     End Sub

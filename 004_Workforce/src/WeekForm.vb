@@ -11,7 +11,7 @@ Friend NotInheritable Class WeekForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Yeshuti"
+        Me.Title = "Yeshuti"
         AddHandler Me.Load, AddressOf frmWeekLoad
     End Sub
 
@@ -19,7 +19,7 @@ Friend NotInheritable Class WeekForm
         MyBase.New()
 
         InitializeComponent()
-        Me.ObjectName = "Yeshuti"
+        Me.Title = "Yeshuti"
 
         ' Needs WeekView from InitializeComponent; InitializeView then runs later, on Load.
         WeekView.NotifyChange(Me, New ChangeEventArgs(New WeekEventArgs(target)))
@@ -45,7 +45,7 @@ Friend NotInheritable Class WeekForm
     Public Overrides Sub Print()
         WeekView.Print()
     End Sub
-    Public Overrides Sub Export30()
+    Public Overrides Sub Export()
         WeekView.Export()
     End Sub
     Public Overrides Sub SaveAndClose()
@@ -61,10 +61,10 @@ Friend NotInheritable Class WeekForm
         Me.Refresh()
     End Sub
 
-    Public Overrides Sub Cut30()
+    Public Overrides Sub Cut()
         WeekView.Cut()
     End Sub
-    Public Overrides Sub Copy30()
+    Public Overrides Sub Copy()
         WeekView.Copy()
     End Sub
     Public Overrides Sub Paste()

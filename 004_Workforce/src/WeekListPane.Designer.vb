@@ -19,7 +19,7 @@ Partial Class WeekListPane
         End If
     End Sub
 
-    Friend WithEvents WeekList As ArkitechEBC.Common.OutlookGrid
+    Friend WithEvents WeekList As Common.OutlookGrid
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmiNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem0 As System.Windows.Forms.ToolStripSeparator
@@ -36,7 +36,7 @@ Partial Class WeekListPane
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WeekListPane))
-        Me.WeekList = New ArkitechEBC.Common.OutlookGrid
+        Me.WeekList = New Common.OutlookGrid
         Me.ContextMenu1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmiNew = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem0 = New System.Windows.Forms.ToolStripSeparator

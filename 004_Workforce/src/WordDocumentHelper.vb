@@ -316,7 +316,7 @@ Friend NotInheritable Class WordDocumentHelper
                                         ByVal outputPath As String, _
                                         ByVal replacements As List(Of Workforce.Templates.Bookmark), _
                                         ByVal tagReplacements As List(Of Workforce.Templates.Tag), _
-                                        ByVal Progress As ProgressForm)
+                                        ByVal Progress As Framework.Reports.ProgressForm)
 
         ' If opening or filling the template fails, the error is swallowed and no output file is
         ' written.

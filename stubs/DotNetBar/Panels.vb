@@ -475,6 +475,32 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
+        ' The control it collapses and its colours: only held.
+        Public Property ExpandableControl() As Control
+        Public Property BackColor2() As Color
+        Public Property ExpandFillColor() As Color
+        Public Property ExpandLineColor() As Color
+        Public Property GripDarkColor() As Color
+        Public Property GripLightColor() As Color
+        Public Property HotBackColor() As Color
+        Public Property HotBackColor2() As Color
+        Public Property HotExpandFillColor() As Color
+        Public Property HotExpandLineColor() As Color
+        Public Property HotGripDarkColor() As Color
+        Public Property HotGripLightColor() As Color
+        Public Property BackColorSchemePart() As eColorSchemePart
+        Public Property BackColor2SchemePart() As eColorSchemePart
+        Public Property ExpandFillColorSchemePart() As eColorSchemePart
+        Public Property ExpandLineColorSchemePart() As eColorSchemePart
+        Public Property GripDarkColorSchemePart() As eColorSchemePart
+        Public Property GripLightColorSchemePart() As eColorSchemePart
+        Public Property HotBackColorSchemePart() As eColorSchemePart
+        Public Property HotBackColor2SchemePart() As eColorSchemePart
+        Public Property HotExpandFillColorSchemePart() As eColorSchemePart
+        Public Property HotExpandLineColorSchemePart() As eColorSchemePart
+        Public Property HotGripDarkColorSchemePart() As eColorSchemePart
+        Public Property HotGripLightColorSchemePart() As eColorSchemePart
+
     End Class
 
 #End Region

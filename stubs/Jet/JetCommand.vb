@@ -7,6 +7,8 @@
 '   DELETE * FROM             -> DELETE FROM
 '   @@IDENTITY                -> last_insert_rowid() (per connection, as in Jet)
 '   True / False              -> 1 / 0
+'   IsNull(x, y)              -> IfNull(x, y)
+'   Year(x), GetDate()        -> strftime('%Y', x) (the year as text), datetime('now', 'localtime')
 ' [Names] and [Table].[Column] SQLite reads as Jet does. Its data reader is SQLite's: columns
 ' declared DATETIME, DOUBLE, INTEGER and BOOLEAN in the schema read back as DateTime, Double, Long
 ' and Boolean.
@@ -14,7 +16,7 @@ Public Class JetCommand
 	Inherits DbCommand
 
 	Private Shared ReadOnly AccessTokens As New Regex( _
-		"""(?:[^""]|"""")*""|'(?:[^']|'')*'|\[[^\]]*\]|#[^#]*#|\bDELETE\s+\*|@@IDENTITY|\b(?:TRUE|FALSE)\b", _
+		"""(?:[^""]|"""")*""|'(?:[^']|'')*'|\[[^\]]*\]|#[^#]*#|\bDELETE\s+\*|@@IDENTITY|\b(?:TRUE|FALSE)\b|\b(?:ISNULL|YEAR)\s*\(|\bGETDATE\s*\(\s*\)", _
 		RegexOptions.IgnoreCase)
 
 	Private ReadOnly m_Inner As New SqliteCommand()
@@ -72,7 +74,13 @@ Public Class JetCommand
 			Case "["c
 				Return token
 		End Select
-		Select Case token.ToUpperInvariant()
+		Select Case Regex.Replace(token, "\s", "").ToUpperInvariant()
+			Case "ISNULL("
+				Return "IFNULL("
+			Case "YEAR("
+				Return "STRFTIME('%Y', "
+			Case "GETDATE()"
+				Return "DATETIME('now', 'localtime')"
 			Case "TRUE"
 				Return "1"
 			Case "FALSE"

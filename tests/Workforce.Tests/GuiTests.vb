@@ -9,7 +9,7 @@ Public Class GuiTests
     ''' <summary>
     ''' Runs action while a timer gives every message box that opens the answer; returns how many opened.
     ''' </summary>
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As Integer
+    Friend Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As Integer
         Dim shown As Integer = 0
         Using t As New System.Windows.Forms.Timer()
             t.Interval = 50

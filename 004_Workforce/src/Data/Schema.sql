@@ -4,6 +4,8 @@
 -- SQLite syntax; names bracketed as the DAOs emit them. Dates are stored as 'yyyy-MM-dd HH:mm:ss'
 -- text (the stand-in rewrites the culture-formatted dates the DAOs write), so DATETIME columns sort
 -- and compare as dates and read back as DateTime; BOOLEAN reads back as Boolean, DOUBLE as Double.
+-- Accounts.Deleted, Locations.Deleted, Companies.InActive and Days.DayDate are read by the list panes'
+-- conditions but written by no DAO: they take their defaults (not deleted, active, the day entered).
 
 CREATE TABLE [Accounts] (
   [AccountID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -17,7 +19,8 @@ CREATE TABLE [Accounts] (
   [ModifiedByUserID] INTEGER,
   [Name] TEXT,
   [Number] TEXT,
-  [OpeningBalance] DOUBLE
+  [OpeningBalance] DOUBLE,
+  [Deleted] BOOLEAN DEFAULT 0
 );
 CREATE TABLE [AccountTypes] (
   [AccountTypeID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -139,7 +142,8 @@ CREATE TABLE [Companies] (
   [TemplateDirectory] TEXT,
   [UseChangeLog] BOOLEAN,
   [Website] TEXT,
-  [ZipCode] TEXT
+  [ZipCode] TEXT,
+  [InActive] BOOLEAN DEFAULT 0
 );
 CREATE TABLE [Countries] (
   [CountryID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -162,7 +166,8 @@ CREATE TABLE [Days] (
   [StatusID] INTEGER,
   [Value] DOUBLE,
   [WeekDayID] INTEGER,
-  [WeekID] INTEGER
+  [WeekID] INTEGER,
+  [DayDate] DATETIME DEFAULT (datetime('now', 'localtime'))
 );
 CREATE TABLE [Departments] (
   [DepartmentID] INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -275,7 +280,8 @@ CREATE TABLE [Locations] (
   [Phone2] TEXT,
   [PostalCode] TEXT,
   [ShortName] TEXT,
-  [Territory] TEXT
+  [Territory] TEXT,
+  [Deleted] BOOLEAN DEFAULT 0
 );
 CREATE TABLE [Logs] (
   [LogID] INTEGER PRIMARY KEY AUTOINCREMENT,

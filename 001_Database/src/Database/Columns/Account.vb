@@ -208,6 +208,13 @@ Namespace Database.Columns
 			End Get
 		End Property
 		
+		Private Shared m_Deleted As String = "Deleted"
+		Public Shared ReadOnly Property Deleted() As String
+			Get
+				Return m_Deleted
+			End Get
+		End Property
+		
 #End Region
 		
 	End Class

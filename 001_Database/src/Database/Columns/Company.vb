@@ -102,5 +102,6 @@ Namespace Database.Columns
 		Public Shared ReadOnly Property DateStamp As String = "DateStamp"
 		Public Shared ReadOnly Property DepartmentsSetupColumn As String = "[DepartmentsSetup]"
 		Public Shared ReadOnly Property DepartmentsSetup As String = "DepartmentsSetup"
+		Public Shared ReadOnly Property InActive As String = "InActive"
 	End Class
 End Namespace

@@ -31,5 +31,6 @@ Namespace Database.Columns
 		Public Shared ReadOnly Property WeekDayID As String = "WeekDayID"
 		Public Shared ReadOnly Property WeekIDColumn As String = "[WeekID]"
 		Public Shared ReadOnly Property WeekID As String = "WeekID"
+		Public Shared ReadOnly Property DayDate As String = "DayDate"
 	End Class
 End Namespace

@@ -1,0 +1,54 @@
+Imports Workforce.Templates
+
+''' <summary>
+''' Separation letter for an employee. It needs nothing beyond the employee's own tags, which
+''' EmployeeDocumentBase adds when the employee is set, so no dialog is shown.
+''' </summary>
+Friend NotInheritable Class EmployeeSummaryLauncher
+    Inherits EmployeeDocumentBase
+
+#Region "Constructors"
+
+    Public Sub New(ByVal selectedEmployee As Common.Business.Employee)
+        MyBase.New("")
+
+        ' Must come before InitializeComponent, which reads Employee.Name. A Nothing employee
+        ' throws there.
+        Me.Employee = selectedEmployee
+        InitializeComponent()
+
+    End Sub
+
+#End Region
+
+#Region "Implementation"
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+
+        Me.FileName = "Separation " & Me.Employee.Name
+        Me.TemplatePath = SettingsAccess.GetSettings().TemplateDirectory & "Separation.doc"
+
+    End Sub
+
+#End Region
+
+#Region "Methods"
+
+    Protected Overrides Sub ValidateSource()
+
+        Try
+
+            If Me.Employee Is Nothing Then Return
+
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Protected Overrides Sub BuildTags()
+    End Sub
+
+#End Region
+
+End Class
