@@ -2,6 +2,7 @@ Imports Framework.Gui
 Imports Framework.Gui.Editors
 Imports Common
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend NotInheritable Class AccountDetailView
     Inherits Framework.Gui.AccountBaseView
 

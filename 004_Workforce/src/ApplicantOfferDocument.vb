@@ -70,7 +70,7 @@ Friend NotInheritable Class ApplicantOfferDocument
 
                 Me.Tags.Add(New Tag("", supervisor, 2))
 
-                Me.Tags.Add(New Tag("", String.Format("$0.00###", Convert.ToDouble(applicantInterview.numSalary.Value))))
+                Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", Convert.ToDouble(applicantInterview.numSalary.Value))))
                 Dim monthlySalary As Double = Convert.ToDouble(applicantInterview.numSalary.Value / 26)
 
                 ' Negative results are clamped to zero, for example -2600 / 26 = -100 becomes 0.
@@ -78,11 +78,11 @@ Friend NotInheritable Class ApplicantOfferDocument
                     monthlySalary = 0
                 End If
 
-                Me.Tags.Add(New Tag("", String.Format("$0.00###", monthlySalary)))
+                Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", monthlySalary)))
                 Me.Tags.Add(New Tag("", applicantInterview.dtpStartDate.Value.ToShortDateString()))
                 Dim vltMileageValue As Double = Convert.ToDouble(applicantInterview.numMileage.Value)
                 ' The entered mileage is divided by 100, so 55 becomes 0.55.
-                Me.Tags.Add(New Tag("", String.Format("$0.00#", vltMileageValue / 100)))
+                Me.Tags.Add(New Tag("", String.Format("{0:$0.00#}", vltMileageValue / 100)))
                 Me.Tags.Add(New Tag("", CType(applicantInterview.cboLocation.SelectedItem, Common.Business.Location).Name))
 
             Else

@@ -52,7 +52,7 @@ Partial Friend Class CompanySettingsView
             ' DataDirectory must end with a separator for this concatenation to give a valid path.
             Me.txtDatabase.Text = My.Settings.DataDirectory & My.Settings.DatabaseName
             If Not IO.Directory.Exists(Company.TemplateDirectory) Then
-                My.Settings.TemplateDirectory = PathUtilities.GetParentDirectoryPath() & "Templates"
+                My.Settings.TemplateDirectory = IO.Path.Combine(PathUtilities.GetParentDirectoryPath(), "Templates")
                 My.Settings.Save()
             End If
             Company.TemplateDirectory = My.Settings.TemplateDirectory
@@ -367,7 +367,7 @@ Partial Friend Class CompanySettingsView
                     ' Copy the database and configuration files to the
                     ' new data directory if and only if they do not already exist
                     Dim databaseDirectory As New IO.DirectoryInfo(My.Settings.DataDirectory)
-                    Dim databaseFiles As IO.FileInfo() = databaseDirectory.GetFiles("*.FDB")
+                    Dim databaseFiles As IO.FileInfo() = databaseDirectory.GetFiles("*.mdb")
                     Dim configurationFiles As IO.FileInfo() = databaseDirectory.GetFiles("*.CFG")
                     For Each databaseFile As IO.FileInfo In databaseFiles
                         Dim filename As String = IO.Path.GetFileName(databaseFile.Name)
@@ -405,7 +405,7 @@ Partial Friend Class CompanySettingsView
 
             With saveFileDlg
                 .Title = "Backup"
-                .Filter = "FireBird (*.FDB)|*.FDB"
+                .Filter = "Access (*.mdb)|*.mdb"
                 .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
                 If .ShowDialog() = DialogResult.OK Then
                     ' The path is taken from the text box, which the user can edit, so its
@@ -458,7 +458,7 @@ Partial Friend Class CompanySettingsView
 
             With openFileDlg
                 .Title = "Open"
-                .Filter = "FireBird (*.FDB)|*.FDB"
+                .Filter = "Access (*.mdb)|*.mdb"
                 .Multiselect = False
                 ' The dialog opens with the configured database name preselected.
                 .FileName = My.Settings.DatabaseName
@@ -477,7 +477,7 @@ Partial Friend Class CompanySettingsView
             My.Settings.DataDirectory = IO.Path.GetDirectoryName(Me.txtDatabase.Text) & "\"
             My.Settings.Save()
             ' The path is rebuilt from the configured DatabaseName, so a file picked under another
-            ' name is replaced. Picking "D:\Old\other.FDB" shows "D:\Old\" & DatabaseName.
+            ' name is replaced. Picking "D:\Old\other.mdb" shows "D:\Old\" & DatabaseName.
             Me.txtDatabase.Text = My.Settings.DataDirectory & My.Settings.DatabaseName
             Dim task As New DatabaseConfigTask
             task.Init()

@@ -19,7 +19,7 @@ Friend Partial Class DayEditorView
 #Region " Overrides "
 
     Public Overrides Sub InitializeView()
-        OnDayChanged(Nothing, Nothing)
+        Refresh()
     End Sub
 
 #End Region

@@ -239,7 +239,7 @@ Friend NotInheritable Class DocumentEditView
 	Private Sub OnDocumentTypeAddNew_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles DocumentTypeEditor.AddNewItemClicked
 		Me.Cursor = Cursors.WaitCursor
 		Try
-			Dim dlg As New DocumentForm
+			Dim dlg As New DocumentTypeForm
 			dlg.ShowDialog()
 			Me.DocumentTypeEditor.DataBind(Document)
 		Catch ex As Exception

@@ -421,6 +421,7 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
         Me._label1.Location = New System.Drawing.Point(22, 115)
         Me._label1.Name = "_label1"
         Me._label1.TabIndex = 54
+        Me._label1.Text = "Address"
         '
         '_xpLine1
         '
@@ -650,6 +651,7 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
         Me._label2.Location = New System.Drawing.Point(22, 209)
         Me._label2.Name = "_label2"
         Me._label2.TabIndex = 58
+        Me._label2.Text = "Pay"
         '
         '_xpLine2
         '
@@ -786,6 +788,7 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
         Me._label3.Location = New System.Drawing.Point(22, 209)
         Me._label3.Name = "_label3"
         Me._label3.TabIndex = 58
+        Me._label3.Text = "Status"
         '
         '_xpLine3
         '

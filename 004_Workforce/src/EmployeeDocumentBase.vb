@@ -93,7 +93,7 @@ Friend MustInherit Class EmployeeDocumentBase
                             tagValue = Me._Employee.Supervisor.Name
                         ElseIf propertyInfoItem.PropertyType Is GetType(Common.Business.Status) Then
                             tagValue = Me._Employee.Status.Name
-                            If tagName.Contains("") Then
+                            If tagName.Contains("W4") Then
                                 tagValue = Me._Employee.W4.Name
                             End If
                         ElseIf propertyInfoItem.PropertyType Is GetType(Common.Business.VeteranType) Then
@@ -105,7 +105,7 @@ Friend MustInherit Class EmployeeDocumentBase
                         If tagName = Database.Columns.Employee.Salary Then
                             ' CDbl throws on a value that is not numeric, and the inner Catch then
                             ' drops this property's tag.
-                            tagValue = String.Format("$0.00###", CDbl(value))
+                            tagValue = String.Format("{0:$0.00###}", CDbl(value))
                         End If
 
                         Const tagOpenBracket As String = ""

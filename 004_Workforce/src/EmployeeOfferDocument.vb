@@ -1,8 +1,8 @@
 Imports Workforce.Templates
 
 ''' <summary>
-''' Employee offer letter. Unlike SalaryChangeDocument, construction does not call ValidateSource or
-''' BuildTags, so the dialog appears only when Generate runs.
+''' Employee offer letter. Construction does not call ValidateSource or BuildTags, so the dialog
+''' appears only when Generate runs.
 ''' </summary>
 Friend NotInheritable Class EmployeeOfferDocument
     Inherits EmployeeDocumentBase
@@ -68,11 +68,11 @@ Friend NotInheritable Class EmployeeOfferDocument
 
                 With letter
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numSignOn.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numSignOn.Value)))
                     Me.Tags.Add(New Tag("", .updMonth1.Text & " " & .numYear1.Value.ToString()))
                     Me.Tags.Add(New Tag("", .updMonth2.Text & " " & .numYear2.Value.ToString()))
                     Me.Tags.Add(New Tag("", .updMonth3.Text & " " & .numYear3.Value.ToString()))
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numBonus.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numBonus.Value)))
 
                     Dim signPosCol As Integer = 13
                     Dim signPosLastCol As Integer = 14
@@ -97,14 +97,14 @@ Friend NotInheritable Class EmployeeOfferDocument
                         increaseValue = Convert.ToDouble(.numHourlyRate.Value)
                     End If
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", increaseValue)))
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", Convert.ToDouble(.numSalary.Value / 26))))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", increaseValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", Convert.ToDouble(.numSalary.Value / 26))))
                     Me.Tags.Add(New Tag("", Now.AddDays(14).ToShortDateString()))
 
                     Dim tepValue As Double = Convert.ToDouble(letter.numBonus.Value)
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", tepValue)))
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numDifference.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", tepValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numDifference.Value)))
                     ' Vacation and holiday counts are tags only this letter adds.
                     Me.Tags.Add(New Tag("", .numVacation.Value.ToString()))
                     Me.Tags.Add(New Tag("", .numHoliday.Value.ToString()))

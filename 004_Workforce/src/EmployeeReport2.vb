@@ -51,29 +51,29 @@ Friend Class EmployeeReport2
         column.Width = 125
         table.Columns.Add(column)
         column = New Column
-        column.Name = "Employee Grants"
+        column.Name = "Employee Salary"
         column.Index = 5
         column.Width = 125
         table.Columns.Add(column)
 
         column = New Column
-        column.Name = "Most Recent Target Year"
+        column.Name = "Most Recent Target Value"
         column.Index = 6
         column.Width = 125
         table.Columns.Add(column)
 
         column = New Column
-        column.Name = "Most Recent Target Value"
+        column.Name = "Most Recent Target Year"
         column.Index = 7
         column.Width = 125
         table.Columns.Add(column)
         column = New Column
-        column.Name = "Most Recent Achivement Value"
+        column.Name = "Employee Grants"
         column.Index = 8
         column.Width = 125
         table.Columns.Add(column)
         column = New Column
-        column.Name = "Most Recent Achivement Year"
+        column.Name = "Employee Plan"
         column.Index = 9
         column.Width = 125
         table.Columns.Add(column)
@@ -92,19 +92,19 @@ Friend Class EmployeeReport2
 
             ' OrderBy is rebuilt on every call, so any value set before this point is replaced.
             OrderBy = "Order By "
-            OrderBy = OrderBy & Database.Columns.Employee.LastNameColumn & "+ ','"
-            OrderBy = OrderBy & Database.Columns.Employee.FirstNameColumn & "+ ','"
+            OrderBy = OrderBy & Database.Columns.Employee.LastNameColumn & ", "
+            OrderBy = OrderBy & Database.Columns.Employee.FirstNameColumn & ", "
             OrderBy = OrderBy & Database.Columns.Employee.MiddleNameColumn
 
             'Get the data to display
             Dim ef As New Database.EmployeeFacade
-            ' FilterBy is appended as raw SQL text after " Where ", so it must be a complete Jet
-            ' condition expression.
-            Dim sql As String = "Select * From " & EmployeeColumns.TableName & " "
+            ' The facade puts the condition after its own "SELECT * FROM ... WHERE ". FilterBy is
+            ' appended as raw SQL text after " AND ", so it must be a complete Jet condition.
+            Dim sql As String = Database.Columns.Employee.EmployeeIDColumn & "<>0 "
             If FilterBy.Length > 0 Then
-                sql = sql & " Where " & FilterBy
+                sql = sql & " AND " & FilterBy
             End If
-            sql &= " Order By "
+            sql &= " "
             If OrderBy.Length > 0 Then
                 sql &= OrderBy
             End If

@@ -1,5 +1,3 @@
-Imports Workforce.Templates
-
 ''' <summary>
 ''' Separation letter for an employee. It needs nothing beyond the employee's own tags, which
 ''' EmployeeDocumentBase adds when the employee is set, so no dialog is shown.

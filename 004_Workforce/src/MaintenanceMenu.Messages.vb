@@ -1,14 +1,15 @@
 Namespace Global.Common
 
     ''' <summary>
-    ''' Texts of the data maintenance commands (MaintenanceMenu's Reset items).
+    ''' Texts of the data maintenance commands (MaintenanceMenu's Reset items). Their wording is not
+    ''' in the sources, so each text is its own name, as StringTable gives each id its own number.
     ''' </summary>
     Friend NotInheritable Class Message
 
-        Public Const UpdateComplete As String = "The update is complete."
-        Public Const ResetAnnualTitle As String = "Reset Accrual Taken"
-        Public Const DataAction2 As String = "The hours taken of every annual accrual will be set to zero."
-        Public Const DataAction1 As String = "Do you want to continue?"
+        Public Const UpdateComplete As String = "UpdateComplete"
+        Public Const ResetAnnualTitle As String = "ResetAnnualTitle"
+        Public Const DataAction2 As String = "DataAction2"
+        Public Const DataAction1 As String = "DataAction1"
 
     End Class
 
@@ -21,7 +22,7 @@ Namespace Global.Framework
     ''' </summary>
     Friend NotInheritable Class Message
 
-        Public Const InformationDialogCaption As String = "Information"
+        Public Const InformationDialogCaption As String = "InformationDialogCaption"
 
     End Class
 

@@ -46,6 +46,7 @@ Partial Public Class RecordFormBase
         '
         Me.CommandBar.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.CommandBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaveAndCloseButton, Me.SaveAndRefreshButton, Me.Separator1, Me.NewButton, Me.DeleteButton, Me.Separator2, Me.PreviousButton, Me.NextButton, Me.Separator3, Me.PrintButton, Me.ExportButton, Me.Separator4, Me.CutButton, Me.CopyButton, Me.PasteButton, Me.UndoButton, Me.Separator5, Me.CloseButton})
+        Me.CommandBar.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.CommandBar.Location = New System.Drawing.Point(0, 0)
         Me.CommandBar.Name = "CommandBar"
         Me.CommandBar.Size = New System.Drawing.Size(700, 25)

@@ -105,12 +105,11 @@ Friend NotInheritable Class ReportDocument
 
             Dim sb As New StringBuilder()
 
-            ' Group 1 is the whole opening tag, brackets included. The closing part must be "</",
-            ' then that exact text, then ">". Group 2 cannot contain "<", "/" or ">", so text with
-            ' nested tags or slashes is not matched. Case is ignored.
+            ' The records give "Field=Value::" pairs (their ToString). Group 1 is the field name,
+            ' group 2 its value up to the next "::", line breaks included. Case is ignored.
             Dim tagRegex As New Regex( _
-                "(<\S+?.*?>)([^</>]+?)</\1>", _
-                RegexOptions.IgnoreCase)
+                "(\w+)=(.*?)::", _
+                RegexOptions.IgnoreCase Or RegexOptions.Singleline)
 
             Dim matches As MatchCollection = tagRegex.Matches(Me.reportBody)
 
@@ -134,8 +133,7 @@ Friend NotInheritable Class ReportDocument
                 ' append the captured paragraph
                 If name.EndsWith("/") = False Then
 
-                    ' Each line is prefixed with the whole captured opening tag, angle brackets
-                    ' included.
+                    ' Each line is prefixed with the field name.
                     sb.Append(name + ": ")
                     sb.Append(para)
                     sb.Append(Environment.NewLine)

@@ -25,7 +25,6 @@ Friend NotInheritable Class SalaryChangeDocument
         ' also loads the employee tags.
         Me.Employee = selectedEmployee
 
-        ' InitializeComponent calls BuildTags, so the edit dialog is shown during construction.
         Me.InitializeComponent()
 
     End Sub
@@ -38,9 +37,7 @@ Friend NotInheritable Class SalaryChangeDocument
     Private Sub InitializeComponent()
 
         Me.FileName = Me.templateEmployeeList & "" & Me.Employee.Name
-        Me.TemplatePath = SettingsAccess.GetSettings().TemplateDirectory & Me.templateEmployeeList
-        Me.ValidateSource()
-        Me.BuildTags()
+        Me.TemplatePath = IO.Path.Combine(SettingsAccess.GetSettings().TemplateDirectory, Me.templateEmployeeList)
 
     End Sub
 
@@ -82,11 +79,11 @@ Friend NotInheritable Class SalaryChangeDocument
 
                 With letter
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numSignOn.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numSignOn.Value)))
                     Me.Tags.Add(New Tag("", .updMonth1.Text & " " & .numYear1.Value.ToString()))
                     Me.Tags.Add(New Tag("", .updMonth2.Text & " " & .numYear2.Value.ToString()))
                     Me.Tags.Add(New Tag("", .updMonth3.Text & " " & .numYear3.Value.ToString()))
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numBonus.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numBonus.Value)))
 
                     ' Checking sign-on moves both column numbers up by one, 13/14 to 14/15.
                     ' Otherwise a bookmark with empty text is added.
@@ -117,16 +114,16 @@ Friend NotInheritable Class SalaryChangeDocument
                         increaseValue = Convert.ToDouble(.numHourlyRate.Value)
                     End If
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", increaseValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", increaseValue)))
                     ' Decimal division by 26, for example 52000 / 26 = 2000.
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", Convert.ToDouble(.numSalary.Value / 26))))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", Convert.ToDouble(.numSalary.Value / 26))))
                     ' This date is 14 days after today.
                     Me.Tags.Add(New Tag("", Now.AddDays(14).ToShortDateString()))
 
                     Dim tepValue As Double = Convert.ToDouble(letter.numBonus.Value)
 
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", tepValue)))
-                    Me.Tags.Add(New Tag("", String.Format("$0.00###", .numDifference.Value)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", tepValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numDifference.Value)))
 
                 End With
 

@@ -93,7 +93,7 @@ Partial Friend MustInherit Class TemplateDocument
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyName, 5))
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyAddress1, 3))
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyAddress2, 3))
-        Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyAddress2, 3))
+        Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyAddress3, 3))
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyCity, 3))
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyState, 3))
         Me.templateTags.Add(New Tag("", SettingsAccess.GetSettings().CompanyZip, 3))

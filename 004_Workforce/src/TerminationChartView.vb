@@ -45,7 +45,7 @@ Friend NotInheritable Class TerminationChartView
 
             LineChart1.GetXAxis().GetScale().SetStartDate(firstMonth.AddMonths(1).AddDays(-1))
             LineChart1.GetXAxis().GetScale().SetEndDate(Date.Now)
-            LineChart1.GetYAxis().GetRange().SetMaximum(largest + 5)
+            LineChart1.GetYAxis().GetRange().SetMaximum((largest \ 5 + 2) * 5)
             LineChart1.Invalidate()
         Catch ex As Exception
 

@@ -92,17 +92,17 @@ Friend NotInheritable Class UC_LineChart
         For i As Integer = 0 To 5
             Dim y As Single = plot.Bottom - CSng(plot.Height * i / 5)
             g.DrawLine(gridPen, plot.Left, y, plot.Right, y)
-            Dim label As String = (minimum + (maximum - minimum) * i \ 5).ToString()
+            Dim label As String = (minimum + (maximum - minimum) * i / 5).ToString("0.#")
             g.DrawString(label, Font, textBrush, plot.Left - g.MeasureString(label, Font).Width - 4, y - Font.Height \ 2)
         Next
 
-        ' X scale: one label per month between the scale's start and end dates.
+        ' X scale: each month of the scale is named under its last day, where its amount is dated.
         Dim startDate As Date = mXAxis.GetScale().GetStartDate()
         Dim span As Double = Math.Max((mXAxis.GetScale().GetEndDate() - startDate).TotalDays, 1)
         Dim month As New Date(startDate.Year, startDate.Month, 1)
         While month <= mXAxis.GetScale().GetEndDate()
-            Dim x As Single = plot.Left + CSng(plot.Width * (month - startDate).TotalDays / span)
-            If x >= plot.Left Then g.DrawString(month.ToString("MMM yy"), Font, textBrush, x, plot.Bottom + 4, center)
+            Dim x As Single = plot.Left + CSng(plot.Width * (month.AddMonths(1).AddDays(-1) - startDate).TotalDays / span)
+            If x >= plot.Left AndAlso x <= plot.Right Then g.DrawString(month.ToString("MMM yy"), Font, textBrush, x, plot.Bottom + 4, center)
             month = month.AddMonths(1)
         End While
         Dim axisPen As Pen = mXAxis.GetBorder().CreatePen()

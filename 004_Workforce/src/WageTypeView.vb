@@ -24,8 +24,8 @@ Friend NotInheritable Class WageTypeView
 
     End Sub
     Public Overrides Sub InitializeView()
-        ' Passes Nothing for both sender and args, so the change handler must not rely on either.
-        WagesDeductionView_WageTypeChanged(Nothing, Nothing)
+        ' Binds the editors to WageType again, now that their lists can load.
+        Refresh()
     End Sub
 #End Region
 #Region "Subscribe Events"

@@ -18,8 +18,8 @@ Partial Class WageView
    End Sub
 
    Public Overrides Sub InitializeView()
-      ' Called with Nothing for both arguments, so the handler must not rely on sender or e.
-      Wage_ValueChanged(Nothing, CType(Nothing, WageEventArgs))
+      ' Binds the editors to Wage again, now that their lists can load.
+      Refresh()
    End Sub
 
    Private Sub AddControlValueChangedEventHandlers()

@@ -29,8 +29,8 @@ Friend NotInheritable Class WordDocumentHelper
             Application.DoEvents()
 
             Dim _Doc As New Word.Document()
-            _Doc = Nothing
             ReleaseComObject(_Doc)
+            _Doc = Nothing
 
             Thread.Sleep(250)
             Application.DoEvents()
@@ -41,8 +41,8 @@ Friend NotInheritable Class WordDocumentHelper
                 ' If the constructor threw, _Word is Nothing here. The exception from Quit is then
                 ' swallowed by this inner Try.
                 _Word.Quit()
-                _Word = Nothing
                 ReleaseComObject(_Word)
+                _Word = Nothing
 
                 Thread.Sleep(250)
                 Application.DoEvents()
@@ -88,8 +88,8 @@ Friend NotInheritable Class WordDocumentHelper
 
             'Close the document
             _Doc.Close(SaveChanges:=True)
-            _Doc = Nothing
             ReleaseComObject(_Doc)
+            _Doc = Nothing
 
             Thread.Sleep(250)
             Application.DoEvents()
@@ -104,8 +104,8 @@ Friend NotInheritable Class WordDocumentHelper
         Finally
             Try
                 _Word.Quit()
-                _Word = Nothing
                 ReleaseComObject(_Word)
+                _Word = Nothing
 
                 Thread.Sleep(250)
                 Application.DoEvents()
@@ -146,8 +146,8 @@ Friend NotInheritable Class WordDocumentHelper
                 ' does not affect it.
                 _Doc.Close(SaveChanges:=True)
 
-                _Doc = Nothing
                 ReleaseComObject(_Doc)
+                _Doc = Nothing
 
                 Thread.Sleep(100)
                 Application.DoEvents()
@@ -159,8 +159,8 @@ Friend NotInheritable Class WordDocumentHelper
             Finally
                 Try
                     _Word.Quit()
-                    _Word = Nothing
                     ReleaseComObject(_Word)
+                    _Word = Nothing
 
                     Thread.Sleep(100)
                     Application.DoEvents()
@@ -203,8 +203,8 @@ Friend NotInheritable Class WordDocumentHelper
             ' After SaveAs the document refers to the new file, so Close acts on the copy, not the
             ' source.
             _Doc.Close(SaveChanges:=True)
-            _Doc = Nothing
             ReleaseComObject(_Doc)
+            _Doc = Nothing
 
             Thread.Sleep(100)
             Application.DoEvents()
@@ -214,8 +214,8 @@ Friend NotInheritable Class WordDocumentHelper
             ' clean up and get rid of objects once done
             Try
                 _Word.Quit()
-                _Word = Nothing
                 ReleaseComObject(_Word)
+                _Word = Nothing
 
                 Thread.Sleep(100)
                 Application.DoEvents()
@@ -248,8 +248,8 @@ Friend NotInheritable Class WordDocumentHelper
 
             ' After SaveAs the document refers to the text file, so the source stays unchanged.
             _Doc.Close(SaveChanges:=True)
-            _Doc = Nothing
             ReleaseComObject(_Doc)
+            _Doc = Nothing
 
             Thread.Sleep(100)
             Application.DoEvents()
@@ -259,8 +259,8 @@ Friend NotInheritable Class WordDocumentHelper
             ' clean up and get rid of objects once done
             Try
                 _Word.Quit()
-                _Word = Nothing
                 ReleaseComObject(_Word)
+                _Word = Nothing
 
                 Thread.Sleep(100)
                 Application.DoEvents()
@@ -415,8 +415,8 @@ Friend NotInheritable Class WordDocumentHelper
                 wDoc.SaveAs(outputPath, Word.WdSaveFormat.wdFormatRTF)
                 wDoc.Close(SaveChanges:=True)
 
-                wDoc = Nothing
                 ReleaseComObject(wDoc)
+                wDoc = Nothing
 
                 Thread.Sleep(100)
 
@@ -425,8 +425,8 @@ Friend NotInheritable Class WordDocumentHelper
                 Try
                     ' clean up and get rid of objects once done
                     wd.Quit()
-                    wd = Nothing
                     ReleaseComObject(wd)
+                    wd = Nothing
 
                     Thread.Sleep(100)
                     Application.DoEvents()

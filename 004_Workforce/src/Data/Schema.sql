@@ -452,3 +452,6 @@ INSERT INTO [WeekDays] ([WeekDayID], [Name]) VALUES (1, 'Sunday'), (2, 'Monday')
 -- admin user that UserDetailView and UserListPane refuse to delete.
 INSERT INTO [Users] ([UserID], [Name], [IsDisabled], [PermissionID], [RoleID]) VALUES (1, 'Admin', 0, 0, 0);
 INSERT INTO [Logins] ([LoginID], [UserID], [Password], [IsReset]) VALUES (1, 1, '', 0);
+-- AccountTypes 13: Lists > Reset accrual taken (MaintenanceMenu.OnResetAccruals) zeroes Taken only on the
+-- accruals whose account has account type 13, the annual leave type.
+INSERT INTO [AccountTypes] ([AccountTypeID], [Name]) VALUES (13, 'Annual');
