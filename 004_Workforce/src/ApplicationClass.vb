@@ -41,7 +41,8 @@ Friend Class DatabaseConfigTask
     Public Overrides Sub Execute()
         Try
 
-            Dim datadir As String = SettingsAccess.GetSettings().DataDirectory
+            ' A folder stored with "\" separators is looked for with this system's separator.
+            Dim datadir As String = SettingsAccess.GetSettings().DataDirectory.Replace("\"c, IO.Path.DirectorySeparatorChar)
             ' A stored data directory that no longer exists is replaced with the default and
             ' saved, so later starts use the default.
             If Not IO.Directory.Exists(datadir) Then

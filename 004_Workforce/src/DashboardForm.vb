@@ -50,11 +50,11 @@ Partial Friend NotInheritable Class DashboardForm
         ' 31.
         lastDay = DateUtilities.GetDaysInMonth(monthTo, year)
         ' The DataTable filter syntax uses #...# date literals written month first. For the first
-        ' pass in 2024 this gives StartDate > #1-01-2024# and StartDate <= #4-30-2024#.
-        sqlyear = Columns.Accrual.StartDateColumn & " > #" & _
+        ' pass in 2024 this gives StartDate >= #1-01-2024# and StartDate <= #4-30-2024 23:59:59#.
+        sqlyear = Columns.Accrual.StartDateColumn & " >= #" & _
                               monthFrom.ToString & "-01-" & year.ToString & "#"
         sqlyear = sqlyear & " and " & Columns.Accrual.StartDateColumn & " <= #" & _
-                              monthTo.ToString & "-" & lastDay.ToString & "-" & year.ToString & "#"
+                              monthTo.ToString & "-" & lastDay.ToString & "-" & year.ToString & " 23:59:59#"
         length = dtAccruals.Select(sqlyear).Length
         total += length
         Dim cat As ChartCategory = New ChartCategory(monthLabels, length)

@@ -24,8 +24,9 @@ Friend NotInheritable Class EmployeeSummaryLauncher
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
 
-        Me.FileName = "Separation " & Me.Employee.Name
-        Me.TemplatePath = SettingsAccess.GetSettings().TemplateDirectory & "Separation.doc"
+        ' As in EmployeeOfferDocument: the template's and the output's names are empty literals.
+        Me.FileName = "" & Me.Employee.Name
+        Me.TemplatePath = PathUtilities.GetParentDirectoryPath() & ""
 
     End Sub
 

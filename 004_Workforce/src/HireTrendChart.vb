@@ -21,12 +21,9 @@ Friend NotInheritable Class HireTrendChart
 
             strColumn = Database.Columns.Employee.HireDateColumn
 
-            ' Rows are limited to the status found by the name "Terminated". Hire dates must fall
-            ' strictly between this date last year and today, written as #month/day/year#
-            ' literals.
-            Dim strWhereEmployee As String = Database.Columns.Employee.StatusIDColumn & "=" & StatusLookup.GetStatusIdByName("Terminated").ToString
-
-            Dim strNewWhereEmployee As String = strWhereEmployee & " AND " & Database.Columns.Employee.HireDateColumn & _
+            ' Hire dates must fall strictly between this date last year and today, written as
+            ' #month/day/year# literals.
+            Dim strNewWhereEmployee As String = Database.Columns.Employee.HireDateColumn & _
                                                 " >  #" & Date.Now.Month.ToString & "/" & Date.Now.Day.ToString & "/" & (Date.Now.Year - 1).ToString & "# AND " & _
                                                 Database.Columns.Employee.HireDateColumn & " < #" & Date.Now.Month.ToString & "/" & Date.Now.Day.ToString & "/" & Date.Now.Year.ToString & "#"
 
@@ -49,19 +46,19 @@ Friend NotInheritable Class HireTrendChart
             maxDay = 30
             ' Builds twelve monthly buckets starting at the current month of last year. For
             ' example, run in March 2024, they cover March 2023 to February 2024. Each bucket
-            ' filters the loaded table with exclusive day bounds, and each point is dated on the
-            ' month's last day.
+            ' filters the loaded table from its first day to the end of its last day, and each
+            ' point is dated on the month's last day.
             For counter = 1 To 12
                 maxDay = DateUtilities.GetDaysInMonth(mo, yr)
 
                 chartKey = Database.Columns.Employee.HireDateColumn & _
-                                            " >  #" & mo.ToString & "/" & "1" & _
+                                            " >= #" & mo.ToString & "/" & "1" & _
                                             "/" & yr.ToString & "#"
 
 
                 chartKey = chartKey & " AND " & Database.Columns.Employee.HireDateColumn & _
-                                                " < #" & mo.ToString & "/" & maxDay.ToString & _
-                                                "/" & yr.ToString & "#"
+                                                " <= #" & mo.ToString & "/" & maxDay.ToString & _
+                                                "/" & yr.ToString & " 23:59:59#"
 
                 ' total employees 
                 recordCount = dt.Select(chartKey).Length

@@ -49,7 +49,6 @@ Partial Class LoginForm
         '
         'LoginForm
         '
-        Me.ClientSize = New System.Drawing.Size(312, 106)
         Me.Controls.Add(Me.lblName)
         Me.Controls.Add(Me.txtName)
         Me.Controls.Add(Me.lblPassword)

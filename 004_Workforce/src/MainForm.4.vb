@@ -358,7 +358,7 @@ Partial Friend NotInheritable Class MainForm
             Dim statusId As Integer = image.GetStatusListWhere(order)(0).StatusID
             Dim report As New Framework.Reports.EmployeeReport()
             report.FilterBy = Database.Columns.Employee.StatusIDColumn & StringTable.GetString(-2086211602) & statusId.ToString
-            report.OrderBy = Database.Columns.Employee.LastNameColumn
+            report.OrderBy = "ORDER BY " & Database.Columns.Employee.LastNameColumn
             report.Generate()
         Catch ex As Exception
         End Try

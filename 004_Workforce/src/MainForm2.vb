@@ -197,15 +197,15 @@ Friend NotInheritable Class MainForm2
             tnTree.Nodes(0).SelectedImageIndex = 0
 
 
-            tnTree.Nodes(0).Nodes(0).ImageIndex = 3
-            tnTree.Nodes(0).Nodes(0).SelectedImageIndex = 3
+            tnTree.Nodes(0).Nodes(0).ImageIndex = 1
+            tnTree.Nodes(0).Nodes(0).SelectedImageIndex = 1
 
             tnTree.Nodes.Add(New System.Windows.Forms.TreeNode("Applicants", New System.Windows.Forms.TreeNode() {New System.Windows.Forms.TreeNode("Loading")}))
             tnTree.Nodes(1).ImageIndex = 0
             tnTree.Nodes(1).SelectedImageIndex = 0
 
-            tnTree.Nodes(1).Nodes(0).ImageIndex = 1
-            tnTree.Nodes(1).Nodes(0).SelectedImageIndex = 1
+            tnTree.Nodes(1).Nodes(0).ImageIndex = 3
+            tnTree.Nodes(1).Nodes(0).SelectedImageIndex = 3
 
 
             tvPeople.Nodes.Add(tnTree)
@@ -227,6 +227,9 @@ Friend NotInheritable Class MainForm2
         Dim tnTreeNode As System.Windows.Forms.TreeNode
         Try
             tvPeople.Nodes.Clear()
+            ' Sort at the end of LoadEmployees leaves Sorted on, which would sort the category
+            ' nodes below as they are added.
+            tvPeople.Sorted = False
 
             tnTreeNode = New System.Windows.Forms.TreeNode("People", 0, 0)
             tnTreeNode.Tag = Nothing
@@ -378,9 +381,9 @@ Friend NotInheritable Class MainForm2
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = colEmployees.Count
             For Each oEmployee As Employee In colEmployees
-                iImage = 3
+                iImage = 1
                 sMiddleName = oEmployee.MiddleName
-                ' Employees with status 26 get image 4 and go under node 2. All others get image 3
+                ' Employees with status 26 get image 4 and go under node 2. All others get image 1
                 ' and go under node 0. The node's image index is what picks the group below.
                 If oEmployee.StatusID = 26 Then
                     iImage = 4
@@ -392,7 +395,7 @@ Friend NotInheritable Class MainForm2
                 ' trailing space.
                 tnEmployee = New System.Windows.Forms.TreeNode(oEmployee.LastName & ", " & oEmployee.FirstName & " " & sMiddleName, iImage, iImage)
                 tnEmployee.Tag = oEmployee
-                If tnEmployee.SelectedImageIndex = 3 Then
+                If tnEmployee.SelectedImageIndex = 1 Then
                     tnPeople.Nodes(0).Nodes.Add(tnEmployee)
                 ElseIf tnEmployee.SelectedImageIndex = 4 Then
                     tnPeople.Nodes(2).Nodes.Add(tnEmployee)
@@ -405,7 +408,7 @@ Friend NotInheritable Class MainForm2
             ProgressBar1.Value = 0
             ProgressBar1.Maximum = colApplicants.Count
             For Each oApplicant As Applicant In colApplicants
-                iApplicantImage = 1
+                iApplicantImage = 3
                 sApplicantMiddleName = oApplicant.MiddleName
                 If sApplicantMiddleName = "N/A" Then
                     sApplicantMiddleName = String.Empty
@@ -628,8 +631,9 @@ Friend NotInheritable Class MainForm2
     Private Sub miSuccession_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miSuccession.Click
         Try
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
-
-            Dim oxcView As New PlanForm(New Plan)
+            Dim oSuccession As Business.Succession = New Business.Succession
+            oSuccession.EmployeeID = _oEmployee.EmployeeID
+            Dim oxcView As New SuccessionView(oSuccession)
             oxcView.ShowDialog()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)

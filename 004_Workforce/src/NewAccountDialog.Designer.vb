@@ -68,7 +68,6 @@ Partial Class NewAccountDialog
         '
         'NewAccountDialog
         '
-        Me.ClientSize = New System.Drawing.Size(312, 136)
         Me.Controls.Add(Me.lblName)
         Me.Controls.Add(Me.txtName)
         Me.Controls.Add(Me.lblOldPassword)

@@ -216,8 +216,8 @@ Friend NotInheritable Class ReportSelectionForm
                     report = New AccrualReport()
                     ' Family leave reuses the accrual report, narrowed to a single accrual account
                     ' ID.
-                    report.FilterBy = Database.Columns.Accrual.AccountIDColumn & " = 5"
-                    report.Name = " (Family Leave)"
+                    report.FilterBy = Database.Columns.Accrual.AccountIDColumn & " = " & New Database.AccountFacade().GetAllAccounts().Find(Function(a) a.Name = "Family Leave").AccountID.ToString()
+                    report.Name &= " (Family Leave)"
 
                 Case DataSection.Grants
                     report = New GrantReport()
@@ -242,7 +242,7 @@ Friend NotInheritable Class ReportSelectionForm
                     ' generic error instead of a report.
                     iCriteria = sdf.GetStatusListWhere(sSort)(0).StatusID
                     report = New EmployeeReport()
-                    report.Name = " (Termination)"
+                    report.Name &= " (Termination)"
                     report.FilterBy = Database.Columns.Employee.StatusIDColumn & " = " & iCriteria.ToString()
 
 

@@ -32,7 +32,6 @@ Partial Class SetPasswordDialog
         '
         'SetPasswordDialog
         '
-        Me.ClientSize = New System.Drawing.Size(312, 78)
         Me.Controls.Add(Me.lblName)
         Me.Controls.Add(Me.txtName)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
