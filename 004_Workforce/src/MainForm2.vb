@@ -491,7 +491,7 @@ Friend NotInheritable Class MainForm2
                 oEmployee.Comments = .Comments
                 oEmployee.DateStamp = Now
                 oEmployee.Degrees = .Degrees
-                oEmployee.Email2 = .Email
+                oEmployee.Email1 = .Email
                 oEmployee.Exemptions = .Exemptions
                 oEmployee.FaxPhone = .FaxPhone
                 oEmployee.FirstName = .FirstName
