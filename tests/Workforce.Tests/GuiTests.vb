@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Imports Common
 Imports Common.Business
 Imports Framework.Gui

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Imports System.Xml.Linq
 Imports Common.Business
 Imports Workforce

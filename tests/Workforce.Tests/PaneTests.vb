@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Windows.Forms
 Imports System.Xml.Linq
 Imports Workforce
 

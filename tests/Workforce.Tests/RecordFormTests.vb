@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Windows.Forms
 Imports Workforce
 
 ' The record forms (004): each hosts one detail view and hands it the commands of RecordFormBase's

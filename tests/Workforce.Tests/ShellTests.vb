@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 Imports System.Reflection
 Imports System.Runtime.Serialization
-Imports System.Windows.Forms
 Imports DevComponents.DotNetBar
 
 ' The shell: start-up tasks, sign-in, and the main window. The licence stand-in refuses, so New MainForm ends the

@@ -1,5 +1,3 @@
-Imports System
-Imports System.Data
 
 Namespace Schema
 	''' <summary>

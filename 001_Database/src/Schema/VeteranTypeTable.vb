@@ -1,11 +1,8 @@
-Imports System
 Imports System.Xml.XPath
 Imports System.Xml.Serialization
 Imports System.ComponentModel
 Imports System.Runtime.Serialization.Formatters.Binary
-Imports System.Data
 Imports System.Data.SqlTypes
-Imports System.Collections.Generic
 
 Namespace Schema
 

@@ -1,5 +1,3 @@
-Option Strict On
-Option Explicit On
 
 Namespace My.Resources
 

@@ -2,8 +2,6 @@ Imports Common
 Imports Common.Business
 Imports Database.Access
 
-Imports System
-Imports System.Data
 Imports System.Data.SqlTypes
 Imports System.Text
 
