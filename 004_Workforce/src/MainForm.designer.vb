@@ -139,7 +139,7 @@ Partial Friend NotInheritable Class MainForm
     Friend WithEvents MenuItem54 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents MenuItem55 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents MenuItem56 As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents StandardBar As DevComponents.DotNetBar.Bar
+    Friend StandardBar As DevComponents.DotNetBar.Bar
 
     ''' <summary>
     ''' The eight items InitializeComponent creates disabled (Open, Print, Delete, Select All, Active,
