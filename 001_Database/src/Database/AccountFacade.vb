@@ -9,18 +9,6 @@ Namespace Database
     ''' Every read and write on this facade goes through this single DAO instance.
     ''' </summary>
     Private m_AccountDAO As Access.AccountDAO = New Access.AccountDAO()
-    Private m_Count As Integer = 0
-
-    'Returns the count of records in the database.
-    Public ReadOnly Property Count() As Integer
-        Get
-            ' Each read of Count runs a fresh count through the DAO, so two reads cost two
-            ' queries; m_Count only keeps the last value.
-            m_Count = m_AccountDAO.Count()
-            Return m_Count
-        End Get
-    End Property
-
 
     Public Sub New()
         ' Field initializers have already run by this point, so m_AccountDAO exists.
@@ -30,13 +18,6 @@ Namespace Database
     Private Sub InitializeClass()
         ' Perform additional tasks specific to this Facade
     End Sub
-
-    ' Responsible for creating a new Account object and populating it with a single record from the database
-    Public Function GetAccount(ByVal AccountID As Integer) As Common.Business.Account
-        Dim retVal As Common.Business.Account
-        retVal = m_AccountDAO.GetByPrimaryKey(AccountID)
-        Return retVal
-    End Function
 
     ' Returns a collection of business objects populated from the database based on the where parameter.
     Public Function GetAccountListWhere(ByVal sql As String) As List(Of Common.Business.Account)

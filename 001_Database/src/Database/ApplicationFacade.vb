@@ -9,18 +9,6 @@ Namespace Database
     ''' Every read and write on this facade goes through this single DAO instance.
     ''' </summary>
     Private m_ApplicationDAO As Access.ApplicationDAO = New Access.ApplicationDAO()
-    Private m_Count As Integer = 0
-
-    'Returns the count of records in the database.
-    Public ReadOnly Property Count() As Integer
-        Get
-            ' Each read of Count runs a fresh count through the DAO, so two reads cost two
-            ' queries; m_Count only keeps the last value.
-            m_Count = m_ApplicationDAO.Count()
-            Return m_Count
-        End Get
-    End Property
-
 
     Public Sub New()
         ' Field initializers have already run by this point, so m_ApplicationDAO exists.
@@ -30,13 +18,6 @@ Namespace Database
     Private Sub InitializeClass()
         ' Perform additional tasks specific to this Facade
     End Sub
-
-    ' Responsible for creating a new Application object and populating it with a single record from the database
-    Public Function GetApplication(ByVal ApplicationID As Integer) As Common.Business.Application
-        Dim retVal As Common.Business.Application
-        retVal = m_ApplicationDAO.GetByPrimaryKey(ApplicationID)
-        Return retVal
-    End Function
 
     ' Returns a collection of business objects populated from the database based on the where parameter.
     Public Function GetApplicationListWhere(ByVal sql As String) As List(Of Common.Business.Application)

@@ -5,10 +5,8 @@ Namespace Global.Database
     ''' </summary>
     Public NotInheritable Class Parameters
 
-        Public Const Empty As String = ""
         Public Const Equal As String = " = "
         Public Const [Like] As String = " LIKE "
-        Public Const WhereKeyword As String = " WHERE "
         Public Const OrderBy As String = " ORDER BY "
 
         Private Sub New()

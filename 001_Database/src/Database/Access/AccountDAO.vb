@@ -19,33 +19,6 @@ Public Class AccountDAO
     Private Sub InitializeClass()
     End Sub
 
-    Public Function GetByPrimaryKey(ByVal AccountID As Integer) As Account
-        Dim sql As New StringBuilder
-        sql.Append("SELECT * FROM [Accounts] WHERE ")
-        sql.Append(" [AccountID]=?")
-
-        Dim data As DataTable = GetDataTable(CreateCommand(sql.ToString, AccountID))
-
-        Dim row As DataRow = Nothing
-        row = data.Rows(0)
-
-        Dim biz As New Account()
-        biz.AccountID = CType(dbUtility.NullToZero(row("AccountID")), Integer)
-        biz.AccountTypeID = CType(dbUtility.NullToZero(row("AccountTypeID")), Integer)
-        biz.Active = CType(dbUtility.NullToBool(row("Active")), Boolean)
-        biz.AlphaPart = CType(dbUtility.NullToString(row("AlphaPart")), String)
-        biz.DateStamp = CType(dbUtility.NullToDate(row("DateStamp")), Date)
-        biz.IntegerPart = CType(dbUtility.NullToZero(row("IntegerPart")), Double)
-        biz.IsValid = CType(dbUtility.NullToBool(row("IsValid")), Boolean)
-        biz.LastModified = CType(dbUtility.NullToDate(row("LastModified")), Date)
-        biz.ModifiedByUserID = CType(dbUtility.NullToZero(row("ModifiedByUserID")), Integer)
-        biz.Name = CType(dbUtility.NullToString(row("Name")), String)
-        biz.Number = CType(dbUtility.NullToString(row("Number")), String)
-        biz.OpeningBalance = CType(dbUtility.NullToZero(row("OpeningBalance")), Double)
-
-        Return biz
-    End Function
-
     Public Function GetAccountsWhere(ByVal WhereSQL As String) As List(Of Account)
         Dim sql As New StringBuilder
         sql.Append("SELECT * FROM [Accounts] WHERE ")
@@ -209,21 +182,6 @@ Public Class AccountDAO
         End Try
     End Sub
 
-    Public Sub DeleteWhere(ByVal WhereSQL As String)
-        Dim sql As New StringBuilder
-        sql.Append("DELETE * FROM [Accounts] WHERE ")
-        sql.Append(WhereSQL)
-        AccessDb.Update(sql.ToString)
-    End Sub
-
-    Public Function Count() As Integer
-        Dim sql As New StringBuilder
-        sql.Append("SELECT * FROM [Accounts]")
-
-        Dim data As DataTable = AccessDb.GetDataTable(sql.ToString)
-        Return data.Rows.Count
-    End Function
-
     ''' <summary>
     ''' A command on a new, closed connection to AccessDb.ConnectionString, with one parameter per
     ''' value in the order given.
@@ -249,19 +207,6 @@ Public Class AccountDAO
         cmd.Connection.Close()
         cmd.Connection.Dispose()
     End Sub
-
-    ''' <summary>
-    ''' Fill opens and closes the connection itself.
-    ''' </summary>
-    Private Shared Function GetDataTable(ByVal cmd As IDbCommand) As DataTable
-        Dim da As IDbDataAdapter = DbSingletonFactoryOleDb.Instance.CreateDataAdapter()
-        da.SelectCommand = cmd
-
-        Dim ds As New DataSet()
-        da.Fill(ds)
-        cmd.Connection.Dispose()
-        Return ds.Tables(0)
-    End Function
 
 End Class
 End Namespace
