@@ -85,34 +85,8 @@ Public Class AccountDAO
     End Function
 
     Public Function GetAllAccounts() As List(Of Account)
-        Dim sql As New StringBuilder
-        sql.Append("SELECT * FROM [Accounts]")
-
-        Dim data As DataTable = AccessDb.GetDataTable(sql.ToString)
-
-        Dim row As DataRow = Nothing
-        Dim i As Integer
-
-        Dim list As New List(Of Account)()
-        For i = 0 To data.Rows.Count - 1
-            row = data.Rows(i)
-            Dim biz As New Account()
-            biz.AccountID = CType(dbUtility.NullToZero(row("AccountID")), Integer)
-            biz.AccountTypeID = CType(dbUtility.NullToZero(row("AccountTypeID")), Integer)
-            biz.Active = CType(dbUtility.NullToBool(row("Active")), Boolean)
-            biz.AlphaPart = CType(dbUtility.NullToString(row("AlphaPart")), String)
-            biz.DateStamp = CType(dbUtility.NullToDate(row("DateStamp")), Date)
-            biz.IntegerPart = CType(dbUtility.NullToZero(row("IntegerPart")), Double)
-            biz.IsValid = CType(dbUtility.NullToBool(row("IsValid")), Boolean)
-            biz.LastModified = CType(dbUtility.NullToDate(row("LastModified")), Date)
-            biz.ModifiedByUserID = CType(dbUtility.NullToZero(row("ModifiedByUserID")), Integer)
-            biz.Name = CType(dbUtility.NullToString(row("Name")), String)
-            biz.Number = CType(dbUtility.NullToString(row("Number")), String)
-            biz.OpeningBalance = CType(dbUtility.NullToZero(row("OpeningBalance")), Double)
-            list.Add(biz)
-        Next
-
-        Return list
+        ' Every row passes the condition, so the mapping stands once, in GetAccountsWhere.
+        Return GetAccountsWhere("1=1")
     End Function
 
     Public Function Insert(ByVal biz As Account) As Integer
