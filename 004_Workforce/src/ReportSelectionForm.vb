@@ -216,7 +216,7 @@ Friend NotInheritable Class ReportSelectionForm
                     report = New AccrualReport()
                     ' Family leave reuses the accrual report, narrowed to a single accrual account
                     ' ID.
-                    report.FilterBy = Database.Columns.Accrual.AccountIDColumn & " = " & New Database.AccountFacade().GetAllAccounts().Find(Function(a) a.Name = "Family Leave").AccountID.ToString()
+                    report.FilterBy = Database.Columns.Accrual.AccountIDColumn & " = 5"
                     report.Name &= " (Family Leave)"
 
                 Case DataSection.Grants
@@ -259,6 +259,7 @@ Friend NotInheritable Class ReportSelectionForm
                 If dtpFromDate.Value < dtpToDate.Value Then
                     report.StartDate = dtpFromDate.Value
                     report.EndDate = dtpToDate.Value
+                    report.FilterBy &= If(report.FilterBy.Length > 0, " AND ", "") & String.Format(Globalization.CultureInfo.InvariantCulture, "{0} #{1:M/d/yyyy}# AND #{2:M/d/yyyy} 23:59:59#", m_sColumnName, report.StartDate, report.EndDate)
                 End If
             End If
 
