@@ -123,6 +123,13 @@ Public Class MDIControl : Inherits UserControl
     Overridable Sub Export()
 
     End Sub
+    ''' <summary>
+    ''' Panes override it to rebind from their record. It shadows Control.Refresh, which Mono also calls
+    ''' when a modal window disables the pane, so that call stays a repaint.
+    ''' </summary>
+    Overridable Shadows Sub Refresh()
+        MyBase.Refresh()
+    End Sub
 
     ''' <summary>
     ''' Empty by default. Panes override it to react to change notifications.

@@ -57,6 +57,14 @@ Public Class RecordFormBase
     Public Overridable Sub SaveAndRefresh()
     End Sub
 
+    ''' <summary>
+    ''' Forms override it to rebind from their record. It shadows Control.Refresh, which Mono also calls
+    ''' when a modal window disables the form, so that call stays a repaint.
+    ''' </summary>
+    Public Overridable Shadows Sub Refresh()
+        MyBase.Refresh()
+    End Sub
+
     Public Overridable Sub Cut()
     End Sub
 

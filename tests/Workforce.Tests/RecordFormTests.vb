@@ -177,4 +177,20 @@ Public Class RecordFormTests
             End Sub)
     End Sub
 
+    ' Mono refreshes a window and its children when a modal window disables it; what was typed stays.
+    <Fact>
+    Public Sub TypedTextSurvivesAModalWindow()
+        TestDatabase.UseFreshDatabase()
+        ShowDialog("EmployeeForm", New Common.Business.Employee(),
+            Sub(form)
+                Dim editor As Control = CType(form, EmployeeForm).EmployeeView1._firstNameEditor
+                editor.Text = "Kari"
+                Using dialog As New Form()
+                    AddHandler dialog.Shown, Sub() dialog.Close()
+                    dialog.ShowDialog(form)
+                End Using
+                Assert.Equal("Kari", editor.Text)
+            End Sub)
+    End Sub
+
 End Class
