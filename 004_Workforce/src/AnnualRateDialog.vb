@@ -85,7 +85,7 @@ Friend Class AnnualRateDialog
 
     Private Sub AccountIDEditor1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AccountIDEditor1.SelectedValueChanged
         Try
-            Dim cbo As ComboBox = CType(sender, XPComboLabel).Editor
+            Dim cbo As ComboBox = CType(sender, ComboBox)
             ' The account is set only here.
             _account = CType(cbo.SelectedItem, Account)
         Catch ex As Exception

@@ -4,6 +4,8 @@ Imports Framework.Gui
 Partial Friend Class CompanySettingsView
 
     Private backupLabelFormat As String
+    ' The empty company the view starts with; a form given a company replaces it before Load.
+    Private ReadOnly noCompany As Business.Company = Company
 
 #Region " Constructors "
 
@@ -43,7 +45,7 @@ Partial Friend Class CompanySettingsView
             Dim facade As New Database.CompanyFacade
             ' An empty company list throws here, and the Catch leaves every setting and the
             ' database box unchanged.
-            Company = facade.GetAllCompanies()(0)
+            If Company Is noCompany Then Company = facade.GetAllCompanies()(0)
             Dim datadir As String = My.Settings.DataDirectory
             If Not IO.Directory.Exists(datadir) Then
                 My.Settings.DataDirectory = PathUtilities.GetDataDirectory()

@@ -36,6 +36,7 @@ Partial Friend NotInheritable Class DepartmentView
         AddHandler navGeneral.Click, AddressOf NavGeneralOnClick
         AddHandler navApplication.Click, AddressOf NavApplicationOnClick
         AddHandler navEmployee.Click, AddressOf NavEmployeeOnClick
+        AddHandler navPlan.Click, AddressOf NavPlanOnClick
         AddHandler Me.Resize, AddressOf OnResized
     End Sub
 
@@ -106,6 +107,7 @@ Partial Friend NotInheritable Class DepartmentView
         navGeneral.Checked = True
         navApplication.Checked = False
         navEmployee.Checked = False
+        navPlan.Checked = False
         Me.PanelManager1.SelectedPanel = pnlGeneral
     End Sub
 
@@ -113,6 +115,7 @@ Partial Friend NotInheritable Class DepartmentView
         navApplication.Checked = True
         navGeneral.Checked = False
         navEmployee.Checked = False
+        navPlan.Checked = False
         Me.PanelManager1.SelectedPanel = pnlApplication
     End Sub
 
@@ -120,7 +123,16 @@ Partial Friend NotInheritable Class DepartmentView
         navEmployee.Checked = True
         navGeneral.Checked = False
         navApplication.Checked = False
+        navPlan.Checked = False
         Me.PanelManager1.SelectedPanel = pnlEmployee
+    End Sub
+
+    Private Sub NavPlanOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        navPlan.Checked = True
+        navGeneral.Checked = False
+        navApplication.Checked = False
+        navEmployee.Checked = False
+        Me.PanelManager1.SelectedPanel = pnlPlan
     End Sub
 
     Public Overrides Sub Export()

@@ -48,8 +48,6 @@ Partial Friend Class PlanListPane
 
     Private Sub reload_()
 
-        ' set reload state to refresh inc. parent state
-        _ReloadState = "SearchName " & _ReloadState
         refresh_()
 
     End Sub

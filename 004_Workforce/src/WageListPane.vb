@@ -78,7 +78,7 @@ Friend NotInheritable Class WageListPane
             Dim wWhere As String = Database.Constants.True
 
             If filterText.Length > 0 Then
-                wWhere = filterText
+                wWhere &= filterText
             End If
 
             wWhere &= " ORDER BY " & Database.Columns.Wage.State

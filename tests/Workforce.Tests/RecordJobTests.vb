@@ -197,6 +197,7 @@ Public Class RecordJobTests
     <InlineData("StatusTypeDialog", "StatusType", "Status", "StatusTypeID")>
     <InlineData("UserForm", "User", "Login", "UserID")> <InlineData("UserForm", "User", "Log", "UserID")>
     <InlineData("VeteranTypeForm", "VeteranType", "Applicant", "VeteranTypeID")> <InlineData("VeteranTypeForm", "VeteranType", "Employee", "VeteranTypeID")>
+    <InlineData("WageTypeForm", "WageType", "Wage", "WageTypeID")>
     Public Sub ChildListsFollowTheirRecord(ByVal formName As String, ByVal parent As String, ByVal child As String, ByVal column As String)
         TestDatabase.UseFreshDatabase()
         Dim data As Reflection.Assembly = GetType(Database.AccessDb).Assembly
@@ -303,6 +304,32 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
+    Public Sub J12_AccrualShowsItsEmployeesBalanceOnTheAccount()
+        TestDatabase.UseFreshDatabase()
+        Dim employee As Integer = Insert("Employee", Nothing, 0), account As Integer = Insert("Account", Nothing, 0)
+        Dim annual As New Annual()
+        annual.EmployeeID = employee
+        annual.AccountID = account
+        annual.Value = 20
+        Call New Database.AnnualFacade().InsertAnnual(annual)
+        Dim accrual As Accrual = Nothing
+        For Each taken As Double In {5, 17.5}
+            accrual = New Accrual()
+            accrual.EmployeeID = employee
+            accrual.AccountID = account
+            accrual.Taken = taken
+            Call New Database.AccrualFacade().InsertAccrual(accrual)
+        Next
+        Using form As New AccrualForm(accrual)
+            form.Show()
+            Pump()
+            Dim view As AccrualDetailView = form.AccrualView
+            Assert.Equal({"20.00", "22.50", "-2.50"}, {view.labAllowed.Text, view.labTaken.Text, view.labBalance.Text})
+            Assert.Equal(Drawing.Color.Red, view.labBalance.ForeColor)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J13_DaysOfThisYearListedWithANewWeek()
         TestDatabase.UseFreshDatabase()
         Dim pane As DayListPane = Shown(New DayListPane())
@@ -366,6 +393,27 @@ Public Class RecordJobTests
                               End Sub, AddressOf pane.CreateNew)
         Assert.Equal({"500"}, Shows(pane.GrantList, "Value"))
         Assert.Equal("Berg", New Database.GrantFacade().GetAllGrants()(0).Employee.LastName)
+    End Sub
+
+    <Fact>
+    Public Sub J16_DepartmentsPlansListedAndOneOpened()
+        TestDatabase.UseFreshDatabase()
+        For Each name As String In {"Stock", "Bonus"}
+            Dim plan As New Plan()
+            plan.Name = name
+            Call New Database.PlanFacade().InsertPlan(plan)
+        Next
+        Using form As New DepartmentForm(New Department())
+            form.Show()
+            Pump()
+            ClickItem(form.DepartmentView1.navPlan)
+            Pump()
+            Dim pane As PlanListPane = form.DepartmentView1.PlanListPane1
+            Assert.Equal({"Bonus", "Stock"}, Shows(pane.PlanList))
+            SelectRow(pane.PlanList, 1)
+            Driving(Of PlanForm)(Sub(plan) Assert.Equal("Stock", plan.PlanView1.PlanNameEditor1.Text), Sub() Invoke(pane.PlanList, "OnDoubleClick", EventArgs.Empty))
+            form.GetType().GetMethod("DestroyHandle", Hidden).Invoke(form, Nothing)
+        End Using
     End Sub
 
     <Fact>
@@ -504,5 +552,22 @@ Public Class RecordJobTests
         End Using
         settings.DataDirectory = "|DataDirectory|"
         settings.Save()
+    End Sub
+    <Fact>
+    Public Sub J21_CompanyAddedFromTheListOpensAsItselfAndOptionsKeepTheFirst()
+        TestDatabase.UseFreshDatabase()
+        Dim pane As CompanyListPane = Shown(New CompanyListPane())
+        Driving(Of CompanyForm)(Sub(form)
+                                    form.CompanyView1.CompanyNameEditor1.Text = "Beta"
+                                    Click(form, "SaveAndCloseButton")
+                                End Sub, AddressOf pane.CreateNew)
+        Assert.Equal({"My Company", "Beta"}, Shows(pane.CompanyList))
+        SelectRow(pane.CompanyList, 1)
+        Driving(Of CompanyForm)(Sub(form) Assert.Equal("Beta", form.CompanyView1.CompanyNameEditor1.Text), AddressOf pane.Open)
+        Using form As New CompanyForm()
+            form.Show()
+            Pump()
+            Assert.Equal("My Company", form.CompanyView1.CompanyNameEditor1.Text)
+        End Using
     End Sub
 End Class

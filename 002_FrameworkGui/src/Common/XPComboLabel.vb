@@ -3,7 +3,7 @@ Namespace Global.Common
     ''' <summary>
     ''' A captioned drop-down list. The lists loaded into Editor put a "Click to add new ..." entry
     ''' at index 0; when AllowAddNewItem is set, choosing that entry raises AddNewItemClicked so
-    ''' the host can open a form for the new item. SelectedValueChanged follows the editor.
+    ''' the host can open a form for the new item. SelectedValueChanged follows the editor and has it as sender.
     ''' </summary>
     Public Class XPComboLabel
         Inherits XPLabelControl
@@ -92,7 +92,7 @@ Namespace Global.Common
         End Sub
 
         Private Sub Editor_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-            RaiseEvent SelectedValueChanged(Me, e)
+            RaiseEvent SelectedValueChanged(sender, e)
         End Sub
 
     End Class
