@@ -21,6 +21,7 @@ Class MobilityTypeDetailView
         AddHandler Me.MobilityTypeValidating, AddressOf MobilityTypePanel_Validating
 
         AddHandler navGeneral.Click, AddressOf OnModuleClick
+        AddHandler navPlan.Click, AddressOf OnPlanClick
 
         AddHandler Me.Resize, AddressOf MobilityTypePanel_Resize
     End Sub
@@ -53,7 +54,13 @@ Class MobilityTypeDetailView
 
     Private Sub OnModuleClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navGeneral.Checked = True
+        Me.navPlan.Checked = False
         Me.PanelManager1.SelectedPanel = Me.pnlGeneral
+    End Sub
+    Private Sub OnPlanClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.navPlan.Checked = True
+        Me.navGeneral.Checked = False
+        Me.PanelManager1.SelectedPanel = Me.pnlPlan
     End Sub
     Public Overrides Sub Export()
         Try

@@ -396,7 +396,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J16_DepartmentsPlansListedAndOneOpened()
+    Public Sub J16_DepartmentAndMobilityTypePlansListedAndOneOpened()
         TestDatabase.UseFreshDatabase()
         For Each name As String In {"Stock", "Bonus"}
             Dim plan As New Plan()
@@ -412,6 +412,15 @@ Public Class RecordJobTests
             Assert.Equal({"Bonus", "Stock"}, Shows(pane.PlanList))
             SelectRow(pane.PlanList, 1)
             Driving(Of PlanForm)(Sub(plan) Assert.Equal("Stock", plan.PlanView1.PlanNameEditor1.Text), Sub() Invoke(pane.PlanList, "OnDoubleClick", EventArgs.Empty))
+            form.GetType().GetMethod("DestroyHandle", Hidden).Invoke(form, Nothing)
+        End Using
+        Using form As New MobilityTypeForm(New MobilityType())
+            form.Show()
+            Pump()
+            ClickItem(form.MobilityTypeView1.navPlan)
+            Pump()
+            Assert.Same(form.MobilityTypeView1.pnlPlan, form.MobilityTypeView1.PanelManager1.SelectedPanel)
+            Assert.Equal({"Bonus", "Stock"}, Shows(form.MobilityTypeView1.PlanListPane1.PlanList))
             form.GetType().GetMethod("DestroyHandle", Hidden).Invoke(form, Nothing)
         End Using
     End Sub
