@@ -11,16 +11,18 @@ Friend NotInheritable Class LoginForm
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' On Mono the button's DialogResult ends the dialog even if Click sets None, so OK is set below.
+        ConfirmButton.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     ''' <summary>
-    ''' The button's DialogResult has already set OK when this runs, so a refused sign-in sets it
-    ''' back to None to keep the dialog open.
+    ''' OK is set only on success; a refused sign-in shows its message and the dialog stays open.
     ''' </summary>
     Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles ConfirmButton.Click
         Dim result As LoginResult = LoginService.Authenticate(txtName.Text, txtPassword.Text)
-        If result <> LoginResult.Success Then
-            Me.DialogResult = Windows.Forms.DialogResult.None
+        If result = LoginResult.Success Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Else
             LoginService.ShowResultMessage(result)
             txtPassword.Focus()
             txtPassword.SelectAll()

@@ -36,6 +36,35 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub AWrongPasswordAtSignInLeavesTheDialogOpenForAnotherTry()
+        TestDatabase.UseFreshDatabase()
+        Dim login As Common.Business.Login = New Database.LoginFacade().GetLogin(1)
+        login.Password = HighBitSwapper.ToggleHighBit("secret") : Call New Database.LoginFacade().UpdateLogin(login)
+        SettingsAccess.GetSettings().SerializeValue = True
+        Try
+            ' The wrong password is confirmed outside the answer, its message closed, then the right one confirmed.
+            Dim dialog As LoginForm = Nothing
+            Using retry As New Timer With {.Interval = 300}
+                AddHandler retry.Tick, Sub()
+                                           retry.Stop() : dialog.txtPassword.Text = "secret" : dialog.AcceptButton.PerformClick()
+                                       End Sub
+                Dim shown As List(Of Type) = Answering(Sub() Call New LoginTask().Init(),
+                    Sub(f)
+                        dialog = CType(f, LoginForm) : dialog.txtName.Text = "Admin" : dialog.txtPassword.Text = "wrong"
+                        dialog.BeginInvoke(New MethodInvoker(AddressOf dialog.AcceptButton.PerformClick))
+                    End Sub,
+                    Sub(f)
+                        f.Close() : retry.Start()
+                    End Sub)
+                Assert.Single(shown, GetType(LoginForm))
+                Assert.Equal(2, shown.Count)
+            End Using
+        Finally
+            SettingsAccess.GetSettings().SerializeValue = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SignInAcceptsTheRightPasswordRefusesAWrongOneAndStoresAResetPassword()
         TestDatabase.UseFreshDatabase()
         Dim facade As New Database.LoginFacade
