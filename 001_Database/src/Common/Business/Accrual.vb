@@ -136,9 +136,9 @@ Public Class Accrual
     End Property
     Private m_AccrualID As Int32 = -1
     ''' <summary>
-    ''' A new Accrual refers to account 271 unless set, so its Account property loads that row.
+    ''' A new Accrual refers to no account until set, so its Account property returns Nothing.
     ''' </summary>
-    Private m_AccountID As Int32 = 271
+    Private m_AccountID As Int32 = -1
     Private m_Comment As String = "--"
     ''' <summary>
     ''' These fixed defaults differ from Annual, whose DateStamp takes the time of construction.
@@ -235,11 +235,11 @@ Public Class Accrual
  #Region " LazyLoad Methods "
     Private Sub LazyLoadAccount()
         ' Loads only for a positive ID and takes the first matching row. When no row matches,
-        ' indexing the empty list throws ArgumentOutOfRangeException.
+        ' Account stays Nothing.
         If m_AccountID > 0 Then
             Dim fac As New Database.AccountFacade
             Dim where As String = "[AccountID]=" + m_AccountID.ToString
-            m_Account = fac.GetAccountListWhere(where)(0)
+            m_Account = System.Linq.Enumerable.FirstOrDefault(fac.GetAccountListWhere(where))
         End If
     End Sub
 
@@ -249,7 +249,7 @@ Public Class Accrual
         If m_EmployeeID > 0 Then
             Dim fac As New Database.EmployeeFacade
             Dim where As String = "[EmployeeID]=" + m_EmployeeID.ToString
-            m_Employee = fac.GetEmployeeListWhere(where)(0)
+            m_Employee = System.Linq.Enumerable.FirstOrDefault(fac.GetEmployeeListWhere(where))
         End If
     End Sub
 #End Region
