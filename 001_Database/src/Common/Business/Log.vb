@@ -198,8 +198,10 @@ Namespace Common.Business
                 Dim Where As String = "[DocumentID]=" & m_DocumentID.ToString
                 colDocument = documentFacade.GetDocumentListWhere(Where)
 
-                ' At least one row must come back, because indexing an empty list throws.
-                m_Document = colDocument(0)
+                ' An empty result leaves Document as Nothing.
+                If colDocument IsNot Nothing AndAlso colDocument.Count > 0 Then
+                    m_Document = colDocument(0)
+                End If
             End If
         End Sub
         'Lazy Load the associated object
@@ -211,7 +213,7 @@ Namespace Common.Business
                 Dim Where As String = "[LogTypeID]=" & m_LogTypeID.ToString
                 colLogType = logTypeFacade.GetLogTypeListWhere(Where)
 
-                m_LogType = colLogType(0)
+                m_LogType = System.Linq.Enumerable.FirstOrDefault(colLogType)
             End If
         End Sub
         'Lazy Load the associated object
@@ -223,7 +225,9 @@ Namespace Common.Business
                 Dim Where As String = "[UserID]=" & m_UserID.ToString
                 colUser = userFacade.GetUserListWhere(Where)
 
-                m_User = colUser(0)
+                If colUser IsNot Nothing AndAlso colUser.Count > 0 Then
+                    m_User = colUser(0)
+                End If
             End If
         End Sub
 
