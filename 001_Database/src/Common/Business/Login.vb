@@ -174,9 +174,8 @@ Namespace Common.Business
                 Dim Where As String = "[UserID]=" & m_UserID.ToString
                 colUser = userFacade.GetUserListWhere(Where)
 
-                ' The facade must return at least one match, because indexing an empty list
-                ' throws.
-                m_User = colUser(0)
+                ' An empty result leaves User as Nothing.
+                m_User = System.Linq.Enumerable.FirstOrDefault(colUser)
             End If
         End Sub
 
@@ -185,10 +184,10 @@ Namespace Common.Business
             Try
                 Dim sb As New StringBuilder
                 sb.Append("LoginID=" & LoginID.ToString & "::")
-                sb.Append("Answer=" & Answer.ToString & "::")
+                sb.Append("Answer=" & "********" & "::")
                 sb.Append("DateStamp=" & DateStamp.ToString & "::")
                 sb.Append("IsReset=" & IsReset.ToString & "::")
-                sb.Append("Password=" & Password.ToString & "::")
+                sb.Append("Password=" & "********" & "::")
                 sb.Append("Question=" & Question.ToString & "::")
                 sb.Append("UserID=" & UserID.ToString & "::")
 
