@@ -189,7 +189,9 @@ Namespace Common.Business
                 Dim objCategoryFacade As Database.CategoryFacade = New Database.CategoryFacade
                 Dim strWhere As String = "[CategoryID]=" & m_CategoryID.ToString()
                 ' Only the first matching row is kept.
-                m_Category = objCategoryFacade.GetCategoryListWhere(strWhere)(0)
+                With objCategoryFacade.GetCategoryListWhere(strWhere)
+                    If .Count > 0 Then m_Category = .Item(0)
+                End With
 
             End If
         End Sub
@@ -201,7 +203,9 @@ Namespace Common.Business
 
                 Dim objReviewFacade As Database.ReviewFacade = New Database.ReviewFacade
                 Dim strWhere As String = "[ReviewID]=" & m_ReviewID.ToString()
-                m_Review = objReviewFacade.GetReviewListWhere(strWhere)(0)
+                With objReviewFacade.GetReviewListWhere(strWhere)
+                    If .Count > 0 Then m_Review = .Item(0)
+                End With
 
             End If
         End Sub
