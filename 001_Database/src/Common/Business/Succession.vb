@@ -258,7 +258,8 @@ Public Class Succession
             ' The ID is an Integer, so the filter is always of the form [DepartmentID]=12 and
             ' needs no quoting.
             Dim strWhere As String = "[DepartmentID]=" + m_DepartmentID.ToString()
-            m_Department = facade.GetDepartmentListWhere(strWhere)(0)
+            Dim departments As System.Collections.IList = facade.GetDepartmentListWhere(strWhere)
+            If departments.Count > 0 Then m_Department = CType(departments(0), Department)
         End If
 
     End Sub
@@ -267,7 +268,8 @@ Public Class Succession
         If (m_EmployeeID > 0) Then
             Dim facade As New Database.EmployeeFacade()
             Dim strWhere As String = "[EmployeeID]=" + m_EmployeeID.ToString()
-            m_Employee = facade.GetEmployeeListWhere(strWhere)(0)
+            Dim employees As System.Collections.IList = facade.GetEmployeeListWhere(strWhere)
+            If employees.Count > 0 Then m_Employee = CType(employees(0), Employee)
         End If
 
     End Sub
@@ -276,7 +278,8 @@ Public Class Succession
         If (m_LocationID > 0) Then
             Dim facade As New Database.LocationFacade()
             Dim strWhere As String = "[LocationID]=" + m_LocationID.ToString()
-            m_Location = facade.GetLocationListWhere(strWhere)(0)
+            Dim locations As System.Collections.IList = facade.GetLocationListWhere(strWhere)
+            If locations.Count > 0 Then m_Location = CType(locations(0), Location)
         End If
 
     End Sub
