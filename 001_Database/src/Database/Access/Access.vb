@@ -28,6 +28,7 @@ Public Class MobilityTypeDAO
         sSQL.Append(" [MobilityTypeID]=" & MobilityTypeID.ToString)
         Dim dt As DataTable = AccessDb.GetDataTable(sSQL.ToString)
         Dim dr As DataRow = Nothing
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
         Dim biz As New MobilityType
         'Fill all properties of MobilityType business object. All FK's and PK fill in here.
@@ -134,7 +135,7 @@ Public Class MobilityTypeDAO
             sSQL.Append(" [MobilityTypeID]=" & MobilityTypeID.ToString)
             AccessDb.GetDataTable(sSQL.ToString)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -245,6 +246,7 @@ Public Class PermissionDAO
         sSQL.Append(" [PermissionID]=" & PermissionID.ToString)
         Dim dt As DataTable = AccessDb.GetDataTable(sSQL.ToString)
         Dim dr As DataRow = Nothing
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
         Dim biz As New Permission
         'Fill all properties of Permission business object. All FK's and PK fill in here.
@@ -391,7 +393,7 @@ Public Class PermissionDAO
             sSQL.Append(" [PermissionID]=" & PermissionID.ToString)
             AccessDb.GetDataTable(sSQL.ToString)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
