@@ -127,6 +127,7 @@ Public Class AccountTypeDAO
             sql.Append(" [AccountTypeID]=" & AccountTypeID.ToString)
             AccessDb.GetDataTable(sql.ToString)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
