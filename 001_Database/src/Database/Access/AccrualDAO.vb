@@ -139,13 +139,13 @@ Public Class AccrualDAO
         sql.Append(", ")
         sql.Append("""" & biz.Comment.ToString.Replace("""", """""") & """")
         sql.Append(", ")
-        sql.Append("'" & biz.DateStamp.ToString & "'")
+        sql.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sql.Append(", ")
         sql.Append("'" & biz.EmployeeID.ToString & "'")
         sql.Append(", ")
-        sql.Append("'" & biz.EndDate.ToString & "'")
+        sql.Append("'" & biz.EndDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sql.Append(", ")
-        sql.Append("'" & biz.StartDate.ToString & "'")
+        sql.Append("'" & biz.StartDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sql.Append(", ")
         sql.Append("'" & biz.Taken.ToString & "'")
         sql.Append(")")
@@ -159,10 +159,10 @@ Public Class AccrualDAO
         sql.Append(" SET ")
         sql.Append(" [AccountID]='" & biz.AccountID.ToString & "', ")
         sql.Append(" [Comment]=""" & biz.Comment.ToString.Replace("""", """""") & """, ")
-        sql.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+        sql.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sql.Append(" [EmployeeID]='" & biz.EmployeeID.ToString & "', ")
-        sql.Append(" [EndDate]='" & biz.EndDate.ToString & "', ")
-        sql.Append(" [StartDate]='" & biz.StartDate.ToString & "', ")
+        sql.Append(" [EndDate]='" & biz.EndDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
+        sql.Append(" [StartDate]='" & biz.StartDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sql.Append(" [Taken]='" & biz.Taken.ToString & "' ")
         sql.Append(" WHERE [AccrualID]=" & biz.AccrualID.ToString)
         AccessDb.Update(sql.ToString)
@@ -175,6 +175,7 @@ Public Class AccrualDAO
             sql.Append(" [AccrualID]=" & AccrualID.ToString)
             AccessDb.GetDataTable(sql.ToString)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub DeleteWhere(ByVal WhereSQL As String)
