@@ -127,7 +127,7 @@ Public Class AnnualDAO
         sql.Append(") VALUES ( ")
         sql.Append("'" & biz.AccountID.ToString & "'")
         sql.Append(", ")
-        sql.Append("'" & biz.DateStamp.ToString & "'")
+        sql.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sql.Append(", ")
         sql.Append("'" & biz.EmployeeID.ToString & "'")
         sql.Append(", ")
@@ -144,7 +144,7 @@ Public Class AnnualDAO
         sql.Append("UPDATE [Annuals] ")
         sql.Append(" SET ")
         sql.Append(" [AccountID]='" & biz.AccountID.ToString & "', ")
-        sql.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+        sql.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sql.Append(" [EmployeeID]='" & biz.EmployeeID.ToString & "', ")
         sql.Append(" [Residual]='" & biz.Residual.ToString & "', ")
         sql.Append(" [Value]='" & biz.Value.ToString & "' ")
@@ -159,6 +159,7 @@ Public Class AnnualDAO
             sql.Append(" [AnnualID]=" & AnnualID.ToString)
             AccessDb.GetDataTable(sql.ToString)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Public Sub DeleteWhere(ByVal WhereSQL As String)
