@@ -60,6 +60,9 @@ Public Class ApplicantDAO
         dt = AccessDb.GetDataTable(sSQL.ToString)
         dr = Nothing
 
+        If dt.Rows.Count = 0 Then
+            Return Nothing
+        End If
         dr = dt.Rows(0)
 
         ' Create a business object
@@ -340,9 +343,9 @@ Public Class ApplicantDAO
         sSQL.Append(", ")
         sSQL.Append("""" & EscapeText(biz.Address3.ToString) & """")
         sSQL.Append(", ")
-        sSQL.Append("'" & biz.ApplicationDate.ToString & "'")
+        sSQL.Append("'" & biz.ApplicationDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sSQL.Append(", ")
-        sSQL.Append("'" & biz.BirthDate.ToString & "'")
+        sSQL.Append("'" & biz.BirthDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sSQL.Append(", ")
         sSQL.Append("""" & EscapeText(biz.CellPhone.ToString) & """")
         sSQL.Append(", ")
@@ -352,9 +355,9 @@ Public Class ApplicantDAO
         sSQL.Append(", ")
         sSQL.Append("""" & EscapeText(biz.Comments.ToString) & """")
         sSQL.Append(", ")
-        sSQL.Append("'" & biz.DateHired.ToString & "'")
+        sSQL.Append("'" & biz.DateHired.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sSQL.Append(", ")
-        sSQL.Append("'" & biz.DateStamp.ToString & "'")
+        sSQL.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sSQL.Append(", ")
         sSQL.Append("""" & EscapeText(biz.Degrees.ToString) & """")
         sSQL.Append(", ")
@@ -411,14 +414,14 @@ Public Class ApplicantDAO
         sSQL.Append(" [Address1]=""" & EscapeText(biz.Address1.ToString) & """, ")
         sSQL.Append(" [Address2]=""" & EscapeText(biz.Address2.ToString) & """, ")
         sSQL.Append(" [Address3]=""" & EscapeText(biz.Address3.ToString) & """, ")
-        sSQL.Append(" [ApplicationDate]='" & biz.ApplicationDate.ToString & "', ")
-        sSQL.Append(" [BirthDate]='" & biz.BirthDate.ToString & "', ")
+        sSQL.Append(" [ApplicationDate]='" & biz.ApplicationDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
+        sSQL.Append(" [BirthDate]='" & biz.BirthDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sSQL.Append(" [CellPhone]=""" & EscapeText(biz.CellPhone.ToString) & """, ")
         sSQL.Append(" [City]=""" & EscapeText(biz.City.ToString) & """, ")
         sSQL.Append(" [CodeID]='" & biz.CodeID.ToString & "', ")
         sSQL.Append(" [Comments]=""" & EscapeText(biz.Comments.ToString) & """, ")
-        sSQL.Append(" [DateHired]='" & biz.DateHired.ToString & "', ")
-        sSQL.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+        sSQL.Append(" [DateHired]='" & biz.DateHired.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
+        sSQL.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sSQL.Append(" [Degrees]=""" & EscapeText(biz.Degrees.ToString) & """, ")
         sSQL.Append(" [DistrictID]='" & biz.DistrictID.ToString & "', ")
         sSQL.Append(" [Email]=""" & EscapeText(biz.Email.ToString) & """, ")
@@ -460,6 +463,7 @@ Public Class ApplicantDAO
             AccessDb.GetDataTable(sSQL.ToString)
         Catch ex As Exception
             ' Used for debugging only
+            Throw
         End Try
     End Sub
 
