@@ -236,7 +236,7 @@ Public Class ApplicationDAO
 
 
 		Catch ex As Exception
-
+			Throw
 		End Try
 
 	End Sub
