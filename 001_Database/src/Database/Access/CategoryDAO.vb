@@ -252,7 +252,7 @@ Public Class CategoryDAO
 
 
 		Catch ex As Exception
-
+			Throw
 		End Try
 
 	End Sub
