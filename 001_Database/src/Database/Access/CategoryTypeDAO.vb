@@ -212,7 +212,7 @@ Public Class CategoryTypeDAO
 
 
 		Catch ex As Exception
-
+			Throw
 		End Try
 
 	End Sub
