@@ -26,6 +26,10 @@ Public Class CityDAO
         Dim dt As DataTable = AccessDb.GetDataTable(sqlQuery.ToString)
         Dim dr As DataRow = Nothing
 
+        If dt.Rows.Count = 0 Then
+            Return Nothing
+        End If
+
         dr = dt.Rows(0)
 
         Dim biz As New Common.Business.City()
@@ -165,6 +169,7 @@ Public Class CityDAO
 
             AccessDb.GetDataTable(sqlCMD.ToString)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
