@@ -149,6 +149,7 @@ Public Class CodeDAO
             sql.Append(" [CodeID]=" & CodeID.ToString)
             AccessDb.GetDataTable(sql.ToString)
         Catch ex As Exception
+            Throw
         End Try
     End Sub 'Delete
 
