@@ -26,6 +26,7 @@ Public Class CountryDAO
         Dim dt As DataTable = AccessDb.GetDataTable(strSQL.ToString)
         Dim dr As DataRow = Nothing
 
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
         Dim objReturn As New Common.Business.Country
         objReturn.CountryID = dbUtility.NullToZero(dr("CountryID"))
@@ -157,7 +158,7 @@ Public Class CountryDAO
             AccessDb.GetDataTable(strSQL.ToString)
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
