@@ -26,6 +26,7 @@ Public Class CountyDAO
         Dim dt As DataTable = AccessDb.GetDataTable(strSQL.ToString)
         Dim dr As DataRow = Nothing
 
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
         Dim objReturn As New Common.Business.County
         objReturn.CountyID = dbUtility.NullToZero(dr("CountyID"))
@@ -157,6 +158,7 @@ Public Class CountyDAO
             AccessDb.GetDataTable(strSQL.ToString)
 
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
