@@ -272,9 +272,8 @@ Public Class WageDAO
     ''' Delete a record from the database
     ''' </summary>
     Public Sub Delete(ByVal WageID As Integer)
-        ' Any exception from building or running this delete is caught and dropped, so the call
-        ' returns normally whether or not a row was removed. DeleteWhere has no such catch and
-        ' lets errors reach the caller.
+        ' Any exception from building or running this delete is caught and rethrown, so it
+        ' reaches the caller, as errors from DeleteWhere do.
         Try
             Dim sb As New System.Text.StringBuilder
 
@@ -283,7 +282,7 @@ Public Class WageDAO
             AccessDb.GetDataTable(sb.ToString)
 
         Catch exp As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -505,8 +504,8 @@ Public Class WageTypeDAO
     ''' Delete a record from the database
     ''' </summary>
     Public Sub Delete(ByVal WageTypeID As Integer)
-        ' Any exception here is caught and dropped, so the call returns normally whether or not a
-        ' row was removed. DeleteWhere lets its errors reach the caller.
+        ' Any exception here is caught and rethrown, so it reaches the caller, as errors from
+        ' DeleteWhere do.
         Try
             Dim sb As New System.Text.StringBuilder
 
@@ -515,7 +514,7 @@ Public Class WageTypeDAO
             AccessDb.GetDataTable(sb.ToString)
 
         Catch exp As Exception
-
+            Throw
         End Try
     End Sub
 
