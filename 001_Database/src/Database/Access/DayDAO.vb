@@ -202,6 +202,7 @@ Public Class DayDAO
             AccessDb.GetDataTable(sql.ToString)
 
         Catch ex As System.Exception
+            Throw
         End Try
     End Sub
 
