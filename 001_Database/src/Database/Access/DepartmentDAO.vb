@@ -215,7 +215,7 @@ Public Sub Delete( ByVal DepartmentID As integer)
 
         AccessDb.GetDataTable(sql.ToString)
     Catch ex As Exception
-
+        Throw
     End Try
 
 End Sub
