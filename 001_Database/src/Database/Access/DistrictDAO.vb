@@ -27,6 +27,8 @@ Namespace Database.Access
 
             Dim row As DataRow = Nothing
 
+            If dt.Rows.Count = 0 Then Return Nothing
+
             row = dt.Rows(0)
 
             Dim biz As New Common.Business.District
@@ -206,6 +208,7 @@ Namespace Database.Access
 
                 AccessDb.GetDataTable(sql.ToString)
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
