@@ -29,6 +29,9 @@ Public Class DocumentDAO
         Dim dr As DataRow = Nothing
 
         ' Get Row from Table 
+        If dt.Rows.Count = 0 Then
+            Return Nothing
+        End If
         dr = dt.Rows(0)
 
         ' Read First Row Into Business Object 
@@ -190,13 +193,13 @@ Public Class DocumentDAO
         sqlQuery.Append(") VALUES ( ")
         sqlQuery.Append(Chr(34) & biz.Comments.ToString.Replace("""", """""") & Chr(34))
         sqlQuery.Append(", ")
-        sqlQuery.Append("'" & biz.DateStamp.ToString & "'")
+        sqlQuery.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sqlQuery.Append(", ")
         sqlQuery.Append("'" & biz.DocumentTypeID.ToString & "'")
         sqlQuery.Append(", ")
         sqlQuery.Append("'" & biz.EmployeeID.ToString & "'")
         sqlQuery.Append(", ")
-        sqlQuery.Append("'" & biz.ExpirationDate.ToString & "'")
+        sqlQuery.Append("'" & biz.ExpirationDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sqlQuery.Append(", ")
         sqlQuery.Append(Chr(34) & biz.FileURL.ToString.Replace("""", """""") & Chr(34))
         sqlQuery.Append(", ")
@@ -221,10 +224,10 @@ Public Class DocumentDAO
         sqlQuery.Append("UPDATE [Documents] ")
         sqlQuery.Append(" SET ")
         sqlQuery.Append(" [Comments]=" & Chr(34) & biz.Comments.ToString.Replace("""", """""") & Chr(34) & ", ")
-        sqlQuery.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+        sqlQuery.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sqlQuery.Append(" [DocumentTypeID]='" & biz.DocumentTypeID.ToString & "', ")
         sqlQuery.Append(" [EmployeeID]='" & biz.EmployeeID.ToString & "', ")
-        sqlQuery.Append(" [ExpirationDate]='" & biz.ExpirationDate.ToString & "', ")
+        sqlQuery.Append(" [ExpirationDate]='" & biz.ExpirationDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sqlQuery.Append(" [FileURL]=" & Chr(34) & biz.FileURL.ToString.Replace("""", """""") & Chr(34) & ", ")
         sqlQuery.Append(" [IsValid]=" & biz.IsValid.ToString & ", ")
         sqlQuery.Append(" [IsVoid]=" & biz.IsVoid.ToString & ", ")
@@ -249,6 +252,7 @@ Public Class DocumentDAO
             AccessDb.GetDataTable(sqlQuery.ToString)
 
         Catch ex As Exception
+            Throw
 
         End Try
 
