@@ -185,7 +185,7 @@ Public Class DocumentTypeDAO
             AccessDb.GetDataTable(sqlQuery.ToString)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
