@@ -36,6 +36,10 @@ Namespace Database.Access
             ' Format the results
             Dim row As DataRow = Nothing
 
+            If dt.Rows.Count = 0 Then
+                Return Nothing
+            End If
+
             row = dt.Rows(0)
             Dim emp As New Employee()
             emp.EmployeeID = dbUtility.NullToZero(row("EmployeeID"))
@@ -565,7 +569,7 @@ Namespace Database.Access
                 AccessDb.GetDataTable(SQL.ToString())
 
             Catch ex As Exception
-
+                Throw
             End Try
 
         End Sub
