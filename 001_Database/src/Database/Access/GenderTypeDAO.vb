@@ -38,6 +38,10 @@ Namespace Database.Access
 
             Dim dr As DataRow = Nothing
 
+            If t.Rows.Count = 0 Then
+                Return Nothing
+            End If
+
             dr = t.Rows(0)
 
             Dim c As New Common.Business.GenderType
@@ -194,6 +198,7 @@ Namespace Database.Access
             Catch e As Exception
 
                 'Error deleteding from table [GenderTypes].
+                Throw
 
             End Try
 
