@@ -43,6 +43,7 @@ Namespace Database.Access
 			Dim dt As DataTable = AccessDb.GetDataTable(sql.ToString)
 			Dim dr As DataRow = Nothing
 
+			If dt.Rows.Count = 0 Then Return Nothing
 			dr = dt.Rows(0)
 
 			Dim biz As New Grant
@@ -177,9 +178,9 @@ Namespace Database.Access
             sql.Append("[Number], ")
             sql.Append("[Value] ")
             sql.Append(") VALUES ( ")
-            sql.Append("'" & biz.DateStamp.ToString & "'")
+            sql.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
             sql.Append(", ")
-            sql.Append("'" & biz.EligibilityDate.ToString & "'")
+            sql.Append("'" & biz.EligibilityDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
             sql.Append(", ")
             sql.Append("'" & biz.EmployeeID.ToString & "'")
             sql.Append(", ")
@@ -206,8 +207,8 @@ Namespace Database.Access
 			Dim sql As New StringBuilder
 			sql.Append("UPDATE [Grants] ")
 			sql.Append(" SET ")
-			sql.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
-			sql.Append(" [EligibilityDate]='" & biz.EligibilityDate.ToString & "', ")
+			sql.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
+			sql.Append(" [EligibilityDate]='" & biz.EligibilityDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
 			sql.Append(" [EmployeeID]='" & biz.EmployeeID.ToString & "', ")
 			sql.Append(" [IsEnrolled]=" & biz.IsEnrolled.ToString & ", ")
 			sql.Append(" [Notes]=""" & biz.Notes.ToString.Replace("""", """""") & """, ")
@@ -233,6 +234,7 @@ Namespace Database.Access
                 AccessDb.GetDataTable(sql.ToString)
 
             Catch e As System.Exception
+                Throw
 
             End Try
         End Sub 'Delete1
