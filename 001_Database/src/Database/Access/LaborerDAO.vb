@@ -187,7 +187,7 @@ Namespace Database.Access
                 AccessDb.GetDataTable(sql.ToString)
 
             Catch e As System.Exception
-
+                Throw
             End Try
         End Sub 'Delete1
 #End Region 'Delete 1 Template
