@@ -337,7 +337,7 @@ Namespace Database.Access
                 AccessDb.GetDataTable(sbSQL.ToString)
 
             Catch ex As Exception
-
+                Throw
             End Try
 
         End Sub
