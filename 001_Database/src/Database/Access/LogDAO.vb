@@ -143,7 +143,7 @@ Public Class LogDAO
         sqlSb.Append("[Name], ")
         sqlSb.Append("[UserID] ")
         sqlSb.Append(") VALUES ( ")
-        sqlSb.Append("'" & biz.DateStamp.ToString() & "'")
+        sqlSb.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         sqlSb.Append(", ")
         sqlSb.Append("""" & biz.Description.ToString().Replace("""", """""") & """")
         sqlSb.Append(", ")
@@ -167,7 +167,7 @@ Public Class LogDAO
         Dim sqlSb As New System.Text.StringBuilder
         sqlSb.Append("UPDATE [Logs] ")
         sqlSb.Append(" SET ")
-        sqlSb.Append(" [DateStamp]='" & biz.DateStamp.ToString() & "', ")
+        sqlSb.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         sqlSb.Append(" [Description]=""" & biz.Description.ToString().Replace("""", """""") & """, ")
         sqlSb.Append(" [DocumentID]='" & biz.DocumentID.ToString() & "', ")
         sqlSb.Append(" [LogTypeID]='" & biz.LogTypeID.ToString() & "', ")
@@ -192,7 +192,8 @@ Public Class LogDAO
 
             AccessDb.GetDataTable(sqlString)
         Catch ex As Exception
-            ' ignore this function
+            ' pass the error on to the caller
+            Throw
         End Try
     End Sub
 
