@@ -152,7 +152,8 @@ Public Class LogTypeDAO
 
             AccessDb.GetDataTable(sqlString)
         Catch ex As Exception
-            ' ignore this function
+            ' pass the error on to the caller
+            Throw
         End Try
     End Sub
 
