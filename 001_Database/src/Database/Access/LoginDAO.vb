@@ -192,7 +192,7 @@ Public Class LoginDAO
 
             AccessDb.GetDataTable(sqlString)
         Catch ex As Exception
-            ' ignore this function
+            Throw
         End Try
     End Sub
 
