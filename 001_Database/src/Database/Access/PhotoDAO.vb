@@ -29,6 +29,7 @@ Public Class PhotoDAO
         Dim dt As DataTable = AccessDb.GetDataTable(sql.ToString())
 
         Dim dr As DataRow = Nothing
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
 
         Dim biz As New Common.Business.Photo
@@ -187,6 +188,7 @@ Public Class PhotoDAO
 
         Catch ex As Exception
 
+            Throw
 
         End Try
 
