@@ -178,6 +178,7 @@ Public Class PlanDAO
 
         Catch ex As Exception
 
+            Throw
 
         End Try
 
