@@ -21,6 +21,7 @@ Public Class ReviewDAO
         Dim dt As DataTable = AccessDb.GetDataTable(qry.ToString)
         Dim dr As DataRow = Nothing
 
+        If dt.Rows.Count = 0 Then Return Nothing
         dr = dt.Rows(0)
         Dim biz As New Business.Review
 
@@ -147,7 +148,7 @@ Public Class ReviewDAO
         qry.Append(") VALUES ( ")
         qry.Append(Chr(34) & Replace(biz.Comments.ToString, Chr(34), Chr(34) & Chr(34)) & Chr(34))
         qry.Append(", ")
-        qry.Append("'" & biz.DateStamp.ToString & "'")
+        qry.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         qry.Append(", ")
         qry.Append("'" & biz.EmployeeID.ToString & "'")
         qry.Append(", ")
@@ -155,7 +156,7 @@ Public Class ReviewDAO
         qry.Append(", ")
         qry.Append(Chr(34) & Replace(biz.Name.ToString, Chr(34), Chr(34) & Chr(34)) & Chr(34))
         qry.Append(", ")
-        qry.Append("'" & biz.ReviewDate.ToString & "'")
+        qry.Append("'" & biz.ReviewDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
         qry.Append(", ")
         qry.Append("'" & biz.ReviewTypeID.ToString & "'")
         qry.Append(", ")
@@ -170,11 +171,11 @@ Public Class ReviewDAO
         qry.Append("UPDATE [Reviews] ")
         qry.Append(" SET ")
         qry.Append(" [Comments]=" & Chr(34) & Replace(biz.Comments.ToString, Chr(34), Chr(34) & Chr(34)) & Chr(34) & ", ")
-        qry.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+        qry.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         qry.Append(" [EmployeeID]='" & biz.EmployeeID.ToString & "', ")
         qry.Append(" [IsCompleted]=" & biz.IsCompleted.ToString & ", ")
         qry.Append(" [Name]=" & Chr(34) & Replace(biz.Name.ToString, Chr(34), Chr(34) & Chr(34)) & Chr(34) & ", ")
-        qry.Append(" [ReviewDate]='" & biz.ReviewDate.ToString & "', ")
+        qry.Append(" [ReviewDate]='" & biz.ReviewDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
         qry.Append(" [ReviewTypeID]='" & biz.ReviewTypeID.ToString & "', ")
         qry.Append(" [Score]='" & biz.Score.ToString & "' ")
         qry.Append(" WHERE [ReviewID]=" & biz.ReviewID.ToString)
@@ -191,7 +192,7 @@ Public Class ReviewDAO
 
             Dim dt As DataTable = AccessDb.GetDataTable(qry.ToString)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
