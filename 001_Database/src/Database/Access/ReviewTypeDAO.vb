@@ -135,7 +135,7 @@ Public Class ReviewTypeDAO
 
             Dim dt As DataTable = AccessDb.GetDataTable(qry.ToString)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
