@@ -135,7 +135,7 @@ Public Class RoleDAO
 
             Dim dt As DataTable = AccessDb.GetDataTable(qry.ToString)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
