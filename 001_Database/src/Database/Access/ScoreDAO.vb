@@ -26,8 +26,7 @@ Namespace Database.Access
 #Region "Select Methods"
 
         ''' <summary>
-        ''' Expects exactly one matching row. When none matches, dt.Rows(0) throws instead of
-        ''' returning Nothing.
+        ''' Expects at most one matching row. When none matches, it returns Nothing.
         ''' </summary>
         Public Function GetByPrimaryKey(ByVal ScoreID As Integer) As Common.Business.Score
             Dim sb As New StringBuilder
@@ -36,6 +35,7 @@ Namespace Database.Access
 
             Dim dt As DataTable = AccessDb.GetDataTable(sb.ToString)
             Dim row As DataRow = Nothing
+            If dt.Rows.Count = 0 Then Return Nothing
             row = dt.Rows(0)
 
             Dim biz As New Common.Business.Score
@@ -148,7 +148,7 @@ Namespace Database.Access
             sb.Append(", ")
             ' Date.ToString uses the current culture, so the date text written depends on the
             ' machine's regional settings.
-            sb.Append("'" & biz.DateStamp.ToString & "'")
+            sb.Append("'" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
             sb.Append(", ")
             sb.Append("'" & biz.ReviewID.ToString & "'")
             sb.Append(", ")
@@ -170,7 +170,7 @@ Namespace Database.Access
             sb.Append("UPDATE [Scores] ")
             sb.Append(" SET ")
             sb.Append(" [CategoryID]='" & biz.CategoryID.ToString & "', ")
-            sb.Append(" [DateStamp]='" & biz.DateStamp.ToString & "', ")
+            sb.Append(" [DateStamp]='" & biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
             sb.Append(" [ReviewID]='" & biz.ReviewID.ToString & "', ")
             sb.Append(" [Value]='" & biz.Value.ToString & "' ")
             sb.Append(" WHERE [ScoreID]=" & biz.ScoreID.ToString)
@@ -182,8 +182,8 @@ Namespace Database.Access
 #Region "Delete Methods"
 
         ''' <summary>
-        ''' Any exception raised by the delete is caught and discarded, so the caller gets no sign
-        ''' of whether a row was removed.
+        ''' Any exception raised by the delete is passed on to the caller, so a failed delete
+        ''' is not mistaken for a removed row.
         ''' </summary>
         Public Sub Delete(ByVal ScoreID As Integer)
             Try
@@ -192,7 +192,7 @@ Namespace Database.Access
                 sb.Append(" [ScoreID]=" & ScoreID.ToString)
                 Dim dt As DataTable = AccessDb.GetDataTable(sb.ToString)
             Catch se As Exception
-                ' do nothing
+                Throw
             End Try
         End Sub
 
