@@ -26,8 +26,7 @@ Namespace Database.Access
 #Region "Select Methods"
 
         ''' <summary>
-        ''' Expects exactly one matching row. When none matches, dt.Rows(0) throws instead of
-        ''' returning Nothing.
+        ''' Expects at most one matching row. When none matches, it returns Nothing.
         ''' </summary>
         Public Function GetByPrimaryKey(ByVal StatusID As Integer) As Common.Business.Status
             Dim sb As New StringBuilder
@@ -36,6 +35,7 @@ Namespace Database.Access
 
             Dim dt As DataTable = AccessDb.GetDataTable(sb.ToString)
             Dim row As DataRow = Nothing
+            If dt.Rows.Count = 0 Then Return Nothing
             row = dt.Rows(0)
 
             Dim biz As New Common.Business.Status
@@ -190,8 +190,8 @@ Namespace Database.Access
 #Region "Delete Methods"
 
         ''' <summary>
-        ''' Any exception raised by the delete is caught and discarded, so the caller gets no sign
-        ''' of whether a row was removed.
+        ''' Any exception raised by the delete is passed on to the caller, so a failed delete is
+        ''' reported rather than hidden.
         ''' </summary>
         Public Sub Delete(ByVal StatusID As Integer)
             Try
@@ -200,7 +200,7 @@ Namespace Database.Access
                 sb.Append(" [StatusID]=" & StatusID.ToString)
                 Dim dt As DataTable = AccessDb.GetDataTable(sb.ToString)
             Catch se As Exception
-                ' do nothing
+                Throw
             End Try
         End Sub
 
