@@ -212,6 +212,7 @@ Namespace Database.Access
 				Dim dt As DataTable = AccessDb.GetDataTable(sql.ToString)
 
 			Catch ex As Exception
+				Throw
 			End Try
 
 		End Sub
