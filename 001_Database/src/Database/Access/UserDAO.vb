@@ -27,6 +27,7 @@ Namespace Database.Access
             userTable = AccessDb.GetDataTable(sql.ToString)
 
             userRow = Nothing
+            If userTable.Rows.Count = 0 Then Return Nothing
             userRow = userTable.Rows(0)
 
             aUser = New User
@@ -195,6 +196,7 @@ Namespace Database.Access
                 AccessDb.GetDataTable(sql.ToString)
 
             Catch ex As Exception
+                Throw
             End Try
 
         End Sub
