@@ -44,6 +44,8 @@ Public Class VeteranTypeDAO
 
     _dr = Nothing
 
+    If _dt.Rows.Count = 0 Then Return Nothing
+
     _dr = _dt.Rows(0)
 
     'Create the business object
@@ -263,6 +265,7 @@ Public Class VeteranTypeDAO
       AccessDb.GetDataTable(_sql.ToString())
 
     Catch ex As Exception
+      Throw
     End Try
 
   End Sub
