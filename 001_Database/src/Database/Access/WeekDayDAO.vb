@@ -32,7 +32,7 @@ Public Class WeekDayDAO
 #Region " Fetch "
 
 	''' <summary>
-	''' If no row has this WeekDayID, dt.Rows(0) throws; there is no not-found result.
+	''' If no row has this WeekDayID, it returns Nothing.
 	''' </summary>
 	Public Function [GetByPrimaryKey](ByVal WeekDayID As Integer) As Common.Business.WeekDay
 		Dim SQL As New StringBuilder
@@ -40,6 +40,7 @@ Public Class WeekDayDAO
 		SQL.Append(" [WeekDayID]=" & WeekDayID.ToString)
 		Dim dt As DataTable = AccessDb.GetDataTable(SQL.ToString)
 		Dim row As DataRow = Nothing
+		If dt.Rows.Count = 0 Then Return Nothing
 		row = dt.Rows(0)
 		Dim biz As New Common.Business.WeekDay
 		biz.WeekDayID = dbUtility.NullToZero(row.Item("WeekDayID"))
@@ -135,8 +136,7 @@ Public Class WeekDayDAO
 	End Sub
 
 	''' <summary>
-	''' Every exception is caught and dropped, so a failed delete looks the same as a successful one
-	''' to the caller.
+	''' Every exception is caught and thrown again, so a failed delete reaches the caller.
 	''' </summary>
 	Public Sub Delete(ByVal WeekDayID As Integer)
 		Try
@@ -145,11 +145,12 @@ Public Class WeekDayDAO
 			SQL.Append(" [WeekDayID]=" & WeekDayID.ToString)
 			AccessDb.GetDataTable(SQL.ToString)
 		Catch ex As Exception
+			Throw
 		End Try
 	End Sub
 
 	''' <summary>
-	''' Errors propagate here, unlike Delete; WhereSQL is used verbatim.
+	''' Errors propagate here, as in Delete; WhereSQL is used verbatim.
 	''' </summary>
 	Public Sub DeleteWhere(ByVal WhereSQL As String)
 		Dim SQL As New StringBuilder
