@@ -59,10 +59,14 @@ Public NotInheritable Class AccessDb
 		cmd.Connection = conn
 		cmd.CommandText = sql
 
-		conn.Open()
-		Dim success As Integer = cmd.ExecuteNonQuery()
-		conn.Close()
-		conn.Dispose()
+		Dim success As Integer
+		Try
+			conn.Open()
+			success = cmd.ExecuteNonQuery()
+		Finally
+			conn.Close()
+			conn.Dispose()
+		End Try
 
 		Return success
 
@@ -87,16 +91,19 @@ Public NotInheritable Class AccessDb
 		cmd.Connection = conn
 		cmd.CommandText = sql
 
-		conn.Open()
-		cmd.ExecuteNonQuery()
-		If GetID Then
-			' Runs on the same open connection as the insert, because Jet reports @@IDENTITY per
-			' connection.
-			cmd.CommandText = "SELECT @@IDENTITY"
-			newID = CLng(cmd.ExecuteScalar())
-		End If
-		conn.Close()
-		conn.Dispose()
+		Try
+			conn.Open()
+			cmd.ExecuteNonQuery()
+			If GetID Then
+				' Runs on the same open connection as the insert, because Jet reports @@IDENTITY per
+				' connection.
+				cmd.CommandText = "SELECT @@IDENTITY"
+				newID = CLng(cmd.ExecuteScalar())
+			End If
+		Finally
+			conn.Close()
+			conn.Dispose()
+		End Try
 
 		Return newID
 
@@ -164,10 +171,14 @@ Public NotInheritable Class AccessDb
 		cmd.Connection = conn
 		cmd.CommandText = sql
 
-		conn.Open()
-		Dim value As Object = cmd.ExecuteScalar()
-		conn.Close()
-		conn.Dispose()
+		Dim value As Object = Nothing
+		Try
+			conn.Open()
+			value = cmd.ExecuteScalar()
+		Finally
+			conn.Close()
+			conn.Dispose()
+		End Try
 
 		Return value
 
