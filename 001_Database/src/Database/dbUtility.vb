@@ -117,9 +117,9 @@ Public Class dbUtility
 		End If
 
 		If IsThisNull Then
-			' Each null gives a different random Guid, never Guid.Empty. A non-Guid value such as
+			' Each null gives Guid.Empty. A non-Guid value such as
 			' a string throws InvalidCastException in CType.
-			Return Guid.NewGuid()
+			Return Guid.Empty
 		Else
 			Return CType(o, Guid)
 		End If
