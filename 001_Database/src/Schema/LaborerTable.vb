@@ -108,6 +108,7 @@ Namespace Schema
             Me.m_LaborerIDColumn.AllowDBNull = True
             Me.m_LaborerIDColumn.Caption = "Laborer"
             Me.m_LaborerIDColumn.DefaultValue = CType(0, Integer)
+            MyBase.PrimaryKey = New DataColumn() {m_LaborerIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
