@@ -64,6 +64,15 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal PayRateID As Integer) As PayRateRow
+            If Me.PrimaryKey.Length = 0 Then
+                For Each row As System.Data.DataRow In Me.Rows
+                    If row.RowState <> System.Data.DataRowState.Deleted AndAlso Not row.IsNull(Me.m_PayRateIDColumn) _
+                        AndAlso CInt(row(Me.m_PayRateIDColumn)) = PayRateID Then
+                        Return CType(row, PayRateRow)
+                    End If
+                Next
+                Return Nothing
+            End If
             Return CType(Me.Rows.Find(New Object() {PayRateID}), PayRateRow)
         End Function
 
