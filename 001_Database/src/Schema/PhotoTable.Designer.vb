@@ -71,7 +71,12 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal PhotoID As Integer) As PhotoRow
-            Return CType(Me.Rows.Find(New Object() {PhotoID}), PhotoRow)
+            For Each row As System.Data.DataRow In Me.Rows
+                If row.RowState <> System.Data.DataRowState.Deleted AndAlso Not row.IsNull(Me.m_PhotoIDColumn) AndAlso PhotoID.Equals(row(Me.m_PhotoIDColumn)) Then
+                    Return CType(row, PhotoRow)
+                End If
+            Next
+            Return Nothing
         End Function
 
         Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
