@@ -100,6 +100,7 @@ Namespace Schema
             Me.m_ReferenceIDColumn.AllowDBNull = True
             Me.m_ReferenceIDColumn.Caption = "Reference"
             Me.m_ReferenceIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_ReferenceIDColumn}
 
             Me.m_NameColumn = New System.Data.DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_NameColumn)
