@@ -113,7 +113,13 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal ReviewID As Integer) As ReviewRow
-            Return CType(Me.Rows.Find(New Object() {ReviewID}), ReviewRow)
+            Dim row As ReviewRow
+            For Each row In Me.Rows
+                If row.RowState <> System.Data.DataRowState.Deleted AndAlso ReviewID.Equals(row(Me.m_ReviewIDColumn)) Then
+                    Return row
+                End If
+            Next
+            Return Nothing
         End Function
 
         Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
@@ -199,6 +205,7 @@ Namespace Schema
         End Sub
 
         Public Function NewReviewRow() As ReviewRow
+            Me.m_DateStampColumn.DefaultValue = System.DateTime.Now
             Return CType(Me.NewRow, ReviewRow)
         End Function
 
