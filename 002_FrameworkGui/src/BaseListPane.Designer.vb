@@ -12,6 +12,7 @@ Partial Class BaseListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Private Sub InitializeComponent()
