@@ -9,6 +9,7 @@ Partial Class BaseView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
