@@ -39,8 +39,8 @@ Namespace Editors
 #Region "Methods"
 
     ''' <summary>
-    ''' Selects the employee's PositionID in the list. Every failure here is swallowed, so the
-    ''' caller gets no sign that the field was left unset. That includes a record that is not an
+    ''' Selects the employee's PositionID in the list. Every failure here is passed on to the
+    ''' caller, so it learns that the field was left unset. That includes a record that is not an
     ''' Employee, a null record, or a database error.
     ''' </summary>
     Public Sub Databind(ByVal o As Object) Implements IEditorControl.Databind
@@ -62,9 +62,7 @@ Namespace Editors
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).PositionID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
@@ -160,15 +158,13 @@ Namespace Editors
         Me.Editor.DataBindings.Clear()
 
         ' Same order as the position list: load the references first, then select ReferenceID. Any
-        ' failure is swallowed.
+        ' failure is passed on to the caller.
         DataBind()
         ' Not written back to the record. A wrong record type or a null record ends in the catch.
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).ReferenceID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
@@ -385,14 +381,12 @@ Namespace Editors
         '
         Me.Editor.DataBindings.Clear()
 
-        ' Statuses are loaded before StatusID is selected; failures are swallowed.
+        ' Statuses are loaded before StatusID is selected; failures are passed on to the caller.
         DataBind()
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).StatusID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
@@ -480,9 +474,7 @@ Namespace Editors
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).SupervisorEmployeeID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
@@ -606,14 +598,12 @@ Namespace Editors
         '
         Me.Editor.DataBindings.Clear()
 
-        ' Veteran types are loaded before VeteranTypeID is selected; failures are swallowed.
+        ' Veteran types are loaded before VeteranTypeID is selected; failures are passed on to the caller.
         DataBind()
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).VeteranTypeID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
@@ -694,14 +684,12 @@ Namespace Editors
         '
         Me.Editor.DataBindings.Clear()
 
-        ' The list is loaded before W4StatusID is selected; failures are swallowed.
+        ' The list is loaded before W4StatusID is selected; failures are passed on to the caller.
         DataBind()
         Editor.SelectedValue = DirectCast(o, Common.Business.Employee).W4StatusID
 
       Catch ex As Exception
-        '
-        ' Do nothing
-        '
+        Throw
       End Try
 
     End Sub
