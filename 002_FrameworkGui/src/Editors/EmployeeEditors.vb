@@ -180,7 +180,7 @@ Namespace Editors
 
         ''' <summary>
         ''' Precondition: o must be an Employee. Another type fails the CType cast, and Nothing
-        ''' fails on reading CityID. Both exceptions end in the Catch below.
+        ''' fails on reading CityID. Both exceptions pass through the Catch below to the caller.
         ''' </summary>
         Public Sub Databind(ByVal o As Object) Implements IEditorControl.Databind
             Try
@@ -194,6 +194,7 @@ Namespace Editors
                 ' assignment does reach it, unlike the list reset.
                 Editor.SelectedValue = CType(o, Employee).CityID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -267,6 +268,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).CodeID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -392,6 +394,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).DepartmentID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -445,6 +448,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).DistrictID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -619,6 +623,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).GenderTypeID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -779,6 +784,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).LaborerID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -880,6 +886,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).LocationID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -957,6 +964,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).MobilityTypeID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
@@ -1082,6 +1090,7 @@ Namespace Editors
                 DataBind()
                 Editor.SelectedValue = CType(o, Employee).PlanID
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
