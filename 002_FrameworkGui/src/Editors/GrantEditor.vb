@@ -131,7 +131,7 @@ Namespace Editors
 
     ''' <summary>
     ''' Selects the grant's EmployeeID in the list. Any failure, including a record that is not a
-    ''' Grant, is swallowed without notice.
+    ''' Grant, is passed on to the caller.
     ''' </summary>
     Public Sub Databind(ByVal o As Object) Implements IEditorControl.Databind
 
@@ -151,8 +151,9 @@ Namespace Editors
 
       Catch ex As Exception
         '
-        ' Do nothing
+        ' Pass the failure on to the caller
         '
+        Throw
       End Try
 
     End Sub
