@@ -152,20 +152,19 @@ Public Class CategoryReport
 
                     SheetRow = New Row(intCategoryIndex)
 
-                    ' If any read throws, such as when CategoryType or Parent is Nothing, the
-                    ' row is added with only the cells set before that field. The remaining
-                    ' columns of that row stay empty.
+                    ' If any read throws, the row is added with only the cells set before
+                    ' that field. The remaining columns of that row stay empty.
                     Try
                         objCategory = listofCategory(intCategoryIndex)
                         ' Cells are added in column Index order. Moving one shifts every later
                         ' value under the wrong heading.
                         ctrlCell5 = New Cell
-                        ctrlCell5.Value = objCategory.Name.ToString
+                        ctrlCell5.Value = objCategory.Name & ""
                         ctrlCell5.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell5)
 
                         ctrlCell1 = New Cell
-                        ctrlCell1.Value = objCategory.Acronym.ToString
+                        ctrlCell1.Value = objCategory.Acronym & ""
                         ctrlCell1.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell1)
 
@@ -175,17 +174,19 @@ Public Class CategoryReport
                         SheetRow.Cells.Add(ctrlCell2)
 
                         ctrlCell3 = New Cell
-                        ctrlCell3.Value = objCategory.CategoryType.Name.ToString
+                        ctrlCell3.Value = String.Empty
+                        If objCategory.CategoryType IsNot Nothing Then ctrlCell3.Value = objCategory.CategoryType.Name & ""
                         ctrlCell3.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell3)
 
                         ctrlCell4 = New Cell
-                        ctrlCell4.Value = objCategory.Description.ToString
+                        ctrlCell4.Value = objCategory.Description & ""
                         ctrlCell4.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell4)
 
                         ctrlCell6 = New Cell
-                        ctrlCell6.Value = objCategory.Parent.Name.ToString
+                        ctrlCell6.Value = String.Empty
+                        If objCategory.Parent IsNot Nothing Then ctrlCell6.Value = objCategory.Parent.Name & ""
                         ctrlCell6.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell6)
 
