@@ -137,8 +137,8 @@ Public Class CityReport
 
                     SheetRow = New Row(intCityIndex)
 
-                    ' If a read throws, the row keeps only the cells set before it and is
-                    ' still added.
+                    ' If a read throws, the row is not added and the error passes to the
+                    ' outer handler.
                     Try
                         objCity = listofCity(intCityIndex)
                         ' Cells are tied to columns only by the order they are added.
@@ -170,7 +170,7 @@ Public Class CityReport
                         SheetRow.Cells.Add(ctrlCell5)
 
                     Catch ex As Exception
-
+                        Throw
                     End Try
                     m_Table.Rows.Add(SheetRow)
                     frmProgress.ShowStatus("Adding rows... (" & intCityIndex.ToString & ") Row(s) added", False)
@@ -183,8 +183,8 @@ Public Class CityReport
                     intCityIndex += 1
                 End While
             Catch ex As Exception
-                ' Query and setup errors appear in a modal message, and Finally still closes
-                ' the window.
+                ' Query, setup and row errors appear in a modal message, and Finally still
+                ' closes the window.
                 Dim frmError As New ErrorDialog(ex.Message)
                 frmError.ShowDialog()
             End Try
