@@ -441,8 +441,8 @@ Public Class CompanyReport
                     ' District
                     DistrictCell = New Cell
                     ' District, RestoredBy, City and County are read through their Name. If one of
-                    ' these is Nothing, the inner Catch ends the row at that cell.
-                    DistrictCell.Value = Company.District.Name.ToString
+                    ' these is Nothing, its cell is left empty and the row goes on.
+                    DistrictCell.Value = Company.District?.Name.ToString
                     DistrictCell.CellType = CellTypeEnum.String
                     Row.Cells.Add(DistrictCell)
 
@@ -498,7 +498,7 @@ Public Class CompanyReport
                     ' Restored By
                     RestoredByCell = New Cell
                     ' Fills the "Restored By User" column.
-                    RestoredByCell.Value = Company.RestoredBy.Name.ToString
+                    RestoredByCell.Value = Company.RestoredBy?.Name.ToString
                     RestoredByCell.CellType = CellTypeEnum.String
                     Row.Cells.Add(RestoredByCell)
 
@@ -560,7 +560,7 @@ Public Class CompanyReport
 
                     ' City
                     CityCell = New Cell
-                    CityCell.Value = Company.City.Name.ToString
+                    CityCell.Value = Company.City?.Name.ToString
                     CityCell.CellType = CellTypeEnum.String
                     Row.Cells.Add(CityCell)
 
@@ -572,7 +572,7 @@ Public Class CompanyReport
 
                     ' County
                     CountyCell = New Cell
-                    CountyCell.Value = Company.County.Name.ToString
+                    CountyCell.Value = Company.County?.Name.ToString
                     CountyCell.CellType = CellTypeEnum.String
                     Row.Cells.Add(CountyCell)
 
