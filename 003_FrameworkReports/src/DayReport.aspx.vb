@@ -137,7 +137,7 @@ Public Class DayReport
                     row.Cells.Add(cell_DayID)
 
                     Dim cell_Employee As New Common.Reports.Cell
-                    cell_Employee.Value = item.Employee.Name.ToString()
+                    cell_Employee.Value = item.Employee?.Name.ToString()
                     cell_Employee.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Employee)
 
@@ -147,7 +147,7 @@ Public Class DayReport
                     row.Cells.Add(cell_Overtime)
 
                     Dim cell_Status As New Common.Reports.Cell
-                    cell_Status.Value = item.Status.Name.ToString()
+                    cell_Status.Value = item.Status?.Name.ToString()
                     cell_Status.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Status)
 
@@ -157,12 +157,12 @@ Public Class DayReport
                     row.Cells.Add(cell_Value)
 
                     Dim cell_WeekDay As New Common.Reports.Cell
-                    cell_WeekDay.Value = item.WeekDay.Name.ToString()
+                    cell_WeekDay.Value = item.WeekDay?.Name.ToString()
                     cell_WeekDay.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_WeekDay)
 
                     Dim cell_Week As New Common.Reports.Cell
-                    cell_Week.Value = item.Week.Name.ToString()
+                    cell_Week.Value = item.Week?.Name.ToString()
                     cell_Week.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Week)
 
