@@ -119,7 +119,7 @@ Public Class DistrictReport
                     row.Cells.Add(cell_Name)
 
                     Dim cell_ShortName As New Common.Reports.Cell
-                    cell_ShortName.Value = item.ShortName.ToString()
+                    cell_ShortName.Value = If(item.ShortName Is Nothing, String.Empty, item.ShortName.ToString())
                     cell_ShortName.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_ShortName)
 
@@ -129,7 +129,7 @@ Public Class DistrictReport
                     row.Cells.Add(cell_DistrictID)
 
                     Dim cell_Country As New Common.Reports.Cell
-                    cell_Country.Value = item.Country.Name.ToString()
+                    cell_Country.Value = If(item.Country Is Nothing OrElse item.Country.Name Is Nothing, String.Empty, item.Country.Name.ToString())
                     cell_Country.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Country)
 
