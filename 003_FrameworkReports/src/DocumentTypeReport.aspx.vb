@@ -108,7 +108,7 @@ Public Class DocumentTypeReport
                     item = items.Item(index)
 
                     Dim cell_Name As New Common.Reports.Cell
-                    cell_Name.Value = item.Name.ToString()
+                    cell_Name.Value = If(item.Name Is Nothing, String.Empty, item.Name.ToString())
                     cell_Name.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Name)
 
@@ -118,12 +118,12 @@ Public Class DocumentTypeReport
                     row.Cells.Add(cell_DocumentTypeID)
 
                     Dim cell_Description As New Common.Reports.Cell
-                    cell_Description.Value = item.Description.ToString()
+                    cell_Description.Value = If(item.Description Is Nothing, String.Empty, item.Description.ToString())
                     cell_Description.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Description)
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 m_Table.Rows.Add(row)
