@@ -120,7 +120,7 @@ Public Class GenderTypeReport
                     oRow.Cells.Add(col1)
                     
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 m_Table.Rows.Add(oRow)
