@@ -119,7 +119,8 @@ Public Class LaborerReport
           r.Cells.Add(cLaborerID)
 
         Catch ex
-          ' Do nothing
+          ' Pass the error on to be reported
+          Throw
         End Try
 
         'Add the row to the table
