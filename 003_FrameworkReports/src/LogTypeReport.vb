@@ -91,7 +91,7 @@ Public Class LogTypeReport
 						_LogType = _LogTypeList(_Rowcount)
 
 						_NameCell = New Cell
-						_NameCell.Value = _LogType.Name.ToString
+						_NameCell.Value = If(_LogType.Name Is Nothing, String.Empty, _LogType.Name.ToString)
 						_NameCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_NameCell)
 
