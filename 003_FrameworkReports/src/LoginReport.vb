@@ -146,7 +146,7 @@ Public Class LoginReport
           r.Cells.Add(cLogin)
 
           cAnswer = New Cell
-          cAnswer.Value = oLogin.Answer.ToString
+          cAnswer.Value = "********"
           cAnswer.CellType = CellTypeEnum.String
           r.Cells.Add(cAnswer)
 
@@ -156,17 +156,17 @@ Public Class LoginReport
           r.Cells.Add(cIsReset)
 
           cPassword = New Cell
-          cPassword.Value = oLogin.Password.ToString
+          cPassword.Value = "********"
           cPassword.CellType = CellTypeEnum.String
           r.Cells.Add(cPassword)
 
           cQuestion = New Cell
-          cQuestion.Value = oLogin.Question.ToString
+          cQuestion.Value = If(oLogin.Question Is Nothing, "", oLogin.Question.ToString)
           cQuestion.CellType = CellTypeEnum.String
           r.Cells.Add(cQuestion)
 
           cUser = New Cell
-          cUser.Value = oLogin.User.Name.ToString
+          cUser.Value = If(oLogin.User Is Nothing OrElse oLogin.User.Name Is Nothing, "", oLogin.User.Name.ToString)
           cUser.CellType = CellTypeEnum.String
           r.Cells.Add(cUser)
 
