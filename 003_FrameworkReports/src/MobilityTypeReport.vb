@@ -91,7 +91,7 @@ Public Class MobilityTypeReport
                         _MobilityType = _mobilitytypeList(_rowCount)
 
                         _NameCell = New Cell
-                        _NameCell.Value = _MobilityType.Name.ToString
+                        _NameCell.Value = _MobilityType.Name & String.Empty
                         _NameCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NameCell)
 
@@ -101,7 +101,7 @@ Public Class MobilityTypeReport
                         _MobilityTypeIDCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_MobilityTypeIDCell)
                     Catch _Ex As Exception
-
+                        Throw
                     End Try
 
                     m_Table.Rows.Add(_Row)
