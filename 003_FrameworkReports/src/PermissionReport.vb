@@ -157,7 +157,7 @@ Public Class PermissionReport
                         _AllowUpdateCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_AllowUpdateCell)
                     Catch _Ex As Exception
-
+                        Throw
                     End Try
 
                     m_Table.Rows.Add(_Row)
