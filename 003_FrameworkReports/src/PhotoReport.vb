@@ -103,7 +103,7 @@ Public Class PhotoReport
                         _Row.Cells.Add(_PhotoIDCell)
 
                         _EmployeeCell = New Cell
-                        _EmployeeCell.Value = _Photo.Employee.Name.ToString
+                        _EmployeeCell.Value = _Photo.Employee?.Name.ToString
                         _EmployeeCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_EmployeeCell)
 
