@@ -101,7 +101,7 @@ Public Class PlanReport
 						_PlanIDCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_PlanIDCell)
 					Catch _Ex As Exception
-
+						Throw
 
 					End Try
 
