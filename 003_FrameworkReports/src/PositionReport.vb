@@ -116,7 +116,7 @@ Public Class PositionReport
 						_Position = _positionList(_Rowcount)
 
 						_NameCell = New Cell
-						_NameCell.Value = _Position.Name.ToString
+						_NameCell.Value = If(_Position.Name Is Nothing, "", _Position.Name.ToString)
 						_NameCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_NameCell)
 
@@ -132,7 +132,7 @@ Public Class PositionReport
 						_Row.Cells.Add(_BaseSalaryCell)
 
 						_DescriptionCell = New Cell
-						_DescriptionCell.Value = _Position.Description.ToString
+						_DescriptionCell.Value = If(_Position.Description Is Nothing, "", _Position.Description.ToString)
 						_DescriptionCell.CellType = CellTypeEnum.String
 						_Row.Cells.Add(_DescriptionCell)
 
