@@ -98,7 +98,7 @@ Public Class ReferenceReport
                         _Reference = _referenceList(_rowCount)
 
                         _NameCell = New Cell
-                        _NameCell.Value = _Reference.Name.ToString
+                        _NameCell.Value = If(_Reference.Name, String.Empty).ToString
                         _NameCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NameCell)
 
@@ -108,7 +108,7 @@ Public Class ReferenceReport
                         _Row.Cells.Add(_ReferenceIDCell)
 
                         _NotesCell = New Cell
-                        _NotesCell.Value = _Reference.Notes.ToString
+                        _NotesCell.Value = If(_Reference.Notes, String.Empty).ToString
                         _NotesCell.CellType = CellTypeEnum.String
                         _Row.Cells.Add(_NotesCell)
 
