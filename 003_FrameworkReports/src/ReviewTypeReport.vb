@@ -65,7 +65,7 @@ Public Class ReviewTypeReport
                         row.Cells.Add(cellreviewtype)
 
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                     m_Table.Rows.Add(row)
