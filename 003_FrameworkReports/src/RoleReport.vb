@@ -65,7 +65,7 @@ Public Class RoleReport
                         row.Cells.Add(cellrole)
 
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                     m_Table.Rows.Add(row)
