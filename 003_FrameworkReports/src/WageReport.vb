@@ -161,7 +161,7 @@ Public Class WageReport
 
                     wRow = New Common.Reports.Row(wCount)
 
-                    ' If any read fails, such as Employee or WageType being Nothing, the remaining
+                    ' If any read fails, such as a lookup of Employee or WageType, the remaining
                     ' cells are skipped. The row is still added below, shorter than twelve cells.
                     Try
                         wBusinessObject = wBusinessObjects.Item(wCount)
@@ -186,9 +186,9 @@ Public Class WageReport
                         wRow.Cells.Add(wWageCell)
 
                         wEmployeeCell = New Common.Reports.Cell
-                        ' Related objects contribute their Name. Employee and WageType must be set
-                        ' for the row to get past these cells.
-                        wEmployeeCell.Value = wBusinessObject.Employee.Name.ToString
+                        ' Related objects contribute their Name. An Employee or WageType that is not
+                        ' set leaves its cell empty.
+                        wEmployeeCell.Value = wBusinessObject.Employee?.Name.ToString
                         wEmployeeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wEmployeeCell)
 
@@ -228,7 +228,7 @@ Public Class WageReport
                         wRow.Cells.Add(wValueCell)
 
                         wWageTypeCell = New Common.Reports.Cell
-                        wWageTypeCell.Value = wBusinessObject.WageType.Name.ToString
+                        wWageTypeCell.Value = wBusinessObject.WageType?.Name.ToString
                         wWageTypeCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wWageTypeCell)
                     Catch ex As Exception
