@@ -62,7 +62,7 @@ Public Class WageTypeReport
                 Try
                     _Item = ls(_Cnt)
                     _Cell = New Cell
-                    _Cell.Value = _Item.Name.ToString
+                    _Cell.Value = If(_Item.Name Is Nothing, "", _Item.Name.ToString)
                     _Cell.CellType = CellTypeEnum.String
                     _Row.Cells.Add(_Cell)
                     _Cell1 = New Cell
@@ -70,7 +70,7 @@ Public Class WageTypeReport
                     _Cell1.CellType = CellTypeEnum.String
                     _Row.Cells.Add(_Cell1)
                     _Cell2 = New Cell
-                    _Cell2.Value = _Item.Description.ToString
+                    _Cell2.Value = If(_Item.Description Is Nothing, "", _Item.Description.ToString)
                     _Cell2.CellType = CellTypeEnum.String
                     _Row.Cells.Add(_Cell2)
                 Catch ex As Exception
