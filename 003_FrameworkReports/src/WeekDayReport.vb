@@ -56,7 +56,7 @@ Public Class WeekDayReport
                 Try
                     _Item = ls(_Cnt)
                     _Cell = New Cell
-                    _Cell.Value = _Item.Name.ToString
+                    _Cell.Value = If(_Item.Name Is Nothing, String.Empty, _Item.Name.ToString)
                     _Cell.CellType = CellTypeEnum.String
                     _Row.Cells.Add(_Cell)
                     _Cell1 = New Cell
