@@ -84,6 +84,7 @@ Public Class WeekReport
                     _Cell2.CellType = CellTypeEnum.String
                     _Row.Cells.Add(_Cell2)
                 Catch ex As Exception
+                    Throw
                 End Try
                 m_Table.Rows.Add(_Row)
                 oProgress.ShowStatus("Adding rows... (" & _Cnt.ToString & ") Row(s) added", False)
