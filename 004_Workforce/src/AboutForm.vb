@@ -62,8 +62,8 @@ Friend NotInheritable Class AboutForm
             If ReadRegistryData("SOFTWARE\Microsoft\Shared Tools\MSInfo", "Path", strPath) Then
                 strCommand = "msinfo32.exe"
             ElseIf ReadRegistryData("SOFTWARE\Microsoft\Shared Tools Location", "MSINFO", strPath) Then
-                strPath = strPath & "MSINO32.exe"
-                strCommand = """MSINO32.exe"""
+                strPath = strPath & "MSINFO32.exe"
+                strCommand = """MSINFO32.exe"""
             Else
                 strCommand = "msinfo32.exe"
             End If
@@ -91,8 +91,9 @@ Friend NotInheritable Class AboutForm
     Private Function ReadRegistryData(ByVal location As String, ByVal item As String, ByRef Result As String) As Boolean
         Dim Key As RegistryKey = Registry.LocalMachine
         Try
-            Dim currentKey As RegistryKey = Key.OpenSubKey(location)
-            Result = currentKey.GetValue(item, ChrW(0)).ToString
+            Using currentKey As RegistryKey = Key.OpenSubKey(location)
+                Result = currentKey.GetValue(item, String.Empty).ToString
+            End Using
         Catch ex As Exception
             Console.WriteLine("Exception: " & ex.Message.ToString)
         End Try
