@@ -50,8 +50,8 @@ Partial Class AccountDetailView
 #Region " Saving "
 
     ''' <summary>
-    ''' Copies the editor values into Account before validation completes. Cancel is never set, so
-    ''' this handler does not block the save.
+    ''' Copies the editor values into Account before validation completes. Cancel is set only when
+    ''' an editor value cannot be read, which blocks the save.
     ''' </summary>
     Private Sub Saving(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.AccountValidating
         Try
@@ -73,6 +73,7 @@ Partial Class AccountDetailView
             Account.Number = NumberEditor.Text
             Account.OpeningBalance = OpeningBalanceEditor.Value
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -142,6 +143,7 @@ Partial Class AccountDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
