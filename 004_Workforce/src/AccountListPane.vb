@@ -27,14 +27,14 @@ Partial Friend NotInheritable Class AccountListPane
     End Sub
     Public Sub RefreshWithWaitCursor()
         Me.Cursor = Cursors.WaitCursor
-        ' BeginInvoke runs the load on a later message, so Setup wires the handlers first and the
-        ' cursor is restored before the query runs.
+        ' BeginInvoke runs the load on a later message, so Setup wires the handlers first and
+        ' RefreshList restores the cursor after the query runs.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         Setup()
-        Me.Cursor = Cursors.Default
     End Sub
     Private Sub RefreshList()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
     Public Overrides Sub Databind(ByVal id As Object)
 
@@ -49,7 +49,11 @@ Partial Friend NotInheritable Class AccountListPane
 
     End Sub
     Private Sub AfterDatabind()
-        m_filter = Database.Columns.Account.Deleted & "=0 and " & m_filter
+        If (m_filter.Length > 0) Then
+            m_filter = Database.Columns.Account.Deleted & "=0 and " & m_filter
+        Else
+            m_filter = Database.Columns.Account.Deleted & "=0"
+        End If
         Refresh()
     End Sub
     ''' <summary>
@@ -79,6 +83,7 @@ Partial Friend NotInheritable Class AccountListPane
             table = dbAccount.GetAccountTableWhere(filter)
             Me.AccountList.DataBind(table)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub Setup()
@@ -149,6 +154,7 @@ Partial Friend NotInheritable Class AccountListPane
             End If
             Dim child As New AccountForm(new_object)
             child.ShowDialog()
+            child.Dispose()
             ' The list is refreshed whether the dialog was saved or cancelled.
             Me.Refresh()
         Catch ex As Exception
@@ -165,6 +171,7 @@ Partial Friend NotInheritable Class AccountListPane
             Dim child As New AccountForm(New Account(account))
 
             child.ShowDialog()
+            child.Dispose()
             Me.Refresh()
             With Me.AccountList
                 .Rows(0).Selected = False
