@@ -71,11 +71,11 @@ Friend NotInheritable Class AccountTypeDetailView
   End Sub
 
   Private Sub Saving(ByVal sender As Object, ByVal e As CancelEventArgs)
-    ' Never sets e.Cancel, so a failed name assignment does not stop validation.
+    ' Sets e.Cancel when the name assignment fails, so validation stops.
     Try
       AccountType.Name = AccountTypeNameEditor1.Text
     Catch ex As Exception
-
+      e.Cancel = True
     End Try
   End Sub
 #End Region
@@ -118,7 +118,7 @@ Friend NotInheritable Class AccountTypeDetailView
       frp.SetSource(Me.AccountType.ToString)
       frp.PrintReport()
     Catch ex As Exception
-
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
@@ -132,7 +132,7 @@ Friend NotInheritable Class AccountTypeDetailView
 
       MyBase.Delete()
     Catch ex As Exception
-
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
