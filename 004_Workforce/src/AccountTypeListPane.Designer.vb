@@ -23,6 +23,7 @@ Partial Class AccountTypeListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
