@@ -34,7 +34,6 @@ Partial Friend NotInheritable Class AccountTypeListPane
     End Sub
 
     Private Sub Sort()
-        mFilter = " Order By " & mFilter
         RefreshList()
     End Sub
 
@@ -64,6 +63,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
             dt = facade.GetAccountTypeTableWhere(criteria)
             Me.AccountTypeGrid.DataBind(dt)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
 
         End Try
 
@@ -104,6 +104,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
                     Dim at As Schema.AccountTypeRow = CType(Me.AccountTypeGrid.SelectedRows(i).Tag, Schema.AccountTypeRow)
                     s.DeleteAccountType(at.AccountTypeID)
                 Catch ex As Exception
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -137,8 +138,9 @@ Partial Friend NotInheritable Class AccountTypeListPane
     Public Overrides Sub CreateNew()
         Try
             Dim s As New Common.Business.AccountType
-            Dim f As New AccountTypeForm(s)
-            f.ShowDialog()
+            Using f As New AccountTypeForm(s)
+                f.ShowDialog()
+            End Using
             Refresh()
         Catch ex As Exception
 
@@ -154,6 +156,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
             s = CType(Me.AccountTypeGrid.SelectedRows(0).Tag, Schema.AccountTypeRow)
             f = New AccountTypeForm(New Common.Business.AccountType(s))
             f.ShowDialog()
+            f.Dispose()
             Refresh()
             With Me.AccountTypeGrid
                 .Rows(0).Selected = False
