@@ -90,6 +90,7 @@ Partial Friend NotInheritable Class AccrualDetailView
             InitBalance()
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -181,11 +182,13 @@ Partial Friend NotInheritable Class AccrualDetailView
             If _Account Is Nothing Then Return
             labAllowed.Text = CStr(0)
             labBalance.Text = CStr(0)
+            labTaken.Text = CStr(0)
+            labBalance.ForeColor = Color.Black
 
             Dim facade As New Database.AnnualFacade
             ' The lookup takes the first annual row for this employee and account. When none
-            ' exists, indexing throws, the catch ends the update, and allowed and balance keep the
-            ' zeros set just above.
+            ' exists, indexing throws, the catch ends the update, and allowed, taken and balance
+            ' keep the zeros set just above.
             Dim annual As Common.Business.Annual = facade.GetAnnualListWhere(Database.Columns.Annual.EmployeeIDColumn & "=" & _Employee.EmployeeID.ToString & " AND " & Database.Columns.Annual.AccountIDColumn & "=" & _Account.AccountID.ToString)(0)
 
             Dim Allowed As Double = annual.Value
@@ -239,6 +242,7 @@ Partial Friend NotInheritable Class AccrualDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
