@@ -35,6 +35,7 @@ Partial Class AccrualListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -104,8 +105,8 @@ Partial Class AccrualListPane
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
