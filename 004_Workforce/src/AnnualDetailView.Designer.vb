@@ -20,6 +20,7 @@ Partial Class AnnualDetailView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
