@@ -20,6 +20,7 @@ Friend Class AnnualRateDialog
         Try
             AccountIDEditor1.DataBind()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Load Accounts", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
@@ -63,8 +64,10 @@ Friend Class AnnualRateDialog
             System.Windows.Forms.Application.DoEvents()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Modify Annual", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         Finally
+            If pg IsNot Nothing Then pg.Dispose()
             pg = Nothing
             Me.Cursor = Cursors.Default
         End Try
