@@ -8,6 +8,7 @@ Partial Class ApplicantDetailView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
