@@ -21,6 +21,7 @@ Partial NotInheritable Class ApplicantEmployeeView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer
