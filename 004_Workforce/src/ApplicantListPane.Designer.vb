@@ -48,6 +48,7 @@ Partial Class ApplicantListPane
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -126,8 +127,8 @@ Partial Class ApplicantListPane
         Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
         Me.cmiSelectAll.Text = "Select All"
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
