@@ -70,7 +70,14 @@ End Class
 Friend Class HideSplashTask
     Inherits StartupTask
     Public Overrides Sub Execute()
-        Dim frm As New NoticeForm
+        Dim frm As NoticeForm = Nothing
+        For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms
+            If TypeOf f Is NoticeForm Then
+                frm = DirectCast(f, NoticeForm)
+                Exit For
+            End If
+        Next
+        If frm Is Nothing Then Return
         frm.Hide()
         frm.Close()
 
