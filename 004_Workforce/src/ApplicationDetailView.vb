@@ -232,6 +232,7 @@ Friend NotInheritable Class ApplicationDetailView
         Try
             Dim frm As New ApplicantForm
             frm.ShowDialog()
+            frm.Dispose()
             ' Rebinding after the dialog lets a newly added applicant appear in the list.
             ApplicantEditor.DataBind(Application)
         Catch ex As Exception
@@ -245,6 +246,7 @@ Friend NotInheritable Class ApplicationDetailView
         Try
             Dim frm As New DepartmentForm
             frm.ShowDialog()
+            frm.Dispose()
             ApplicationDepartmentIDEditor1.DataBind(Application)
         Catch ex As Exception
         End Try
@@ -256,6 +258,7 @@ Friend NotInheritable Class ApplicationDetailView
         Try
             Dim frm As New PositionForm
             frm.ShowDialog()
+            frm.Dispose()
             PositionEditor.DataBind(Application)
         Catch ex As Exception
         End Try
