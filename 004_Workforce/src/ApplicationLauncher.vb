@@ -40,8 +40,9 @@ Friend NotInheritable Class ApplicationLauncher
             ApplicationLauncher.Application_ThreadException(sehEx)
         End Try
     Catch e As Exception
-        ' Any exception other than SEHException ends the process with no report.
+        ' Any exception other than SEHException is reported, except a cancelled sign-in, then the process ends.
         Application.DoEvents()
+        If Not TypeOf e Is ValidationException Then ApplicationLauncher.Application_ThreadException(Nothing, New Threading.ThreadExceptionEventArgs(e))
         End
     End Try
 
@@ -51,10 +52,11 @@ Friend NotInheritable Class ApplicationLauncher
         ' Exception Window
         Dim eventWindow As New ErrorReportForm(e.Exception)
         Dim dr As DialogResult = eventWindow.ShowDialog()
+        eventWindow.Dispose()
 
         ' Set after the dialog closes and whatever the choice, so the text is on the clipboard for
         ' the mail body.
-        System.Windows.Forms.Clipboard.SetText(e.Exception.ToString(), TextDataFormat.Rtf)
+        System.Windows.Forms.Clipboard.SetText(e.Exception.ToString(), TextDataFormat.UnicodeText)
 
         ' Check response
         Select Case dr
@@ -79,8 +81,9 @@ Friend NotInheritable Class ApplicationLauncher
         Dim shownException As Exception = If(e.InnerException, e)
         Dim eventWindow As New ErrorReportForm(shownException)
         Dim dr As DialogResult = eventWindow.ShowDialog()
+        eventWindow.Dispose()
 
-        System.Windows.Forms.Clipboard.SetText(shownException.ToString(), TextDataFormat.Rtf)
+        System.Windows.Forms.Clipboard.SetText(shownException.ToString(), TextDataFormat.UnicodeText)
 
         Select Case dr
             Case DialogResult.Ignore
