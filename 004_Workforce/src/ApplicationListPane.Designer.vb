@@ -7,6 +7,7 @@ Partial Class ApplicationListPane
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Friend WithEvents ApplicationList As Common.OutlookGrid
@@ -95,8 +96,8 @@ Partial Class ApplicationListPane
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
