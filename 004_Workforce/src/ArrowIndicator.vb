@@ -53,7 +53,19 @@ Partial Friend NotInheritable Class ArrowIndicator
         Return Nothing
     End Function
 
+    Private Shared Sub DisposeIfSet(ByVal item As IDisposable)
+        If item IsNot Nothing Then item.Dispose()
+    End Sub
+
     Private Sub CreateArrowPath()
+        DisposeIfSet(_arrowPath)
+        DisposeIfSet(_shadowLoopPath)
+        DisposeIfSet(_shadowLoopRegion)
+        DisposeIfSet(_gradientBrush)
+        DisposeIfSet(_pnlTopRightPen)
+        DisposeIfSet(_pnlBottomLeftPen)
+        DisposeIfSet(_disableLinearGradientBrush)
+        DisposeIfSet(_gradientBrush2)
         _arrowPath = CreateArrowPath(ClientRectangle, ArrangeDirection.Down)
 
         ' The same outline, offset 3 pixels right and down, is the drop shadow.
@@ -61,6 +73,7 @@ Partial Friend NotInheritable Class ArrowIndicator
             New Rectangle(3, 3, _
                 ClientRectangle.Width, ClientRectangle.Height), ArrangeDirection.Down)
         _shadowLoopRegion = New Region(_shadowLoopPath)
+        _shadowLoopRegion.Xor(_arrowPath)
 
         _gradientBrush = New Drawing2D.PathGradientBrush(_shadowLoopPath)
         _gradientBrush.CenterColor = _
@@ -91,17 +104,20 @@ Partial Friend NotInheritable Class ArrowIndicator
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
         pe.Graphics.SmoothingMode = _smoothingMode
         If Enabled Then
-            _shadowLoopRegion.Xor(_arrowPath)
             pe.Graphics.FillRegion(_gradientBrush, _shadowLoopRegion)
             pe.Graphics.FillPath(_gradientBrush2, _arrowPath)
             ' Fading light strokes inside the shaft and head form a highlight. Alpha drops 200,
             ' 150, 100 moving away from the edge.
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(200, Color.LightGray)), 6, 1, 6, 7)
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(150, Color.LightGray)), 7, 1, 7, 8)
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(100, Color.LightGray)), 8, 1, 8, 9)
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(200, Color.LightGray)), 1, 7, 5, 7)
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(150, Color.LightGray)), 1, 8, 6, 8)
-            pe.Graphics.DrawLine(New Pen(Color.FromArgb(100, Color.LightGray)), 2, 9, 7, 9)
+            Using p200 As New Pen(Color.FromArgb(200, Color.LightGray)), _
+                  p150 As New Pen(Color.FromArgb(150, Color.LightGray)), _
+                  p100 As New Pen(Color.FromArgb(100, Color.LightGray))
+                pe.Graphics.DrawLine(p200, 6, 1, 6, 7)
+                pe.Graphics.DrawLine(p150, 7, 1, 7, 8)
+                pe.Graphics.DrawLine(p100, 8, 1, 8, 9)
+                pe.Graphics.DrawLine(p200, 1, 7, 5, 7)
+                pe.Graphics.DrawLine(p150, 1, 8, 6, 8)
+                pe.Graphics.DrawLine(p100, 2, 9, 7, 9)
+            End Using
             pe.Graphics.DrawPath(_pnlTopRightPen, _arrowPath)
         Else
             ' The disabled state skips shadow and highlight and uses the flat diagonal gradient
