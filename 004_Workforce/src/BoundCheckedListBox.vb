@@ -31,9 +31,10 @@ Friend NotInheritable Class BoundCheckedListBox
 
     Private Sub refreshItem()
 
+        ' The allow-changes flag is forced on while the items are rebuilt, then put back.
+        Dim tmpNeedRefreshItem As Boolean = needRefreshItem
+
         Try
-            ' The allow-changes flag is forced on while the items are rebuilt, then put back.
-            Dim tmpNeedRefreshItem As Boolean = needRefreshItem
 
             If (needRefreshItem = False) Then
                 needRefreshItem = True
@@ -47,9 +48,9 @@ Friend NotInheritable Class BoundCheckedListBox
                 Me.Items.Add(m_dtTable.DefaultView(index), False)
             Next
 
-            needRefreshItem = tmpNeedRefreshItem
-
         Catch ex As Exception
+        Finally
+            needRefreshItem = tmpNeedRefreshItem
         End Try
     End Sub
 
