@@ -149,6 +149,9 @@ Friend NotInheritable Class BoundListView
                     AddHandler newManager.MetaDataChanged, AddressOf Me.OnMetaDataChanged
                     AddHandler newManager.PositionChanged, AddressOf Me.OnPositionChanged
                     AddHandler newManager.ItemChanged, AddressOf Me.OnItemChanged
+                Else
+                    Me.Items.Clear()
+                    Me.Columns.Clear()
                 End If
             End If
             If Not (newItemsSource Is Me.itemsSource) Then
@@ -170,6 +173,22 @@ Friend NotInheritable Class BoundListView
                 Me.UpdateItems()
             End If
         End If
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (Me.dataManager Is Nothing) Then
+                RemoveHandler Me.dataManager.MetaDataChanged, AddressOf Me.OnMetaDataChanged
+                RemoveHandler Me.dataManager.PositionChanged, AddressOf Me.OnPositionChanged
+                RemoveHandler Me.dataManager.ItemChanged, AddressOf Me.OnItemChanged
+                Me.dataManager = Nothing
+            End If
+            If Not (Me.itemsSource Is Nothing) Then
+                RemoveHandler Me.itemsSource.ListChanged, AddressOf Me.OnListChanged
+                Me.itemsSource = Nothing
+            End If
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Private Sub UpdateColumns()
@@ -213,8 +232,13 @@ Friend NotInheritable Class BoundListView
         Dim cells(Me.itemProperties.Count - 1) As String
         Dim index As Integer
         For index = 0 To cells.Length - 1
-            ' A property value of Nothing throws here. DBNull shows as an empty cell.
-            cells(index) = Me.itemProperties(index).GetValue(dataItem).ToString
+            ' A property value of Nothing shows as an empty cell, as does DBNull.
+            Dim value As Object = Me.itemProperties(index).GetValue(dataItem)
+            If value Is Nothing Then
+                cells(index) = String.Empty
+            Else
+                cells(index) = value.ToString
+            End If
         Next
         Return New System.Windows.Forms.ListViewItem(cells)
     End Function
@@ -281,8 +305,8 @@ Friend NotInheritable Class BoundListView
         If Not Me.updatingSelection Then
             Me.updatingSelection = True
             Me.SelectedItems.Clear()
-            ' An index at or past the row count leaves nothing selected.
-            If (Me.Items.Count > index) Then
+            ' A negative index, or one at or past the row count, leaves nothing selected.
+            If (index >= 0 AndAlso Me.Items.Count > index) Then
                 Dim item As System.Windows.Forms.ListViewItem = Me.Items.Item(index)
                 item.Selected = True
                 item.EnsureVisible()
