@@ -13,6 +13,7 @@ Partial Class CategoryEditorView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
