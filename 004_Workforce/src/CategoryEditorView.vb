@@ -75,6 +75,7 @@ Friend NotInheritable Class CategoryEditorView
             ' becomes 2 and 3.50 becomes 4.
             Category.Sequence = Convert.ToInt32(CategorySequenceEditor1.Value)
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -127,6 +128,7 @@ Friend NotInheritable Class CategoryEditorView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
