@@ -17,7 +17,7 @@ Partial Class CategoryForm
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
