@@ -48,12 +48,11 @@ Partial Friend NotInheritable Class CategoryTypeListPane
 
     Private Sub LoadDataSource()
         ' Reload's text must continue a WHERE clause. For example, "AND X" becomes "1=1 AND X".
-        tmpReload = "1=1 " & tmpReload
         ReloadList()
     End Sub
 
     Public Overrides Sub Reload(ByVal tmpWhere As String)
-        tmpReload = tmpWhere
+        tmpReload = "1=1 " & tmpWhere
         LoadDataSource()
     End Sub
 
@@ -79,6 +78,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
             Dim srcTable As Schema.CategoryTypeTable = cats.GetCategoryTypeTableWhere(sWhere)
             CategoryTypeList.DataBind(srcTable)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -162,6 +162,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
             Dim mCategoryType As New CategoryTypeForm(newCategoryType)
             ' The list reloads after the dialog closes, whatever the dialog returned.
             mCategoryType.ShowDialog()
+            mCategoryType.Dispose()
             Refresh()
         Catch ex As Exception
 
@@ -176,6 +177,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
                 Dim mCategoryTypeRow As Schema.CategoryTypeRow = CategoryTypeList.SelectedRows.Item(0).Tag
                 Dim mCategoryType As New CategoryTypeForm(New Common.Business.CategoryType(mCategoryTypeRow))
                 mCategoryType.ShowDialog()
+                mCategoryType.Dispose()
                 Refresh()
 
                 With CategoryTypeList
