@@ -99,6 +99,7 @@ Friend NotInheritable Class CategoryTypeView
             mg.SetSource(Me.CategoryType.ToString)
             mg.Normalize()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
     Public Overrides Sub Print()
@@ -107,6 +108,7 @@ Friend NotInheritable Class CategoryTypeView
             mg.SetSource(Me.CategoryType.ToString)
             mg.PrintReport()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -120,6 +122,7 @@ Friend NotInheritable Class CategoryTypeView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
     End Sub
