@@ -103,6 +103,7 @@ Partial Friend NotInheritable Class ChartControl
                 value = Color.FromArgb(250, 230, 165)
             End If
             mBarColor = value
+            If bgBrush IsNot Nothing Then bgBrush.Dispose()
             bgBrush = New SolidBrush(mBarColor)
             Me.Invalidate()
         End Set
@@ -120,6 +121,7 @@ Partial Friend NotInheritable Class ChartControl
                 value = Color.Gainsboro
             End If
             mGridColor = value
+            If gridPen IsNot Nothing Then gridPen.Dispose()
             gridPen = New Pen(mGridColor)
             Me.Invalidate()
         End Set
@@ -137,6 +139,7 @@ Partial Friend NotInheritable Class ChartControl
                 value = Color.SteelBlue
             End If
             mAxisColor = value
+            If majorPen IsNot Nothing Then majorPen.Dispose()
             majorPen = New Pen(mAxisColor)
             Me.Invalidate()
         End Set
@@ -154,6 +157,7 @@ Partial Friend NotInheritable Class ChartControl
                 value = Color.DimGray
             End If
             mLabelColor = value
+            If volumeTextBrush IsNot Nothing Then volumeTextBrush.Dispose()
             volumeTextBrush = New SolidBrush(mLabelColor)
             Me.Invalidate()
         End Set
@@ -171,6 +175,7 @@ Partial Friend NotInheritable Class ChartControl
                 value = Color.Black
             End If
             mTextColor = value
+            If textBrush IsNot Nothing Then textBrush.Dispose()
             textBrush = New SolidBrush(mTextColor)
             Me.Invalidate()
         End Set
@@ -187,6 +192,14 @@ Partial Friend NotInheritable Class ChartControl
 
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
+        End If
+
+        If disposing Then
+            If bgBrush IsNot Nothing Then bgBrush.Dispose()
+            If gridPen IsNot Nothing Then gridPen.Dispose()
+            If majorPen IsNot Nothing Then majorPen.Dispose()
+            If volumeTextBrush IsNot Nothing Then volumeTextBrush.Dispose()
+            If textBrush IsNot Nothing Then textBrush.Dispose()
         End If
 
         MyBase.Dispose(disposing)
@@ -303,8 +316,8 @@ Partial Friend NotInheritable Class ChartControl
         End If
 
 
-        ' The title sits 5 px from the left, one font height plus 5 px above the Bottom value.
-        g.DrawString(Text, Me.Font, volumeTextBrush, 5, CType((Me.Bottom - 5) - Me.Font.Height, Single))
+        ' The title sits 5 px from the left, one font height plus 5 px above the bottom of the client area.
+        g.DrawString(Text, Me.Font, volumeTextBrush, 5, CType((Me.ClientSize.Height - 5) - Me.Font.Height, Single))
     End Sub
 
     ''' <summary>
