@@ -86,7 +86,12 @@ Friend NotInheritable Class ChartHostForm
             Application.DoEvents()
 
             'remove all previous charts
+            Dim oldCharts(pnlContent.Controls.Count - 1) As Control
+            pnlContent.Controls.CopyTo(oldCharts, 0)
             pnlContent.Controls.Clear()
+            For Each oldChart As Control In oldCharts
+                oldChart.Dispose()
+            Next
             ProgressBar1.Value = 1
             Me.Refresh()
 
@@ -135,6 +140,7 @@ Friend NotInheritable Class ChartHostForm
             Application.DoEvents()
 
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message)
         Finally
 
             ' Runs on every exit path, including the early Exit Try and a swallowed exception. An
