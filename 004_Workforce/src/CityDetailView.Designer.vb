@@ -8,6 +8,7 @@ Partial NotInheritable Class CityDetailView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Friend WithEvents Navigation As DevComponents.DotNetBar.ItemPanel
