@@ -10,6 +10,7 @@ Partial Class CityListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
 #Region " InitializeComponent "
