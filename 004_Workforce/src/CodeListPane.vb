@@ -29,12 +29,11 @@ Friend NotInheritable Class CodeListPane
         ' the handlers below are attached before the grid is filled.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshGrid))
         BindHandlers()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshGrid()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overloads Overrides Sub Databind(ByVal data As Object)
@@ -42,14 +41,13 @@ Friend NotInheritable Class CodeListPane
     End Sub
 
     Private Sub DataGridView()
-        ' Prepends the base filter, so a Reload condition must start with a connector, e.g. " AND
-        ' Active=1" gives "CodeID > -1 AND Active=1".
-        m_Where = "CodeID > -1" & m_Where
         RefreshGrid()
     End Sub
 
     Public Overloads Overrides Sub Reload(ByVal Where As String)
-        m_Where = Where
+        ' Prepends the base filter, so a Reload condition must start with a connector, e.g. " AND
+        ' Active=1" gives "CodeID > -1 AND Active=1".
+        m_Where = "CodeID > -1" & Where
         DataGridView()
     End Sub
 
@@ -120,6 +118,7 @@ Friend NotInheritable Class CodeListPane
                     Dim ctRow As Schema.CodeRow = CodeList.SelectedRows(i).Tag
                     ctBll.DeleteCode(ctRow.CodeID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             Refresh()
@@ -150,8 +149,9 @@ Friend NotInheritable Class CodeListPane
     Public Overloads Overrides Sub CreateNew()
         Try
             Dim ctc As New Common.Business.Code
-            Dim dlg As CodeForm = New CodeForm(ctc)
-            dlg.ShowDialog()
+            Using dlg As CodeForm = New CodeForm(ctc)
+                dlg.ShowDialog()
+            End Using
             ' Reloads whatever the dialog result.
             Refresh()
         Catch ex As Exception
@@ -166,8 +166,9 @@ Friend NotInheritable Class CodeListPane
             icdbo = CodeList.SelectedRows(0).Index
 
             Dim ctRow As Schema.CodeRow = CodeList.SelectedRows(0).Tag
-            Dim dlg As CodeForm = New CodeForm(New Common.Business.Code(ctRow))
-            dlg.ShowDialog()
+            Using dlg As CodeForm = New CodeForm(New Common.Business.Code(ctRow))
+                dlg.ShowDialog()
+            End Using
 
             Refresh()
 
