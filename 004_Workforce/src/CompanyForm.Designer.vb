@@ -17,6 +17,7 @@ Partial Friend NotInheritable Class CompanyForm
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
 
     End Sub
 
