@@ -63,7 +63,7 @@ Partial Friend NotInheritable Class CompanyListPane
                 components.Dispose()
             End If
         End If
-
+        MyBase.Dispose(disposing)
     End sub
 
 	'NOTE: The following procedure is required by the Windows Form Designer
@@ -137,8 +137,8 @@ Partial Friend NotInheritable Class CompanyListPane
     '
     'ToolStripMenuItem2
     '
-    Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-    Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+    Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+    Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
     '
     'cmiDelete
     '
