@@ -64,6 +64,7 @@ Partial Friend Class CompanySettingsView
             End If
             Me.Company.SharedDirectory = My.Settings.WorkingDirectory
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -365,6 +366,7 @@ Partial Friend Class CompanySettingsView
 
                 If (.ShowDialog() = DialogResult.OK) Then
                     Dim newDataDirectory As String = .SelectedPath
+                    Try
 
                     ' Copy the database and configuration files to the
                     ' new data directory if and only if they do not already exist
@@ -396,6 +398,9 @@ Partial Friend Class CompanySettingsView
 
                     Me.txtDatabase.Text = newDataDirectory & "\" & My.Settings.DatabaseName
                     UpdateDataDirectory()
+                    Catch ex As Exception
+                        MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
                 End If
             End With
         End Using
@@ -425,6 +430,7 @@ Partial Friend Class CompanySettingsView
                 End If
             End With
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -571,8 +577,9 @@ Partial Friend Class CompanySettingsView
         ' throws. The editor is bound again afterwards so a newly added item can appear in its
         ' list.
         Try
-            Dim frm As New CityForm
-            frm.ShowDialog()
+            Using frm As New CityForm
+                frm.ShowDialog()
+            End Using
             Me.CompanyCityIDEditor1.DataBind(Me.Company)
         Catch ex As Exception
 
@@ -583,8 +590,9 @@ Partial Friend Class CompanySettingsView
     Private Sub CompanyCountyIDEditor1_AddNewItemClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyCountyIDEditor1.AddNewItemClicked
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim frm As New CountyForm
-            frm.ShowDialog()
+            Using frm As New CountyForm
+                frm.ShowDialog()
+            End Using
             Me.CompanyCountyIDEditor1.DataBind(Me.Company)
         Catch ex As Exception
 
@@ -595,8 +603,9 @@ Partial Friend Class CompanySettingsView
     Private Sub CompanyDistrictIDEditor1_AddNewItemClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompanyDistrictIDEditor1.AddNewItemClicked
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim frm As New DistrictForm
-            frm.ShowDialog()
+            Using frm As New DistrictForm
+                frm.ShowDialog()
+            End Using
             Me.CompanyDistrictIDEditor1.DataBind(Me.Company)
         Catch ex As Exception
 
