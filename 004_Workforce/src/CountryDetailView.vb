@@ -66,10 +66,12 @@ Partial Friend NotInheritable Class CountryDetailView
                 control = panel.Controls(j)
 
                 Try
-                    ' A control that does not implement IEditorControl fails the cast and is
-                    ' skipped, so every panel's controls can be walked without type checks.
-                    CType(control, IEditorControl).DataBind(Me.Country)
+                    ' A control that does not implement IEditorControl is skipped, so every
+                    ' panel's controls can be walked without type checks.
+                    Dim editor As IEditorControl = TryCast(control, IEditorControl)
+                    If editor IsNot Nothing Then editor.DataBind(Me.Country)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
 
             Next
@@ -86,13 +88,14 @@ Partial Friend NotInheritable Class CountryDetailView
     Private Sub OnCountryValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
         Try
-            ' The fields are copied in order, and e.Cancel is never set. A setter that throws
-            ' leaves the later fields unassigned without blocking validation.
+            ' The fields are copied in order. A setter that throws leaves the later fields
+            ' unassigned and cancels validation.
             Me.Country.Code = Me.CountryCodeEditor1.Text
             Me.Country.IsActive = Me.CountryIsActiveEditor1.Checked
             Me.Country.Name = Me.CountryNameEditor1.Text
             Me.Country.ShortName = Me.CountryShortNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -149,6 +152,7 @@ Partial Friend NotInheritable Class CountryDetailView
             rpt.SetSource(Me.Country.ToString)
             rpt.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -161,6 +165,7 @@ Partial Friend NotInheritable Class CountryDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
