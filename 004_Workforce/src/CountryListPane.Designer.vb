@@ -10,6 +10,7 @@ Partial Class CountryListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -84,10 +85,10 @@ Partial Class CountryListPane
         Me.SelectAllMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllMenuItem.Text = "Select All"
         '
-        'SecondSeparator
+        'ThirdSeparator
         '
-        Me.SecondSeparator.Name = "ToolStripMenuItem2"
-        Me.SecondSeparator.Size = New System.Drawing.Size(177, 6)
+        Me.ThirdSeparator.Name = "ToolStripMenuItem2"
+        Me.ThirdSeparator.Size = New System.Drawing.Size(177, 6)
         '
         'DeleteMenuItem
         '
