@@ -43,8 +43,7 @@ Friend NotInheritable Class CountryListPane
 
     Private Sub LoadList()
 
-        ' Refresh sends Criteria as it stands, so the WHERE prefix is part of the text sent.
-        Criteria = "WHERE " & Criteria
+        ' Refresh sends Criteria as it stands; the facade writes the WHERE itself.
         RefreshText()
 
     End Sub
@@ -64,7 +63,7 @@ Friend NotInheritable Class CountryListPane
 
     ''' <summary>
     ''' This overrides Control.Refresh, so any Refresh call on this pane queries the database and
-    ''' rebinds the grid. Any exception is swallowed, and the grid keeps its previous rows.
+    ''' rebinds the grid. On any exception the error is shown, and the grid keeps its previous rows.
     ''' </summary>
     Public Overrides Sub Refresh()
 
@@ -87,6 +86,7 @@ Friend NotInheritable Class CountryListPane
             Me.CountryGrid.DataBind(dtCountry)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -196,6 +196,7 @@ Friend NotInheritable Class CountryListPane
             Refresh()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
