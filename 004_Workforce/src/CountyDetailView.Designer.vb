@@ -26,6 +26,7 @@ Partial Friend NotInheritable Class CountyDetailView
             components.Dispose()
          End If
       End If
+      MyBase.Dispose(disposing)
    End Sub
 
    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
