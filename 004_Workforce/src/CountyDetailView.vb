@@ -51,7 +51,9 @@ Partial Friend Class CountyDetailView
                ' Controls that don't implement IEditorControl make the cast throw; the empty Catch
                ' skips them and binding goes on.
                DirectCast(OneControl, IEditorControl).Databind(County)
+            Catch ex As InvalidCastException
             Catch ex As Exception
+               MessageBox.Show(ex.Message)
             End Try
          Next
       Next
@@ -97,7 +99,8 @@ Partial Friend Class CountyDetailView
          Dim Templator As New ReportDocument()
          Templator.SetSource(County.ToString)
          Templator.PrintReport()
-      Catch
+      Catch ex As Exception
+         MessageBox.Show(ex.Message)
       End Try
    End Sub
 
@@ -108,7 +111,8 @@ Partial Friend Class CountyDetailView
    Public Overrides Sub Delete()
       Try
          MyBase.Delete()
-      Catch
+      Catch ex As Exception
+         MessageBox.Show(ex.Message)
       End Try
    End Sub
 
