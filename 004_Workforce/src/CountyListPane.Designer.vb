@@ -24,6 +24,7 @@ Partial Class CountyListPane
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -102,10 +103,10 @@ Partial Class CountyListPane
         Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
         Me.cmiSelectAll.Text = "&S&elect All"
         '
-        'ToolStripMenuItem1
+        'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
