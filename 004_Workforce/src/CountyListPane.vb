@@ -28,17 +28,17 @@ Partial Friend NotInheritable Class CountyListPane
     Public Sub ShowWaitAndRefresh()
 
         Cursor = Cursors.WaitCursor
-        ' The refresh is queued to run after Load returns, so the wait cursor is already restored
-        ' when the data loads.
+        ' The refresh is queued to run after Load returns, and the wait cursor is restored
+        ' once the data loads.
         BeginInvoke(New RefreshCallback(AddressOf UpdateView))
         EventHook()
-        Cursor = Cursors.Default
 
     End Sub
 
     Private Sub UpdateView()
 
         Refresh()
+        Cursor = Cursors.Default
 
     End Sub
 
@@ -52,7 +52,9 @@ Partial Friend NotInheritable Class CountyListPane
 
         ' The prefix means an explicit clause always follows an always-true term. For example,
         ' Reload("X") gives "1 = 1 AND X".
-        mstrWhereClause = "1 = 1 AND " & mstrWhereClause
+        If mstrWhereClause.Length > 0 AndAlso Not mstrWhereClause.StartsWith("1 = 1 AND ") Then
+            mstrWhereClause = "1 = 1 AND " & mstrWhereClause
+        End If
         UpdateView()
 
     End Sub
@@ -88,6 +90,7 @@ Partial Friend NotInheritable Class CountyListPane
             CountyList.DataBind(tblCounties)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -143,6 +146,7 @@ Partial Friend NotInheritable Class CountyListPane
                     Dim drow As Schema.CountyRow = CountyList.SelectedRows(intCount).Tag
                     cf.DeleteCounty(drow.CountyID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -198,6 +202,7 @@ Partial Friend NotInheritable Class CountyListPane
             Dim dlg As New CountyForm(bo)
             ' The list reloads whether the dialog saved or was cancelled.
             dlg.ShowDialog()
+            dlg.Dispose()
             Refresh()
 
         Catch ex As Exception
@@ -217,6 +222,7 @@ Partial Friend NotInheritable Class CountyListPane
             Dim drow As Schema.CountyRow = CountyList.SelectedRows(0).Tag
             Dim dlg As New CountyForm(New Common.Business.County(drow))
             dlg.ShowDialog()
+            dlg.Dispose()
             Refresh()
 
             With CountyList
