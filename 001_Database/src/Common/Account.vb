@@ -202,7 +202,7 @@ Public Class Account
     Public Property AccountType() As AccountType
         Get
             ' With AccountTypeID at or below zero this stays Nothing, and every Get repeats the
-            ' check. With a positive ID that matches no row, Item(0) throws.
+            ' check. With a positive ID that matches no row, it stays Nothing too.
             If (m_AccountType Is Nothing) Then
                 LazyLoadAccountType()
             End If
@@ -219,7 +219,7 @@ Public Class Account
     Public Property ModifiedBy() As User
         Get
             ' Same rule as AccountType: a non-positive ModifiedByUserID yields Nothing, and an
-            ' unmatched positive ID makes Item(0) throw.
+            ' unmatched positive ID yields Nothing too.
             If (m_ModifiedBy Is Nothing) Then
                 LazyLoadModifiedBy()
             End If
@@ -394,7 +394,7 @@ Public Class Account
         If (m_AccountTypeID > 0) Then
             Dim fac As New Database.AccountTypeFacade
             Dim WhereSQL As String = "[AccountTypeID]=" & m_AccountTypeID.ToString
-            m_AccountType = fac.GetAccountTypeListWhere(WhereSQL).Item(0)
+            m_AccountType = System.Linq.Enumerable.FirstOrDefault(fac.GetAccountTypeListWhere(WhereSQL))
         End If
     End Sub
 
@@ -402,7 +402,7 @@ Public Class Account
         If (m_ModifiedByUserID > 0) Then
             Dim fac As New Database.UserFacade
             Dim WhereSQL As String = "[UserID]=" & m_ModifiedByUserID.ToString
-            m_ModifiedBy = fac.GetUserListWhere(WhereSQL).Item(0)
+            m_ModifiedBy = System.Linq.Enumerable.FirstOrDefault(fac.GetUserListWhere(WhereSQL))
         End If
     End Sub
 
