@@ -214,12 +214,12 @@ Public Class Annual
 
  #Region " LazyLoad Methods "
     Private Sub LazyLoadAccount()
-        ' Loads only for a positive ID and takes the first match. If nothing matches, the (0)
-        ' index throws ArgumentOutOfRangeException.
+        ' Loads only for a positive ID and takes the first match. If nothing matches, Account
+        ' stays Nothing.
         If m_AccountID > 0 Then
             Dim fac As New Database.AccountFacade
             Dim where As String = "[AccountID]=" + m_AccountID.ToString
-            m_Account = fac.GetAccountListWhere(where)(0)
+            m_Account = System.Linq.Enumerable.FirstOrDefault(fac.GetAccountListWhere(where))
         End If
     End Sub
 
@@ -227,7 +227,7 @@ Public Class Annual
         If m_EmployeeID > 0 Then
             Dim fac As New Database.EmployeeFacade
             Dim where As String = "[EmployeeID]=" + m_EmployeeID.ToString
-            m_Employee = fac.GetEmployeeListWhere(where)(0)
+            m_Employee = System.Linq.Enumerable.FirstOrDefault(fac.GetEmployeeListWhere(where))
         End If
     End Sub
 #End Region
