@@ -633,15 +633,15 @@ Public Class Applicant
 #Region "LazyLoad Methods"
 
     ''' <summary>
-    ''' Loads only for an ID above 0 and takes the first result. It expects at least one matching
-    ''' row, so an ID with no row fails here instead of leaving Code as Nothing.
+    ''' Loads only for an ID above 0 and takes the first result. An ID with no matching
+    ''' row leaves Code as Nothing.
     ''' </summary>
     Private Sub LazyLoadCode()
         ' Load Business Instance if corresponding FK is present
         If m_CodeID > 0 Then
             Dim facade As Database.CodeFacade = New Database.CodeFacade()
             Dim qualifier As String = "[CodeID]=" + m_CodeID.ToString()
-            m_Code = facade.GetCodeListWhere(qualifier)(0)
+            m_Code = System.Linq.Enumerable.FirstOrDefault(facade.GetCodeListWhere(qualifier))
         End If
     End Sub
 
@@ -650,7 +650,7 @@ Public Class Applicant
         If m_DistrictID > 0 Then
             Dim facade As Database.DistrictFacade = New Database.DistrictFacade()
             Dim qualifier As String = "[DistrictID]=" + m_DistrictID.ToString()
-            m_District = facade.GetDistrictListWhere(qualifier)(0)
+            m_District = System.Linq.Enumerable.FirstOrDefault(facade.GetDistrictListWhere(qualifier))
         End If
     End Sub
 
@@ -659,7 +659,7 @@ Public Class Applicant
         If m_GenderTypeID > 0 Then
             Dim facade As Database.GenderTypeFacade = New Database.GenderTypeFacade()
             Dim qualifier As String = "[GenderTypeID]=" + m_GenderTypeID.ToString()
-            m_GenderType = facade.GetGenderTypeListWhere(qualifier)(0)
+            m_GenderType = System.Linq.Enumerable.FirstOrDefault(facade.GetGenderTypeListWhere(qualifier))
         End If
     End Sub
 
@@ -668,7 +668,7 @@ Public Class Applicant
         If m_ReferenceID > 0 Then
             Dim facade As Database.ReferenceFacade = New Database.ReferenceFacade()
             Dim qualifier As String = "[ReferenceID]=" + m_ReferenceID.ToString()
-            m_Reference = facade.GetReferenceListWhere(qualifier)(0)
+            m_Reference = System.Linq.Enumerable.FirstOrDefault(facade.GetReferenceListWhere(qualifier))
         End If
     End Sub
 
@@ -677,7 +677,7 @@ Public Class Applicant
         If m_VeteranTypeID > 0 Then
             Dim facade As Database.VeteranTypeFacade = New Database.VeteranTypeFacade()
             Dim qualifier As String = "[VeteranTypeID]=" + m_VeteranTypeID.ToString()
-            m_VeteranType = facade.GetVeteranTypeListWhere(qualifier)(0)
+            m_VeteranType = System.Linq.Enumerable.FirstOrDefault(facade.GetVeteranTypeListWhere(qualifier))
         End If
     End Sub
 
