@@ -186,7 +186,7 @@ Public Class Application
         If m_ApplicantID > 0 Then
             Dim facade As Database.ApplicantFacade = New Database.ApplicantFacade()
             Dim qualifier As String = "[ApplicantID]=" + m_ApplicantID.ToString()
-            m_Applicant = facade.GetApplicantListWhere(qualifier)(0)
+            m_Applicant = System.Linq.Enumerable.FirstOrDefault(facade.GetApplicantListWhere(qualifier))
         End If
     End Sub
 
@@ -195,7 +195,7 @@ Public Class Application
         If m_DepartmentID > 0 Then
             Dim facade As Database.DepartmentFacade = New Database.DepartmentFacade()
             Dim qualifier As String = "[DepartmentID]=" + m_DepartmentID.ToString()
-            m_Department = facade.GetDepartmentListWhere(qualifier)(0)
+            m_Department = System.Linq.Enumerable.FirstOrDefault(facade.GetDepartmentListWhere(qualifier))
         End If
     End Sub
 
@@ -204,7 +204,7 @@ Public Class Application
         If m_PositionID > 0 Then
             Dim facade As Database.PositionFacade = New Database.PositionFacade()
             Dim qualifier As String = "[PositionID]=" + m_PositionID.ToString()
-            m_Position = facade.GetPositionListWhere(qualifier)(0)
+            m_Position = System.Linq.Enumerable.FirstOrDefault(facade.GetPositionListWhere(qualifier))
         End If
     End Sub
 
