@@ -226,8 +226,8 @@ Namespace Common.Business
 			If m_CategoryTypeID > 0 Then
 				Dim dao As New Database.CategoryTypeFacade
 				Dim wc As String = "[CategoryTypeID]=" + m_CategoryTypeID.ToString
-				' Takes the first match; an ID with no row throws instead of giving Nothing.
-				m_CategoryType = dao.GetCategoryTypeListWhere(wc)(0)
+				' Takes the first match; an ID with no row gives Nothing.
+				m_CategoryType = System.Linq.Enumerable.FirstOrDefault(dao.GetCategoryTypeListWhere(wc))
 			End If
 		End Sub
 
@@ -235,7 +235,7 @@ Namespace Common.Business
 			If m_ParentID > 0 Then
 				Dim dao As New Database.CategoryFacade
 				Dim wc As String = "[CategoryID]=" + m_ParentID.ToString
-				m_Parent = dao.GetCategoryListWhere(wc)(0)
+				m_Parent = System.Linq.Enumerable.FirstOrDefault(dao.GetCategoryListWhere(wc))
 			End If
 		End Sub
 
