@@ -687,7 +687,7 @@ Public Class Company
 			Dim sWhere As String = String.Empty
 			sWhere = "[DistrictID]=" & m_DistrictID.ToString
 			' Takes the first row of the result, which the ID filter narrows to the matching key.
-			m_District = db.GetDistrictListWhere(sWhere)(0)
+			m_District = System.Linq.Enumerable.FirstOrDefault(db.GetDistrictListWhere(sWhere))
 		End If
 	End Sub
 	Private Sub LazyLoadCity()
@@ -695,7 +695,7 @@ Public Class Company
 			Dim db As New Database.CityFacade
 			Dim sWhere As String = String.Empty
 			sWhere = "[CityID]=" & m_CityID.ToString
-			m_City = db.GetCityListWhere(sWhere)(0)
+			m_City = System.Linq.Enumerable.FirstOrDefault(db.GetCityListWhere(sWhere))
 		End If
 	End Sub
 	Private Sub LazyLoadCounty()
@@ -703,7 +703,7 @@ Public Class Company
 			Dim db As New Database.CountyFacade
 			Dim sWhere As String = String.Empty
 			sWhere = "[CountyID]=" & m_CountyID.ToString
-			m_County = db.GetCountyListWhere(sWhere)(0)
+			m_County = System.Linq.Enumerable.FirstOrDefault(db.GetCountyListWhere(sWhere))
 		End If
 	End Sub
 	Private Sub LazyLoadFirstDayOfWeek()
@@ -712,7 +712,7 @@ Public Class Company
 			Dim sWhere As String = String.Empty
 			sWhere = "[WeekDayID]=" & m_FirstDayOfWeekDayID.ToString
 			' The week day is looked up by WeekDayID with the value stored in FirstDayOfWeekDayID.
-			m_FirstDayOfWeek = db.GetWeekDayListWhere(sWhere)(0)
+			m_FirstDayOfWeek = System.Linq.Enumerable.FirstOrDefault(db.GetWeekDayListWhere(sWhere))
 		End If
 	End Sub
 	Private Sub LazyLoadRestoredBy()
@@ -720,7 +720,7 @@ Public Class Company
 			Dim db As New Database.UserFacade
 			Dim sWhere As String = String.Empty
 			sWhere = "[UserID]=" & m_RestoredByUserID.ToString
-			m_RestoredBy = db.GetUserListWhere(sWhere)(0)
+			m_RestoredBy = System.Linq.Enumerable.FirstOrDefault(db.GetUserListWhere(sWhere))
 		End If
 	End Sub
 
