@@ -210,12 +210,12 @@ Namespace Common.Business
 
         #Region "Add Relationship Private Methods"
 	Private Sub LazyLoadEmployee()
-		' Loading needs at least one matching row, and the first row is taken. Indexing an empty
-		' list throws.
+		' The first matching row is taken. With no matching row the property stays
+		' Nothing.
 		If m_EmployeeID > 0 Then
 			Dim facade As EmployeeFacade = New EmployeeFacade()
 			Dim criteria As String = "[EmployeeID]=" & m_EmployeeID.ToString()
-			m_Employee = facade.GetEmployeeListWhere(criteria)(0)
+			m_Employee = System.Linq.Enumerable.FirstOrDefault(facade.GetEmployeeListWhere(criteria))
 		End If
 	End Sub
 	''' <summary>
@@ -226,21 +226,21 @@ Namespace Common.Business
 		If m_StatusID > 0 Then
 			Dim facade As StatusFacade = New StatusFacade()
 			Dim criteria As String = "[StatusID]=" & m_StatusID.ToString()
-			m_Status = facade.GetStatusListWhere(criteria)(0)
+			m_Status = System.Linq.Enumerable.FirstOrDefault(facade.GetStatusListWhere(criteria))
 		End If
 	End Sub
 	Private Sub LazyLoadWeekDay()
 		If m_WeekDayID > 0 Then
 			Dim facade As WeekDayFacade = New WeekDayFacade()
 			Dim criteria As String = "[WeekDayID]=" & m_WeekDayID.ToString()
-			m_WeekDay = facade.GetWeekDayListWhere(criteria)(0)
+			m_WeekDay = System.Linq.Enumerable.FirstOrDefault(facade.GetWeekDayListWhere(criteria))
 		End If
 	End Sub
 	Private Sub LazyLoadWeek()
 		If m_WeekID > 0 Then
 			Dim facade As WeekFacade = New WeekFacade()
 			Dim criteria As String = "[WeekID]=" & m_WeekID.ToString()
-			m_Week = facade.GetWeekListWhere(criteria)(0)
+			m_Week = System.Linq.Enumerable.FirstOrDefault(facade.GetWeekListWhere(criteria))
 		End If
 	End Sub
         #End Region
