@@ -356,7 +356,7 @@ Namespace Common.Business
 			Dim facade As LocationFacade = New LocationFacade()
 			Dim criteria As String = "[LocationID]=" & m_LocationID.ToString()
 			' Loading expects a matching row and takes the first one.
-			m_Location = facade.GetLocationListWhere(criteria)(0)
+			m_Location = System.Linq.Enumerable.FirstOrDefault(facade.GetLocationListWhere(criteria))
 		End If
 	End Sub
 	Private Sub LazyLoadParent()
@@ -364,7 +364,7 @@ Namespace Common.Business
 			Dim facade As DepartmentFacade = New DepartmentFacade()
 			Dim criteria As String = "[DepartmentID]=" & m_ParentID.ToString()
 			' The parent is looked up by DepartmentID, using this department's ParentID.
-			m_Parent = facade.GetDepartmentListWhere(criteria)(0)
+			m_Parent = System.Linq.Enumerable.FirstOrDefault(facade.GetDepartmentListWhere(criteria))
 		End If
 	End Sub
         #End Region
