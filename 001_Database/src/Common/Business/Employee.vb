@@ -1453,7 +1453,7 @@ Namespace Common.Business
                 ' Takes the first row of the lookup result, so CityID is expected to match a
                 ' stored city. The result is cached in m_City and is not refreshed when CityID
                 ' changes later.
-                m_City = p.GetCityListWhere(where_clause)(0)
+                m_City = System.Linq.Enumerable.FirstOrDefault(p.GetCityListWhere(where_clause))
             End If
         End Sub
 
@@ -1462,7 +1462,7 @@ Namespace Common.Business
             If m_CodeID > 0 Then
                 Dim p As New Database.CodeFacade
                 Dim where_clause As String = "[CodeID]=" & m_CodeID.ToString
-                m_Code = p.GetCodeListWhere(where_clause)(0)
+                m_Code = System.Linq.Enumerable.FirstOrDefault(p.GetCodeListWhere(where_clause))
             End If
         End Sub
 
@@ -1472,7 +1472,7 @@ Namespace Common.Business
                 Dim p As New Database.DepartmentFacade
                 Dim where_clause As String = "[DepartmentID]=" & m_DepartmentID.ToString
                 ' Takes the first matching department; the ID is expected to exist.
-                m_Department = p.GetDepartmentListWhere(where_clause)(0)
+                m_Department = System.Linq.Enumerable.FirstOrDefault(p.GetDepartmentListWhere(where_clause))
             End If
         End Sub
 
@@ -1481,7 +1481,7 @@ Namespace Common.Business
             If m_DistrictID > 0 Then
                 Dim p As New Database.DistrictFacade
                 Dim where_clause As String = "[DistrictID]=" & m_DistrictID.ToString
-                m_District = p.GetDistrictListWhere(where_clause)(0)
+                m_District = System.Linq.Enumerable.FirstOrDefault(p.GetDistrictListWhere(where_clause))
             End If
         End Sub
 
@@ -1491,7 +1491,7 @@ Namespace Common.Business
                 Dim p As New Database.GenderTypeFacade
                 Dim where_clause As String = "[GenderTypeID]=" & m_GenderTypeID.ToString
                 ' Runs for a new employee too, because GenderTypeID starts at 1.
-                m_GenderType = p.GetGenderTypeListWhere(where_clause)(0)
+                m_GenderType = System.Linq.Enumerable.FirstOrDefault(p.GetGenderTypeListWhere(where_clause))
             End If
         End Sub
 
@@ -1500,7 +1500,7 @@ Namespace Common.Business
             If m_LaborerID > 0 Then
                 Dim p As New Database.LaborerFacade
                 Dim where_clause As String = "[LaborerID]=" & m_LaborerID.ToString
-                m_Laborer = p.GetLaborerListWhere(where_clause)(0)
+                m_Laborer = System.Linq.Enumerable.FirstOrDefault(p.GetLaborerListWhere(where_clause))
             End If
         End Sub
 
@@ -1509,7 +1509,7 @@ Namespace Common.Business
             If m_LocationID > 0 Then
                 Dim p As New Database.LocationFacade
                 Dim where_clause As String = "[LocationID]=" & m_LocationID.ToString
-                m_Location = p.GetLocationListWhere(where_clause)(0)
+                m_Location = System.Linq.Enumerable.FirstOrDefault(p.GetLocationListWhere(where_clause))
             End If
         End Sub
 
@@ -1518,7 +1518,7 @@ Namespace Common.Business
             If m_MobilityTypeID > 0 Then
                 Dim p As New Database.MobilityTypeFacade
                 Dim where_clause As String = "[MobilityTypeID]=" & m_MobilityTypeID.ToString
-                m_MobilityType = p.GetMobilityTypeListWhere(where_clause)(0)
+                m_MobilityType = System.Linq.Enumerable.FirstOrDefault(p.GetMobilityTypeListWhere(where_clause))
             End If
         End Sub
 
@@ -1527,7 +1527,7 @@ Namespace Common.Business
             If m_PlanID > 0 Then
                 Dim p As New Database.PlanFacade
                 Dim where_clause As String = "[PlanID]=" & m_PlanID.ToString
-                m_Plan = p.GetPlanListWhere(where_clause)(0)
+                m_Plan = System.Linq.Enumerable.FirstOrDefault(p.GetPlanListWhere(where_clause))
             End If
         End Sub
 
@@ -1536,7 +1536,7 @@ Namespace Common.Business
             If m_PositionID > 0 Then
                 Dim p As New Database.PositionFacade
                 Dim where_clause As String = "[PositionID]=" & m_PositionID.ToString
-                m_Position = p.GetPositionListWhere(where_clause)(0)
+                m_Position = System.Linq.Enumerable.FirstOrDefault(p.GetPositionListWhere(where_clause))
             End If
         End Sub
 
@@ -1545,7 +1545,7 @@ Namespace Common.Business
             If m_ReferenceID > 0 Then
                 Dim p As New Database.ReferenceFacade
                 Dim where_clause As String = "[ReferenceID]=" & m_ReferenceID.ToString
-                m_Reference = p.GetReferenceListWhere(where_clause)(0)
+                m_Reference = System.Linq.Enumerable.FirstOrDefault(p.GetReferenceListWhere(where_clause))
             End If
         End Sub
 
@@ -1556,7 +1556,7 @@ Namespace Common.Business
                 Dim where_clause As String = "[StatusID]=" & m_StatusID.ToString
                 ' Takes the first matching status; this cache is separate from W4 even when both
                 ' IDs are equal.
-                m_Status = p.GetStatusListWhere(where_clause)(0)
+                m_Status = System.Linq.Enumerable.FirstOrDefault(p.GetStatusListWhere(where_clause))
             End If
         End Sub
 
@@ -1566,7 +1566,7 @@ Namespace Common.Business
                 Dim p As New Database.VeteranTypeFacade
                 Dim where_clause As String = "[VeteranTypeID]=" & m_VeteranTypeID.ToString
                 ' Runs for a new employee too, because VeteranTypeID starts at 1.
-                m_VeteranType = p.GetVeteranTypeListWhere(where_clause)(0)
+                m_VeteranType = System.Linq.Enumerable.FirstOrDefault(p.GetVeteranTypeListWhere(where_clause))
             End If
         End Sub
 
@@ -1578,7 +1578,7 @@ Namespace Common.Business
                 ' The supervisor is another Employee looked up by its EmployeeID column, using
                 ' this employee's SupervisorEmployeeID. The loaded supervisor keeps its own lazy
                 ' state, so its own Supervisor is fetched only when asked for.
-                m_Supervisor = p.GetEmployeeListWhere(where_clause)(0)
+                m_Supervisor = System.Linq.Enumerable.FirstOrDefault(p.GetEmployeeListWhere(where_clause))
             End If
         End Sub
 
@@ -1590,7 +1590,7 @@ Namespace Common.Business
                 ' W4 is a Status, read through the status lookup by the StatusID column, but keyed
                 ' by W4StatusID rather than StatusID. W4 and Status are therefore cached
                 ' separately even when both IDs are equal.
-                m_W4 = p.GetStatusListWhere(where_clause)(0)
+                m_W4 = System.Linq.Enumerable.FirstOrDefault(p.GetStatusListWhere(where_clause))
             End If
         End Sub
 
