@@ -204,8 +204,8 @@ Namespace Common.Business
                 Dim facade As New EmployeeFacade
                 ' For example, EmployeeID 15 gives "[EmployeeID]=15".
                 Dim sWhere As String = "[EmployeeID]=" & m_EmployeeID.ToString
-                ' Requires at least one matching row; only the first match is kept.
-                m_Employee = facade.GetEmployeeListWhere(sWhere)(0)
+                ' Only the first match is kept; with none, Employee stays Nothing.
+                m_Employee = System.Linq.Enumerable.FirstOrDefault(facade.GetEmployeeListWhere(sWhere))
             End If
         End Sub
 
