@@ -466,9 +466,9 @@ Namespace Common.Business
                 Dim Where As String = "[CompanyID]=" & m_CompanyID.ToString
                 colCompany = companyFacade.GetCompanyListWhere(Where)
 
-                ' Takes the first match. The facade must return at least one row, because indexing
-                ' an empty list throws ArgumentOutOfRangeException.
-                m_Company = colCompany(0)
+                ' Takes the first match. When the facade returns no row, Company stays
+                ' Nothing.
+                m_Company = System.Linq.Enumerable.FirstOrDefault(colCompany)
             End If
         End Sub
         'Lazy Load the associated object
@@ -480,7 +480,7 @@ Namespace Common.Business
                 Dim Where As String = "[CountryID]=" & m_CountryID.ToString
                 colCountry = countryFacade.GetCountryListWhere(Where)
 
-                m_Country = colCountry(0)
+                m_Country = System.Linq.Enumerable.FirstOrDefault(colCountry)
             End If
         End Sub
 
