@@ -223,9 +223,9 @@ Namespace Common.Business
             If m_EmployeeID > 0 Then
                 Dim objEmployeeFacade As New Database.EmployeeFacade
                 Dim sCriteria As String = "[EmployeeID]=" + m_EmployeeID.ToString()
-                ' Takes the first match. If no Employee has this ID, the list is empty and the
-                ' index throws ArgumentOutOfRangeException.
-                m_Employee = objEmployeeFacade.GetEmployeeListWhere(sCriteria)(0)
+                ' Takes the first match. If no Employee has this ID, the list is empty and
+                ' Employee stays Nothing.
+                m_Employee = System.Linq.Enumerable.FirstOrDefault(objEmployeeFacade.GetEmployeeListWhere(sCriteria))
             End If
         End Sub
 
