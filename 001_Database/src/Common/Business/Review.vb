@@ -304,18 +304,18 @@ Namespace Common.Business
             If m_EmployeeID > 0 Then
                 Dim db As Database.EmployeeFacade = New Database.EmployeeFacade
                 Dim where As String = "[EmployeeID]=" & m_EmployeeID.ToString
-                ' Takes the first row. If no row matches, indexing 0 throws
-                ' ArgumentOutOfRangeException out of the property getter.
-                m_Employee = db.GetEmployeeListWhere(where)(0)
+                ' Takes the first row. If no row matches, the property getter
+                ' returns Nothing.
+                m_Employee = System.Linq.Enumerable.FirstOrDefault(db.GetEmployeeListWhere(where))
             End If
         End Sub
         Private Sub LazyLoadReviewType()
             If m_ReviewTypeID > 0 Then
                 Dim db As Database.ReviewTypeFacade = New Database.ReviewTypeFacade
                 Dim where As String = "[ReviewTypeID]=" & m_ReviewTypeID.ToString
-                ' Takes the first row; an id with no matching row throws here rather than
-                ' returning Nothing.
-                m_ReviewType = db.GetReviewTypeListWhere(where)(0)
+                ' Takes the first row; an id with no matching row gives Nothing here rather than
+                ' throwing.
+                m_ReviewType = System.Linq.Enumerable.FirstOrDefault(db.GetReviewTypeListWhere(where))
             End If
         End Sub
 
