@@ -382,7 +382,7 @@ Namespace Common.Business
                 Dim dbProxy As New CountryFacade
                 Dim WhereClause As String = "[CountryID]=" & m_CountryID.ToString
                 'get matched Country
-                m_Country = dbProxy.GetCountryListWhere(WhereClause)(0)
+                m_Country = System.Linq.Enumerable.FirstOrDefault(dbProxy.GetCountryListWhere(WhereClause))
             End If
         End Sub
 #End Region
@@ -702,7 +702,7 @@ Namespace Common.Business
                 Dim dbProxy As New DocumentTypeFacade
                 Dim WhereClause As String = "[DocumentTypeID]=" & m_DocumentTypeID.ToString
                 'get matched DocumentType
-                m_DocumentType = dbProxy.GetDocumentTypeListWhere(WhereClause)(0)
+                m_DocumentType = System.Linq.Enumerable.FirstOrDefault(dbProxy.GetDocumentTypeListWhere(WhereClause))
             End If
         End Sub
         Private Sub LazyLoadEmployee()
@@ -713,7 +713,7 @@ Namespace Common.Business
                 Dim dbProxy As New EmployeeFacade
                 Dim WhereClause As String = "[EmployeeID]=" & m_EmployeeID.ToString
                 'get matched Employee
-                m_Employee = dbProxy.GetEmployeeListWhere(WhereClause)(0)
+                m_Employee = System.Linq.Enumerable.FirstOrDefault(dbProxy.GetEmployeeListWhere(WhereClause))
             End If
         End Sub
 #End Region
