@@ -346,7 +346,7 @@ Namespace Common.Business
                 Dim objStatusTypeFacade As Database.StatusTypeFacade = New Database.StatusTypeFacade
                 Dim strWhere As String = "[StatusTypeID]=" & m_StatusTypeID.ToString()
                 ' Keeps only the first row returned.
-                m_StatusType = objStatusTypeFacade.GetStatusTypeListWhere(strWhere)(0)
+                m_StatusType = System.Linq.Enumerable.FirstOrDefault(objStatusTypeFacade.GetStatusTypeListWhere(strWhere))
 
             End If
         End Sub
