@@ -180,7 +180,7 @@ Public Class Target
         If (m_EmployeeID > 0) Then
             Dim facade As New Database.EmployeeFacade()
             Dim strWhere As String = "[EmployeeID]=" + m_EmployeeID.ToString()
-            m_Employee = facade.GetEmployeeListWhere(strWhere)(0)
+            m_Employee = System.Linq.Enumerable.FirstOrDefault(facade.GetEmployeeListWhere(strWhere))
         End If
 
     End Sub
