@@ -367,7 +367,7 @@ Public Class User
         If (m_PermissionID > 0) Then
             Dim facade As New Database.PermissionFacade()
             Dim strWhere As String = "[PermissionID]=" + m_PermissionID.ToString()
-            m_Permission = facade.GetPermissionListWhere(strWhere)(0)
+            m_Permission = System.Linq.Enumerable.FirstOrDefault(facade.GetPermissionListWhere(strWhere))
         End If
 
     End Sub
@@ -376,7 +376,7 @@ Public Class User
         If (m_RoleID > 0) Then
             Dim facade As New Database.RoleFacade()
             Dim strWhere As String = "[RoleID]=" + m_RoleID.ToString()
-            m_Role = facade.GetRoleListWhere(strWhere)(0)
+            m_Role = System.Linq.Enumerable.FirstOrDefault(facade.GetRoleListWhere(strWhere))
         End If
 
     End Sub
