@@ -275,7 +275,7 @@ Namespace Common.Business
 			If m_EmployeeID > 0 Then
 				Dim f As New EmployeeFacade()
 				Dim where As String = "[EmployeeID]=" + m_EmployeeID.ToString()
-				m_Employee = f.GetEmployeeListWhere(where)(0)
+				m_Employee = System.Linq.Enumerable.FirstOrDefault(f.GetEmployeeListWhere(where))
 			End If
 		End Sub
 		
@@ -287,7 +287,7 @@ Namespace Common.Business
 			If m_WageTypeID > 0 Then
 				Dim f As New WageTypeFacade()
 				Dim where As String = "[WageTypeID]=" + m_WageTypeID.ToString()
-				m_WageType = f.GetWageTypeListWhere(where)(0)
+				m_WageType = System.Linq.Enumerable.FirstOrDefault(f.GetWageTypeListWhere(where))
 			End If
 		End Sub
 		
