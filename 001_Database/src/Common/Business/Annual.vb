@@ -112,10 +112,9 @@ Public Class Annual
     End Property
     Private m_AnnualID As Int32 = -1
     ''' <summary>
-    ''' Uses the same 271 default as Accrual, so a new Annual loads that account unless AccountID is
-    ''' set.
+    ''' A new Annual refers to no account until set, so its Account property returns Nothing.
     ''' </summary>
-    Private m_AccountID As Int32 = 271
+    Private m_AccountID As Int32 = -1
     ''' <summary>
     ''' Now is read for each instance, so each new Annual is stamped with its own construction time
     ''' in local time.
