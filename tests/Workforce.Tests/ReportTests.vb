@@ -75,4 +75,23 @@ Public Class ReportTests
         Assert.Equal(New String() {"Name", "A", "B"}, rows.ConvertAll(Function(r) r(0)).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ReportsLeaveTheCellOfARemovedRecordEmpty()
+        TestDatabase.UseFreshDatabase()
+        ' A log of a user that was removed.
+        Dim users As New Database.UserFacade()
+        Dim entry As New Log()
+        entry.UserID = users.InsertUser(New User())
+        Call New Database.LogFacade().InsertLog(entry)
+        users.DeleteUser(entry.UserID)
+        Assert.Equal(New String() {"--", "1", "--", "", "", ""}, Generate(New Framework.Reports.LogReport())(1))
+
+        ' A department whose parent was removed (the same fault in Department).
+        Dim facade As New Database.DepartmentFacade()
+        Dim head As Integer = facade.InsertDepartment(NewDepartment("Head", 0))
+        Dim sales As Integer = facade.InsertDepartment(NewDepartment("Sales", head))
+        facade.DeleteDepartment(head)
+        Assert.Equal(New String() {"Sales", sales.ToString(), "Sales office", "", ""}, Generate(New Framework.Reports.DepartmentReport())(1))
+    End Sub
+
 End Class
