@@ -153,6 +153,7 @@ Public Class AccountDAO
             sql.Append(" [AccountID]=?")
             Execute(CreateCommand(sql.ToString, AccountID))
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
