@@ -32,8 +32,7 @@ Public Class WeekDAO
 #Region " Fetch "
 
 	''' <summary>
-	''' If no row has this WeekID, dt.Rows(0) throws instead of returning Nothing, so callers must
-	''' pass an ID known to exist.
+	''' If no row has this WeekID, Nothing is returned.
 	''' </summary>
 	Public Function [GetByPrimaryKey](ByVal WeekID As Integer) As Common.Business.Week
 		Dim SQL As New StringBuilder
@@ -41,6 +40,7 @@ Public Class WeekDAO
 		SQL.Append(" [WeekID]=" & WeekID.ToString)
 		Dim dt As DataTable = AccessDb.GetDataTable(SQL.ToString)
 		Dim row As DataRow = Nothing
+		If dt.Rows.Count = 0 Then Return Nothing
 		row = dt.Rows(0)
 		Dim biz As New Common.Business.Week
 		biz.WeekID = dbUtility.NullToZero(row.Item("WeekID"))
@@ -126,15 +126,14 @@ Public Class WeekDAO
 		SQL.Append("[Name], ")
 		SQL.Append("[StartDate] ")
 		SQL.Append(") VALUES ( ")
-		' Dates go in as quoted text from DateTime.ToString in the current culture, so the stored
-		' value depends on how Jet parses that text.
-		SQL.Append("'" & biz.EndDate.ToString & "'")
+		' Dates go in as quoted invariant text, yyyy-MM-dd HH:mm:ss, whatever the current culture.
+		SQL.Append("'" & biz.EndDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 		SQL.Append(", ")
 		' Name is wrapped in double quotes and each embedded quote is doubled, e.g. Say "Hi"
 		' becomes "Say ""Hi""". Name must not be Nothing or .ToString throws.
 		SQL.Append("""" & biz.Name.ToString.Replace("""", """""") & """")
 		SQL.Append(", ")
-		SQL.Append("'" & biz.StartDate.ToString & "'")
+		SQL.Append("'" & biz.StartDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'")
 		SQL.Append(")")
 		' WeekID is left out of the column list; whatever AccessDb.Insert returns is passed
 		' through CInt and handed back.
@@ -146,9 +145,9 @@ Public Class WeekDAO
 		Dim SQL As New StringBuilder
 		SQL.Append("UPDATE [Weeks] ")
 		SQL.Append(" SET ")
-		SQL.Append(" [EndDate]=" & "'" & biz.EndDate.ToString & "', ")
+		SQL.Append(" [EndDate]=" & "'" & biz.EndDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', ")
 		SQL.Append(" [Name]=" & """" & biz.Name.ToString.Replace("""", """""") & """" & ", ")
-		SQL.Append(" [StartDate]=" & "'" & biz.StartDate.ToString & "' ")
+		SQL.Append(" [StartDate]=" & "'" & biz.StartDate.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ")
 		' Only WeekID selects the row; if no row has that ID the statement changes nothing and no
 		' error is raised here.
 		SQL.Append(" WHERE [WeekID]=" & biz.WeekID.ToString)
@@ -156,7 +155,7 @@ Public Class WeekDAO
 	End Sub
 
 	''' <summary>
-	''' Any exception is caught and discarded, so callers get no signal whether a row was removed.
+	''' Any exception is passed on to the caller, so a failed delete is not mistaken for a removed row.
 	''' </summary>
 	Public Sub Delete(ByVal WeekID As Integer)
 		Try
@@ -165,11 +164,12 @@ Public Class WeekDAO
 			SQL.Append(" [WeekID]=" & WeekID.ToString)
 			AccessDb.GetDataTable(SQL.ToString)
 		Catch ex As Exception
+			Throw
 		End Try
 	End Sub
 
 	''' <summary>
-	''' Unlike Delete, errors here reach the caller; WhereSQL follows the same verbatim rule as
+	''' As in Delete, errors here reach the caller; WhereSQL follows the same verbatim rule as
 	''' GetWeeksWhere.
 	''' </summary>
 	Public Sub DeleteWhere(ByVal WhereSQL As String)
