@@ -18,6 +18,7 @@ Public Class PositionDAO
 
     Dim dr As DataRow = Nothing
 
+    If dt.Rows.Count = 0 Then Return Nothing
     dr = dt.Rows(0)
 
     Dim biz As New Common.Business.Position
@@ -141,7 +142,7 @@ Public Class PositionDAO
     sb.Append(") VALUES ( ")
     sb.Append("'" + biz.BaseSalary.ToString() + "'")
     sb.Append(", ")
-    sb.Append("'" + biz.DateStamp.ToString() + "'")
+    sb.Append("'" + biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "'")
     sb.Append(", ")
     sb.Append("""" + biz.Description.ToString().Replace("""", """""") + """")
     sb.Append(", ")
@@ -161,7 +162,7 @@ Public Class PositionDAO
     sb.Append("UPDATE [Positions] ")
     sb.Append(" SET ")
     sb.Append(" [BaseSalary]='" + biz.BaseSalary.ToString() + "', ")
-    sb.Append(" [DateStamp]='" + biz.DateStamp.ToString() + "', ")
+    sb.Append(" [DateStamp]='" + biz.DateStamp.ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "', ")
     sb.Append(" [Description]=""" + biz.Description.ToString().Replace("""", """""") + """, ")
     sb.Append(" [Grade]='" + biz.Grade.ToString() + "', ")
     sb.Append(" [Name]=""" + biz.Name.ToString().Replace("""", """""") + """, ")
@@ -181,6 +182,7 @@ Public Class PositionDAO
       AccessDb.GetDataTable(sb.ToString())
     Catch ex As Exception
       'The relationship may be required somewhere cascading deletes is not appropriate.
+      Throw
     End Try
 
   End Sub
