@@ -20,6 +20,7 @@ Namespace Database.Access
             sb.Append(" [ReferenceID]=" & ReferenceID.ToString)
             Dim dt As DataTable = AccessDb.GetDataTable(sb.ToString())
             Dim dr As DataRow = Nothing
+            If dt.Rows.Count = 0 Then Return Nothing
             dr = dt.Rows(0)
             Dim biz As New Common.Business.Reference
             biz.ReferenceID = dbUtility.NullToZero(dr("ReferenceID"))
@@ -134,6 +135,7 @@ Namespace Database.Access
                 sb.Append(" [ReferenceID]=" & ReferenceID.ToString)
                 AccessDb.GetDataTable(sb.ToString)
             Catch ex As Exception
+                Throw
             End Try
 
         End Sub
