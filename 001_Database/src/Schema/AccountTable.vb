@@ -204,6 +204,7 @@ Public Class AccountTable
         m_AccountIDColumn.AllowDBNull = True
         m_AccountIDColumn.Caption = "Account"
         m_AccountIDColumn.DefaultValue = 0
+        MyBase.PrimaryKey = New DataColumn() {m_AccountIDColumn}
         m_AccountTypeIDColumn = New DataColumn("AccountTypeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_AccountTypeIDColumn)
         m_AccountTypeIDColumn.AllowDBNull = True
