@@ -111,6 +111,7 @@ Public Class AccountTypeTable
         ' The default applies only when a row is created without a value. The column can still
         ' hold DBNull.
         m_AccountTypeIDColumn.DefaultValue = 0
+        MyBase.PrimaryKey = New DataColumn() {m_AccountTypeIDColumn}
         m_NameColumn = New DataColumn("Name", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_NameColumn)
         m_NameColumn.AllowDBNull = True
