@@ -160,6 +160,7 @@ Public Class AccrualTable
         m_AccrualIDColumn.AllowDBNull = True
         m_AccrualIDColumn.Caption = "Accrual"
         m_AccrualIDColumn.DefaultValue = 0
+        MyBase.PrimaryKey = New DataColumn() {m_AccrualIDColumn}
         m_AccountIDColumn = New DataColumn("AccountID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_AccountIDColumn)
         m_AccountIDColumn.AllowDBNull = True
