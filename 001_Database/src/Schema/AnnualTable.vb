@@ -141,6 +141,7 @@ Public Class AnnualTable
         m_AnnualIDColumn.AllowDBNull = True
         m_AnnualIDColumn.Caption = "Annual"
         m_AnnualIDColumn.DefaultValue = 0
+        MyBase.PrimaryKey = New DataColumn() {m_AnnualIDColumn}
         m_AccountIDColumn = New DataColumn("AccountID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_AccountIDColumn)
         m_AccountIDColumn.AllowDBNull = True
