@@ -344,6 +344,7 @@ Namespace Schema
             ' Defaults fill rows made by NewApplicantRow. The value-list AddApplicantRow sets
             ' every column, so they never show there.
             Me.m_ApplicantIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_ApplicantIDColumn}
             m_Address1Column = New DataColumn("Address1", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address1Column)
             Me.m_Address1Column.AllowDBNull = True
