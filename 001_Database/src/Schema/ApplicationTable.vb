@@ -136,6 +136,7 @@ Namespace Schema
             ' Defaults fill rows made by NewApplicationRow. The value-list AddApplicationRow sets
             ' every column, so they never show there.
             Me.m_ApplicationIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_ApplicationIDColumn}
             m_ApplicantIDColumn = New DataColumn("ApplicantID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ApplicantIDColumn)
             Me.m_ApplicantIDColumn.AllowDBNull = True
