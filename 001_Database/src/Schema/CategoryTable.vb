@@ -162,6 +162,7 @@ Public Class CategoryTable
         Me.m_CategoryIDColumn.AllowDBNull = True
         Me.m_CategoryIDColumn.Caption = "Category"
         Me.m_CategoryIDColumn.DefaultValue = CType(0, Int32)
+        Me.PrimaryKey = New DataColumn() {Me.m_CategoryIDColumn}
 
         Me.m_AcronymColumn = New DataColumn("Acronym", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_AcronymColumn)
