@@ -108,6 +108,7 @@ Public Class CategoryTypeTable
         Me.m_CategoryTypeIDColumn.AllowDBNull = True
         Me.m_CategoryTypeIDColumn.Caption = "Category Type"
         Me.m_CategoryTypeIDColumn.DefaultValue = CType(0, Int32)
+        Me.PrimaryKey = New DataColumn() {Me.m_CategoryTypeIDColumn}
 
         Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_NameColumn)
