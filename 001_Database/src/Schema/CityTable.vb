@@ -128,6 +128,7 @@ Public Class CityTable
         Me.m_CityIDColumn.AllowDBNull = True
         Me.m_CityIDColumn.Caption = "City"
         Me.m_CityIDColumn.DefaultValue = CType(0, Int32)
+        Me.PrimaryKey = New DataColumn() {Me.m_CityIDColumn}
 
         Me.m_IsActiveColumn = New DataColumn("IsActive", GetType(Boolean), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_IsActiveColumn)
