@@ -107,6 +107,7 @@ Public Class CodeTable
         Me.m_CodeIDColumn.AllowDBNull = True
         Me.m_CodeIDColumn.Caption = "Code"
         Me.m_CodeIDColumn.DefaultValue = CType(0, Int32)
+        Me.PrimaryKey = New DataColumn() {Me.m_CodeIDColumn}
 
         Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_NameColumn)
