@@ -312,8 +312,7 @@ Public Class CompanyTable
     End Sub
 
     Public Function FindByPrimaryKey(ByVal CompanyID As Integer) As CompanyRow
-        ' Rows.Find throws MissingPrimaryKeyException unless the table's PrimaryKey is set, and
-        ' InitClass sets none. Once the key is CompanyID, the result is Nothing when no row
+        ' InitClass sets CompanyID as the table's PrimaryKey, so the result is Nothing when no row
         ' matches.
         Return CType(Rows.Find(New Object() {CompanyID}), CompanyRow)
     End Function
@@ -539,6 +538,7 @@ Public Class CompanyTable
         ' Every new row starts with CompanyID 0 unless it is set. Once CompanyID is the primary
         ' key, adding a second row left at 0 throws ConstraintException.
         m_CompanyIDColumn.DefaultValue = 0
+        MyBase.PrimaryKey = New System.Data.DataColumn() {m_CompanyIDColumn}
 
         m_AccountsSetupColumn = New System.Data.DataColumn("AccountsSetup", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_AccountsSetupColumn)
