@@ -135,6 +135,7 @@ Namespace Schema
             m_CountryIDColumn.AllowDBNull = True
             m_CountryIDColumn.Caption = "Country"
             m_CountryIDColumn.DefaultValue = 0
+            MyBase.PrimaryKey = New DataColumn() {m_CountryIDColumn}
 
             m_CodeColumn = New DataColumn("Code", GetType(System.String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(m_CodeColumn)
