@@ -131,6 +131,7 @@ Namespace Schema
             m_CountyIDColumn.AllowDBNull = True
             m_CountyIDColumn.Caption = "County"
             m_CountyIDColumn.DefaultValue = 0
+            MyBase.PrimaryKey = New DataColumn() {m_CountyIDColumn}
 
             m_IsActiveColumn = New DataColumn("IsActive", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(m_IsActiveColumn)
