@@ -191,6 +191,7 @@ Namespace Schema
             ' Every column allows DBNull, but new rows start with these defaults rather than null.
             ' An unset ID therefore reads as 0, not DBNull.
             Me.m_LoginIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_LoginIDColumn}
 
             Me.m_AnswerColumn = New DataColumn("Answer", GetType(System.String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_AnswerColumn)
@@ -450,6 +451,7 @@ Namespace Schema
             Me.m_LogIDColumn.AllowDBNull = True
             Me.m_LogIDColumn.Caption = "Log"
             Me.m_LogIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_LogIDColumn}
 
             Me.m_DateStampColumn = New DataColumn("DateStamp", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_DateStampColumn)
@@ -643,6 +645,7 @@ Namespace Schema
             Me.m_LogTypeIDColumn.AllowDBNull = True
             Me.m_LogTypeIDColumn.Caption = "Log Type"
             Me.m_LogTypeIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_LogTypeIDColumn}
 
             Me.m_NameColumn = New DataColumn("Name", GetType(System.String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_NameColumn)
@@ -801,6 +804,7 @@ Namespace Schema
             Me.m_MobilityTypeIDColumn.AllowDBNull = True
             Me.m_MobilityTypeIDColumn.Caption = "Mobility Type"
             Me.m_MobilityTypeIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_MobilityTypeIDColumn}
 
             Me.m_NameColumn = New DataColumn("Name", GetType(System.String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_NameColumn)
@@ -998,6 +1002,7 @@ Namespace Schema
             Me.m_PermissionIDColumn.AllowDBNull = True
             Me.m_PermissionIDColumn.Caption = "Permission"
             Me.m_PermissionIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_PermissionIDColumn}
 
             Me.m_AllowCreateColumn = New DataColumn("AllowCreate", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_AllowCreateColumn)
