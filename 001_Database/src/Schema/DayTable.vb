@@ -149,6 +149,7 @@ Namespace Schema
             m_DayIDColumn.AllowDBNull = True
             m_DayIDColumn.Caption = "Day"
             m_DayIDColumn.DefaultValue = 0
+            MyBase.PrimaryKey = New DataColumn() {m_DayIDColumn}
 
             m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(m_EmployeeIDColumn)
