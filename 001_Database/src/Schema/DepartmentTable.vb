@@ -133,6 +133,7 @@ Namespace Schema
             m_DepartmentIDColumn.AllowDBNull = True
             m_DepartmentIDColumn.Caption = "Department"
             m_DepartmentIDColumn.DefaultValue = 0
+            MyBase.PrimaryKey = New DataColumn() {m_DepartmentIDColumn}
 
             m_DescriptionColumn = New DataColumn("Description", GetType(System.String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(m_DescriptionColumn)
