@@ -123,6 +123,7 @@ Namespace Schema
             m_DistrictIDColumn.AllowDBNull = True
             m_DistrictIDColumn.Caption = "District"
             m_DistrictIDColumn.DefaultValue = 0
+            MyBase.PrimaryKey = New DataColumn() {m_DistrictIDColumn}
 
             m_CountryIDColumn = New DataColumn("CountryID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(m_CountryIDColumn)
