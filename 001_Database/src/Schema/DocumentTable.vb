@@ -186,6 +186,7 @@ Public Class DocumentTable
         Me.m_DocumentIDColumn.AllowDBNull = True
         Me.m_DocumentIDColumn.Caption = "Document"
         Me.m_DocumentIDColumn.DefaultValue = 0
+        Me.PrimaryKey = New System.Data.DataColumn() {Me.m_DocumentIDColumn}
 
         Me.m_CommentsColumn = New System.Data.DataColumn("Comments", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(Me.m_CommentsColumn)
