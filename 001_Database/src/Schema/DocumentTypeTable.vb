@@ -120,6 +120,7 @@ Public Class DocumentTypeTable
         Me.m_DocumentTypeIDColumn.AllowDBNull = True
         Me.m_DocumentTypeIDColumn.Caption = "Document Type"
         Me.m_DocumentTypeIDColumn.DefaultValue = 0
+        Me.PrimaryKey = New System.Data.DataColumn() {Me.m_DocumentTypeIDColumn}
 
         Me.m_DescriptionColumn = New System.Data.DataColumn("Description", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(Me.m_DescriptionColumn)
