@@ -510,6 +510,7 @@ Public Class EmployeeTable
         m_EmployeeIDColumn.AllowDBNull = True
         m_EmployeeIDColumn.Caption = "Employee"
         m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+        MyBase.PrimaryKey = New DataColumn() {m_EmployeeIDColumn}
         m_Address1Column = New DataColumn("Address1", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Address1Column)
         m_Address1Column.AllowDBNull = True
