@@ -115,6 +115,7 @@ Namespace Schema
             ' Defaults fill rows made by NewGenderTypeRow. The value-list AddGenderTypeRow sets
             ' every column, so they never show there.
             Me.m_GenderTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_GenderTypeIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
