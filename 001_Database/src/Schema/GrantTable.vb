@@ -159,6 +159,7 @@ Namespace Schema
             Me.m_GrantIDColumn.AllowDBNull = True
             Me.m_GrantIDColumn.Caption = "Grant"
             Me.m_GrantIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_GrantIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
