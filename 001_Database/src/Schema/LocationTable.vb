@@ -219,6 +219,7 @@ Namespace Schema
             Me.m_LocationIDColumn.AllowDBNull = True
             Me.m_LocationIDColumn.Caption = "Location"
             Me.m_LocationIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_LocationIDColumn}
             m_Address1Column = New DataColumn("Address1", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address1Column)
             Me.m_Address1Column.AllowDBNull = True
