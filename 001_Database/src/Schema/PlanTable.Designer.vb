@@ -92,6 +92,7 @@ Namespace Schema
             Me.m_PlanIDColumn.AllowDBNull = True
             Me.m_PlanIDColumn.Caption = "Plan"
             Me.m_PlanIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_PlanIDColumn}
 
             Me.m_NameColumn = New System.Data.DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_NameColumn)
