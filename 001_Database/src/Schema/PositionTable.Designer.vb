@@ -132,6 +132,7 @@ Namespace Schema
             Me.m_PositionIDColumn.AllowDBNull = True
             Me.m_PositionIDColumn.Caption = "Position"
             Me.m_PositionIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_PositionIDColumn}
 
             Me.m_BaseSalaryColumn = New System.Data.DataColumn("BaseSalary", GetType(Double), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_BaseSalaryColumn)
