@@ -144,6 +144,7 @@ Namespace Schema
             ' A new row starts with 0 and an empty string rather than DBNull. DBNull only appears
             ' if it is stored explicitly.
             Me.m_ReviewTypeIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_ReviewTypeIDColumn}
             Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             Me.Columns.Add(Me.m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
@@ -318,6 +319,7 @@ Namespace Schema
             Me.m_RoleIDColumn.AllowDBNull = True
             Me.m_RoleIDColumn.Caption = "Role"
             Me.m_RoleIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_RoleIDColumn}
             Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             Me.Columns.Add(Me.m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
@@ -496,6 +498,7 @@ Namespace Schema
             Me.m_ScoreIDColumn.AllowDBNull = True
             Me.m_ScoreIDColumn.Caption = "Score"
             Me.m_ScoreIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_ScoreIDColumn}
             Me.m_CategoryIDColumn = New DataColumn("CategoryID", GetType(Integer), Nothing, System.Data.MappingType.Element)
             Me.Columns.Add(Me.m_CategoryIDColumn)
             Me.m_CategoryIDColumn.AllowDBNull = True
@@ -704,6 +707,7 @@ Namespace Schema
             Me.m_StatusIDColumn.AllowDBNull = True
             Me.m_StatusIDColumn.Caption = "Status"
             Me.m_StatusIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_StatusIDColumn}
             ' The colour columns are not added in RGB order. Blue and Green come before Name, and
             ' Red comes after it.
             Me.m_BlueColumn = New DataColumn("Blue", GetType(Integer), Nothing, System.Data.MappingType.Element)
@@ -885,6 +889,7 @@ Namespace Schema
             Me.m_StatusTypeIDColumn.AllowDBNull = True
             Me.m_StatusTypeIDColumn.Caption = "Status Type"
             Me.m_StatusTypeIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New DataColumn() {Me.m_StatusTypeIDColumn}
             Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             Me.Columns.Add(Me.m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
