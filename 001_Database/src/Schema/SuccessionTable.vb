@@ -168,6 +168,7 @@ Namespace Schema
             ' Defaults fill rows made by NewSuccessionRow. The value-list AddSuccessionRow sets
             ' every column, so they never show there.
             Me.m_SuccessionIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_SuccessionIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
