@@ -152,6 +152,7 @@ Namespace Schema
             ' Defaults fill rows made by NewTargetRow. The value-list AddTargetRow sets
             ' every column, so they never show there.
             Me.m_TargetIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_TargetIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
