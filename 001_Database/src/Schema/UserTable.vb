@@ -144,6 +144,7 @@ Namespace Schema
             ' Defaults fill rows made by NewUserRow. The value-list AddUserRow sets
             ' every column, so they never show there.
             Me.m_UserIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_UserIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
