@@ -112,6 +112,7 @@ Namespace Schema
             ' Defaults fill rows made by NewVeteranTypeRow. The value-list AddVeteranTypeRow sets
             ' every column, so they never show there.
             Me.m_VeteranTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.PrimaryKey = New DataColumn() {Me.m_VeteranTypeIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
