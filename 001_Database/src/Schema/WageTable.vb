@@ -218,6 +218,7 @@ Namespace Schema
             m_WageIDColumn.AllowDBNull = True
             m_WageIDColumn.Caption = "Wage"
             m_WageIDColumn.DefaultValue = CType(0, Integer)
+            MyBase.PrimaryKey = New DataColumn() {m_WageIDColumn}
             m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EmployeeIDColumn)
             m_EmployeeIDColumn.AllowDBNull = True
