@@ -126,6 +126,7 @@ Namespace Schema
             m_WageTypeIDColumn.AllowDBNull = True
             m_WageTypeIDColumn.Caption = "Wage Type"
             m_WageTypeIDColumn.DefaultValue = CType(0, Integer)
+            MyBase.PrimaryKey = New DataColumn() {m_WageTypeIDColumn}
             m_DescriptionColumn = New DataColumn("Description", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DescriptionColumn)
             m_DescriptionColumn.AllowDBNull = True
