@@ -115,6 +115,7 @@ Namespace Schema
             m_WeekDayIDColumn.AllowDBNull = True
             m_WeekDayIDColumn.Caption = "Week Day"
             m_WeekDayIDColumn.DefaultValue = CType(0, Integer)
+            MyBase.PrimaryKey = New DataColumn() {m_WeekDayIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             m_NameColumn.AllowDBNull = True
