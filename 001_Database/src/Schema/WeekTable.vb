@@ -128,6 +128,7 @@ Namespace Schema
             m_WeekIDColumn.AllowDBNull = True
             m_WeekIDColumn.Caption = "Week"
             m_WeekIDColumn.DefaultValue = CType(0, Integer)
+            MyBase.PrimaryKey = New DataColumn() {m_WeekIDColumn}
             m_EndDateColumn = New DataColumn("EndDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EndDateColumn)
             m_EndDateColumn.AllowDBNull = True
