@@ -225,8 +225,7 @@ Public Class AccountTable
         MyBase.Columns.Add(m_DateStampColumn)
         m_DateStampColumn.AllowDBNull = True
         m_DateStampColumn.Caption = "Date Stamp"
-        ' Now is read once, when the table is built, so every row left on the default gets that
-        ' same moment. A table built at 09:00 stamps a row added at 17:00 with 09:00.
+        ' NewAccountRow reads Now again, so a row left on the default gets its own creation time.
         m_DateStampColumn.DefaultValue = System.DateTime.Now
         m_IntegerPartColumn = New DataColumn("IntegerPart", GetType(System.Double), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_IntegerPartColumn)
@@ -268,6 +267,7 @@ Public Class AccountTable
     End Sub
 
     Public Function NewAccountRow() As AccountRow
+        m_DateStampColumn.DefaultValue = System.DateTime.Now
         Return CType(Me.NewRow, AccountRow)
     End Function
 
