@@ -175,8 +175,7 @@ Public Class AccrualTable
         MyBase.Columns.Add(m_DateStampColumn)
         m_DateStampColumn.AllowDBNull = True
         m_DateStampColumn.Caption = "Date Stamp"
-        ' Now is read once at construction, so every defaulted row shares the table's creation
-        ' moment rather than its own.
+        ' NewAccrualRow reads Now again, so a defaulted row gets its own creation moment.
         m_DateStampColumn.DefaultValue = System.DateTime.Now
         m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_EmployeeIDColumn)
@@ -204,6 +203,7 @@ Public Class AccrualTable
     End Sub
 
     Public Function NewAccrualRow() As AccrualRow
+        m_DateStampColumn.DefaultValue = System.DateTime.Now
         Return CType(Me.NewRow, AccrualRow)
     End Function
 
