@@ -151,8 +151,7 @@ Public Class AnnualTable
         MyBase.Columns.Add(m_DateStampColumn)
         m_DateStampColumn.AllowDBNull = True
         m_DateStampColumn.Caption = "Date Stamp"
-        ' Now is captured once, when the table is built, so all rows that rely on the default
-        ' share that timestamp.
+        ' NewAnnualRow reads Now again, so a row that relies on the default gets its own timestamp.
         m_DateStampColumn.DefaultValue = System.DateTime.Now
         m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_EmployeeIDColumn)
@@ -174,6 +173,7 @@ Public Class AnnualTable
     End Sub
 
     Public Function NewAnnualRow() As AnnualRow
+        m_DateStampColumn.DefaultValue = System.DateTime.Now
         Return CType(Me.NewRow, AnnualRow)
     End Function
 
