@@ -498,6 +498,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewApplicantRow() As ApplicantRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), ApplicantRow)
         End Function 'NewApplicantRow
 
