@@ -160,6 +160,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewApplicationRow() As ApplicationRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), ApplicationRow)
         End Function 'NewApplicationRow
 
