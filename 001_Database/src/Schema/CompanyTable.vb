@@ -607,6 +607,7 @@ Public Class CompanyTable
     ''' is passed to AddCompanyRow.
     ''' </summary>
     Public Function NewCompanyRow() As CompanyRow
+        m_DateStampColumn.DefaultValue = DateTime.Now
         Return CType(Me.NewRow, CompanyRow)
     End Function
 
