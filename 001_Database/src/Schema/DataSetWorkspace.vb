@@ -203,9 +203,8 @@ Namespace Schema
             MyBase.Columns.Add(Me.m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
             Me.m_DateStampColumn.Caption = "Date Stamp"
-            ' DateTime.Now is evaluated once, when this table is built. Every row created from
-            ' NewRow without its own value gets that same construction time, not its own creation
-            ' time.
+            ' NewLoginRow reads DateTime.Now again, so a row without its own value gets its own
+            ' creation time.
             Me.m_DateStampColumn.DefaultValue = DateTime.Now
 
             Me.m_IsResetColumn = New DataColumn("IsReset", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
@@ -239,6 +238,7 @@ Namespace Schema
         ''' The cast holds because NewRow builds rows through NewRowFromBuilder below.
         ''' </summary>
         Public Function NewLoginRow() As LoginRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), LoginRow)
         End Function
 
@@ -457,8 +457,8 @@ Namespace Schema
             MyBase.Columns.Add(Me.m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
             Me.m_DateStampColumn.Caption = "Date Stamp"
-            ' Captured once when the table is built, so rows from NewRow share that one timestamp
-            ' unless a value is set.
+            ' NewLogRow reads DateTime.Now again, so each row gets its own timestamp unless a value
+            ' is set.
             Me.m_DateStampColumn.DefaultValue = DateTime.Now
 
             Me.m_DescriptionColumn = New DataColumn("Description", GetType(System.String), Nothing, System.Data.MappingType.Element)
@@ -493,6 +493,7 @@ Namespace Schema
         End Sub
 
         Public Function NewLogRow() As LogRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), LogRow)
         End Function
 
