@@ -198,8 +198,7 @@ Public Class DocumentTable
         MyBase.Columns.Add(Me.m_DateStampColumn)
         Me.m_DateStampColumn.AllowDBNull = True
         Me.m_DateStampColumn.Caption = "Date Stamp"
-        ' DateTime.Now is read once, when the table is built. Every row created later defaults to
-        ' that same instant, not to its own creation time.
+        ' NewDocumentRow reads DateTime.Now again, so a row defaults to its own creation time.
         Me.m_DateStampColumn.DefaultValue = System.DateTime.Now
 
         Me.m_DocumentTypeIDColumn = New System.Data.DataColumn("DocumentTypeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
@@ -256,6 +255,7 @@ Public Class DocumentTable
     End Sub
 
     Public Function NewDocumentRow() As DocumentRow
+        Me.m_DateStampColumn.DefaultValue = System.DateTime.Now
         Return CType(Me.NewRow(), DocumentRow)
     End Function
 
