@@ -752,6 +752,7 @@ Public Class EmployeeTable
     ''' to AddEmployeeRow.
     ''' </summary>
     Public Function NewEmployeeRow() As EmployeeRow
+        m_DateStampColumn.DefaultValue = CType(System.DateTime.Now, Date)
         Return CType(Me.NewRow(), EmployeeRow)
     End Function
 
