@@ -164,9 +164,8 @@ Namespace Schema
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
             Me.m_DateStampColumn.Caption = "Date Stamp"
-            ' DateTime.Now is read once, while the table is built. Every new row therefore
-            ' defaults to that moment, not to when the row was made. EligibilityDate below works
-            ' the same way.
+            ' NewGrantRow reads DateTime.Now again, so a new row defaults to when it was made.
+            ' EligibilityDate below keeps the moment the table was built.
             Me.m_DateStampColumn.DefaultValue = CType(DateTime.Now, DateTime)
             m_EligibilityDateColumn = New DataColumn("EligibilityDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EligibilityDateColumn)
@@ -204,6 +203,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewGrantRow() As GrantRow
+            Me.m_DateStampColumn.DefaultValue = CType(DateTime.Now, DateTime)
             Return CType(Me.NewRow(), GrantRow)
         End Function 'NewGrantRow
 
