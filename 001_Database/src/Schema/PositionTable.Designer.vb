@@ -172,6 +172,7 @@ Namespace Schema
         End Sub
 
         Public Function NewPositionRow() As PositionRow
+            Me.m_DateStampColumn.DefaultValue = System.DateTime.Now
             Return CType(Me.NewRow, PositionRow)
         End Function
 
