@@ -508,8 +508,8 @@ Namespace Schema
             Me.Columns.Add(Me.m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
             Me.m_DateStampColumn.Caption = "Date Stamp"
-            ' DateTime.Now is read once, while the table is built. Every row that never sets
-            ' DateStamp gets that same moment, not the time the row was created.
+            ' NewScoreRow reads DateTime.Now again, so a row that never sets DateStamp gets the
+            ' time it was created.
             Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Me.m_ReviewIDColumn = New DataColumn("ReviewID", GetType(Integer), Nothing, System.Data.MappingType.Element)
             Me.Columns.Add(Me.m_ReviewIDColumn)
@@ -525,6 +525,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewScoreRow() As ScoreRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow, ScoreRow)
         End Function 'NewScoreRow
 
