@@ -212,6 +212,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewSuccessionRow() As SuccessionRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), SuccessionRow)
         End Function 'NewSuccessionRow
 
