@@ -186,6 +186,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewTargetRow() As TargetRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), TargetRow)
         End Function 'NewTargetRow
 
