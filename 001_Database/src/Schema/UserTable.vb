@@ -173,6 +173,7 @@ Namespace Schema
         End Sub 'InitClass
 
         Public Function NewUserRow() As UserRow
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), UserRow)
         End Function 'NewUserRow
 
