@@ -35,4 +35,10 @@ Public Class DataLayerTests
         Assert.False(dbUtility.NullToBool(0L))
     End Sub
 
+    <Fact>
+    Public Sub NullToGuid_GivesEmptyForNullAndDBNull()
+        Assert.Equal(Guid.Empty, dbUtility.NullToGuid(Nothing))
+        Assert.Equal(Guid.Empty, dbUtility.NullToGuid(DBNull.Value))
+    End Sub
+
 End Class

@@ -71,4 +71,13 @@ Public Class DatabaseTests
         Assert.Equal(1.5, own(0).Taken)
     End Sub
 
+    <Fact>
+    Public Sub LookupsByIdFindTheRowOrGiveNothing()
+        TestDatabase.UseFreshDatabase()
+        Dim laborers As New Database.LaborerFacade()
+        Dim id As Integer = laborers.InsertLaborer(New Laborer(0, "Crew"))
+        Assert.Equal("Crew", laborers.GetLaborerTableWhere("[LaborerID]>0").FindByPrimaryKey(id).Name)
+        Assert.Null(New Database.UserFacade().GetUser(id + 100))
+    End Sub
+
 End Class
