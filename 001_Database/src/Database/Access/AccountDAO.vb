@@ -111,15 +111,19 @@ Public Class AccountDAO
             biz.IntegerPart, biz.IsValid, biz.LastModified, biz.ModifiedByUserID, _
             biz.Name, biz.Number, biz.OpeningBalance)
 
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        ' Runs on the same open connection as the insert, because Jet reports @@IDENTITY per
-        ' connection.
-        cmd.Parameters.Clear()
-        cmd.CommandText = "SELECT @@IDENTITY"
-        Dim result As Integer = CInt(cmd.ExecuteScalar())
-        cmd.Connection.Close()
-        cmd.Connection.Dispose()
+        Dim result As Integer
+        Try
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+            ' Runs on the same open connection as the insert, because Jet reports @@IDENTITY per
+            ' connection.
+            cmd.Parameters.Clear()
+            cmd.CommandText = "SELECT @@IDENTITY"
+            result = CInt(cmd.ExecuteScalar())
+        Finally
+            cmd.Connection.Close()
+            cmd.Connection.Dispose()
+        End Try
         Return result
     End Function
 
@@ -177,10 +181,13 @@ Public Class AccountDAO
     End Function
 
     Private Shared Sub Execute(ByVal cmd As IDbCommand)
-        cmd.Connection.Open()
-        cmd.ExecuteNonQuery()
-        cmd.Connection.Close()
-        cmd.Connection.Dispose()
+        Try
+            cmd.Connection.Open()
+            cmd.ExecuteNonQuery()
+        Finally
+            cmd.Connection.Close()
+            cmd.Connection.Dispose()
+        End Try
     End Sub
 
 End Class
