@@ -121,7 +121,7 @@ Public Class ApplicationReport
 
                     SheetRow = New Row(intApplicationIndex)
 
-                    ' If a field read throws, for example when Applicant is Nothing, the row
+                    ' If a field read throws, for example when the Applicant lookup fails, the row
                     ' is still added with only the cells set before the failure.
                     Try
                         objApplication = listofApplication(intApplicationIndex)
@@ -134,17 +134,17 @@ Public Class ApplicationReport
                         SheetRow.Cells.Add(ctrlCell3)
 
                         ctrlCell = New Cell
-                        ctrlCell.Value = objApplication.Applicant.Name.ToString
+                        ctrlCell.Value = objApplication.Applicant?.Name.ToString
                         ctrlCell.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell)
 
                         ctrlCell1 = New Cell
-                        ctrlCell1.Value = objApplication.Department.Name.ToString
+                        ctrlCell1.Value = objApplication.Department?.Name.ToString
                         ctrlCell1.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell1)
 
                         ctrlCell2 = New Cell
-                        ctrlCell2.Value = objApplication.Position.Name.ToString
+                        ctrlCell2.Value = objApplication.Position?.Name.ToString
                         ctrlCell2.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell2)
                     Catch ex As Exception
