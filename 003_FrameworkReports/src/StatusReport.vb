@@ -80,7 +80,7 @@ Public Class StatusReport
                         row.Cells.Add(cellred)
 
                         Dim cellstatustype As New Cell
-                        cellstatustype.Value = obj.StatusType.Name.ToString
+                        cellstatustype.Value = obj.StatusType?.Name.ToString
                         cellstatustype.CellType = CellTypeEnum.String
                         row.Cells.Add(cellstatustype)
 
