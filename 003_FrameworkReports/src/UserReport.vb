@@ -137,12 +137,12 @@ Public Class UserReport
                         wRow.Cells.Add(wIsDisabledCell)
 
                         wPermissionCell = New Common.Reports.Cell
-                        wPermissionCell.Value = wBusinessObject.Permission.Name.ToString
+                        wPermissionCell.Value = wBusinessObject.Permission?.Name.ToString
                         wPermissionCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wPermissionCell)
 
                         wRoleCell = New Common.Reports.Cell
-                        wRoleCell.Value = wBusinessObject.Role.Name.ToString
+                        wRoleCell.Value = wBusinessObject.Role?.Name.ToString
                         wRoleCell.CellType = Common.Reports.CellTypeEnum.String
                         wRow.Cells.Add(wRoleCell)
                     Catch ex As Exception
