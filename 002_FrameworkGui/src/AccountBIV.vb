@@ -252,7 +252,10 @@ Public Class AccountBaseView
         ' Nothing, which becomes a blank account below.
         Try
             CurrentAccount = AccountFacade.GetAccountListWhere(Filter)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Account", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If CurrentAccount Is Nothing Then CurrentAccount = New Account
