@@ -154,8 +154,10 @@ Public Class AccountTypeBaseView
             ' Takes the first row the facade returns. An empty list throws here, and that is taken
             ' as having no next record.
             record = facade.GetAccountTypeListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show AccountType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         ' With no neighbour the editors get a blank record rather than Nothing.
         If record Is Nothing Then record = New Business.AccountType
