@@ -162,8 +162,10 @@ Public Class AnnualBaseView
         Try
             ' An empty result throws here, and that is taken as having no neighbouring record.
             record = facade.GetAnnualListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show Annual", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         ' With no neighbour the editors get a blank record rather than Nothing.
         If record Is Nothing Then record = New Business.Annual
