@@ -208,11 +208,13 @@ Public Class ApplicantBaseView
         Dim where As String = Database.Columns.Applicant.ApplicantIDColumn & ">" & Applicant.ApplicantID.ToString
         Dim result As Common.Business.Applicant = Nothing
         Try
-            ' An empty result makes the (0) index throw. That, or any facade failure, leaves
-            ' result Nothing, which becomes a new blank Applicant below.
+            ' An empty result makes the (0) index throw. That leaves result Nothing, which
+            ' becomes a new blank Applicant below; any other failure is shown and the record kept.
             result = facade.GetApplicantListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show Applicant", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If result Is Nothing Then result = New Common.Business.Applicant()
