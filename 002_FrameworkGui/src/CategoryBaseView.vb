@@ -202,11 +202,13 @@ Public Class CategoryBaseView
         Dim where As String = Database.Columns.Category.CategoryIDColumn & ">" & Category.CategoryID.ToString
         Dim result As Common.Business.Category = Nothing
         Try
-            ' No matching row makes the (0) index throw. Any failure leaves result Nothing,
-            ' which turns into a new blank Category.
+            ' No matching row makes the (0) index throw. That leaves result Nothing, which turns
+            ' into a new blank Category; any other failure is shown and the record kept.
             result = facade.GetCategoryListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show Category", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If result Is Nothing Then result = New Common.Business.Category()
