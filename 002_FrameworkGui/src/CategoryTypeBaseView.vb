@@ -194,8 +194,11 @@ Public Class CategoryTypeBaseView
             ' caught, which leaves Nothing.
             foundCategoryType = cd.GetCategoryTypeListWhere(criteria)(0)
 
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             'the CategoryType may not exist
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show CategoryType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         'Create a new instance if necessary
