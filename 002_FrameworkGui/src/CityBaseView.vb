@@ -210,8 +210,11 @@ Public Class CityBaseView
             ' caught, which leaves Nothing.
             foundCity = cd.GetCityListWhere(criteria)(0)
 
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             'the City may not exist
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show City", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         'Create a new instance if necessary
