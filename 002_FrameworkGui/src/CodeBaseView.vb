@@ -225,7 +225,10 @@ Public Class CodeBaseView
             ' An empty result makes (0) throw. The catch leaves _Code as Nothing, so a blank Code
             ' is shown instead.
             _Code = _Facade.GetCodeListWhere(_WhereClause)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Code", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If _Code Is Nothing Then _Code = New Code()
         Me.ChangeCode(Nothing, New CodeEventArgs(_Code))
