@@ -204,7 +204,10 @@ Public Class CompanyBaseView
         Try
             ' An empty list makes (0) throw. The catch turns that into a blank Company.
             _Company = _Facade.GetCompanyListWhere(_WhereClause)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Company", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If _Company Is Nothing Then _Company = New Company()
         Me.ChangeCompany(Nothing, New CompanyEventArgs(_Company))
