@@ -187,7 +187,10 @@ Public Class CountryBaseView
     Try
       ' An empty result throws on index 0; that is swallowed and a blank Country is shown instead.
       foundCountry = database.GetCountryListWhere(whereClause)(0)
+    Catch ex As ArgumentOutOfRangeException
     Catch ex As Exception
+      MessageBox.Show(ex.Message, "Show Country", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Return
     End Try
     If foundCountry Is Nothing Then : foundCountry = New Business.Country() : End If
     ChangeCountry(Nothing, New CountryEventArgs(foundCountry))
