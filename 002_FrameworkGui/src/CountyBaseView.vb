@@ -159,7 +159,10 @@ Public Class CountyBaseView
     Try
       ' No match throws on index 0; that is swallowed and a blank County is shown.
       foundCounty = database.GetCountyListWhere(whereClause)(0)
+    Catch ex As ArgumentOutOfRangeException
     Catch ex As Exception
+      MessageBox.Show(ex.Message, "Show County", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Return
     End Try
     If foundCounty Is Nothing Then : foundCounty = New Business.County() : End If
     ChangeCounty(Nothing, New CountyEventArgs(foundCounty))
