@@ -145,7 +145,10 @@ Public Class DayBaseView
     Try
       ' An empty result throws on index 0, which is swallowed so a blank Day is shown.
       foundDay = database.GetDayListWhere(whereClause)(0)
+    Catch ex As ArgumentOutOfRangeException
     Catch ex As Exception
+      MessageBox.Show(ex.Message, "Show Day", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Return
     End Try
     If foundDay Is Nothing Then : foundDay = New Business.Day() : End If
     ChangeDay(Nothing, New DayEventArgs(foundDay))
