@@ -198,11 +198,14 @@ Public Class DepartmentBaseView
         Dim condition As String = Database.Columns.Department.DepartmentIDColumn & ">" & Me.Department.DepartmentID.ToString
         Dim dept As Department = Nothing
 
-        ' A failed query or an empty list leaves dept as Nothing, so either case falls through to
-        ' the blank record below.
+        ' An empty list leaves dept as Nothing and falls through to the blank record below. A
+        ' failed query is shown and the current record kept.
         Try
             dept = f.GetDepartmentListWhere(condition)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Department", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         ' With no further record, a new Department is bound instead of keeping the current one.
