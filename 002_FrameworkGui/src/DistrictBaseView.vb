@@ -197,10 +197,13 @@ Public Class DistrictBaseView
         Dim condition As String = Database.Columns.District.DistrictIDColumn & ">" & Me.District.DistrictID.ToString
         Dim dept As District = Nothing
 
-        ' Query failure and an empty result both leave dept as Nothing.
+        ' An empty result leaves dept as Nothing; a query failure is shown and the record kept.
         Try
             dept = f.GetDistrictListWhere(condition)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show District", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         ' When nothing lies beyond the current ID, a new District is bound in its place.
