@@ -212,7 +212,10 @@ Public Class DocumentBaseView
             ' An empty result makes the (0) index throw. That is caught, dl stays Nothing, and
             ' a blank Document is shown instead.
             dl = df.GetDocumentListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Document", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If dl Is Nothing Then dl = New Common.Business.Document
