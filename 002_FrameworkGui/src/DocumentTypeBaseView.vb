@@ -210,7 +210,10 @@ Public Class DocumentTypeBaseView
             ' An empty result makes the (0) index throw. That is caught, dl stays Nothing, and
             ' a blank DocumentType is shown instead.
             dl = df.GetDocumentTypeListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show DocumentType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If dl Is Nothing Then dl = New Common.Business.DocumentType
