@@ -325,13 +325,15 @@ Public Class EmployeeBaseView : Inherits BaseView
         Try
             ' Takes the first row returned, so which employee comes next depends on the order
             ' GetEmployeeListWhere gives back. An empty list throws on index 0, and that is
-            ' caught here along with any query failure.
+            ' caught here; a query failure is shown and the current employee kept.
             e = f.GetEmployeeListWhere(Where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show Employee", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
-        ' When there is no further employee, or the lookup failed, the view moves to a new
-        ' blank employee instead of staying put.
+        ' When there is no further employee, the view moves to a new blank employee instead
+        ' of staying put.
         If e Is Nothing Then
             e = New Business.Employee()
         End If
