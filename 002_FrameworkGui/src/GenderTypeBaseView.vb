@@ -200,8 +200,8 @@ Public Class GenderTypeBaseView
     End Function
 
     ''' <summary>
-    ''' Moves to the first record returned with a higher ID. If the query fails or returns
-    ''' nothing, a new blank gender type becomes current.
+    ''' Moves to the first record returned with a higher ID. If the query returns nothing, a
+    ''' new blank gender type becomes current; if it fails, the error is shown.
     ''' </summary>
     Public Overrides Sub MoveToNext()
         Dim genderTypeFacade As Database.GenderTypeFacade
@@ -212,12 +212,14 @@ Public Class GenderTypeBaseView
         ' With a current ID of 7, the filter is the ID column name followed by ">7".
         where = Database.Columns.GenderType.GenderTypeIDColumn & ">" & Me.GenderType.GenderTypeID.ToString
         gendertype = Nothing
-        ' An empty result throws on index 0. That exception and any query error are both
-        ' swallowed here, and the fallback below handles them.
+        ' An empty result throws on index 0. That exception is swallowed here, and the
+        ' fallback below handles it; a query error is shown and the record kept.
         Try
             gendertype = genderTypeFacade.GetGenderTypeListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show GenderType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If gendertype Is Nothing Then
