@@ -193,8 +193,10 @@ Public Class LaborerBaseView
             ' Index 0 throws when nothing matches. That exception is absorbed, and the
             ' fallback below applies.
             laborer = laborerFacade.GetLaborerListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Show Laborer", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If laborer Is Nothing Then
