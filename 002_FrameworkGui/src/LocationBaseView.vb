@@ -175,11 +175,14 @@ Public Class LocationBaseView
 
         data = Nothing
         Try
-            ' An empty result throws on index 0 and lands in the Catch, as does any facade error.
-            ' Both leave data as Nothing, so a blank Location is shown. Element 0 is whatever row
-            ' the facade lists first.
+            ' An empty result throws on index 0 and lands in the first Catch, leaving data as
+            ' Nothing, so a blank Location is shown; a facade error is shown instead. Element 0 is
+            ' whatever row the facade lists first.
             data = facade.GetLocationListWhere(criteria)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Location", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If data Is Nothing Then
