@@ -128,10 +128,13 @@ Public Class LogBaseView
 
         data = Nothing
         Try
-            ' No matching row throws on index 0. That and any facade error are swallowed, and a
-            ' blank Log is shown.
+            ' No matching row throws on index 0. That is swallowed, and a blank Log is shown; a
+            ' facade error is shown and the record kept.
             data = facade.GetLogListWhere(criteria)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Log", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If data Is Nothing Then
