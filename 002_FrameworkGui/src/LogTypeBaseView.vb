@@ -168,11 +168,14 @@ Public Class LogTypeBaseView : Inherits BaseView
         ' returns is shown.
         Dim where As String = Database.Columns.LogType.LogTypeIDColumn & ">" & Me.LogType.LogTypeID.ToString
         Dim result As Common.Business.LogType = Nothing
-        ' A failed query or an empty result ends in the catch. The result stays Nothing and a
-        ' blank log type is shown instead.
+        ' An empty result ends in the first catch. The result stays Nothing and a blank log
+        ' type is shown instead; a failed query is shown and the record kept.
         Try
             result = facade.GetLogTypeListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show LogType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If result Is Nothing Then
             result = New Common.Business.LogType
