@@ -129,7 +129,10 @@ Public Class LoginBaseView
         data = Nothing
         Try
             data = facade.GetLoginListWhere(criteria)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Login", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If data Is Nothing Then
