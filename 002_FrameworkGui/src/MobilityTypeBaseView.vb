@@ -169,11 +169,14 @@ Public Class MobilityTypeBaseView : Inherits BaseView
         ' lists first becomes current.
         Dim where As String = Database.Columns.MobilityType.MobilityTypeIDColumn & ">" & Me.MobilityType.MobilityTypeID.ToString
         Dim result As Common.Business.MobilityType = Nothing
-        ' Any failure, including an empty list when indexing row 0, is caught. The screen then
-        ' shows a new blank mobility type.
+        ' An empty list, when indexing row 0, is caught. The screen then shows a new blank
+        ' mobility type; any other failure is shown and the record kept.
         Try
             result = facade.GetMobilityTypeListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show MobilityType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If result Is Nothing Then
             result = New Common.Business.MobilityType
