@@ -168,10 +168,13 @@ Public Class PermissionBaseView : Inherits BaseView
         ' returned list becomes current.
         Dim where As String = Database.Columns.Permission.PermissionIDColumn & ">" & Me.Permission.PermissionID.ToString
         Dim result As Common.Business.Permission = Nothing
-        ' A query error or an empty list lands in the catch. A new blank permission is then shown.
+        ' An empty list lands in the first catch. A new blank permission is then shown.
         Try
             result = facade.GetPermissionListWhere(where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Permission", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If result Is Nothing Then
             result = New Common.Business.Permission
