@@ -142,7 +142,10 @@ Public Class PhotoBaseView
             ' Takes whichever row the facade returns first. An empty list makes the indexing
             ' throw, which is swallowed, so p stays Nothing.
             p = facade.GetPhotoListWhere(Where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Photo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         ' Past the last record, a blank photo is shown instead.
