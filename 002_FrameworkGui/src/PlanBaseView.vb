@@ -157,7 +157,10 @@ Public Class PlanBaseView
             ' Takes whichever row the facade returns first. An empty list makes the indexing
             ' throw, which is swallowed, so p stays Nothing and a blank plan is shown.
             p = facade.GetPlanListWhere(Where)(0)
+        Catch ex As ArgumentOutOfRangeException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Plan", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If p Is Nothing Then p = New Common.Business.Plan()
