@@ -220,8 +220,11 @@ Public Class PositionBaseView
 			' Indexing an empty list throws; the catch leaves b as Nothing and a blank
 			' Position is shown.
 			b = facade.GetPositionListWhere(where)(0)
-		Catch ex As Exception
+		Catch ex As ArgumentOutOfRangeException
 			'No next object
+		Catch ex As Exception
+			MessageBox.Show(ex.Message, "Show Position", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 		If b Is Nothing Then b = New Position()
 		ChangePosition(Nothing, New PositionEventArgs(b))
