@@ -203,8 +203,11 @@ Public Class ReferenceBaseView
             ' Indexing an empty list throws; the catch leaves b as Nothing and a blank Reference
             ' is shown.
             b = facade.GetReferenceListWhere(where)(0)
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             'No next object
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Reference", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If b Is Nothing Then b = New Reference()
         ChangeReference(Nothing, New ReferenceEventArgs(b))
