@@ -174,9 +174,9 @@ Public Class ReviewBaseView
 
     ''' <summary>
     ''' Asks for reviews with an ID greater than the current one and takes the first row
-    ''' returned. For ID 42 the clause is the ID column followed by "&gt;42". An empty list or a
-    ''' failed query leaves res as Nothing, and a blank Review is shown instead, so the current
-    ''' record is never Nothing after a move.
+    ''' returned. For ID 42 the clause is the ID column followed by "&gt;42". An empty list
+    ''' leaves res as Nothing, and a blank Review is shown instead, so the current record is
+    ''' never Nothing after a move. A failed query is shown and the record kept.
     ''' </summary>
     Public Overrides Sub MoveToNext()
         Dim facade As New ReviewFacade()
@@ -184,7 +184,10 @@ Public Class ReviewBaseView
         Dim res As Review = Nothing
         Try
             res = facade.GetReviewListWhere(sqlClause)(0)
+        Catch nfe As ArgumentOutOfRangeException
         Catch nfe As System.Exception
+            MessageBox.Show(nfe.Message, "Show Review", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If res Is Nothing Then
             res = New Review()
