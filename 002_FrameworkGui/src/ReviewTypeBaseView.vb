@@ -173,9 +173,9 @@ Public Class ReviewTypeBaseView
 
     ''' <summary>
     ''' Requests review types with a higher ID and takes the first row of the result. For ID 7
-    ''' the clause is the ID column followed by "&gt;7". If the list is empty or the query
-    ''' throws, res stays Nothing and a blank ReviewType is loaded, so the view always ends with
-    ''' a record.
+    ''' the clause is the ID column followed by "&gt;7". If the list is empty, res stays
+    ''' Nothing and a blank ReviewType is loaded, so the view always ends with a record. If the
+    ''' query throws, the error is shown and the record kept.
     ''' </summary>
     Public Overrides Sub MoveToNext()
         Dim facade As New ReviewTypeFacade()
@@ -183,7 +183,10 @@ Public Class ReviewTypeBaseView
         Dim res As ReviewType = Nothing
         Try
             res = facade.GetReviewTypeListWhere(sqlClause)(0)
+        Catch nfe As ArgumentOutOfRangeException
         Catch nfe As System.Exception
+            MessageBox.Show(nfe.Message, "Show ReviewType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If res Is Nothing Then
             res = New ReviewType
