@@ -174,9 +174,9 @@ Public Class RoleBaseView
 
     ''' <summary>
     ''' Fetches roles with an ID above the current one and takes the first row returned. For ID
-    ''' 3 the clause is the ID column followed by "&gt;3". If the list is empty or the query
-    ''' fails, res stays Nothing and a blank Role is shown, so the view never holds Nothing
-    ''' after a move.
+    ''' 3 the clause is the ID column followed by "&gt;3". If the list is empty, res stays
+    ''' Nothing and a blank Role is shown, so the view never holds Nothing after a move. If the
+    ''' query fails, the error is shown and the record kept.
     ''' </summary>
     Public Overrides Sub MoveToNext()
         Dim facade As New RoleFacade()
@@ -184,7 +184,10 @@ Public Class RoleBaseView
         Dim res As Role = Nothing
         Try
             res = facade.GetRoleListWhere(sqlClause)(0)
+        Catch nfe As ArgumentOutOfRangeException
         Catch nfe As System.Exception
+            MessageBox.Show(nfe.Message, "Show Role", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
         If res Is Nothing Then
             res = New Role()
