@@ -148,11 +148,14 @@ Public Class ScoreBaseView
 		' For ScoreID 7 the filter is the ID column name followed by ">7".
 		whereClause = Columns.Score.ScoreIDColumn + ">" + m_Score.ScoreID.ToString
 		Dim found As Common.Business.Score = Nothing
-		' An empty result or any query error leaves found as Nothing, so the view falls back to a
-		' new, empty Score.
+		' An empty result leaves found as Nothing, so the view falls back to a new, empty
+		' Score. A query error is shown and the current record kept.
 		Try
 			found = facade.GetScoreListWhere(whereClause)(0)
+		Catch ex As ArgumentOutOfRangeException
 		Catch ex As Exception
+			MessageBox.Show(ex.Message, "Show Score", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 		If found Is Nothing Then
 			found = New Common.Business.Score
