@@ -180,11 +180,14 @@ Public Class StatusBaseView
 		' For StatusID 12 the filter is the ID column name followed by ">12".
 		whereClause = Columns.Status.StatusIDColumn + ">" + m_Status.StatusID.ToString
 		Dim found As Common.Business.Status = Nothing
-		' An empty result or any query error leaves found as Nothing, so the view falls back to a
-		' new, empty Status.
+		' An empty result leaves found as Nothing, so the view falls back to a new, empty
+		' Status. A query error is shown and the current record kept.
 		Try
 			found = facade.GetStatusListWhere(whereClause)(0)
+		Catch ex As ArgumentOutOfRangeException
 		Catch ex As Exception
+			MessageBox.Show(ex.Message, "Show Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 		If found Is Nothing Then
 			found = New Common.Business.Status
