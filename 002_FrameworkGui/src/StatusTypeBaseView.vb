@@ -164,11 +164,14 @@ Public Class StatusTypeBaseView
 		' For StatusTypeID 3 the filter is the ID column name followed by ">3".
 		whereClause = Columns.StatusType.StatusTypeIDColumn + ">" + m_StatusType.StatusTypeID.ToString
 		Dim found As Common.Business.StatusType = Nothing
-		' An empty result or any query error leaves found as Nothing, so the view falls back to a
-		' new, empty StatusType.
+		' An empty result leaves found as Nothing, so the view falls back to a new, empty
+		' StatusType. A query error is shown and the current record kept.
 		Try
 			found = facade.GetStatusTypeListWhere(whereClause)(0)
+		Catch ex As ArgumentOutOfRangeException
 		Catch ex As Exception
+			MessageBox.Show(ex.Message, "Show StatusType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 		If found Is Nothing Then
 			found = New Common.Business.StatusType
