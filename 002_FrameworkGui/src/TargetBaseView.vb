@@ -159,8 +159,10 @@ Public Class TargetBaseView
 			' a blank Target is shown.
 			targetNext = tf.GetTargetListWhere(whereClause)(0)
 
+		Catch e As ArgumentOutOfRangeException
 		Catch e As Exception
-
+			MessageBox.Show(e.Message, "Show Target", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 
 		If targetNext Is Nothing Then
