@@ -193,8 +193,10 @@ Public Class UserBaseView
 			' a blank User is shown.
 			userNext = uf.GetUserListWhere(whereClause)(0)
 
+		Catch e As ArgumentOutOfRangeException
 		Catch e As Exception
-
+			MessageBox.Show(e.Message, "Show User", MessageBoxButtons.OK, MessageBoxIcon.Error)
+			Return
 		End Try
 
 		If userNext Is Nothing Then
