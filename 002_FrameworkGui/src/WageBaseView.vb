@@ -219,8 +219,11 @@ Public Class WageBaseView
         Try
             ' An empty list makes the index throw, and the catch leaves found as Nothing.
             found = facade.GetWageListWhere(criteria)(0)
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             '   No matching records found
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Wage", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If found Is Nothing Then found = New Wage()
