@@ -241,8 +241,11 @@ Public Class WageTypeBaseView
         Try
             ' An empty list makes the index throw, and the catch leaves type as Nothing.
             type = facade.GetWageTypeListWhere(criteria)(0)
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             '   No matching records found
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show WageType", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         If type Is Nothing Then type = New WageType()
