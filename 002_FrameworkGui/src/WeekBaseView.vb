@@ -222,11 +222,14 @@ Public Class WeekBaseView
         Dim w As Common.Business.Week = Nothing
 
         ' The first row returned is taken as the next week. An empty result makes the (0) index
-        ' throw, and any exception here leaves w as Nothing.
+        ' throw, which leaves w as Nothing; any other exception is shown and the week kept.
         Try
             w = f.GetWeekListWhere(s)(0)
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             'EAT the exception, sinceit will be triggered if the item can not be found.
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show Week", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         ' With no week found, a new blank Week is bound, so a later Save inserts rather than
