@@ -223,11 +223,14 @@ Public Class WeekDayBaseView
         Dim c As Common.Business.WeekDay = Nothing
 
         ' The first row returned is taken as the next weekday. An empty result makes the (0) index
-        ' throw, and any exception here leaves c as Nothing.
+        ' throw, which leaves c as Nothing; any other exception is shown and the weekday kept.
         Try
             c = f.GetWeekDayListWhere(s)(0)
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
             'EAT the exception, sinceit will be triggered if the item can not be found.
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Show WeekDay", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End Try
 
         ' With no weekday found, a new blank WeekDay is bound, so a later Save inserts rather than
