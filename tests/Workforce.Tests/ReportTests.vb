@@ -94,4 +94,33 @@ Public Class ReportTests
         Assert.Equal(New String() {"Sales", sales.ToString(), "Sales office", "", ""}, Generate(New Framework.Reports.DepartmentReport())(1))
     End Sub
 
+    <Fact>
+    Public Sub ARecordWithoutItsOptionalLinksGetsItsWholeRow()
+        TestDatabase.UseFreshDatabase()
+        Dim company As New Company()
+        company.Name = "Acme"
+        ' No district, city, county or restoring user: their cells stay empty and the row goes on.
+        Call New Database.CompanyFacade().InsertCompany(company)
+
+        Dim rows As List(Of String()) = Generate(New Framework.Reports.CompanyReport())
+
+        Assert.Equal(rows(0).Length, rows.Find(Function(r) r.Contains("Acme")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub LoginReportWritesNoPasswordOrAnswer()
+        TestDatabase.UseFreshDatabase()
+        Dim login As New Login()
+        login.Password = "s3cret"
+        login.Question = "First pet?"
+        login.Answer = "Rex"
+        Call New Database.LoginFacade().InsertLogin(login)
+
+        Dim rows As List(Of String()) = Generate(New Framework.Reports.LoginReport())
+
+        Assert.Equal(New String() {"Login", "Answer", "Is Reset", "Password", "Question", "User"}, rows(0))
+        Assert.Contains(rows, Function(r) r(4) = "First pet?")
+        Assert.DoesNotContain(rows, Function(r) r.Contains("s3cret") OrElse r.Contains("Rex"))
+    End Sub
+
 End Class
