@@ -307,6 +307,7 @@ Public Class RecordJobTests
     Public Sub J12_AccrualShowsItsEmployeesBalanceOnTheAccount()
         TestDatabase.UseFreshDatabase()
         Dim employee As Integer = Insert("Employee", Nothing, 0), account As Integer = Insert("Account", Nothing, 0)
+        Dim other As Integer = Insert("Account", Nothing, 0)
         Dim annual As New Annual()
         annual.EmployeeID = employee
         annual.AccountID = account
@@ -326,7 +327,26 @@ Public Class RecordJobTests
             Dim view As AccrualDetailView = form.AccrualView
             Assert.Equal({"20.00", "22.50", "-2.50"}, {view.labAllowed.Text, view.labTaken.Text, view.labBalance.Text})
             Assert.Equal(Drawing.Color.Red, view.labBalance.ForeColor)
+
+            ' An account without an annual row for the employee shows no figures of the previous one.
+            view.AccrualAccountIDEditor1.SelectedValue = other
+            Assert.Equal({"0", "0", "0"}, {view.labAllowed.Text, view.labTaken.Text, view.labBalance.Text})
+            Assert.Equal(Drawing.Color.Black, view.labBalance.ForeColor)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccountAndAccountTypeListsReloadedWithNoFilterShowEveryRow()
+        TestDatabase.UseFreshDatabase()
+        Dim accounts As AccountListPane = Shown(New AccountListPane())
+        Dim types As AccountTypeListPane = Shown(New AccountTypeListPane())
+        Dim typeCount As Integer = types.AccountTypeGrid.Rows.Count
+        Insert("Account", Nothing, 0)
+        Insert("AccountType", Nothing, 0)
+        accounts.Reload(String.Empty)
+        types.Reload(String.Empty)
+        Assert.Single(Shows(accounts.AccountList, "AccountID"))
+        Assert.Equal(typeCount + 1, types.AccountTypeGrid.Rows.Count)
     End Sub
 
     <Fact>
