@@ -36,6 +36,13 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub TheErrorReportLeavesTheErrorOnTheClipboardAsPlainText()
+        Dim failure As New InvalidOperationException("report me")
+        Answering(Sub() ApplicationLauncher.Application_ThreadException(Nothing, New Threading.ThreadExceptionEventArgs(failure)), Sub(f) f.DialogResult = DialogResult.Cancel)
+        Assert.Equal(failure.ToString(), Clipboard.GetText())
+    End Sub
+
+    <Fact>
     Public Sub AWrongPasswordAtSignInLeavesTheDialogOpenForAnotherTry()
         TestDatabase.UseFreshDatabase()
         Dim login As Common.Business.Login = New Database.LoginFacade().GetLogin(1)
