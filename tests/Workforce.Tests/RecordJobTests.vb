@@ -163,6 +163,31 @@ Public Class RecordJobTests
         Assert.Equal(count + 2, grid.Rows.Count)
     End Sub
 
+    ' A list bound again (Databind) shows the rows added since, and Reload filters it (each pane's own filter text).
+    <Theory>
+    <InlineData("CategoryType", " AND [Name]='B'")> <InlineData("Code", " AND [Name]='B'")>
+    <InlineData("Country", "[Name]='B'")> <InlineData("County", "[Name]='B'")>
+    Public Sub ListPaneBoundAgainShowsNewRowsAndFilters(ByVal entity As String, ByVal filter As String)
+        TestDatabase.UseFreshDatabase()
+        Dim data As Reflection.Assembly = GetType(Database.AccessDb).Assembly
+        Dim facade As Object = Activator.CreateInstance(data.GetType("Database." & entity & "Facade", True))
+        Dim pane As Framework.Gui.BaseListPane = Shown(CType(Activator.CreateInstance(GetType(RecordFormBase).Assembly.GetType("Workforce." & entity & "ListPane", True)), Framework.Gui.BaseListPane))
+        Dim grid As Common.OutlookGrid = pane.Controls.OfType(Of Common.OutlookGrid)().Single()
+        Dim count As Integer = grid.Rows.Count
+        Assert.Equal(0, GuiTests.Answering(DialogResult.OK,
+            Sub()
+                For i As Integer = 1 To 2
+                    Dim record As Object = Activator.CreateInstance(data.GetType("Common.Business." & entity, True))
+                    record.GetType().GetProperty("Name").SetValue(record, "B", Nothing)
+                    facade.GetType().GetMethod("Insert" & entity).Invoke(facade, New Object() {record})
+                    pane.Databind(Nothing)
+                    Assert.Equal(count + i, grid.Rows.Count)
+                Next
+                pane.Reload(filter)
+                Assert.Equal({"B", "B"}, Shows(grid))
+            End Sub))
+    End Sub
+
     <Theory>
     <InlineData("AccountForm", "Account", "Accrual", "AccountID")> <InlineData("AccountForm", "Account", "Annual", "AccountID")>
     <InlineData("AccountTypeForm", "AccountType", "Account", "AccountTypeID")>
