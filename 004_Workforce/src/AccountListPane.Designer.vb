@@ -31,6 +31,7 @@ Partial Class AccountListPane
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
