@@ -28,6 +28,7 @@ Partial Friend NotInheritable Class DepartmentView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer
