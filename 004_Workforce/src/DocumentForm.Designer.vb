@@ -16,6 +16,7 @@ Partial Class DocumentForm
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
 #Region " Component Designer generated code "
