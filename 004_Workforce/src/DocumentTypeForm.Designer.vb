@@ -13,6 +13,7 @@ Partial Class DocumentTypeForm
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
 #End Region
