@@ -8,6 +8,7 @@ Partial Class DocumentTypeListPane
     If disposing AndAlso Not components Is Nothing Then
       components.Dispose()
     End If
+    MyBase.Dispose(disposing)
   End Sub
 
   'Required by the Windows Form Designer
@@ -91,8 +92,8 @@ Partial Class DocumentTypeListPane
     '
     'ToolStripMenuItem2
     '
-    Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-    Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+    Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+    Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
     '
     'cmiDelete
     '
