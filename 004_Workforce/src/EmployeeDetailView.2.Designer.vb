@@ -12,6 +12,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
                 _components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
 #End Region
