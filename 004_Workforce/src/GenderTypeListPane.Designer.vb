@@ -9,6 +9,7 @@ Partial Class GenderTypeListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -95,8 +96,8 @@ Partial Class GenderTypeListPane
         '
         'SecondSeparator
         '
-        Me.SecondSeparator.Name = "ToolStripMenuItem2"
-        Me.SecondSeparator.Size = New System.Drawing.Size(177, 6)
+        Me.ThirdSeparator.Name = "ToolStripMenuItem2"
+        Me.ThirdSeparator.Size = New System.Drawing.Size(177, 6)
         '
         'DeleteItem
         '
