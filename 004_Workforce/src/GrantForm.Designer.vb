@@ -12,6 +12,7 @@ Partial Class GrantForm
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: This procedure is required by the Windows Form Designer
