@@ -109,8 +109,8 @@ Partial Class LocationListPane
 		'
 		'ToolStripMenuItem2
 		'
-		Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-		Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+		Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+		Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
 		'
 		'cmiDelete
 		'
