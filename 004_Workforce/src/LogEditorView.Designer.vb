@@ -168,6 +168,7 @@ Friend NotInheritable Partial Class LogEditorView
         If disposing AndAlso Not components Is Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 #End Region
 
