@@ -23,6 +23,7 @@ Partial Friend NotInheritable Class LogTypeEditView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
