@@ -22,6 +22,7 @@ Partial Class LogTypePane
         components.Dispose()
       End If
     End If
+    MyBase.Dispose(disposing)
   End Sub
 
   'Required by the Windows Form Designer
@@ -98,8 +99,8 @@ Partial Class LogTypePane
     ' 
     ' SeparatorAfterOpen
     ' 
-    Me.SeparatorAfterOpen.Name = "ToolStripMenuItem2"
-    Me.SeparatorAfterOpen.Size = New System.Drawing.Size(177, 6)
+    Me.SeparatorAfterSelectAll.Name = "ToolStripMenuItem2"
+    Me.SeparatorAfterSelectAll.Size = New System.Drawing.Size(177, 6)
     ' 
     ' DeleteMenuItem
     ' 
