@@ -13,6 +13,7 @@ Partial Friend NotInheritable Class LoginForm2
             components.Dispose()
          End If
       End If
+      MyBase.Dispose(disposing)
    End Sub
 
    'Required by the Windows Form Designer
