@@ -25,6 +25,7 @@ Partial NotInheritable Class LoginView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     ''' <summary>
