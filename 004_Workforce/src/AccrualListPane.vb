@@ -32,19 +32,18 @@ Partial Friend NotInheritable Class AccrualListPane
     Public Sub LoadData()
         Me.Cursor = Cursors.WaitCursor
 
-        ' BeginInvoke queues UpdateList until after Load returns, so the list is filled after the
-        ' cursor below has already been reset.
+        ' BeginInvoke queues UpdateList until after Load returns, and UpdateList resets the
+        ' cursor once the list is filled.
         Me.BeginInvoke(New RefreshCallback(AddressOf UpdateList))
 
         ' Handlers are added again on every call, not replaced, so each LoadData call adds another
         ' handler to every event.
         AttachHandlers()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub UpdateList()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private ColumnName As String = String.Empty
@@ -69,7 +68,7 @@ Partial Friend NotInheritable Class AccrualListPane
     Private _Employee As Common.Business.Employee
     Private Sub BindList()
         ' Every call puts "1 = 1 AND " in front of the current filter again.
-        ColumnName = "1 = 1 AND " + ColumnName
+        If ColumnName.Length > 0 Then ColumnName = "1 = 1 AND " + ColumnName
         UpdateList()
     End Sub
 
@@ -105,6 +104,7 @@ Partial Friend NotInheritable Class AccrualListPane
 
             AccrualList.DataBind(accrual)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -153,6 +153,7 @@ Partial Friend NotInheritable Class AccrualListPane
                     accrualrow = CType(Me.AccrualList.SelectedRows(idx).Tag, Schema.AccrualRow)
                     facade.DeleteAccrual(accrualrow.AccrualID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -203,6 +204,7 @@ Partial Friend NotInheritable Class AccrualListPane
 
             popup = New AccrualForm(accrual)
             popup.ShowDialog()
+            popup.Dispose()
             ' The list refreshes whatever the dialog returned.
             Refresh()
         Catch ex As Exception
@@ -224,6 +226,7 @@ Partial Friend NotInheritable Class AccrualListPane
             accrualobj = CType(Me.AccrualList.SelectedRows(0).Tag, Schema.AccrualRow)
             popup = New AccrualForm(New Common.Business.Accrual(accrualobj))
             popup.ShowDialog()
+            popup.Dispose()
             Refresh()
             With Me.AccrualList
                 ' If the grid now has fewer rows, these indexes throw and the Catch ends the
