@@ -27,17 +27,17 @@ Friend NotInheritable Class AnnualListPane
     Public Sub RefreshDeferred()
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the query until the message loop runs, so Load returns at once and
-        ' the wait cursor is reset before the rows arrive.
+        ' RefreshList resets the wait cursor after the rows arrive.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         ' Handlers are attached here, not in the designer, so the menu does nothing until the pane
         ' has loaded.
         ConnectEvents()
-        Me.Cursor = Cursors.Default
     End Sub
 
     'Command Methods
     Private Sub RefreshList()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal o As Object)
@@ -56,7 +56,7 @@ Friend NotInheritable Class AnnualListPane
     End Sub
 
     Private Sub ItemizeView()
-        Me.StoredProcedureFilter = "1=1 AND " & Me.StoredProcedureFilter
+        If Me.StoredProcedureFilter.Length > 0 Then Me.StoredProcedureFilter = "1=1 AND " & Me.StoredProcedureFilter
         RefreshList()
     End Sub
 
@@ -86,9 +86,10 @@ Friend NotInheritable Class AnnualListPane
             ' to reselect a row by its position.
             strSql = strSql & " ORDER BY " & Database.Columns.Annual.AnnualID
             Dim Annuals As Schema.AnnualTable = Db.GetAnnualTableWhere(strSql)
-            ' Any failure is swallowed and the grid keeps its previous rows, with no message.
+            ' On any failure the message is shown and the grid keeps its previous rows.
             Me.AnnualList.DataBind(Annuals)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -180,6 +181,7 @@ Friend NotInheritable Class AnnualListPane
             Dim frm As New AnnualForm(propser)
             ' The list reloads after the dialog closes, whether it was saved or cancelled.
             frm.ShowDialog()
+            frm.Dispose()
             Me.Refresh()
         Catch ex As Exception
         End Try
@@ -196,6 +198,7 @@ Friend NotInheritable Class AnnualListPane
             Dim Annual As Schema.AnnualRow = CType(AnnualList.SelectedRows(0).Tag, Schema.AnnualRow)
             Dim frm As New AnnualForm(New Common.Business.Annual(Annual))
             frm.ShowDialog()
+            frm.Dispose()
             Me.Refresh()
             With AnnualList
                 .Rows(0).Selected = False
