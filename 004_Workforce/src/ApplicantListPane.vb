@@ -38,17 +38,17 @@ Partial Friend NotInheritable Class ApplicantListPane
     Public Sub LoadApplicants()
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the refresh on the message loop instead of running it now, so the
-        ' cursor goes back to default before the data loads, and the handlers below are attached
+        ' cursor goes back to default once the data loads, and the handlers below are attached
         ' first.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         ' Each call adds the handlers again, so a second call makes every click run its action
         ' twice.
         AttachHandlers()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshList()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 
@@ -93,7 +93,7 @@ Partial Friend NotInheritable Class ApplicantListPane
     End Sub
 
     Private Sub ApplyFilter()
-        _Filter = "1=1 AND " + _Filter
+        If _Filter.Length > 0 Then _Filter = "1=1 AND " + _Filter
         RefreshList()
     End Sub
 
@@ -125,6 +125,7 @@ Partial Friend NotInheritable Class ApplicantListPane
             applicantListSchema = appFacade.GetApplicantTableWhere(filter)
             ApplicantList.DataBind(applicantListSchema)
         Catch er As Exception
+            MessageBox.Show(er.Message)
         End Try
 
     End Sub
@@ -169,6 +170,7 @@ Partial Friend NotInheritable Class ApplicantListPane
                         Dim applicantSchema As Schema.ApplicantRow = DirectCast(ApplicantList.SelectedRows(x).Tag, Schema.ApplicantRow)
                         .DeleteApplicant(applicantSchema.ApplicantID)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
                 Next
@@ -234,6 +236,7 @@ Partial Friend NotInheritable Class ApplicantListPane
 
 
             f.ShowDialog()
+            f.Dispose()
             Refresh()
         Catch err As Exception
         End Try
@@ -251,6 +254,7 @@ Partial Friend NotInheritable Class ApplicantListPane
             applicantRow = DirectCast(ApplicantList.SelectedRows(0).Tag, Schema.ApplicantRow)
             Dim f As New ApplicantForm(New Common.Business.Applicant(applicantRow))
             f.ShowDialog()
+            f.Dispose()
 
             Refresh()
 
