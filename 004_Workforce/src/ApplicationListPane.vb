@@ -34,11 +34,11 @@ Partial Friend NotInheritable Class ApplicationListPane
         ' handler have returned.
         Me.BeginInvoke(New RefreshCallback(AddressOf _Invoke))
         Me.HookupEvents()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub _Invoke()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 #End Region
@@ -76,7 +76,7 @@ Partial Friend NotInheritable Class ApplicationListPane
     ''' it on instead of "1=1".
     ''' </summary>
     Private Overloads Sub Reload()
-        Me.strwhere = "1=1 AND " & Me.strwhere
+        If Me.strwhere.Length > 0 Then Me.strwhere = "1=1 AND " & Me.strwhere
         Me._Invoke()
     End Sub
 
@@ -103,7 +103,7 @@ Partial Friend NotInheritable Class ApplicationListPane
 #Region " Overrides of ViewControlBase "
 
     Public Overrides Sub Refresh()
-        ' Any failure is swallowed, and the grid keeps its previous rows.
+        ' On any failure the message is shown, and the grid keeps its previous rows.
         Try
             Dim fac As New Database.ApplicationFacade
             Dim where As String = "1=1"
@@ -115,6 +115,7 @@ Partial Friend NotInheritable Class ApplicationListPane
             Dim dt As Schema.ApplicationTable = fac.GetApplicationTableWhere(where)
             Me.ApplicationList.DataBind(dt)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -164,6 +165,7 @@ Partial Friend NotInheritable Class ApplicationListPane
                         fac.DeleteApplication(row.ApplicationID)
 
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
                 Next
@@ -212,6 +214,7 @@ Partial Friend NotInheritable Class ApplicationListPane
             End If
             Dim frm As New ApplicationForm(Application)
             frm.ShowDialog()
+            frm.Dispose()
             ' The list reloads after the dialog closes, whatever the dialog's result.
             Refresh()
         Catch
@@ -228,6 +231,7 @@ Partial Friend NotInheritable Class ApplicationListPane
                 Dim row As Schema.ApplicationRow = CType(CType(Me.ApplicationList.SelectedRows(0), DataGridViewRow).Tag, Schema.ApplicationRow)
                 Dim frm As New ApplicationForm(New Common.Business.Application(row))
                 frm.ShowDialog()
+                frm.Dispose()
                 Refresh()
                 With Me.ApplicationList
                     ' Row 0 is deselected first so that only the restored row stays selected after
