@@ -24,17 +24,17 @@ Friend NotInheritable Class CategoryListPane
     Public Delegate Sub RefreshCallback()
     Public Sub RefreshGrid()
         Me.Cursor = Cursors.WaitCursor
-        ' Posted with BeginInvoke, so the query runs after the current message finishes, and the
-        ' wait cursor is already reset by then.
+        ' Posted with BeginInvoke, so the query runs after the current message finishes, and
+        ' RefreshList resets the wait cursor after it.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         ' Each call adds another set of handlers, so the menu actions run once per call of this
         ' method.
         Me.RegisterEvents()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshList()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private m_CategoryType As Common.Business.CategoryType
@@ -70,8 +70,8 @@ Friend NotInheritable Class CategoryListPane
     End Sub
 
     ''' <summary>
-    ''' Always sorts by name. With no filter the query is "1=1" and the ORDER BY part. Any failure
-    ''' is swallowed and the grid keeps its previous rows.
+    ''' Always sorts by name. With no filter the query is "1=1" and the ORDER BY part. On any
+    ''' failure the message is shown and the grid keeps its previous rows.
     ''' </summary>
     Public Overrides Sub Refresh()
         Try
@@ -85,6 +85,7 @@ Friend NotInheritable Class CategoryListPane
             dtTable = oFoodFacility.GetCategoryTableWhere(sql)
             Me.CategoryList.DataBind(dtTable)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -127,6 +128,7 @@ Friend NotInheritable Class CategoryListPane
                     Dim r As Schema.CategoryRow = CType(Me.CategoryList.SelectedRows.Item(i).Tag, Schema.CategoryRow)
                     cateng.DeleteCategory(r.CategoryID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             Me.Refresh()
@@ -166,6 +168,7 @@ Friend NotInheritable Class CategoryListPane
             End If
             Dim frm As New CategoryForm(oCategory)
             frm.ShowDialog()
+            frm.Dispose()
             Me.Refresh()
         Catch ex As Exception
         End Try
@@ -181,6 +184,7 @@ Friend NotInheritable Class CategoryListPane
             Dim r As Schema.CategoryRow = CType(Me.CategoryList.SelectedRows.Item(0).Tag, Schema.CategoryRow)
             Dim frm As New CategoryForm(New Common.Business.Category(r))
             frm.ShowDialog()
+            frm.Dispose()
             Me.Refresh()
             With CategoryList
                 ' Reselects by position, not by category, so a changed row count can move or break
