@@ -44,19 +44,18 @@ Friend NotInheritable Class CityListPane
     Public Sub ReloadAsync()
 
         Me.Cursor = Cursors.WaitCursor
-        ' BeginInvoke queues LoadData until after the Load handler returns, so the cursor is reset
-        ' below before any data is fetched.
+        ' BeginInvoke queues LoadData until after the Load handler returns, and LoadData resets
+        ' the cursor once the data is fetched.
         Me.BeginInvoke(New RefreshHandler(AddressOf LoadData))
 
         'Add events
         AddEvents()
-
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub LoadData()
         'Update data now
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal obj As Object)
@@ -188,6 +187,7 @@ Friend NotInheritable Class CityListPane
             Dim obj As New City
             Dim dlg As New CityForm(obj)
             dlg.ShowDialog()
+            dlg.Dispose()
             ' The grid reloads whatever the dialog result.
             Refresh()
         Catch ex As Exception
@@ -207,6 +207,7 @@ Friend NotInheritable Class CityListPane
             'Kick off the dialog
             Dim dlg As New CityForm(New City(obj))
             dlg.ShowDialog()
+            dlg.Dispose()
             'The objects have been updated, so lets refresh the grid with the current objects
             Refresh()
 
