@@ -47,15 +47,15 @@ Partial Friend NotInheritable Class CompanyListPane
 
 	Public sub RefreshAsync()
         me.Cursor = Cursors.WaitCursor
-        ' BeginInvoke runs the reload after Load returns, so the wait cursor is reset before the
+        ' BeginInvoke runs the reload after Load returns, and the wait cursor is reset once the
         ' data arrives.
         BeginInvoke(new RefreshCallback(AddressOf RefreshPaneOnLoad))
 		BindControlHandlers()
-        me.Cursor = Cursors.Default
 	End sub
 
     Private Sub RefreshPaneOnLoad()
         Me.Refresh()
+        me.Cursor = Cursors.Default
     End Sub
 
 	Public Overrides Sub Databind(ByVal param As Object)
@@ -79,7 +79,11 @@ Partial Friend NotInheritable Class CompanyListPane
     Private Overloads Sub Reload()
         ' Inactive companies are always hidden; this condition is put in front of whatever filter
         ' m_where holds.
-        m_where = " IsNull(" & Database.Columns.Company.InActive & ", 0) = 0 AND " & m_where
+        If m_where.Length > 0 Then
+            m_where = " IsNull(" & Database.Columns.Company.InActive & ", 0) = 0 AND " & m_where
+        Else
+            m_where = " IsNull(" & Database.Columns.Company.InActive & ", 0) = 0"
+        End If
         RefreshPaneOnLoad()
     End Sub
 
@@ -112,6 +116,7 @@ Partial Friend NotInheritable Class CompanyListPane
             companies = facade.GetCompanyTableWhere(where)
             Me.CompanyList.DataBind(companies)
 		Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
 		End Try
 	End sub
@@ -162,6 +167,7 @@ Partial Friend NotInheritable Class CompanyListPane
 
                     fac.DeleteCompany(CompanyRow.CompanyID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -209,6 +215,7 @@ Partial Friend NotInheritable Class CompanyListPane
             End If
             Dim ws As New CompanyForm(CompanyEntity)
             ws.ShowDialog()
+            ws.Dispose()
             Refresh()
         Catch ex As Exception
 
@@ -227,6 +234,7 @@ Partial Friend NotInheritable Class CompanyListPane
 
             Dim ws As New CompanyForm(New Common.Business.Company(CompanyRow))
             ws.ShowDialog()
+            ws.Dispose()
             Refresh()
             With CompanyList
               .Rows(0).Selected = False
