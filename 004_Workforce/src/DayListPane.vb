@@ -32,8 +32,8 @@ Partial Class DayListPane
     End Sub
 
     Public Sub Responsabilities()
-        ' BeginInvoke defers the refresh until the message loop runs, so the wait cursor is
-        ' restored before the list is filled.
+        ' BeginInvoke defers the refresh until the message loop runs, and the wait cursor is
+        ' restored once the list is filled.
         Me.Cursor = Cursors.WaitCursor
         'Display all the days of the current year
 
@@ -41,12 +41,11 @@ Partial Class DayListPane
 
         ' Add any handlers.
         AddHandlers()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshHandlerVoid()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -85,7 +84,7 @@ Partial Class DayListPane
         ' Builds the year filter on top of the current one, e.g. an employee filter
         ' "EmployeeID=12" becomes "year(DayDate)=year(getdate()) and EmployeeID=12", with the
         ' actual column names.
-        _where = "year(" & Database.Columns.Day.DayDate & ")=year(getdate()) and " + _where
+        If _where.Length > 0 Then _where = "year(" & Database.Columns.Day.DayDate & ")=year(getdate()) and " + _where
         RefreshHandlerVoid()
     End Sub
 
@@ -104,7 +103,7 @@ Partial Class DayListPane
 
     ''' <summary>
     ''' This overrides Control.Refresh, so every Refresh call in this pane reloads the list from the
-    ''' database. Any failure is swallowed and leaves the grid as it was.
+    ''' database. On any failure the message is shown and the grid is left as it was.
     ''' </summary>
     Public Overrides Sub Refresh()
         Try
@@ -131,6 +130,7 @@ Partial Class DayListPane
             Me.DayList.DataBind(dayTable)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -200,6 +200,7 @@ Partial Class DayListPane
                     dayFacade.DeleteDay(dayRow.DayID)
                 Catch excDaySelected As Exception
                     'Error when selecting  row
+                    MessageBox.Show(excDaySelected.Message)
                 End Try
             Next
 
@@ -261,6 +262,7 @@ Partial Class DayListPane
 
             Dim frmDay As New DayForm(dayBusiness)
             frmDay.ShowDialog()
+            frmDay.Dispose()
 
             Refresh()
         Catch ex As Exception
@@ -283,6 +285,7 @@ Partial Class DayListPane
 
             Dim frmDay As New DayForm(New Common.Business.Day(dayRow))
             frmDay.ShowDialog()
+            frmDay.Dispose()
 
             Refresh()
 
