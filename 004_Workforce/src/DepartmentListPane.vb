@@ -44,18 +44,17 @@ Friend NotInheritable Class DepartmentListPane
 
         Me.Cursor = Cursors.WaitCursor
 
-        ' BeginInvoke defers the grid fill until the message loop runs, after Load returns. So the
-        ' wait cursor is already reset before any data is fetched.
+        ' BeginInvoke defers the grid fill until the message loop runs, after Load returns. DoRefresh
+        ' resets the wait cursor once the data is fetched.
         Me.BeginInvoke(New RefreshCallback(AddressOf Me.DoRefresh))
         ' Handlers are added on every call, so this should run only once per pane, or each click
         ' would fire its action twice.
         WireEvents()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub DoRefresh()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 
@@ -94,6 +93,7 @@ Friend NotInheritable Class DepartmentListPane
             Dim dcitems As DepartmentTable = ads.GetDepartmentTableWhere(sqlWhere & " ORDER BY " & Columns.Department.Name)
             DepartmentList.DataBind(dcitems)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -127,7 +127,7 @@ Friend NotInheritable Class DepartmentListPane
             End If
             Dim dcfacade As New DepartmentFacade()
             Dim targetRow As DataGridViewRow = Nothing
-            ' An error on one row is swallowed so the remaining selected departments are still
+            ' An error on one row is shown and the remaining selected departments are still
             ' deleted. The grid is refreshed once after the loop.
             For i = 0 To DepartmentList.SelectedRows.Count - 1
                 Try
@@ -138,6 +138,7 @@ Friend NotInheritable Class DepartmentListPane
                     dcfacade.DeleteDepartment(dcitem.DepartmentID)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             Refresh()
@@ -178,6 +179,7 @@ Friend NotInheritable Class DepartmentListPane
             End If
             Dim fm3 As New DepartmentForm(objChild)
             fm3.ShowDialog()
+            fm3.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -194,6 +196,7 @@ Friend NotInheritable Class DepartmentListPane
             Dim dcitem As DepartmentRow = CType(DepartmentList.SelectedRows(0).Tag, DepartmentRow)
             Dim fm3 As New DepartmentForm(New Common.Business.Department(dcitem))
             fm3.ShowDialog()
+            fm3.Dispose()
             Refresh()
             With DepartmentList
                 .Rows(0).Selected = False
