@@ -45,18 +45,18 @@ Partial Friend NotInheritable Class DistrictListPane
 
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues LoadForm until the Load handler returns, so the wait cursor is reset
-        ' before the grid is filled, and InitLinks runs first.
+        ' once the grid is filled, and InitLinks runs first.
         Me.BeginInvoke(New RefreshCallback(AddressOf LoadForm))
         ' Handlers are added on every call, so a second LoadData makes each click or double-click
         ' run its action twice.
         InitLinks()
-        Me.Cursor = Cursors.Default
 
     End Sub
 
     Private Sub LoadForm()
 
         Refresh()
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -83,7 +83,7 @@ Partial Friend NotInheritable Class DistrictListPane
 
         ' Each call puts "1=1 AND " in front of _filter, so _filter must hold only a bare condition
         ' beforehand, as Reload and Databind set it.
-        _filter = "1=1 AND " & _filter
+        If _filter.Length > 0 Then _filter = "1=1 AND " & _filter
         LoadForm()
 
     End Sub
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class DistrictListPane
             DistrictList.DataBind(t)
 
         Catch e As Exception
-            '   An error occured - nothing to do.
+            MessageBox.Show(e.Message)
 
         End Try
 
@@ -214,6 +214,7 @@ Partial Friend NotInheritable Class DistrictListPane
                     f.DeleteDistrict(s.DistrictID)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -280,6 +281,7 @@ Partial Friend NotInheritable Class DistrictListPane
 
             Dim d As New DistrictForm(c)
             d.ShowDialog()
+            d.Dispose()
 
             ' The list is reloaded however the dialog was closed.
             Refresh()
@@ -306,6 +308,7 @@ Partial Friend NotInheritable Class DistrictListPane
 
             Dim d As New DistrictForm(New Common.Business.District(m))
             d.ShowDialog()
+            d.Dispose()
 
             Refresh()
 
