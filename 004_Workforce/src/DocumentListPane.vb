@@ -60,8 +60,6 @@ Partial Friend NotInheritable Class DocumentListPane
         ' assign relationship events
         AddEvents()
 
-        Me.Cursor = System.Windows.Forms.Cursors.Default
-
 
     End Sub
 
@@ -73,6 +71,7 @@ Partial Friend NotInheritable Class DocumentListPane
 
 
         Refresh()
+        Me.Cursor = System.Windows.Forms.Cursors.Default
 
 
     End Sub
@@ -105,7 +104,7 @@ Partial Friend NotInheritable Class DocumentListPane
     Private Sub ThreadDatabind()
         ' Prefixes the filter, so a DocumentType with ID 7 gives "1=1 AND " followed by the
         ' DocumentTypeID column and " = 7".
-        _WhereClause = "1=1 AND " & _WhereClause
+        If _WhereClause.Length > 0 Then _WhereClause = "1=1 AND " & _WhereClause
 
         Rel()
     End Sub
@@ -142,7 +141,7 @@ Partial Friend NotInheritable Class DocumentListPane
     ''' <remarks></remarks>
     Public Overloads Overrides Sub Refresh()
 
-        ' Any failure is swallowed, so the grid keeps whatever it showed before.
+        ' On any failure the message is shown, and the grid keeps whatever it showed before.
         Try
             Dim documentss As Schema.DocumentTable
 
@@ -159,6 +158,7 @@ Partial Friend NotInheritable Class DocumentListPane
 
             DocumentList.DataBind(documentss)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -244,6 +244,7 @@ Partial Friend NotInheritable Class DocumentListPane
                         documentFacade.DeleteDocument(row.DocumentID)
 
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
 
 
@@ -335,6 +336,7 @@ Partial Friend NotInheritable Class DocumentListPane
             ' ShowDialog blocks until the dialog closes. The list is then reloaded whether the
             ' user saved or cancelled.
             mobject_detail.ShowDialog()
+            mobject_detail.Dispose()
 
             Refresh()
         Catch ex As Exception
@@ -363,6 +365,7 @@ Partial Friend NotInheritable Class DocumentListPane
                 Dim mobject_detail As New DocumentForm(New Common.Business.Document(row))
 
                 mobject_detail.ShowDialog()
+                mobject_detail.Dispose()
 
                 Refresh()
 
