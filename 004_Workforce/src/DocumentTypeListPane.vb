@@ -25,11 +25,11 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
     ' attached the handlers.
     Me.BeginInvoke(New RefreshCallback(AddressOf Me.TableRefresh))
     Me.WireEvents()
-    Me.Cursor = Cursors.Default
   End Sub
 
   Private Sub TableRefresh()
     Me.Refresh()
+    Me.Cursor = Cursors.Default
   End Sub
 
   Public Overrides Sub Databind(ByVal ds As Object)
@@ -37,7 +37,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
   End Sub
 
   Private Sub FirstDatabind()
-    Me.sql = "1=1 AND " + Me.sql
+    If Me.sql.Length > 0 Then Me.sql = "1=1 AND " + Me.sql
     Me.TableRefresh()
   End Sub
 
@@ -70,6 +70,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
 
       Me.DocumentTypeList.DataBind(dt)
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
@@ -113,6 +114,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
           Dim myDocumentType As Schema.DocumentTypeRow = Me.DocumentTypeList.SelectedRows(i).Tag
           df.DeleteDocumentType(myDocumentType.DocumentTypeID)
         Catch ex As Exception
+          MessageBox.Show(ex.Message)
         End Try
       Next i
 
@@ -148,6 +150,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
       Dim [mod] As New Common.Business.DocumentType
       Dim dlg As New DocumentTypeForm([mod])
       dlg.ShowDialog()
+      dlg.Dispose()
       ' The list reloads whatever the dialog result was.
       Me.Refresh()
     Catch ex As Exception
@@ -165,6 +168,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
       Dim doc As Schema.DocumentTypeRow = Me.DocumentTypeList.SelectedRows(0).Tag
       Dim dlg As New DocumentTypeForm(New Common.Business.DocumentType(doc))
       dlg.ShowDialog()
+      dlg.Dispose()
       Me.Refresh()
       With Me.DocumentTypeList
         ' Row 0 is cleared so that only the restored row stays selected. Any error here is
