@@ -51,8 +51,8 @@ Friend NotInheritable Class EmployeeListPane
 #End Region
 
     ''' <summary>
-    ''' BeginInvoke queues the load until this method has returned, so the wait cursor is reset
-    ''' before the list is actually filled. Handlers are added on every call and Load already calls
+    ''' BeginInvoke queues the load until this method has returned, and the wait cursor is reset
+    ''' once the list is actually filled. Handlers are added on every call and Load already calls
     ''' this once, so each further call makes every menu click and double-click run once more.
     ''' </summary>
     Public Sub PaneOpen()
@@ -64,13 +64,12 @@ Friend NotInheritable Class EmployeeListPane
 
         ' create event handlers
         Me.AttachHandlers()
-
-        ' set not busy
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub Paneopen2()
         Me.Refresh()
+        ' set not busy
+        Me.Cursor = Cursors.Default
     End Sub
 
 #Region "Framework.Gui.BaseListPane Implementation"
@@ -184,6 +183,7 @@ Friend NotInheritable Class EmployeeListPane
             Me.EmployeeList.DataBind(table)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -228,6 +228,7 @@ Friend NotInheritable Class EmployeeListPane
                     Dim d As Schema.EmployeeRow = Me.EmployeeList.SelectedRows(i).Tag
                     f.DeleteEmployee(d.EmployeeID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -313,6 +314,7 @@ Friend NotInheritable Class EmployeeListPane
 
             Dim l As New EmployeeForm(emp)
             l.ShowDialog()
+            l.Dispose()
 
             ' The list is reloaded after the dialog closes, whether or not a record was saved.
             Me.Refresh()
@@ -340,6 +342,7 @@ Friend NotInheritable Class EmployeeListPane
             i = Me.EmployeeList.SelectedRows(0).Tag
             openEmp = New EmployeeForm(New Common.Business.Employee(i))
             openEmp.ShowDialog()
+            openEmp.Dispose()
 
             ' re-select that one
             Me.Refresh()
