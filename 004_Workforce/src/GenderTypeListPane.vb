@@ -39,13 +39,13 @@ Partial Friend NotInheritable Class GenderTypeListPane
         BeginInvoke(New RefreshCallback(AddressOf Me.RefreshPage))
         ' Each call adds the handlers again, so this method runs once per Load.
         Me.CreateListEvents()
-        Cursor = Cursors.Default
 
 
     End Sub
 
     Private Sub RefreshPage()
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal e As Object)
@@ -98,6 +98,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             Me.Grid.DataBind(filterTable)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -162,6 +163,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
 
                     filter.DeleteGenderType(dataItem.GenderTypeID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -207,6 +209,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             Dim frmGenderTypeNew As New GenderTypeForm(genderTypeNew)
 
             frmGenderTypeNew.ShowDialog()
+            frmGenderTypeNew.Dispose()
             ' The list reloads whether the dialog was saved or cancelled.
             Me.Refresh()
         Catch ex As Exception
@@ -231,6 +234,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             Dim uiGenderTypeDetail As New GenderTypeForm(New Common.Business.GenderType(uiGenderTypeRow))
 
             uiGenderTypeDetail.ShowDialog()
+            uiGenderTypeDetail.Dispose()
             Me.Refresh()
             With Me.Grid
                 .Rows(0).Selected = False
