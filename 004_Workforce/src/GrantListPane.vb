@@ -23,11 +23,11 @@ Friend NotInheritable Class GrantListPane
         ' before the grid is filled.
         Me.BeginInvoke(New RefreshCallback(AddressOf Me.DoRefresh))
         Me.AddEventHandlers()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub DoRefresh()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overloads Overrides Sub Databind(ByVal value As Object)
@@ -43,7 +43,7 @@ Friend NotInheritable Class GrantListPane
     Private Sub ApplyFilter()
         ' "1=1" is prepended with AND, and the result replaces m_where, which Refresh then uses
         ' as the whole filter.
-        Me.m_where = "1=1" & " AND " & Me.m_where
+        If Me.m_where.Length > 0 Then Me.m_where = "1=1" & " AND " & Me.m_where
         Me.DoRefresh()
     End Sub
 
@@ -63,7 +63,7 @@ Friend NotInheritable Class GrantListPane
     End Sub
 
     Public Overloads Overrides Sub Refresh()
-        ' A failure in the query or the bind is swallowed, and the grid keeps its previous rows.
+        ' A failure in the query or the bind is shown, and the grid keeps its previous rows.
         Try
             Dim t As Schema.GrantTable
             Dim facade As New Database.GrantFacade
@@ -78,7 +78,8 @@ Friend NotInheritable Class GrantListPane
 
             t = facade.GetGrantTableWhere(where)
             GrantList.DataBind(t)
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -123,6 +124,7 @@ Friend NotInheritable Class GrantListPane
                         Dim r As Schema.GrantRow = CType(GrantList.SelectedRows(i).Tag, Schema.GrantRow)
                         facade.DeleteGrant(r.GrantID)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
                 Next
@@ -165,6 +167,7 @@ Friend NotInheritable Class GrantListPane
 
             Dim g As New GrantForm(f)
             g.ShowDialog()
+            g.Dispose()
             Refresh()
 
         Catch
@@ -181,6 +184,7 @@ Friend NotInheritable Class GrantListPane
                 Dim r As Schema.GrantRow = CType(GrantList.SelectedRows(0).Tag, Schema.GrantRow)
                 Dim f As New GrantForm(New Common.Business.Grant(r))
                 f.ShowDialog()
+                f.Dispose()
                 Refresh()
                 With GrantList
                     ' If the list has shrunk and the saved index is out of range, the Catch skips
