@@ -36,19 +36,18 @@ Partial Friend NotInheritable Class LaborerListPane
 
 
         ' BeginInvoke queues the query on the UI message loop, so the grid fills after Load
-        ' returns and the cursor has already been reset.
+        ' returns and the cursor is reset after that.
         Me.BeginInvoke(New RefreshCallback(AddressOf Laborer_Change))
 
         ' Each call adds another copy of every handler, so calling ReloadGrid a second time makes
         ' each click or double-click run its action twice.
         setupHandlers()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub Laborer_Change()
 
         Refresh()
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -59,16 +58,15 @@ Partial Friend NotInheritable Class LaborerListPane
 
     Private Sub databind_local()
 
-        ' The ID condition is put in front of the current filter, so a filter must be empty or
-        ' start with a connector such as " AND ...". Each call puts the condition in front again.
-        m_filter = Database.Tables.Laborer.Alias & Database.Columns.Laborer.LaborerID & ">0" & m_filter
         Laborer_Change()
 
     End Sub
 
     Public Overrides Sub Reload(ByVal filter As String)
 
-        m_filter = filter
+        ' The ID condition is put in front of the filter, so a filter must be empty or
+        ' start with a connector such as " AND ...".
+        m_filter = Database.Tables.Laborer.Alias & Database.Columns.Laborer.LaborerID & ">0" & filter
         databind_local()
 
     End Sub
@@ -83,7 +81,7 @@ Partial Friend NotInheritable Class LaborerListPane
 
     Public Overrides Sub Refresh()
 
-        ' If anything fails, the grid keeps its previous contents and no message is shown.
+        ' If anything fails, the grid keeps its previous contents and the message is shown.
         Try
             Dim laborers As Schema.LaborerTable
             Dim lf As New Database.LaborerFacade
@@ -98,6 +96,7 @@ Partial Friend NotInheritable Class LaborerListPane
             laborers = lf.GetLaborerTableWhere(sql)
             LaborerList.DataBind(laborers)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -141,6 +140,7 @@ Partial Friend NotInheritable Class LaborerListPane
                     Dim theLaborer As Schema.LaborerRow = CType(LaborerList.SelectedRows(i).Tag, Schema.LaborerRow)
                     lf.DeleteLaborer(theLaborer.LaborerID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next i
@@ -186,6 +186,7 @@ Partial Friend NotInheritable Class LaborerListPane
             Dim t As New Common.Business.Laborer
             Dim f As New LaborerForm(t)
             f.ShowDialog()
+            f.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -206,6 +207,7 @@ Partial Friend NotInheritable Class LaborerListPane
 
             f = New LaborerForm(New Common.Business.Laborer(theRow))
             f.ShowDialog()
+            f.Dispose()
             Refresh()
 
             With LaborerList
