@@ -34,17 +34,17 @@ Friend NotInheritable Class LocationListPane
 
     Public Sub LoadGrid()
         Me.Cursor = Cursors.WaitCursor
-        ' BeginInvoke defers the query until the message loop runs, so the cursor resets before
+        ' BeginInvoke defers the query until the message loop runs, so the cursor resets once
         ' the grid fills and the handlers below are attached first.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshView))
         ' Each call attaches the handlers again, so call LoadGrid only once per pane or every menu
         ' action runs repeatedly.
         InitEventsHandler()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshView()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal args As Object)
@@ -61,7 +61,7 @@ Friend NotInheritable Class LocationListPane
 
 	Private Sub RefreshInternal()
 		' Every call prepends the clause, so filter must be reassigned before each call.
-		filter = "Deleted=0 AND " & filter
+		If filter.Length > 0 Then filter = "Deleted=0 AND " & filter
 		RefreshView()
 	End Sub
 
@@ -91,6 +91,7 @@ Friend NotInheritable Class LocationListPane
 			locationTable = facadeLocation.GetLocationTableWhere(filterText)
 			LocationList.DataBind(locationTable)
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -133,6 +134,7 @@ Friend NotInheritable Class LocationListPane
 					selLocRow = LocationList.SelectedRows(intCount).Tag
 					facade.DeleteLocation(selLocRow.LocationID)
 				Catch ex As Exception
+					MessageBox.Show(ex.Message)
 
 				End Try
 			Next
@@ -170,6 +172,7 @@ Friend NotInheritable Class LocationListPane
 			If Not _country Is Nothing Then newLocation.CountryID = _country.CountryID
 			Dim o As New LocationForm(newLocation)
 			o.ShowDialog()
+			o.Dispose()
 			RefreshView()
 		Catch
 		End Try
@@ -187,6 +190,7 @@ Friend NotInheritable Class LocationListPane
 
 			Dim frmDistributor As New LocationForm(New Common.Business.Location(selDisRow))
 			frmDistributor.ShowDialog()
+			frmDistributor.Dispose()
 
 			Refresh()
 
