@@ -25,14 +25,14 @@ Friend NotInheritable Class LogListPane
 	Public Sub LoadWithWaitCursor()
 		Me.Cursor = Cursors.WaitCursor
 		' BeginInvoke only queues the refresh, so the list loads after this method returns, once
-		' Initialize has wired the handlers and the cursor is reset.
+		' Initialize has wired the handlers, and the cursor is reset after it.
 		Me.BeginInvoke(New RefreshCallback(AddressOf Me.RefreshList))
 		Me.Initialize()
-		Me.Cursor = Cursors.Default
 	End Sub
 
 	Private Sub RefreshList()
 		Me.Refresh()
+		Me.Cursor = Cursors.Default
 	End Sub
 
 	Public Overrides Sub Databind(ByVal obj As Object)
@@ -49,7 +49,7 @@ Friend NotInheritable Class LogListPane
 	End Sub
 
 	Private Sub InitializeGrid()
-		filter = "1=1 AND " & filter
+		If filter.Length > 0 Then filter = "1=1 AND " & filter
 		Me.RefreshList()
 	End Sub
 
@@ -78,6 +78,7 @@ Friend NotInheritable Class LogListPane
 			table = f.GetLogTableWhere(where)
 			Me.LogList.DataBind(table)
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -122,6 +123,7 @@ Friend NotInheritable Class LogListPane
 					Dim logitem As Schema.LogRow = CType(LogList.SelectedRows(i).Tag, Schema.LogRow)
 					bc.DeleteLog(logitem.LogID)
 				Catch ex As Exception
+					MessageBox.Show(ex.Message)
 				End Try
 			Next
 			Me.Refresh()
@@ -166,6 +168,7 @@ Friend NotInheritable Class LogListPane
 			Dim item As New LogForm(c)
 			' ShowDialog blocks until the form closes, so the refresh picks up whatever it saved.
 			item.ShowDialog()
+			item.Dispose()
 			Me.Refresh()
 		Catch ex As Exception
 		End Try
@@ -184,6 +187,7 @@ Friend NotInheritable Class LogListPane
 
 			Dim item As New LogForm(New Common.Business.Log(row))
 			item.ShowDialog()
+			item.Dispose()
 
 			Me.Refresh()
 
