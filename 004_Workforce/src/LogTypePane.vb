@@ -26,16 +26,16 @@ Friend NotInheritable Class LogTypePane
 
   Public Sub LoadWithWaitCursor()
     Cursor = Cursors.WaitCursor
-    ' BeginInvoke only queues the refresh, so the cursor is reset before the query runs and the
-    ' wait cursor does not cover loading.
+    ' BeginInvoke only queues the refresh, so the cursor is reset after the query runs and the
+    ' wait cursor covers loading.
     BeginInvoke(New RefreshCallback(AddressOf RefreshList))
     ' Handlers are added and never removed, so a second call would run each menu action twice.
     SetupEventHooks()
-    Cursor = Cursors.Default
   End Sub
 
   Private Sub RefreshList()
     Refresh()
+    Cursor = Cursors.Default
   End Sub
 
   Public Overrides Sub Databind(ByVal source As Object)
@@ -80,6 +80,7 @@ Friend NotInheritable Class LogTypePane
       LogTypeList.DataBind(oLogTypeTable)
 
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
@@ -131,6 +132,7 @@ Friend NotInheritable Class LogTypePane
 
           oLogTypeFacade.DeleteLogType(oLogTypeRow.LogTypeID)
         Catch ex As Exception
+          MessageBox.Show(ex.Message)
         End Try
       Next i
 
@@ -170,6 +172,7 @@ Friend NotInheritable Class LogTypePane
       Dim oDialog As New LogTypeForm(oLogType)
       ' The list is reloaded whether the dialog saved or was cancelled.
       oDialog.ShowDialog()
+      oDialog.Dispose()
       Refresh()
     Catch ex As Exception
     End Try
@@ -188,6 +191,7 @@ Friend NotInheritable Class LogTypePane
 
       Dim oDialog As New LogTypeForm(New Common.Business.LogType(oLogTypeRow))
       oDialog.ShowDialog()
+      oDialog.Dispose()
 
       Refresh()
 
