@@ -39,14 +39,14 @@ Friend NotInheritable Class LoginListPane
     End Sub
     Public Sub ReloadGrid()
         Me.Cursor = Cursors.WaitCursor
-        ' The refresh is queued on the message loop, so it runs after this method returns and the
-        ' wait cursor is already reset by then.
+        ' The refresh is queued on the message loop, so it runs after this method returns and
+        ' UpdateAnswer resets the wait cursor after it.
         Me.BeginInvoke(New RefreshHandler(AddressOf UpdateAnswer))
         AttachContextMenu()
-        Me.Cursor = Cursors.Default
     End Sub
     Private Sub UpdateAnswer()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 #End Region
@@ -64,7 +64,7 @@ Friend NotInheritable Class LoginListPane
     Private Sub QueryBind()
         ' _QueryString must hold only a bare condition here, and is then replaced by the full
         ' condition.
-        _QueryString = "1=1 AND " & _QueryString
+        If _QueryString.Length > 0 Then _QueryString = "1=1 AND " & _QueryString
         UpdateAnswer()
     End Sub
     Public Overrides Sub Reload(ByVal data As String)
@@ -94,6 +94,7 @@ Friend NotInheritable Class LoginListPane
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -139,6 +140,7 @@ Friend NotInheritable Class LoginListPane
                         facade.DeleteLogin(.LoginID)
                     End With
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
 
@@ -173,6 +175,7 @@ Friend NotInheritable Class LoginListPane
             End If
             dlg = New LoginForm2(nl)
             dlg.ShowDialog()
+            dlg.Dispose()
             Refresh()
         Catch
         End Try
@@ -188,6 +191,7 @@ Friend NotInheritable Class LoginListPane
             Dim loginRow As Schema.LoginRow = CType(LoginList.SelectedRows(0).Tag, Schema.LoginRow)
             dlg = New LoginForm2(New Common.Business.Login(loginRow))
             dlg.ShowDialog()
+            dlg.Dispose()
             Refresh()
             With LoginList
                 ' Row 0 is cleared first so it does not stay selected alongside the restored row.
