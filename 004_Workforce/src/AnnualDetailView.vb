@@ -49,13 +49,14 @@ Friend NotInheritable Class AnnualDetailView
         For i As Integer = 0 To MainPanelManager.Panels.Count - 1
             Dim panel As Common.ManagedPanel = CType(MainPanelManager.Panels(i), Common.ManagedPanel)
 
-            ' Every child control is bound; one that is not an editor control fails the cast and
-            ' is skipped.
+            ' Every child control is bound; one that is not an editor control is skipped.
             For x As Integer = 0 To panel.Controls.Count - 1
                 Dim control As System.Windows.Forms.Control = panel.Controls(x)
                 Try
-                    CType(control, Framework.Gui.IEditorControl).DataBind(MyBase.Annual)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(control, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.DataBind(MyBase.Annual)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -86,6 +87,7 @@ Friend NotInheritable Class AnnualDetailView
             Annual.Value = CType(ValueEditor, Common.XPNumericLabel).Value
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -126,6 +128,7 @@ Friend NotInheritable Class AnnualDetailView
             wordprocess.SetSource(Annual.ToString)
             wordprocess.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -135,6 +138,7 @@ Friend NotInheritable Class AnnualDetailView
             wordprocess.SetSource(Annual.ToString)
             wordprocess.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -150,6 +154,7 @@ Friend NotInheritable Class AnnualDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -181,6 +186,7 @@ Friend NotInheritable Class AnnualDetailView
         Try
             Dim frm As New AccountForm
             frm.ShowDialog()
+            frm.Dispose()
             ' Rebinding reloads the list so an account added in the dialog can be picked.
             AccountIdEditor.DataBind(Annual)
         Catch ex As Exception
@@ -195,6 +201,7 @@ Friend NotInheritable Class AnnualDetailView
         Try
             Dim frm As New EmployeeForm
             frm.ShowDialog()
+            frm.Dispose()
             EmployeeIdEditor.DataBind(Annual)
         Catch ex As Exception
 
