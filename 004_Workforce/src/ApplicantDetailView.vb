@@ -84,6 +84,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
                                 ' A failing editor is skipped so the others still bind.
                                 DirectCast(ctl, IEditorControl).Databind(Me.Applicant)
                             Catch ex As Exception
+                                MessageBox.Show(ex.Message)
 
                             End Try
 
@@ -179,6 +180,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			System.Windows.Forms.Application.DoEvents()
 
 		Catch ex As Exception
+			e.Cancel = True
 
 		End Try
 
@@ -456,6 +458,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			wp.Normalize()
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -472,6 +475,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			wp.PrintReport()
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -491,6 +495,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			MyBase.Delete()
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -545,6 +550,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			Dim view As New DistrictForm()
 			view.ShowDialog()
+			view.Dispose()
 			' The editor is rebound after the dialog closes, so it reloads its list and selection
 			' from Applicant.
 			DistrictIdEditor.DataBind(Applicant)
@@ -569,6 +575,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			Dim view As New CodeForm()
 			view.ShowDialog()
+			view.Dispose()
 			CodeIdEditor.DataBind(Applicant)
 
 		Catch ex As Exception
@@ -589,6 +596,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			Dim view As New GenderTypeForm()
 			view.ShowDialog()
+			view.Dispose()
 			GenderTypeIdEditor.DataBind(Applicant)
 
 		Catch ex As Exception
@@ -609,6 +617,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			Dim view As New ReferenceForm()
 			view.ShowDialog()
+			view.Dispose()
 			ReferenceIdEditor.DataBind(Applicant)
 
 		Catch ex As Exception
@@ -629,6 +638,7 @@ Partial Friend NotInheritable Class ApplicantDetailView
 
 			Dim view As New VeteranTypeForm()
 			view.ShowDialog()
+			view.Dispose()
 			VeteranTypeIdEditor.DataBind(Applicant)
 
 		Catch ex As Exception
