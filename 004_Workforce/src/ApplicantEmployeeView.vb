@@ -68,10 +68,12 @@ Partial NotInheritable Class ApplicantEmployeeView
 
                     Try
                         ' Only direct children of each panel are bound. A child that is not an
-                        ' IEditorControl fails the cast and is skipped.
-                        CType(ctl, IEditorControl).Databind(Code)
+                        ' IEditorControl is skipped.
+                        Dim editor As IEditorControl = TryCast(ctl, IEditorControl)
+                        If editor IsNot Nothing Then editor.Databind(Code)
 
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
 
@@ -86,11 +88,12 @@ Partial NotInheritable Class ApplicantEmployeeView
     End Sub
 
     Private Sub OnCodeValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        ' The edited name is copied back here. e.Cancel is never set, so focus is never held.
+        ' The edited name is copied back here. e.Cancel is set only when the copy fails.
         Try
             '-- Validate user input here
             Code.Name = CodeNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
 
@@ -125,6 +128,7 @@ Partial NotInheritable Class ApplicantEmployeeView
             reports.SetSource(Code.ToString)
             reports.Normalize()
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -134,6 +138,7 @@ Partial NotInheritable Class ApplicantEmployeeView
             reports.SetSource(Code.ToString)
             reports.PrintReport()
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Refresh()
@@ -144,6 +149,7 @@ Partial NotInheritable Class ApplicantEmployeeView
         Try
             MyBase.Delete()
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
