@@ -55,10 +55,12 @@ Partial NotInheritable Class CityDetailView
             For i As Integer = 0 To panel.Controls.Count - 1
                 Dim control As Control = panel.Controls.Item(i)
                 Try
-                    ' Only controls that implement IEditorControl are bound; the cast throws for
-                    ' any other control and the empty Catch skips it.
-                    CType(control, IEditorControl).Databind(Me.City)
-                Catch
+                    ' Only controls that implement IEditorControl are bound; any other control is
+                    ' skipped.
+                    Dim editor As IEditorControl = TryCast(control, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Me.City)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -73,6 +75,7 @@ Partial NotInheritable Class CityDetailView
             ' The assignments run in order, so if one throws, the ones after it are left unset.
             Me.City.Name = Me.CityNameEditor1.Text
         Catch
+            e.Cancel = True
         End Try
     End Sub
 #End Region
@@ -108,7 +111,8 @@ Partial NotInheritable Class CityDetailView
             Dim report As New ReportDocument()
             report.SetSource(Me.City.ToString)
             report.Normalize()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -117,7 +121,8 @@ Partial NotInheritable Class CityDetailView
             Dim report As New ReportDocument()
             report.SetSource(Me.City.ToString)
             report.PrintReport()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -128,7 +133,8 @@ Partial NotInheritable Class CityDetailView
     Public Overrides Sub Delete()
         Try
             MyBase.Delete()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
