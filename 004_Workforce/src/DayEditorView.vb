@@ -75,11 +75,12 @@ Friend Partial Class DayEditorView
             Day.StatusID = statusID
             Day.WeekDayID = weekDayID
             Day.WeekID = weekID
-            ' An exception anywhere in this block is swallowed, so the fields after it keep their
-            ' previous values and validation is never cancelled.
+            ' An exception anywhere in this block leaves the fields after it with their previous
+            ' values and cancels validation.
             Day.Overtime = Convert.ToDouble(Me.DayOvertimeEditor1.Value)
             Day.Value = Convert.ToDouble(Me.DayValueEditor1.Value)
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -138,6 +139,7 @@ Friend Partial Class DayEditorView
         Try
             Dim frm As New EmployeeForm
             frm.ShowDialog()
+            frm.Dispose()
             ' Rebinding after the dialog closes lets an entry added there appear in the list.
             Me.DayEmployeeIDEditor1.DataBind(Me.Day)
         Catch ex As Exception
@@ -151,6 +153,7 @@ Friend Partial Class DayEditorView
         Try
             Dim frm As New StatusView
             frm.ShowDialog()
+            frm.Dispose()
             Me.DayStatusIDEditor1.DataBind(Me.Day)
         Catch ex As Exception
         End Try
@@ -162,6 +165,7 @@ Friend Partial Class DayEditorView
         Try
             Dim frm As New WeekDayForm
             frm.ShowDialog()
+            frm.Dispose()
             Me.DayWeekDayIDEditor1.DataBind(Me.Day)
         Catch ex As Exception
         End Try
@@ -173,6 +177,7 @@ Friend Partial Class DayEditorView
         Try
             Dim frm As New WeekForm
             frm.ShowDialog()
+            frm.Dispose()
             Me.DayWeekIDEditor1.DataBind(Me.Day)
         Catch ex As Exception
         End Try
@@ -196,6 +201,7 @@ Friend Partial Class DayEditorView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -232,6 +238,7 @@ Friend Partial Class DayEditorView
             trgDoc.SetSource(Me.Day.ToString)
             trgDoc.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -242,6 +249,7 @@ Friend Partial Class DayEditorView
             trgDoc.SetSource(Me.Day.ToString)
             trgDoc.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
