@@ -54,9 +54,11 @@ Partial Friend NotInheritable Class DepartmentView
                 For j = 0 To oPanel.Controls.Count - 1
                     Dim ctl As System.Windows.Forms.Control = oPanel.Controls(j)
                     Try
-                        ' Controls that are not IEditorControl fail the cast and are skipped.
-                        CType(ctl, Framework.Gui.IEditorControl).Databind(Me.Department)
+                        ' Controls that are not IEditorControl are skipped.
+                        Dim editor As Framework.Gui.IEditorControl = TryCast(ctl, Framework.Gui.IEditorControl)
+                        If editor IsNot Nothing Then editor.Databind(Me.Department)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
                 Next
@@ -83,6 +85,7 @@ Partial Friend NotInheritable Class DepartmentView
             Department.Description = DepartmentDescriptionEditor1.Text
             Department.Name = DepartmentNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
 
@@ -142,6 +145,7 @@ Partial Friend NotInheritable Class DepartmentView
             w.SetSource(Department.ToString)
             w.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -155,6 +159,7 @@ Partial Friend NotInheritable Class DepartmentView
             w.SetSource(Department.ToString)
             w.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -169,6 +174,7 @@ Partial Friend NotInheritable Class DepartmentView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -203,6 +209,7 @@ Partial Friend NotInheritable Class DepartmentView
         Try
             Dim f As New LocationForm
             f.ShowDialog()
+            f.Dispose()
 
             ' Rebinds after the dialog closes so a location added there can be listed.
             Me.DepartmentLocationIDEditor1.DataBind(Me.Department)
