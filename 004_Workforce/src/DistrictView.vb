@@ -64,12 +64,14 @@ Partial Class DistrictView
         For i As Integer = 0 To Me.PanelManager1.Panels.Count - 1
             mpnContent = Me.PanelManager1.Panels(i)
             For j As Integer = 0 To mpnContent.Controls.Count - 1
-                ' Controls that are not IEditorControl fail the cast and are passed over, so only
+                ' Controls that are not IEditorControl are passed over, so only
                 ' editor controls get bound to the district.
                 Dim ctl As Control = mpnContent.Controls(j)
                 Try
-                    CType(ctl, Framework.Gui.IEditorControl).Databind(District)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(District)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -97,6 +99,7 @@ Partial Class DistrictView
             District.Name = Me.DistrictNameEditor1.Text
             District.ShortName = Me.DistrictShortNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -161,6 +164,7 @@ Partial Class DistrictView
             eb.SetSource(District.ToString)
             eb.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -171,6 +175,7 @@ Partial Class DistrictView
             eb.SetSource(District.ToString)
             eb.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -184,6 +189,7 @@ Partial Class DistrictView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -223,6 +229,7 @@ Partial Class DistrictView
         Try
             Dim frm As New CountryForm
             frm.ShowDialog()
+            frm.Dispose()
             ' Rebinds after the dialog closes, whatever its result.
             Me.DistrictCountryIDEditor1.DataBind(District)
         Catch ex As Exception
