@@ -51,10 +51,11 @@ Friend NotInheritable Class DocumentEditView
 				Dim ctrl As Control = item.Controls(controlIndex)
 				Try
 					' Panel children that don't implement IEditorControl, such as the buttons and
-					' the log list, fail this cast and are skipped.
-					Dim editor As IEditorControl = CType(ctrl, IEditorControl)
-					editor.Databind(Document)
+					' the log list, are skipped.
+					Dim editor As IEditorControl = TryCast(ctrl, IEditorControl)
+					If editor IsNot Nothing Then editor.Databind(Document)
 				Catch ex As Exception
+					MessageBox.Show(ex.Message)
 
 				End Try
 			Next
@@ -95,6 +96,7 @@ Friend NotInheritable Class DocumentEditView
 			Document.Name = Me.NameEditor.Text
 			Document.Number = Me.NumberEditor.Text
 		Catch
+			e.Cancel = True
 		End Try
 	End Sub
 
@@ -174,7 +176,8 @@ Friend NotInheritable Class DocumentEditView
 			Dim report As New ReportDocument()
 			report.SetSource(Document.ToString())
 			report.Normalize()
-		Catch
+		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -183,7 +186,8 @@ Friend NotInheritable Class DocumentEditView
 			Dim report As New ReportDocument()
 			report.SetSource(Document.ToString())
 			report.PrintReport()
-		Catch
+		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -194,7 +198,8 @@ Friend NotInheritable Class DocumentEditView
 	Public Overrides Sub Delete()
 		Try
 			MyBase.Delete()
-		Catch
+		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
@@ -228,6 +233,7 @@ Friend NotInheritable Class DocumentEditView
 		Try
 			Dim dlg As New EmployeeForm
 			dlg.ShowDialog()
+			dlg.Dispose()
 			' Rebinding after the dialog closes makes a newly added employee appear in the list.
 			Me.EmployeeEditor.DataBind(Document)
 		Catch ex As Exception
@@ -241,6 +247,7 @@ Friend NotInheritable Class DocumentEditView
 		Try
 			Dim dlg As New DocumentTypeForm
 			dlg.ShowDialog()
+			dlg.Dispose()
 			Me.DocumentTypeEditor.DataBind(Document)
 		Catch ex As Exception
 		End Try
