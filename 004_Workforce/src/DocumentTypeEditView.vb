@@ -51,14 +51,16 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
     Private Sub SetEditorValue(ByVal sender As Object, ByVal e As DocumentTypeEventArgs)
         If Me.DesignMode = True Then Return
         ' Every control on every managed panel is tried as an editor; a control that is not an
-        ' IEditorControl fails the cast and is skipped by the empty Catch.
+        ' IEditorControl is skipped.
         For i As Integer = 0 To PanelSwitcher.Panels.Count - 1
             Dim pnl As ManagedPanel = CType(PanelSwitcher.Panels(i), ManagedPanel)
             For j As Integer = 0 To pnl.Controls.Count - 1
                 Dim editor As Control = pnl.Controls(j)
                 Try
-                    CType(editor, IEditorControl).Databind(DocumentType)
+                    Dim bindable As IEditorControl = TryCast(editor, IEditorControl)
+                    If bindable IsNot Nothing Then bindable.Databind(DocumentType)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -72,11 +74,11 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
 
     Private Sub View_DocumentTypeValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            ' e.Cancel is never set, so a failed assignment is ignored and validation still
-            ' passes.
+            ' A failed assignment sets e.Cancel, so validation fails.
             DocumentType.Description = DescriptionEditor.Text
             DocumentType.Name = NameEditor.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
 
@@ -100,6 +102,7 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
             view_Print.SetSource(DocumentType.ToString())
             view_Print.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -111,6 +114,7 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
             view_Print.SetSource(DocumentType.ToString())
             view_Print.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -124,6 +128,7 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
