@@ -93,10 +93,10 @@ Partial Friend NotInheritable Class EmployeeDetailView
           ' container is not bound by this loop.
           If TypeOf (ctrl) Is IEditorControl Then
             Try
-              ' Errors from one editor are dropped so the remaining editors still bind.
+              ' An error from one editor is shown and the remaining editors still bind.
               CType(ctrl, IEditorControl).Databind(Employee)
             Catch ex As Exception
-              ' do nothing
+              MessageBox.Show(ex.Message)
             End Try
           End If
         Next
@@ -119,8 +119,8 @@ Partial Friend NotInheritable Class EmployeeDetailView
 #Region " Validating Employee "
 
   ''' <summary>
-  ''' e.Cancel is never set, so this handler never blocks validation. Any exception ends the copy
-  ''' silently, leaving the fields already written on Employee in place and the rest unchanged.
+  ''' Any exception ends the copy and sets e.Cancel, leaving the fields already written on
+  ''' Employee in place and the rest unchanged.
   ''' </summary>
   Private Sub ValidateEmployee(ByVal Sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
     Try
@@ -238,7 +238,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
       System.Windows.Forms.Application.DoEvents()
 
     Catch ex As Exception
-      ' suppress invalid validation
+      e.Cancel = True
     End Try
   End Sub
 
