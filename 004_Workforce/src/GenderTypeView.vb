@@ -61,10 +61,12 @@ Partial Friend NotInheritable Class GenderTypeView
       For intJ As Integer = 0 To panel.Controls.Count - 1
         Dim control As Control = panel.Controls(intJ)
         Try
-          ' A control that is not an IEditorControl fails the cast and is skipped. The list panes
+          ' A control that is not an IEditorControl is skipped. The list panes
           ' are reloaded separately below.
-          CType(control, Framework.Gui.IEditorControl).Databind(GenderType)
+          Dim editor As Framework.Gui.IEditorControl = TryCast(control, Framework.Gui.IEditorControl)
+          If editor IsNot Nothing Then editor.Databind(GenderType)
         Catch ex As Exception
+          MessageBox.Show(ex.Message)
 
         End Try
       Next intJ
@@ -78,6 +80,7 @@ Partial Friend NotInheritable Class GenderTypeView
     Try
       GenderType.Name = GenderTypeNameEditor1.Text
     Catch ex As Exception
+      e.Cancel = True
 
     End Try
 
@@ -120,6 +123,7 @@ Partial Friend NotInheritable Class GenderTypeView
       o.SetSource(GenderType.ToString())
       o.Normalize()
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
 
     End Try
 
@@ -131,6 +135,7 @@ Partial Friend NotInheritable Class GenderTypeView
       o.SetSource(GenderType.ToString())
       o.PrintReport()
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
 
     End Try
 
@@ -148,6 +153,7 @@ Partial Friend NotInheritable Class GenderTypeView
     Try
       MyBase.Delete()
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
 
     End Try
 
