@@ -48,19 +48,19 @@ Friend NotInheritable Class GrantEditView
             For j = 0 To panel.Controls.Count - 1
                 c = panel.Controls.Item(j)
                 Try
-                    ' Controls that are not editors fail this cast, and the empty Catch skips
-                    ' them.
-                    ed = CType(c, Framework.Gui.IEditorControl)
-                    ed.Databind(Grant)
+                    ' Controls that are not editors are skipped.
+                    ed = TryCast(c, Framework.Gui.IEditorControl)
+                    If ed IsNot Nothing Then ed.Databind(Grant)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
     End Sub
 
     Private Sub HandleGrantValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        ' Any failure stops the remaining assignments without undoing earlier ones, and validation
-        ' is never cancelled.
+        ' Any failure stops the remaining assignments without undoing earlier ones, and cancels
+        ' validation.
         Try
             Dim EmployeeID As Integer
             EmployeeID = CType(Me.GrantEmployeeIDEditor1, Common.XPComboLabel).SelectedValue
@@ -82,6 +82,7 @@ Friend NotInheritable Class GrantEditView
             Me.Grant.Notes = CType(Me.GrantNotesEditor1, Common.XPTextBoxLabel).Text
             Me.Grant.Value = CDbl(CType(Me.GrantValueEditor1, Common.XPNumericLabel).Value)
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -107,6 +108,7 @@ Friend NotInheritable Class GrantEditView
             grantReport.SetSource(Me.Grant.ToString)
             grantReport.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -116,6 +118,7 @@ Friend NotInheritable Class GrantEditView
             grantReport.SetSource(Me.Grant.ToString)
             grantReport.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -127,6 +130,7 @@ Friend NotInheritable Class GrantEditView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -158,6 +162,7 @@ Friend NotInheritable Class GrantEditView
         Try
             Dim employeeForm As New EmployeeForm
             employeeForm.ShowDialog()
+            employeeForm.Dispose()
             Me.GrantEmployeeIDEditor1.DataBind(Me.Grant)
         Catch ex As Exception
         End Try
