@@ -65,10 +65,12 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
             For j As Integer = 0 To mp.Controls.Count - 1
                 Dim ctrl As Control = mp.Controls(j)
                 Try
-                    ' Controls that are not IEditorControl fail the cast and are skipped; one
+                    ' Controls that are not IEditorControl are skipped; one
                     ' failure does not stop the rest.
-                    CType(ctrl, IEditorControl).Databind(Laborer)
+                    Dim editor As IEditorControl = TryCast(ctrl, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Laborer)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next j
@@ -86,10 +88,10 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
     ''' <remarks></remarks>
     Private Sub OnLaborerValidating_(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            ' An error from the setter is dropped and e.Cancel is never set, so validation always
-            ' goes through.
+            ' An error from the setter sets e.Cancel, so validation fails.
             Laborer.Name = Me.LaborerNameEditor.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
 
@@ -118,6 +120,7 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
             exporter.SetSource(Laborer.ToString())
             exporter.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -128,6 +131,7 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
             printer.SetSource(Laborer.ToString())
             printer.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -140,6 +144,7 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
