@@ -59,15 +59,16 @@ Partial Friend NotInheritable Class LocationDetailView
         Dim panel As Common.ManagedPanel
         Dim c As Control
         ' This walks only the direct children of each managed panel. Labels, separator lines and
-        ' list panes fail the cast to IEditorControl and are skipped by the empty Catch.
+        ' other controls that are not IEditorControl are skipped.
         For i = 0 To Me.PanelManager1.Panels.Count - 1
             panel = Me.PanelManager1.Panels.Item(i)
             For j = 0 To panel.Controls.Count - 1
                 c = panel.Controls.Item(j)
                 Try
-                    p = c
-                    p.Databind(Me.Location)
+                    p = TryCast(c, framework_gui.IEditorControl)
+                    If p IsNot Nothing Then p.Databind(Me.Location)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -107,6 +108,7 @@ Partial Friend NotInheritable Class LocationDetailView
             Me.Location.Territory = Me.LocationTerritoryEditor1.Text
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -162,6 +164,7 @@ Partial Friend NotInheritable Class LocationDetailView
             op.SetSource(Me.Location.ToString)
             op.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -171,6 +174,7 @@ Partial Friend NotInheritable Class LocationDetailView
             op.SetSource(Me.Location.ToString)
             op.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -182,6 +186,7 @@ Partial Friend NotInheritable Class LocationDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -217,6 +222,7 @@ Partial Friend NotInheritable Class LocationDetailView
         Try
             Dim frm As New CountryForm
             frm.ShowDialog()
+            frm.Dispose()
             Me.LocationCountryIDEditor1.DataBind(Me.Location)
         Catch ex As Exception
         End Try
