@@ -63,13 +63,14 @@ Partial Class LogEditorView
             For ie = 0 To mp.Controls.Count - 1
                 'Scorre tutti i controlli del pannello
                 Dim oControl As Control = mp.Controls.Item(ie)
-                ' Controls that are not IEditorControl fail the cast and are skipped. This lets
+                ' Controls that are not IEditorControl are skipped. This lets
                 ' non-editor controls sit on a panel.
                 Try
                     'Effettuo il binding di ogni editor
-                    CType(oControl, Framework.Gui.IEditorControl).Databind(Log)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(oControl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Log)
                 Catch ex As Exception
-                    'Handle non-editor controls
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -82,8 +83,8 @@ Partial Class LogEditorView
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LogEditorView_LogValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        ' Every exception is swallowed and e.Cancel is never set, so the save goes on with
-        ' whatever fields were already assigned.
+        ' Any exception sets e.Cancel, so the save does not go on with only some fields
+        ' assigned.
         Try
             'Prendo i valori dagli editor
             Dim loDocumentID As Integer = LogDocumentIDEditor1.SelectedValue
@@ -115,6 +116,7 @@ Partial Class LogEditorView
             Log.Name = LogNameEditor1.Text
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -164,6 +166,7 @@ Partial Class LogEditorView
             loStuff.SetSource(Log.ToString)
             loStuff.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -173,6 +176,7 @@ Partial Class LogEditorView
             loStuff.SetSource(Log.ToString)
             loStuff.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -184,6 +188,7 @@ Partial Class LogEditorView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
