@@ -37,11 +37,12 @@ Partial Friend NotInheritable Class LogTypeEditView
             For ii = 0 To mp.Controls.Count - 1
                 Dim ctl As System.Windows.Forms.Control = mp.Controls(ii)
                 Try
-                    ' Controls that do not implement IEditorControl fail this cast; the empty
-                    ' Catch skips them, so only editors on every panel get bound.
-                    CType(ctl, Framework.Gui.IEditorControl).Databind(CType(Me.LogType, Object))
+                    ' Controls that do not implement IEditorControl are skipped, so only editors
+                    ' on every panel get bound.
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(CType(Me.LogType, Object))
                 Catch ex As Exception
-                    ' Do nothing
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next i
@@ -52,9 +53,10 @@ Partial Friend NotInheritable Class LogTypeEditView
 
     Private Sub LogTypeView_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            ' Never sets e.Cancel, so a failed assignment does not block validation.
+            ' Sets e.Cancel when the assignment fails, so validation stops.
             LogType.Name = LogTypeNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -77,6 +79,7 @@ Partial Friend NotInheritable Class LogTypeEditView
             fm.SetSource(LogType.ToString)
             fm.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -88,6 +91,7 @@ Partial Friend NotInheritable Class LogTypeEditView
             fm.PrintReport()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -101,6 +105,7 @@ Partial Friend NotInheritable Class LogTypeEditView
             MyBase.Delete()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
