@@ -50,6 +50,7 @@ Partial Class LoginView : Inherits LoginBaseView
 			report.SetSource(Login.ToString())
 			report.Normalize()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 	End Sub
@@ -60,6 +61,7 @@ Partial Class LoginView : Inherits LoginBaseView
 			report.SetSource(Login.ToString())
 			report.PrintReport()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 	End Sub
@@ -72,6 +74,7 @@ Partial Class LoginView : Inherits LoginBaseView
 		Try
 			MyBase.Delete()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 	End Sub
@@ -135,8 +138,9 @@ Partial Class LoginView : Inherits LoginBaseView
 				' test it to see if it is a IEditorControl and if it is databind it
 				myeditor = mypanel.Controls(ig)
 				Try
-					CType(myeditor, IEditorControl).Databind(Me.Login)
+					If TypeOf myeditor Is IEditorControl Then CType(myeditor, IEditorControl).Databind(Me.Login)
 				Catch ex As Exception
+					MessageBox.Show(ex.Message)
 
 				End Try
 			Next
@@ -199,6 +203,7 @@ Partial Class LoginView : Inherits LoginBaseView
 		Try
 			Dim frm As New UserForm
 			frm.ShowDialog()
+			frm.Dispose()
 			LoginUserIDEditor1.DataBind(Me.Login)
 		Catch ex As Exception
 
