@@ -177,6 +177,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
             dlg.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -186,6 +187,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
             dlg.SetSource(Employee.ToString())
             dlg.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -200,10 +202,11 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
     Public Overrides Sub Delete()
         Try
-            ' Deletion is left to the base view. An exception raised there does not reach the
-            ' caller.
+            ' Deletion is left to the base view. An exception raised there is shown and does not
+            ' reach the caller.
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -241,6 +244,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New StatusView
             dlg.ShowDialog()
+            dlg.Dispose()
 
             ' The editor is bound again after the dialog closes, so entries changed in the
             ' maintenance dialog show up in its list. This happens however the dialog was closed.
@@ -279,6 +283,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New CityForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             CityIdEditor.DataBind(Employee)
         Catch ex As Exception
@@ -293,6 +298,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New CodeForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             CodeEditor.DataBind(Employee)
         Catch ex As Exception
@@ -307,6 +313,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New DepartmentForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             DepartmentIdEditor.DataBind(Employee)
         Catch ex As Exception
@@ -322,6 +329,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New DistrictForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             DistrictEditor.DataBind(Employee)
         Catch ex As Exception
@@ -337,6 +345,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New GenderTypeForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             GenderTypeEditor.DataBind(Employee)
         Catch ex As Exception
@@ -350,6 +359,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New LaborerForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             LaborerEditor.DataBind(Employee)
         Catch ex As Exception
@@ -363,6 +373,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New LocationForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             LocationEditor.DataBind(Employee)
         Catch ex As Exception
@@ -376,6 +387,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New MobilityTypeForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             MobilityTypeEditor.DataBind(Employee)
         Catch ex As Exception
@@ -389,6 +401,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New PlanForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             PlanEditor.DataBind(Employee)
         Catch ex As Exception
@@ -402,6 +415,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New PositionForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             PositionEditor.DataBind(Employee)
         Catch ex As Exception
@@ -415,6 +429,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New ReferenceForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             ReferenceEditor.DataBind(Employee)
         Catch ex As Exception
@@ -428,6 +443,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New EmployeeForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             ' EmployeeForm maintains the records behind the supervisor list, so the supervisor
             ' editor is the one bound again here.
@@ -443,6 +459,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New VeteranTypeForm
             dlg.ShowDialog()
+            dlg.Dispose()
 
             VeteranTypeEditor.DataBind(Employee)
         Catch ex As Exception
@@ -457,6 +474,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Try
             Dim dlg As New StatusView
             dlg.ShowDialog()
+            dlg.Dispose()
 
             ' This opens the same StatusView as OnDialogOneClicked, but binds the W4 status editor
             ' again instead of StatusEditor.
