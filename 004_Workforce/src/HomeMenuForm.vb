@@ -67,6 +67,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             ' closes it.
             Dim W As New EmployeeForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -76,6 +77,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New AccrualForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -84,6 +86,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New TargetForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -92,6 +95,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim Form As New DocumentForm
             Form.ShowDialog()
+            Form.Dispose()
         Catch exp As Exception
 
         End Try
@@ -100,6 +104,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New ReviewForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -115,6 +120,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New PhotoForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -124,6 +130,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New SuccessionView
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
@@ -133,6 +140,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         Try
             Dim W As New GrantForm
             W.ShowDialog()
+            W.Dispose()
         Catch exp As Exception
 
         End Try
