@@ -214,6 +214,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim fm As New ApplicantForm
             fm.ShowDialog()
+            fm.Dispose()
         Catch
         End Try
     End Sub
@@ -239,6 +240,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim fm As New EmployeeForm
             fm.ShowDialog()
+            fm.Dispose()
         Catch
         End Try
     End Sub
@@ -249,6 +251,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim fm As New ApplicantOfferForm
             fm.ShowDialog()
+            fm.Dispose()
         Catch
         End Try
     End Sub
@@ -285,6 +288,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim fm As New AccrualForm
             fm.ShowDialog()
+            fm.Dispose()
         Catch
         End Try
     End Sub
