@@ -22,6 +22,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As New AboutForm()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -57,6 +58,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As DocumentForm = New DocumentForm()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -143,6 +145,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As New CompanyForm()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -175,6 +178,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As New ReviewForm()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -194,6 +198,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As New TargetForm()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -369,6 +374,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim frmOptions As GrantForm = New GrantForm
             frmOptions.ShowDialog()
+            frmOptions.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -377,6 +383,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim frmAbout As PhotoForm = New PhotoForm
             frmAbout.ShowDialog()
+            frmAbout.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -389,6 +396,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim forms As New PlanForm()
             forms.ShowDialog()
+            forms.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -435,6 +443,7 @@ Partial Friend NotInheritable Class MainForm
             Dim forms As New System.Windows.Forms.Form
             forms = CType(Activator.CreateInstance(GetType(CompanyForm), True), System.Windows.Forms.Form)
             forms.ShowDialog()
+            forms.Dispose()
         Catch ex As Exception
         End Try
         Me.Cursor = Cursors.Default
@@ -447,6 +456,7 @@ Partial Friend NotInheritable Class MainForm
         Try
             Dim image As New AnnualRateDialog()
             image.ShowDialog()
+            image.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -476,6 +486,7 @@ Partial Friend NotInheritable Class MainForm
                         End If
 
                     End If
+                    frmstatus.Dispose()
                 End If
             Else
                 bResult = MessageBox.Show(StringTable.GetString(-2086212334) & Environment.NewLine & StringTable.GetString(-2086212083), StringTable.GetString(-2086212158), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
