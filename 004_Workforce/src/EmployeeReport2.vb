@@ -189,6 +189,7 @@ Friend Class EmployeeReport2
         Catch ex As Exception
             Dim msg As New Framework.Reports.ErrorDialog(ex.Message)
             msg.ShowDialog()
+            msg.Dispose()
         Finally
             frm.ShowStatus("Finished....", False)
             frm.ProgressIndicator.Value = frm.ProgressIndicator.Maximum
