@@ -16,6 +16,7 @@ Partial Friend NotInheritable Class GradientBarControl
             ThemePalette.ThemeColor48(), ThemePalette.ThemeColor30())
 
         pe.Graphics.FillRectangle(rectGrad, ClientRectangle)
+        rectGrad.Dispose()
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
