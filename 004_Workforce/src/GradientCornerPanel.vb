@@ -82,6 +82,17 @@ Friend NotInheritable Class GradientCornerPanel
 		e.Graphics.DrawLine(p11, 16, 3, 16, 1)
 		e.Graphics.DrawLine(p11, 17, 2, 17, 1)
 		e.Graphics.DrawLine(p11, 18, 1, 17, 1)
+		p1.Dispose()
+		p2.Dispose()
+		p3.Dispose()
+		p4.Dispose()
+		p5.Dispose()
+		p6.Dispose()
+		p7.Dispose()
+		p8.Dispose()
+		p9.Dispose()
+		p10.Dispose()
+		p11.Dispose()
 
 	End Sub
 End Class
