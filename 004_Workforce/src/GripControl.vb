@@ -82,6 +82,17 @@ Partial Friend NotInheritable Class GripControl
 
         pe.Graphics.DrawLine(shadowPen8, 1, 17, 2, 17)
         pe.Graphics.DrawLine(shadowPen8, 1, 18, 1, 17)
+        grayPen.Dispose()
+        pen1.Dispose()
+        shadowPen1.Dispose()
+        shadowPen2.Dispose()
+        shadowPen3.Dispose()
+        shadowPen4.Dispose()
+        shadowPen5.Dispose()
+        shadowPen6.Dispose()
+        shadowPen7_.Dispose()
+        shadowPen7.Dispose()
+        shadowPen8.Dispose()
 
     End Sub
 
