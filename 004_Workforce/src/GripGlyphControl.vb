@@ -52,6 +52,13 @@ Partial Friend NotInheritable Class GripGlyphControl
         Dim pen_3 As New Pen(Color.FromArgb(225, ThemePalette.ThemeColor33()), 1)
         e.Graphics.DrawLine(pen_3, 0, 14, 14, 14)
         e.Graphics.DrawLine(pen_3, 14, 13, 14, 0)
+        pen_0.Dispose()
+        pen_8.Dispose()
+        pen_7.Dispose()
+        pen_6.Dispose()
+        pen_5.Dispose()
+        pen_4.Dispose()
+        pen_3.Dispose()
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
