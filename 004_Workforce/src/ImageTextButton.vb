@@ -119,6 +119,8 @@ Partial Friend NotInheritable Class ImageTextButton
                 End If
                 fontbrush = New SolidBrush(textcolor)
                 e.Graphics.DrawString(_buttonText, Me.Font, fontbrush, t, sf)
+                fontbrush.Dispose()
+                sf.Dispose()
             End If
         End If
     End Sub
@@ -141,6 +143,8 @@ Partial Friend NotInheritable Class ImageTextButton
             gb.CenterColor = ThemePalette.ThemeColor33()
             gb.SurroundColors = New Color() {Color.FromArgb(30, ThemePalette.ThemeColor33())}
             e.Graphics.FillPath(gb, gp)
+            gb.Dispose()
+            gp.Dispose()
         End If
 
         Dim c1 As Color = Color.Empty
@@ -163,6 +167,7 @@ Partial Friend NotInheritable Class ImageTextButton
 
             Dim linearbrush1 As New Drawing2D.LinearGradientBrush(ClientRectangle, c1, c2, Drawing2D.LinearGradientMode.Vertical)
             e.Graphics.FillPath(linearbrush1, gp1)
+            linearbrush1.Dispose()
         ElseIf _isMouseOver Then
             If Not ThemePalette.GetThemeName() Is Nothing Then
                 c1 = ThemePalette.GetColorSource().FromKnownColor(ThemeColorSource.KnownColors.msocbvcrOLKWBHoverButtonLight)
@@ -174,6 +179,7 @@ Partial Friend NotInheritable Class ImageTextButton
 
             Dim mouseoverbrush As New Drawing2D.LinearGradientBrush(ClientRectangle, c1, c2, Drawing2D.LinearGradientMode.Vertical)
             e.Graphics.FillPath(mouseoverbrush, gp1)
+            mouseoverbrush.Dispose()
         Else
             If Enabled Then
                 If Not ThemePalette.GetThemeName() Is Nothing Then
@@ -189,6 +195,7 @@ Partial Friend NotInheritable Class ImageTextButton
             End If
             Dim linearbrush1 As New Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(ClientRectangle.Width, ClientRectangle.Height), c1, c2)
             e.Graphics.FillPath(linearbrush1, gp1)
+            linearbrush1.Dispose()
         End If
 
         ' The outline is drawn only when no theme is active.
@@ -196,7 +203,9 @@ Partial Friend NotInheritable Class ImageTextButton
 
             Dim p As New Pen(ThemePalette.ThemeColor29(), 1.0F)
             e.Graphics.DrawPath(p, gp1)
+            p.Dispose()
         End If
+        gp1.Dispose()
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
