@@ -31,6 +31,7 @@ Partial NotInheritable Class MobilityTypeDetailView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
