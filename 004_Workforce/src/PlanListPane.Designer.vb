@@ -34,6 +34,7 @@ Partial Friend NotInheritable Class PlanListPane
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
 #End Region 'Dispose 
@@ -118,8 +119,8 @@ Partial Friend NotInheritable Class PlanListPane
         '
         'ToolStripMenuItem1
         '
-        Me.ToolStripMenuItem1.Name = StringTable.GetString(-2086230278)
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = StringTable.GetString(-2086230278)
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
