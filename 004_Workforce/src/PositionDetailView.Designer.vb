@@ -10,6 +10,7 @@ Partial Friend NotInheritable Class PositionDetailView
         If disposing AndAlso Not components Is Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
