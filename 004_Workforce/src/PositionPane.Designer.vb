@@ -32,6 +32,7 @@ Partial Class PositionPane
         components.Dispose()
       End If
     End If
+    MyBase.Dispose(disposing)
   End Sub
 
   'NOTE: The following procedure is required by the Windows Form Designer
@@ -111,8 +112,8 @@ Partial Class PositionPane
     '
     'ToolStripMenuItem2
     '
-    Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-    Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+    Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+    Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
     '
     'cmiDelete
     '
