@@ -18,6 +18,7 @@ Partial Class ReviewTypeDetailView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
