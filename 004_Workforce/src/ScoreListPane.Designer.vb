@@ -9,6 +9,7 @@ Partial Class ScoreListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
     Friend WithEvents ScoreList As Common.OutlookGrid
     Friend WithEvents BlankHeader As System.Windows.Forms.ColumnHeader
@@ -98,8 +99,8 @@ Partial Class ScoreListPane
         '
         'ToolStripMenuItem2
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(177, 6)
+        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
+        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
         '
         'cmiDelete
         '
