@@ -21,6 +21,7 @@ Partial Class StatusEditorView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Control Designer
