@@ -22,6 +22,7 @@ Partial Class StatusTypeDetailView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
