@@ -27,6 +27,7 @@ Partial Class StatusTypeListPane
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -104,8 +105,8 @@ Partial Class StatusTypeListPane
         '
         'OpenSeparator
         '
-        Me.OpenSeparator.Name = "ToolStripMenuItem2"
-        Me.OpenSeparator.Size = New System.Drawing.Size(177, 6)
+        Me.DeleteSeparator.Name = "ToolStripMenuItem2"
+        Me.DeleteSeparator.Size = New System.Drawing.Size(177, 6)
         '
         'DeleteItem
         '
