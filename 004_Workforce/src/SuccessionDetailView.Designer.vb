@@ -21,6 +21,7 @@ Partial Class SuccessionDetailView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
