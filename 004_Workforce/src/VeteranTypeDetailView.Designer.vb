@@ -10,6 +10,7 @@ Partial Class VeteranTypeDetailView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
