@@ -89,8 +89,8 @@ Partial Friend NotInheritable Class WageListPane
         '
         'OpenSeparator
         '
-        Me.OpenSeparator.Name = "ToolStripMenuItem2"
-        Me.OpenSeparator.Size = New System.Drawing.Size(177, 6)
+        Me.DeleteSeparator.Name = "ToolStripMenuItem2"
+        Me.DeleteSeparator.Size = New System.Drawing.Size(177, 6)
         '
         'DeleteMenuItem
         '
