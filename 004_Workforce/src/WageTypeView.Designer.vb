@@ -7,6 +7,7 @@ Partial Class WageTypeView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Friend WithEvents DescriptionEditor As Framework.Gui.Editors.WageTypeDescription
