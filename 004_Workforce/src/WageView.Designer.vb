@@ -29,6 +29,7 @@ Partial Friend NotInheritable Class WageView
                 components.Dispose()
             End If
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer
