@@ -7,6 +7,7 @@ Partial Friend NotInheritable Class WeekDayDetailView
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Private components As System.ComponentModel.IContainer
