@@ -7,6 +7,7 @@ Partial Class WeekForm
         If disposing AndAlso Not Me.components Is Nothing Then
             Me.components.Dispose()
         End If
+        MyBase.Dispose(disposing)
     End Sub
 
     ' Required by the Windows Form Designer
