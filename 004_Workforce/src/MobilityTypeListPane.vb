@@ -21,16 +21,16 @@ Friend NotInheritable Class MobilityTypeListPane
 
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the refresh until after this method returns, so PopulateTable runs
-        ' first and the cursor is reset before the grid is actually rebound.
+        ' first and the cursor is reset once the grid is actually rebound.
         Me.BeginInvoke(New RefreshCallback(AddressOf Databind_Menu))
         ' Grid and menu handlers are attached here, on load, not in the constructor.
         PopulateTable()
-        Me.Cursor = Cursors.Default
 
     End Sub
 
     Private Sub Databind_Menu()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 #End Region
 
@@ -40,7 +40,7 @@ Friend NotInheritable Class MobilityTypeListPane
 
     Private Sub LoadTable()
         ' Reload("Name LIKE 'A%'") gives "Deleted = 0 AND Name LIKE 'A%'".
-        strCriteria = "Deleted = 0 AND " & strCriteria
+        If strCriteria.Length > 0 Then strCriteria = "Deleted = 0 AND " & strCriteria
 
         Databind_Menu()
     End Sub
@@ -75,6 +75,7 @@ Friend NotInheritable Class MobilityTypeListPane
             MobilityTypeList.DataBind(MobilityTypeTable)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -125,6 +126,7 @@ Friend NotInheritable Class MobilityTypeListPane
                     MobilityTypefacade.DeleteMobilityType(MobilityType.MobilityTypeID)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
 
@@ -165,6 +167,7 @@ Friend NotInheritable Class MobilityTypeListPane
             Dim MobilityType As New Common.Business.MobilityType
             Dim gii As New MobilityTypeForm(MobilityType)
             gii.ShowDialog()
+            gii.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -180,6 +183,7 @@ Friend NotInheritable Class MobilityTypeListPane
 
             Dim gii As New MobilityTypeForm(New Common.Business.MobilityType(MobilityType))
             gii.ShowDialog()
+            gii.Dispose()
             Refresh()
             With MobilityTypeList
                 .Rows(0).Selected = False
