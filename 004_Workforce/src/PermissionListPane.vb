@@ -40,15 +40,15 @@ Friend Class PermissionListPane
         '  Add Handlers
         Me.AddEventHandlers()
 
-        '  Show Regular Cursor
-        Me.Cursor = Cursors.Default
-
     End Sub
 
     Private Sub InitializeBinding()
 
         '  Call Databind
         Me.Refresh()
+
+        '  Show Regular Cursor
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -65,8 +65,6 @@ Friend Class PermissionListPane
 
     Private Sub BindData()
 
-        '  Redefine
-        _customCriteria = Columns.Permission.Name & Parameters.Like & _customCriteria
         InitializeBinding()
 
     End Sub
@@ -76,6 +74,9 @@ Friend Class PermissionListPane
 
         '  Set Custom Criteria
         _customCriteria = customCriteria
+
+        '  Redefine
+        If _customCriteria.Length > 0 Then _customCriteria = Columns.Permission.Name & Parameters.Like & _customCriteria
 
         '  Databind
         BindData()
@@ -117,6 +118,7 @@ Friend Class PermissionListPane
             PermissionList.DataBind(permissionTable)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -187,7 +189,7 @@ Friend Class PermissionListPane
                     permissionFacade.DeletePermission(record.PermissionID)
 
                 Catch ex As Exception
-                    '  Leave 
+                    MessageBox.Show(ex.Message)
                 End Try
 
             Next
@@ -253,6 +255,7 @@ Friend Class PermissionListPane
 
             '  Open As Dialog
             hardwareForm.ShowDialog()
+            hardwareForm.Dispose()
 
             '  Refresh
             Me.Refresh()
@@ -282,6 +285,7 @@ Friend Class PermissionListPane
 
             '  Open As Dialog
             permissionForm.ShowDialog()
+            permissionForm.Dispose()
 
             '  Refresh
             Me.Refresh()
