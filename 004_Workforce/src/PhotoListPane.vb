@@ -24,8 +24,8 @@ Partial Friend NotInheritable Class PhotoListPane
 #Region " Methods "
 
     ''' <summary>
-    ''' Load calls this; the cursor reverts before the queued refresh runs, so the wait cursor only
-    ''' covers handler wiring.
+    ''' Load calls this; the cursor reverts after the queued refresh runs, so the wait cursor also
+    ''' covers the load.
     ''' </summary>
     Public Sub ReloadPhotos()
         Me.Cursor = Cursors.WaitCursor
@@ -33,11 +33,11 @@ Partial Friend NotInheritable Class PhotoListPane
         ' only after Load returns.
         Me.BeginInvoke(New RefreshCallback(AddressOf Blank))
         Me.SetHandlers()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub Blank()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal BusinessObject As Object)
@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class PhotoListPane
     End Sub
 
     Private Sub RefreshList()
-        _Criteria = "1=1 AND " + _Criteria
+        If _Criteria.Length > 0 Then _Criteria = "1=1 AND " + _Criteria
         Me.Blank()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Friend NotInheritable Class PhotoListPane
             ' On any failure, the grid keeps whatever it showed before.
             Me.PhotoList.DataBind(table)
         Catch ex As Exception
-            ' pass
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class PhotoListPane
                     Dim data As Schema.PhotoRow = CType(Me.PhotoList.SelectedRows(i).Tag, Schema.PhotoRow)
                     productGateway.DeletePhoto(data.PhotoID)
                 Catch ex As Exception
-                    ' pass
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             ' The grid is rebuilt once, after all the selected photos are processed.
@@ -178,6 +178,7 @@ Partial Friend NotInheritable Class PhotoListPane
             ' ShowDialog blocks until the form closes, and the list is refreshed whether or not
             ' anything was saved.
             detail.ShowDialog()
+            detail.Dispose()
             Me.Refresh()
         Catch ex As Exception
             ' pass
@@ -196,6 +197,7 @@ Partial Friend NotInheritable Class PhotoListPane
             CType(Me.PhotoList.SelectedRows(0).Tag, Schema.PhotoRow)
             Dim detail As New PhotoForm(New Common.Business.Photo(row))
             detail.ShowDialog()
+            detail.Dispose()
             Me.Refresh()
             ' reset the highlite
             With Me.PhotoList
