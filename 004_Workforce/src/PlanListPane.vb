@@ -38,12 +38,12 @@ Partial Friend Class PlanListPane
         ' handler returns and the pane can show first.
         BeginInvoke(New RefreshCallback(AddressOf refresh_))
         HookEvents()
-        Cursor = Cursors.Default
 
     End Sub
 
     Private Sub refresh_()
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Private Sub reload_()
@@ -101,6 +101,7 @@ Partial Friend Class PlanListPane
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -161,6 +162,7 @@ Partial Friend Class PlanListPane
                     objFacade.DeletePlan(obj.PlanID)
                 Catch ex As Exception
                     ' try deleting remaining lookups
+                    MessageBox.Show(ex.Message)
                 End Try
 
             Next
@@ -207,6 +209,7 @@ Partial Friend Class PlanListPane
             Dim obj As New Common.Business.Plan
             Dim frm As New PlanForm(obj)
             frm.ShowDialog()
+            frm.Dispose()
             Me.Refresh()
         Catch ex As Exception
 
@@ -231,6 +234,7 @@ Partial Friend Class PlanListPane
             ' open form
             Dim frm As New PlanForm(New Common.Business.Plan(row))
             frm.ShowDialog()
+            frm.Dispose()
 
             ' reload from database to reflect changes
             Refresh()
