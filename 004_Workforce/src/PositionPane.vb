@@ -23,15 +23,15 @@ Friend NotInheritable Class PositionPane
   End Sub
   Public Sub RefreshView()
     Me.Cursor = Cursors.WaitCursor
-    ' The query runs later on the UI thread, after this method returns and after the cursor is
-    ' already restored.
+    ' The query runs later on the UI thread, after this method returns, and the cursor is
+    ' restored after it.
     Me.BeginInvoke(New RefreshDelegate(AddressOf refreshDG))
     AddEvents()
-    Me.Cursor = Cursors.Default
   End Sub
 
   Private Sub refreshDG()
     Refresh()
+    Me.Cursor = Cursors.Default
   End Sub
 #End Region
 
@@ -42,15 +42,14 @@ Friend NotInheritable Class PositionPane
   End Sub
   Private Sub ReloadPositions()
 
-    ' The stored filter is appended after "(1=1) ", so it must start with a connector; "AND Grade
-    ' = 3" becomes "(1=1) AND Grade = 3 ORDER BY Name".
-    sFilterWhereClause = "(1=1) " & sFilterWhereClause
     Me.refreshDG()
 
   End Sub
   Public Overrides Sub Reload(ByVal filter As String)
 
-    sFilterWhereClause = filter
+    ' The filter is appended after "(1=1) ", so it must start with a connector; "AND Grade
+    ' = 3" becomes "(1=1) AND Grade = 3 ORDER BY Name".
+    sFilterWhereClause = "(1=1) " & filter
 
     ReloadPositions()
 
@@ -76,6 +75,7 @@ Friend NotInheritable Class PositionPane
       results = svc.GetPositionTableWhere(strSQL)
       Me.PositionList.DataBind(results)
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
 
     End Try
   End Sub
@@ -119,6 +119,7 @@ Friend NotInheritable Class PositionPane
           position = Me.PositionList.SelectedRows(intCount).Tag
           svc.DeletePosition(position.PositionID)
         Catch ex As Exception
+          MessageBox.Show(ex.Message)
 
         End Try
       Next
@@ -158,6 +159,7 @@ Friend NotInheritable Class PositionPane
       Dim groupbusiness As New Common.Business.Position
       Dim frm As New PositionForm(groupbusiness)
       frm.ShowDialog()
+      frm.Dispose()
       Refresh()
     Catch ex As Exception
 
@@ -180,6 +182,7 @@ Friend NotInheritable Class PositionPane
 
       frm = New PositionForm(New Common.Business.Position(position))
       frm.ShowDialog()
+      frm.Dispose()
       Refresh()
 
       With Me.PositionList
