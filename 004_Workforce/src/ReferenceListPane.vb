@@ -25,7 +25,7 @@ Friend Class ReferenceListPane
 
     ''' <summary>
     ''' Handlers are added each time this runs, so it must run once per pane; only the Load event
-    ''' calls it here. RefreshGrid is queued with BeginInvoke, so the cursor is reset before the
+    ''' calls it here. RefreshGrid is queued with BeginInvoke, and it resets the cursor after the
     ''' grid loads.
     ''' </summary>
     Public Sub RefreshWithWaitCursor()
@@ -34,12 +34,11 @@ Friend Class ReferenceListPane
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshGrid))
 
         InstanceWiring()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshGrid()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 #Region "Background Threading Reload"
@@ -69,7 +68,7 @@ Friend Class ReferenceListPane
     End Sub
 
     Public Overrides Sub Refresh()
-        ' Any failure is swallowed, leaving the grid with its previous rows.
+        ' On any failure the message is shown, leaving the grid with its previous rows.
         Try
             Dim dr As Schema.ReferenceTable
 
@@ -88,6 +87,7 @@ Friend Class ReferenceListPane
 
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -138,6 +138,7 @@ Friend Class ReferenceListPane
 
                     collectionDAO.DeleteReference(refRow.ReferenceID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             Refresh()
@@ -176,6 +177,7 @@ Friend Class ReferenceListPane
             Dim blankReference As New Common.Business.Reference
             Dim win As New ReferenceForm(blankReference)
             win.ShowDialog()
+            win.Dispose()
             ' Reloads whether or not the dialog saved anything.
             Refresh()
 
@@ -195,6 +197,7 @@ Friend Class ReferenceListPane
             Dim drRef As Schema.ReferenceRow = ReferenceList.SelectedRows(0).Tag
             win = New ReferenceForm(New Common.Business.Reference(drRef))
             win.ShowDialog()
+            win.Dispose()
             Refresh()
             With ReferenceList
                 .Rows(0).Selected = False
