@@ -30,12 +30,11 @@ Partial Class ReviewListPane
         BeginInvoke(New RepaintCallback(AddressOf RefreshNow))
 
         WireEvents()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshNow()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal Criteria As Object)
@@ -59,7 +58,7 @@ Partial Class ReviewListPane
     Private Sub LoadList()
 
         'add complete where clause
-        reviewFilter = "1=1 AND " + reviewFilter
+        If reviewFilter.Length > 0 Then reviewFilter = "1=1 AND " + reviewFilter
 
         RefreshNow()
 
@@ -97,6 +96,7 @@ Partial Class ReviewListPane
             ReviewList.DataBind(t)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -151,6 +151,7 @@ Partial Class ReviewListPane
                     facade.DeleteReview(reviewRow.ReviewID)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -204,6 +205,7 @@ Partial Class ReviewListPane
 
             Dim dialog As New ReviewForm(review)
             dialog.ShowDialog()
+            dialog.Dispose()
             Refresh()
 
         Catch ex As Exception
@@ -226,6 +228,7 @@ Partial Class ReviewListPane
 
             Dim dialog As New ReviewForm(New Review(row))
             dialog.ShowDialog()
+            dialog.Dispose()
             Refresh()
 
             ' Reset the selected row index
