@@ -21,14 +21,14 @@ Partial Class ReviewTypeListPane
 
     Public Sub LoadReviewTypes()
         Me.Cursor = Cursors.WaitCursor
-        ' Binding is posted to the UI message queue, so it runs only after this method returns and
-        ' the cursor is restored.
+        ' Binding is posted to the UI message queue, so it runs only after this method returns, and
+        ' it restores the cursor.
         Me.BeginInvoke(New RefreshHandler(AddressOf Binding))
         AddHandlers()
-        Me.Cursor = Cursors.Default
     End Sub
     Private Sub Binding()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
     Public Overrides Sub Databind(ByVal param As Object)
 
@@ -36,16 +36,14 @@ Partial Class ReviewTypeListPane
 
     End Sub
     Private Sub ApplyFilter()
-        ' The caller's text is appended straight after the ID condition, so a non-empty filter
-        ' must begin with a connective such as "AND". For example, "AND x" gives "ReviewTypeID>0
-        ' AND x".
-        m_Filter = "ReviewTypeID>0 " + m_Filter
-
         Binding()
     End Sub
 
     Public Overrides Sub Reload(ByVal name As String)
-        m_Filter = name
+        ' The caller's text is appended straight after the ID condition, so a non-empty filter
+        ' must begin with a connective such as "AND". For example, "AND x" gives "ReviewTypeID>0
+        ' AND x".
+        m_Filter = "ReviewTypeID>0 " + name
         ApplyFilter()
     End Sub
 
@@ -72,6 +70,7 @@ Partial Class ReviewTypeListPane
             Me.ReviewTypeList.DataBind(m_ReviewType)
 
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
 
@@ -114,6 +113,7 @@ Partial Class ReviewTypeListPane
 
                     m_AttorneyFacade.DeleteReviewType(report.ReviewTypeID)
                 Catch delException As Exception
+                    MessageBox.Show(delException.Message)
 
                 End Try
 
@@ -149,6 +149,7 @@ Partial Class ReviewTypeListPane
             Dim m_ReviewType As New Common.Business.ReviewType()
             Dim m_eventsForm As New ReviewTypeEditForm(m_ReviewType)
             m_eventsForm.ShowDialog()
+            m_eventsForm.Dispose()
             ' The list reloads whether the dialog was saved or cancelled.
             Refresh()
         Catch exp As Exception
@@ -167,6 +168,7 @@ Partial Class ReviewTypeListPane
             Dim m_ReviewTypeRow As Schema.ReviewTypeRow = CType(Me.ReviewTypeList.SelectedRows(0).Tag, Schema.ReviewTypeRow)
             Dim m_eventsForm As New ReviewTypeEditForm(New Common.Business.ReviewType(m_ReviewTypeRow))
             m_eventsForm.ShowDialog()
+            m_eventsForm.Dispose()
             Refresh()
             With Me.ReviewTypeList
                 .Rows(0).Selected = False
