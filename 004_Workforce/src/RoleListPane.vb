@@ -13,13 +13,13 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
     Public Sub RefreshAsync()
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues RefreshView on the UI message loop, so it runs after Load returns and
-        ' after the cursor below is reset.
+        ' resets the cursor after the reload.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshView))
         RegisterEvents()
-        Me.Cursor = Cursors.Default
     End Sub
     Private Sub RefreshView()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 #Region "Pseudo - MVP Implementation"
     Dim m_SortOrder As String = String.Empty
@@ -32,7 +32,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
     End Sub
     Private Sub ApplySortOrder()
         'constraint/filter
-        m_SortOrder = "1=1 AND " & m_SortOrder
+        If m_SortOrder.Length > 0 Then m_SortOrder = "1=1 AND " & m_SortOrder
         'force refresh current listview per sorted column and filter if any
         RefreshView()
     End Sub
@@ -59,6 +59,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
             roles = facade.GetRoleTableWhere(cmd)
             Me.RoleList.DataBind(roles)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -101,6 +102,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
                     Dim role As Schema.RoleRow = CType(RoleList.SelectedRows(i).Tag, Schema.RoleRow)
                     facade.DeleteRole(role.RoleID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             Me.Refresh()
@@ -128,6 +130,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
             Dim lesson As New Common.Business.Role
             Dim detail As New RoleEditForm(lesson)
             detail.ShowDialog()
+            detail.Dispose()
             ' Reloads whatever the dialog returned, including a cancel.
             Me.Refresh()
         Catch ex As Exception
@@ -142,6 +145,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
             Dim role As Schema.RoleRow = CType(RoleList.SelectedRows(0).Tag, Schema.RoleRow)
             Dim detail As New RoleEditForm(New Common.Business.Role(role))
             detail.ShowDialog()
+            detail.Dispose()
             Me.Refresh()
             With RoleList
                 'unselect first row
