@@ -33,15 +33,15 @@ Friend NotInheritable Class ScoreListPane
 
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues LoadList on the message loop, so the query runs after Load returns
-        ' and after the cursor is reset.
+        ' and the cursor is reset after it.
         Me.BeginInvoke(New RefreshCallback(AddressOf LoadList))
         HookEvents()
-        Me.Cursor = Cursors.Default
 
     End Sub
     Public Delegate Sub RefreshCallback()
     Private Sub LoadList()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal context As System.Object)
@@ -159,6 +159,7 @@ Friend NotInheritable Class ScoreListPane
                     Dim list As Schema.ScoreRow = CType(ScoreList.SelectedRows(i).Tag, Schema.ScoreRow)
                     dao.DeleteScore(list.ScoreID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -211,6 +212,7 @@ Friend NotInheritable Class ScoreListPane
 
             Dim pane As New ScoreView(newObject)
             pane.ShowDialog()
+            pane.Dispose()
 
             Refresh()
 
@@ -231,6 +233,7 @@ Friend NotInheritable Class ScoreListPane
 
             Dim pane As New ScoreView(New Common.Business.Score(Item))
             pane.ShowDialog()
+            pane.Dispose()
 
             Refresh()
 
