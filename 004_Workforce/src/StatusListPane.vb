@@ -21,15 +21,15 @@ Partial Friend NotInheritable Class StatusListPane
 
     Public Sub ReloadWithWaitCursor()
         Me.Cursor = Cursors.WaitCursor
-        ' The refresh is queued for the message loop, so it runs after this method returns, after
-        ' the cursor is already back to default.
+        ' The refresh is queued for the message loop, so it runs after this method returns, and
+        ' the cursor is back to default after it.
         BeginInvoke(New RefreshCallback(AddressOf DoRefresh))
         SetEventHandlers()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub DoRefresh()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal item As Object)
@@ -43,7 +43,7 @@ Partial Friend NotInheritable Class StatusListPane
 
     Private Sub DoDatabind()
         ' Reload("X=1") leaves the filter as "1=1 AND X=1".
-        filter = "1=1 AND " & filter
+        If filter.Length > 0 Then filter = "1=1 AND " & filter
         DoRefresh()
     End Sub
 
@@ -72,6 +72,7 @@ Partial Friend NotInheritable Class StatusListPane
             table1 = Facade.GetStatusTableWhere(strWhere)
             StatusList.DataBind(table1)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -118,6 +119,7 @@ Partial Friend NotInheritable Class StatusListPane
                     Dim CurObj As Schema.StatusRow = CType(StatusList.SelectedRows(i).Tag, Schema.StatusRow)
                     Facade.DeleteStatus(CurObj.StatusID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -157,6 +159,7 @@ Partial Friend NotInheritable Class StatusListPane
             End If
             Dim detailForm As New StatusView(curObj)
             detailForm.ShowDialog()
+            detailForm.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -174,6 +177,7 @@ Partial Friend NotInheritable Class StatusListPane
             Dim CurObj As Schema.StatusRow = CType(StatusList.SelectedRows(0).Tag, Schema.StatusRow)
             Dim detailForm As New StatusView(New Common.Business.Status(CurObj))
             detailForm.ShowDialog()
+            detailForm.Dispose()
             Refresh()
             With StatusList
                 .Rows(0).Selected = False
