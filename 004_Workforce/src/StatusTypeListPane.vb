@@ -15,28 +15,27 @@ Partial Friend NotInheritable Class StatusTypeListPane
     Public Sub RefreshWithCursor()
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the reload until Load has returned, so the wait cursor is reset
-        ' before the query actually runs.
+        ' after the query actually runs.
         Me.BeginInvoke(New RefreshCallback(AddressOf RefreshFace))
         ' Each call adds another set of handlers, so this should run only once, from Load.
         WireEvents()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshFace()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal sender As Object)
         BindData()
     End Sub
     Private Sub BindData()
-        ' Criteria passed to Reload go after the not-null filter, so they must start with AND or
-        ' OR. For example, "AND X = 1" becomes "(Name IS NOT NULL) AND X = 1".
-        CurrentCriteria = "(" & Database.Columns.StatusType.Name & " IS NOT NULL) " & CurrentCriteria
         RefreshFace()
     End Sub
     Public Overrides Sub Reload(ByVal criteria As String)
-        CurrentCriteria = criteria
+        ' Criteria passed to Reload go after the not-null filter, so they must start with AND or
+        ' OR. For example, "AND X = 1" becomes "(Name IS NOT NULL) AND X = 1".
+        CurrentCriteria = "(" & Database.Columns.StatusType.Name & " IS NOT NULL) " & criteria
         BindData()
     End Sub
 
@@ -58,9 +57,10 @@ Partial Friend NotInheritable Class StatusTypeListPane
             ' The sort is always appended, so criteria must not carry their own ORDER BY.
             whereClause += " ORDER BY " & Database.Columns.StatusType.Name
             objects = facade.GetStatusTypeTableWhere(whereClause)
-            ' Any failure is swallowed and the grid keeps its previous rows.
+            ' On any failure the message is shown and the grid keeps its previous rows.
             StatusTypeGrid.DataBind(objects)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -100,7 +100,7 @@ Partial Friend NotInheritable Class StatusTypeListPane
                     Dim obj As Schema.StatusTypeRow = StatusTypeGrid.SelectedRows(index).Tag
                     facade.DeleteStatusType(obj.StatusTypeID)
                 Catch ex As Exception
-                    'Silently fail
+                    MessageBox.Show(ex.Message)
                 End Try
             Next index
             ' Refreshes once, after all deletes.
@@ -136,6 +136,7 @@ Partial Friend NotInheritable Class StatusTypeListPane
             Dim obj As New Common.Business.StatusType()
             Dim dialog As New StatusTypeDialog(obj)
             dialog.ShowDialog()
+            dialog.Dispose()
             ' Reloads whether the dialog saved or was cancelled.
             Refresh()
         Catch ex As Exception
@@ -152,6 +153,7 @@ Partial Friend NotInheritable Class StatusTypeListPane
             Dim obj As Schema.StatusTypeRow = StatusTypeGrid.SelectedRows(0).Tag
             Dim dialog As New StatusTypeDialog(New Common.Business.StatusType(obj))
             dialog.ShowDialog()
+            dialog.Dispose()
             Refresh()
             With StatusTypeGrid
                 ' Select the row that they had before
