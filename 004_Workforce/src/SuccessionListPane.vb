@@ -27,15 +27,15 @@ Partial Friend NotInheritable Class SuccessionListPane
 
     Public Sub LoadAsync()
         Me.Cursor = Cursors.WaitCursor
-        ' BeginInvoke defers the query until after Load returns. The cursor is reset straight
-        ' away, so the wait cursor does not cover the data load.
+        ' BeginInvoke defers the query until after Load returns. The cursor is reset after it,
+        ' so the wait cursor covers the data load.
         Me.BeginInvoke(New RefreshCallback(AddressOf GridDataBind))
         LoadEvents()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub GridDataBind()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class SuccessionListPane
 
     Private Sub Initialize()
         ' "1=1 AND " is added here, so Reload callers must pass only the bare condition.
-        where = "1=1 AND " & where
+        If where.Length > 0 Then where = "1=1 AND " & where
         GridDataBind()
     End Sub
 #End Region
@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class SuccessionListPane
 
     ''' <summary>
     ''' This override replaces the control repaint with a requery; GridDataBind reaches it through
-    ''' Me.Refresh. On any error the exception is swallowed and the grid keeps its old rows.
+    ''' Me.Refresh. On any error the message is shown and the grid keeps its old rows.
     ''' </summary>
     Public Overrides Sub Refresh()
         Try
@@ -105,6 +105,7 @@ Partial Friend NotInheritable Class SuccessionListPane
 
             SuccessionList.DataBind(succession)
         Catch eX As Exception
+            MessageBox.Show(eX.Message)
         End Try
     End Sub
 
@@ -159,6 +160,7 @@ Partial Friend NotInheritable Class SuccessionListPane
                     facade.DeleteSuccession(succession.SuccessionID)
 
                 Catch eX As Exception
+                    MessageBox.Show(eX.Message)
                 End Try
 
                 iCounter += 1
@@ -203,6 +205,7 @@ Partial Friend NotInheritable Class SuccessionListPane
             If Not businessPosition Is Nothing Then myCode.PositionID = businessPosition.PositionID
             Dim codeprops As New SuccessionView(myCode)
             codeprops.ShowDialog()
+            codeprops.Dispose()
             Refresh()
         Catch eX As Exception
         End Try
@@ -217,6 +220,7 @@ Partial Friend NotInheritable Class SuccessionListPane
             Dim succession As Schema.SuccessionRow = CType(SuccessionList.SelectedRows(0).Tag, Schema.SuccessionRow)
             Dim codeProps As New SuccessionView(New Succession(succession))
             codeProps.ShowDialog()
+            codeProps.Dispose()
             Refresh()
             ' Check to see if Clicking on list selects row zero	
             With SuccessionList
