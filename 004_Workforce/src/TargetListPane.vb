@@ -39,12 +39,11 @@ Friend NotInheritable Class TargetListPane
 
         'Hook up the events
         BindEvents()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub BindButtons()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
 #Region " Databinding and Reloading "
@@ -61,7 +60,7 @@ Friend NotInheritable Class TargetListPane
 
     Private Sub DrawListData()
         'Give the sting a default where
-        m_comboString = "1=1 AND " & m_comboString
+        If m_comboString.Length > 0 Then m_comboString = "1=1 AND " & m_comboString
         BindButtons()
     End Sub
 
@@ -101,11 +100,12 @@ Friend NotInheritable Class TargetListPane
 
             whereClause = whereClause & " ORDER BY " & Columns.Target.Name
 
-            ' Any failure, including a malformed filter, is swallowed here and the grid keeps its
+            ' Any failure, including a malformed filter, is shown here and the grid keeps its
             ' previous rows.
             table = facade.GetTargetTableWhere(whereClause)
             Me.TargetList.DataBind(table)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -156,6 +156,7 @@ Friend NotInheritable Class TargetListPane
                     Dim target As Schema.TargetRow = CType(Me.TargetList.SelectedRows(i).Tag, TargetRow)
                     facade.DeleteTarget(target.TargetID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
             ' The list is reloaded once, after all deletions.
@@ -199,6 +200,7 @@ Friend NotInheritable Class TargetListPane
 
             Dim editor As New TargetForm(target)
             editor.ShowDialog()
+            editor.Dispose()
             Me.Refresh()
         Catch ex As Exception
         End Try
@@ -216,6 +218,7 @@ Friend NotInheritable Class TargetListPane
             Dim target As Schema.TargetRow = CType(Me.TargetList.SelectedRows(0).Tag, TargetRow)
             Dim editor As New TargetForm(New Target(target))
             editor.ShowDialog()
+            editor.Dispose()
             Me.Refresh()
             With Me.TargetList
                 ' If the rebound list is shorter than the saved index, this throws and the outer
