@@ -23,15 +23,15 @@ Partial Friend NotInheritable Class UserListPane
 
     Public Sub RefreshList()
         Cursor = Cursors.WaitCursor
-        ' BeginInvoke queues the load for the message loop, so the wait cursor is reset before the
+        ' BeginInvoke queues the load for the message loop, so the wait cursor is reset after the
         ' query actually runs.
         BeginInvoke(New RefreshCallback(AddressOf _Refresh))
         Initialize_Events()
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub _Refresh()
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Public Overloads Overrides Sub Databind(ByVal obj As Object)
@@ -55,7 +55,7 @@ Partial Friend NotInheritable Class UserListPane
 
         ' The caller passes a bare condition and "1=1 AND " is added here, so Refresh can use
         ' m_where as the complete filter clause.
-        m_where = "1=1 AND " & m_where
+        If m_where.Length > 0 Then m_where = "1=1 AND " & m_where
         _Refresh()
 
     End Sub
@@ -97,6 +97,7 @@ Partial Friend NotInheritable Class UserListPane
             Me.UserList.DataBind(users)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -137,7 +138,7 @@ Partial Friend NotInheritable Class UserListPane
             Dim row As DataGridViewRow = Nothing
 
             For i = 0 To UserList.SelectedRows.Count - 1
-                ' A failure on one row is swallowed here so the remaining selected rows are still
+                ' A failure on one row is shown here and the remaining selected rows are still
                 ' processed.
                 Try
                     row = UserList.SelectedRows(i)
@@ -155,6 +156,7 @@ Partial Friend NotInheritable Class UserListPane
                     Usercontroller.DeleteUser(User.UserID)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -209,6 +211,7 @@ Partial Friend NotInheritable Class UserListPane
 
             Dim fe As New UserForm(U)
             fe.ShowDialog()
+            fe.Dispose()
 
             ' The list is reloaded however the dialog was closed.
             Refresh()
@@ -236,6 +239,7 @@ Partial Friend NotInheritable Class UserListPane
             etd = New UserForm(New Common.Business.User(userrow))
 
             etd.ShowDialog()
+            etd.Dispose()
 
 
             Refresh()
