@@ -42,13 +42,13 @@ Partial Friend NotInheritable Class VeteranTypeListPane
 
         AssignHandlers()
 
-        Cursor = Cursors.Default
-
     End Sub
 
     Private Sub DoRefresh()
 
         Refresh()
+
+        Cursor = Cursors.Default
 
     End Sub
 
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
 
     Private Sub doDatabind()
 
-        _cWhere = "(" & _cWhere & ")"
+        If _cWhere.Length > 0 Then _cWhere = "(" & _cWhere & ")"
 
         DoRefresh()
 
@@ -85,7 +85,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
     Public Overrides Sub Refresh()
         Dim oException As Exception
 
-        ' Any exception from the query or the bind is swallowed, and the grid keeps what it showed
+        ' Any exception from the query or the bind is shown, and the grid keeps what it showed
         ' before.
         Try
 
@@ -111,6 +111,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
 
             VeteranTypeList.DataBind(dtVeteranType)
         Catch oException
+            MessageBox.Show(oException.Message)
         End Try
 
     End Sub
@@ -172,6 +173,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
                     oVeteranType.DeleteVeteranType(oItem.VeteranTypeID)
 
                 Catch oException
+                    MessageBox.Show(oException.Message)
                 End Try
 
             Next
@@ -229,6 +231,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
 
             oDialog = New VeteranTypeForm(oVeteranType)
             oDialog.ShowDialog()
+            oDialog.Dispose()
 
             ' The grid is refreshed whatever the dialog returned, so a saved record shows up.
             Refresh()
@@ -257,6 +260,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
 
             oDialog = New VeteranTypeForm(New Common.Business.VeteranType(oVeteranType))
             oDialog.ShowDialog()
+            oDialog.Dispose()
 
             Refresh()
 
