@@ -25,14 +25,14 @@ Friend NotInheritable Class WageListPane
     Public Sub LoadData()
         Cursor = Cursors.WaitCursor
         ' BeginInvoke posts the refresh to the message queue, so it runs after Load returns and
-        ' the handlers below are attached. The cursor is reset before the refresh actually runs.
+        ' the handlers below are attached. The cursor is reset after the refresh actually runs.
         BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         AttachHandlers()
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshList()
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal dataObject As Object)
@@ -52,7 +52,7 @@ Friend NotInheritable Class WageListPane
     End Sub
 
     Private Sub ApplyFilter()
-        filterText = " AND " & filterText
+        If filterText.Length > 0 AndAlso Not filterText.StartsWith(" AND ") Then filterText = " AND " & filterText
         RefreshList()
     End Sub
 
@@ -87,6 +87,7 @@ Friend NotInheritable Class WageListPane
 
             WageGrid.DataBind(wTable)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -133,6 +134,7 @@ Friend NotInheritable Class WageListPane
 
                     wFacade.DeleteWage(wData.WageID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -180,6 +182,7 @@ Friend NotInheritable Class WageListPane
             Dim wWindow As New WageForm(wData)
             ' The list is reloaded however the dialog closes.
             wWindow.ShowDialog()
+            wWindow.Dispose()
 
             Refresh()
         Catch ex As Exception
@@ -201,6 +204,7 @@ Friend NotInheritable Class WageListPane
             Dim wWindow As New WageForm(New Common.Business.Wage(wData))
 
             wWindow.ShowDialog()
+            wWindow.Dispose()
 
             Refresh()
 
