@@ -52,9 +52,6 @@ Friend NotInheritable Class WageTypeListPane
         Me.Cursor = Cursors.WaitCursor
         Me.BeginInvoke(New RefreshCallback(AddressOf RenderList))
         SetupHandlers()
-
-        'restore cursor
-        Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
     ''' Method to refresh list.
@@ -62,6 +59,9 @@ Friend NotInheritable Class WageTypeListPane
     ''' <remarks></remarks>
     Private Sub RenderList()
         Me.Refresh()
+
+        'restore cursor
+        Me.Cursor = Cursors.Default
     End Sub
 #End Region
 
@@ -79,8 +79,6 @@ Friend NotInheritable Class WageTypeListPane
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub PersistView()
-        Me.strReload = Database.Columns.WageType.Name + " like '%' " + Me.strReload
-
         RenderList()
     End Sub
     ''' <summary>
@@ -88,7 +86,7 @@ Friend NotInheritable Class WageTypeListPane
     ''' </summary>
     ''' <remarks></remarks>
     Public Overrides Sub Reload(ByVal strReload As String)
-        Me.strReload = strReload
+        Me.strReload = Database.Columns.WageType.Name + " like '%' " + strReload
         PersistView()
     End Sub
     ''' <summary>
@@ -112,6 +110,7 @@ Friend NotInheritable Class WageTypeListPane
             Dim data As Schema.WageTypeTable = (New Database.WageTypeFacade).GetWageTypeTableWhere(If(Me.strReload.Length > 0, Me.strReload, Database.Columns.WageType.Name + " like '%'") + " ORDER BY " + Database.Columns.WageType.Name)
             Me.WageTypeList.DataBind(data)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -189,6 +188,7 @@ Friend NotInheritable Class WageTypeListPane
                     Dim object_item As Schema.WageTypeRow = Me.WageTypeList.SelectedRows(i).Tag
                     ad.DeleteWageType(object_item.WageTypeID)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
 
@@ -254,6 +254,7 @@ Friend NotInheritable Class WageTypeListPane
 
             'show the form
             form.ShowDialog()
+            form.Dispose()
 
             'refresh
             Me.Refresh()
@@ -282,6 +283,7 @@ Friend NotInheritable Class WageTypeListPane
 
             'show the form
             form.ShowDialog()
+            form.Dispose()
 
             'refresh
             Me.Refresh()
