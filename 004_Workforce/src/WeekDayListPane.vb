@@ -21,16 +21,16 @@ Friend NotInheritable Class WeekDayListPane
         Me.Cursor = Cursors.WaitCursor
 
         ' BeginInvoke queues the reload until the current message has been handled, so the grid
-        ' fills after this method returns and the wait cursor is already reset by then.
+        ' fills after this method returns and the wait cursor is reset after that.
         Me.BeginInvoke(New RefreshAction(AddressOf OnDatabind))
 
         AddPanels()
-        Me.Cursor = Cursors.Default
 
     End Sub
 
     Private Sub OnDatabind()
         Me.Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal results As Object)
@@ -40,7 +40,7 @@ Friend NotInheritable Class WeekDayListPane
     Private Sub BindData()
         ' Callers pass the condition without the keyword; Reload("EntityID = 5") becomes "1=1 AND
         ' EntityID = 5".
-        _whereClause = "1=1 AND " & _whereClause
+        If _whereClause.Length > 0 Then _whereClause = "1=1 AND " & _whereClause
         Me.OnDatabind()
     End Sub
 
@@ -69,9 +69,10 @@ Friend NotInheritable Class WeekDayListPane
             whereClause += " ORDER BY " & Database.Columns.WeekDay.Name
             data = db.GetWeekDayTableWhere(whereClause)
 
-            ' Any failure is swallowed, so the grid keeps showing its previous rows.
+            ' On any failure the message is shown, and the grid keeps showing its previous rows.
             WeekDayList.DataBind(data)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -120,6 +121,7 @@ Friend NotInheritable Class WeekDayListPane
                     Dim tableRow As Schema.WeekDayRow = DirectCast(WeekDayList.SelectedRows(x).Tag, Schema.WeekDayRow)
                     db.DeleteWeekDay(tableRow.WeekDayID)
                 Catch e As Exception
+                    MessageBox.Show(e.Message)
                 End Try
             Next
             Me.Refresh()
@@ -155,6 +157,7 @@ Friend NotInheritable Class WeekDayListPane
             Dim f As New WeekDayForm(tWeekDay)
             ' The dialog result is not checked, so the list reloads even after a cancel.
             f.ShowDialog()
+            f.Dispose()
             Me.Refresh()
         Catch ex As Exception
 
@@ -173,6 +176,7 @@ Friend NotInheritable Class WeekDayListPane
             Dim tableRow As Schema.WeekDayRow = DirectCast(WeekDayList.SelectedRows(0).Tag, Schema.WeekDayRow)
             Dim f As New WeekDayForm(New Common.Business.WeekDay(tableRow))
             f.ShowDialog()
+            f.Dispose()
             Me.Refresh()
 
             With WeekDayList
