@@ -20,18 +20,18 @@ Partial Friend NotInheritable Class WeekListPane
     Public Sub LoadData()
         Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the grid load to run after Load returns, so the wait cursor is
-        ' already restored by the time the query runs.
+        ' restored once the query has run.
         Me.BeginInvoke(New ReloadCallback(AddressOf RefreshList))
         ' Each call adds the handlers again, so a second LoadData would make every click run its
         ' action twice.
         Wire()
-        Cursor = Cursors.Default
     End Sub
 
     Public Delegate Sub ReloadCallback()
 
     Private Sub RefreshList()
         Refresh()
+        Cursor = Cursors.Default
     End Sub
 
     Public Overloads Overrides Sub Databind(ByVal obj As Object)
@@ -74,6 +74,7 @@ Partial Friend NotInheritable Class WeekListPane
 
             WeekList.DataBind(_listTable)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -121,6 +122,7 @@ Partial Friend NotInheritable Class WeekListPane
 
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -166,6 +168,7 @@ Partial Friend NotInheritable Class WeekListPane
             ' ShowDialog blocks until the form closes; the list reloads whether the user saved or
             ' cancelled.
             window.ShowDialog()
+            window.Dispose()
             Refresh()
 
         Catch ex As Exception
@@ -188,6 +191,7 @@ Partial Friend NotInheritable Class WeekListPane
             Dim pom As New Common.Business.Week(vo)
             Dim window As New WeekForm(pom)
             window.ShowDialog()
+            window.Dispose()
             Refresh()
             WeekList.Rows(0).Selected = False
             WeekList.Rows(SelectedRowIndex).Selected = True
