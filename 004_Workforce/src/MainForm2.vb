@@ -435,6 +435,7 @@ Friend NotInheritable Class MainForm2
         Try
             Dim oApplicantView As New ApplicantForm(New Applicant)
             oApplicantView.ShowDialog()
+            oApplicantView.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -528,6 +529,7 @@ Friend NotInheritable Class MainForm2
         Try
             Dim oEmployeeView As New EmployeeForm(New Employee)
             oEmployeeView.ShowDialog()
+            oEmployeeView.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -563,6 +565,7 @@ Friend NotInheritable Class MainForm2
             oAccrual.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New AccrualForm(oAccrual)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -575,6 +578,7 @@ Friend NotInheritable Class MainForm2
             oReview.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New ReviewForm(oReview)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -587,6 +591,7 @@ Friend NotInheritable Class MainForm2
             oTargetHeader.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New TargetForm(oTargetHeader)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -599,6 +604,7 @@ Friend NotInheritable Class MainForm2
             oDocument.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New DocumentForm(oDocument)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -611,6 +617,7 @@ Friend NotInheritable Class MainForm2
             oOptionGrant.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New GrantForm(oOptionGrant)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -623,6 +630,7 @@ Friend NotInheritable Class MainForm2
             oPhoto.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New PhotoForm(oPhoto)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -635,6 +643,7 @@ Friend NotInheritable Class MainForm2
             oSuccession.EmployeeID = _oEmployee.EmployeeID
             Dim oxcView As New SuccessionView(oSuccession)
             oxcView.ShowDialog()
+            oxcView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -700,6 +709,7 @@ Friend NotInheritable Class MainForm2
                 ' A Tag that is neither Employee nor Applicant leaves oChildView as Nothing. The
                 ' exception this causes is swallowed.
                 oChildView.ShowDialog()
+                oChildView.Dispose()
                 SetContextMenu(True)
             End If
         Catch ex As Exception
