@@ -44,6 +44,7 @@ Partial Class MainMenuForm
         Try
             Dim frApplicant As New ApplicantForm
             frApplicant.ShowDialog()
+            frApplicant.Dispose()
         Catch ex As Exception
 
         End Try
@@ -53,6 +54,7 @@ Partial Class MainMenuForm
         Try
             Dim frDepartment As New DepartmentForm
             frDepartment.ShowDialog()
+            frDepartment.Dispose()
         Catch ex As Exception
 
         End Try
@@ -62,6 +64,7 @@ Partial Class MainMenuForm
         Try
             Dim frPosition As New PositionForm
             frPosition.ShowDialog()
+            frPosition.Dispose()
         Catch ex As Exception
 
         End Try
@@ -71,6 +74,7 @@ Partial Class MainMenuForm
         Try
             Dim frEmployee As New EmployeeForm
             frEmployee.ShowDialog()
+            frEmployee.Dispose()
         Catch ex As Exception
 
         End Try
@@ -81,6 +85,7 @@ Partial Class MainMenuForm
 
             Dim form As New AccrualForm
             form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
