@@ -35,10 +35,12 @@ Class MobilityTypeDetailView
             For itemIndex As Integer = 0 To pnl.Controls.Count - 1
                 Dim c As Control = pnl.Controls(itemIndex)
                 Try
-                    ' Controls not implementing IEditorControl throw on the cast and the empty
-                    ' Catch skips them, so only editors are bound.
-                    DirectCast(c, Framework.Gui.IEditorControl).Databind(Me.MobilityType)
+                    ' Controls not implementing IEditorControl are skipped, so only editors are
+                    ' bound.
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(c, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Me.MobilityType)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -46,9 +48,10 @@ Class MobilityTypeDetailView
 
     Private Sub MobilityTypePanel_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            ' Copies the edited name back. e.Cancel is never set, so this never blocks validation.
+            ' Copies the edited name back. e.Cancel is set when that fails, which blocks validation.
             Me.MobilityType.Name = MobilityTypeNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -68,6 +71,7 @@ Class MobilityTypeDetailView
             bw.SetSource(Me.MobilityType.ToString)
             bw.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -77,6 +81,7 @@ Class MobilityTypeDetailView
             bw.SetSource(Me.MobilityType.ToString)
             bw.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -89,6 +94,7 @@ Class MobilityTypeDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Cut()
