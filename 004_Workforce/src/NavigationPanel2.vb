@@ -74,6 +74,7 @@ Partial Friend NotInheritable Class NavigationPanel2
         Try
             Dim fi As New ReferenceForm
             fi.ShowDialog()
+            fi.Dispose()
         Catch
         End Try
     End Sub
@@ -81,6 +82,7 @@ Partial Friend NotInheritable Class NavigationPanel2
         Try
             Dim fi As New PositionForm
             fi.ShowDialog()
+            fi.Dispose()
         Catch
         End Try
     End Sub
@@ -88,6 +90,7 @@ Partial Friend NotInheritable Class NavigationPanel2
         Try
             Dim f As New LocationForm
             f.ShowDialog()
+            f.Dispose()
         Catch
         End Try
     End Sub
@@ -95,6 +98,7 @@ Partial Friend NotInheritable Class NavigationPanel2
         Try
             Dim fi As New DepartmentForm
             fi.ShowDialog()
+            fi.Dispose()
         Catch
         End Try
     End Sub
@@ -103,6 +107,7 @@ Partial Friend NotInheritable Class NavigationPanel2
         Try
             Dim f As New AccountForm
             f.ShowDialog()
+            f.Dispose()
         Catch
         End Try
     End Sub
