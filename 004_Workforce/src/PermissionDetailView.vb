@@ -47,10 +47,12 @@ Friend NotInheritable Class PermissionDetailView
             For n As Integer = 0 To pnl.Controls.Count - 1
                 Dim c As Control = pnl.Controls(n)
                 Try
-                    ' Controls that are not IEditorControl throw on the cast and are skipped; a
-                    ' failing Databind is skipped the same way.
-                    CType(c, IEditorControl).Databind(Me.Permission)
+                    ' Controls that are not IEditorControl are skipped; a failing Databind is
+                    ' shown and the loop goes on.
+                    Dim editor As IEditorControl = TryCast(c, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Me.Permission)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -62,8 +64,8 @@ Friend NotInheritable Class PermissionDetailView
 
     Private Sub PermissionView_PermissionValidating(ByVal sender As Object, ByVal e As CancelEventArgs)
         Try
-            ' Copies every editor value back onto the Permission. e.Cancel is never set, so
-            ' validation never blocks.
+            ' Copies every editor value back onto the Permission. e.Cancel is set only when that
+            ' fails, which blocks validation.
             Me.Permission.AllowCreate = Me.PermissionAllowCreateEditor1.Checked
             Me.Permission.AllowDelete = Me.PermissionAllowDeleteEditor1.Checked
             Me.Permission.AllowReports = Me.PermissionAllowReportsEditor1.Checked
@@ -71,6 +73,7 @@ Friend NotInheritable Class PermissionDetailView
             Me.Permission.AllowUpdate = Me.PermissionAllowUpdateEditor1.Checked
             Me.Permission.Name = Me.PermissionNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -95,6 +98,7 @@ Friend NotInheritable Class PermissionDetailView
             doc.SetSource(Permission.ToString)
             doc.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -104,6 +108,7 @@ Friend NotInheritable Class PermissionDetailView
             doc.SetSource(Permission.ToString)
             doc.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -115,6 +120,7 @@ Friend NotInheritable Class PermissionDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
