@@ -80,12 +80,13 @@ Friend NotInheritable Class PhotoEditView
 
                 Try
 
-                    ' Controls that are not editors, such as btnPhoto and picPanel, fail this cast
-                    ' and are skipped by the empty Catch, so only editors get bound.
-                    Dim Editor As IEditorControl = CType(Control, IEditorControl)
-                    Editor.Databind(Photo)
+                    ' Controls that are not editors, such as btnPhoto and picPanel, are skipped, so
+                    ' only editors get bound.
+                    Dim Editor As IEditorControl = TryCast(Control, IEditorControl)
+                    If Editor IsNot Nothing Then Editor.Databind(Photo)
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
 
             Next
@@ -115,7 +116,7 @@ Friend NotInheritable Class PhotoEditView
             Photo.FileURL = Me.PhotoFileURLEditor1.Text
 
         Catch ex As Exception
-            'Swallow exception
+            e.Cancel = True
 
         End Try
 
@@ -225,7 +226,7 @@ Friend NotInheritable Class PhotoEditView
             Exporter.Normalize()
 
         Catch ex As Exception
-            'Swallow exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -244,7 +245,7 @@ Friend NotInheritable Class PhotoEditView
             Printer.PrintReport()
 
         Catch ex As Exception
-            'Swallow exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -268,6 +269,7 @@ Friend NotInheritable Class PhotoEditView
             MyBase.Delete()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -318,6 +320,7 @@ Friend NotInheritable Class PhotoEditView
             Dim frm As New EmployeeForm()
 
             frm.ShowDialog()
+            frm.Dispose()
             ' Rebinds after the dialog closes so that a newly added employee appears in the list.
             PhotoEmployeeIDEditor1.DataBind(Photo)
         Catch ex As Exception
