@@ -44,10 +44,11 @@ Partial Friend NotInheritable Class PlanDetailView
                 Dim ctrl As Control = pnl.Controls(Index)
                 Try
 
-                    ' Controls that don't implement IEditorControl fail this cast, and the empty
-                    ' Catch skips them.
-                    CType(ctrl, Framework.Gui.IEditorControl).Databind(Plan)
+                    ' Controls that don't implement IEditorControl are skipped.
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctrl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Plan)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -61,6 +62,7 @@ Partial Friend NotInheritable Class PlanDetailView
         Try
             plan.Name = PlanNameEditor1.Text
         Catch ex As System.Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -84,6 +86,7 @@ Partial Friend NotInheritable Class PlanDetailView
             printer.PrintFont = New Font("Tahoma", 10)
             printer.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -109,6 +112,7 @@ Partial Friend NotInheritable Class PlanDetailView
             s.SetSource(plan.ToString)
             s.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -121,6 +125,7 @@ Partial Friend NotInheritable Class PlanDetailView
         Try
             MyBase.Delete()
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
