@@ -82,11 +82,12 @@ Partial Class PositionDetailView
                     Dim c As Control = p.Controls(z)
 
                     Try
-                        ' Children that do not implement IEditorControl throw on this cast, and
-                        ' the exception is swallowed, so those children are skipped rather than
-                        ' aborting the loop.
-                        CType(c, IEditorControl).Databind(Position)
+                        ' Children that do not implement IEditorControl are skipped, and a failing
+                        ' Databind is shown rather than aborting the loop.
+                        Dim editor As IEditorControl = TryCast(c, IEditorControl)
+                        If editor IsNot Nothing Then editor.Databind(Position)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
 
                     End Try
                 Next
@@ -107,7 +108,7 @@ Partial Class PositionDetailView
     ''' <remarks></remarks>
     Private Sub PositionView_PositionValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' The assignments run in order. If one throws, the fields after it keep their previous
-        ' values, and e.Cancel is never set here.
+        ' values, and e.Cancel is set here.
         Try
             'Values set by the XP editors
             Position.BaseSalary = Convert.ToDouble(PositionBaseSalaryEditor1.Value)
@@ -122,6 +123,7 @@ Partial Class PositionDetailView
             Position.Points = Convert.ToInt32(PositionPointsEditor1.Value)
 
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -174,6 +176,7 @@ Partial Class PositionDetailView
             str.PrintFont = New System.Drawing.Font("Tahoma", 10)
             str.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -213,6 +216,7 @@ Partial Class PositionDetailView
             str.Normalize()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -236,9 +240,10 @@ Partial Class PositionDetailView
     ''' <remarks></remarks>
     Public Overrides Sub Delete()
         Try
-            ' Any exception from the base delete is swallowed.
+            ' Any exception from the base delete is shown.
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
