@@ -49,14 +49,14 @@ Friend NotInheritable Class ReferenceDetailView
         If Me.DesignMode Then Exit Sub
 
         ' Only direct children of each panel are bound. Controls that do not implement
-        ' IEditorControl fail the cast and are skipped by the catch.
+        ' IEditorControl are skipped.
         For Each mp As Common.ManagedPanel In PanelManager1.Panels
             For Each c As Control In mp.Controls
                 Try
-                    Dim editor As Framework.Gui.IEditorControl = CType(c, Framework.Gui.IEditorControl)
-                    editor.Databind(Me.Reference)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(c, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Me.Reference)
                 Catch ex As Exception
-                    'do nothing
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -73,7 +73,7 @@ Friend NotInheritable Class ReferenceDetailView
             Me.Reference.Name = CType(Me.ReferenceNameEditor1, Common.XPTextBoxLabel).Text
             Me.Reference.Notes = CType(Me.ReferenceNotesEditor1, Common.XPTextBoxLabel).Text
         Catch ex As Exception
-            'Ignore
+            e.Cancel = True
         End Try
 
     End Sub
@@ -106,6 +106,7 @@ Friend NotInheritable Class ReferenceDetailView
             r.PrintFont = New Font("Verdana", 10)
             r.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -134,8 +135,8 @@ Friend NotInheritable Class ReferenceDetailView
             Dim doc As New ReportDocument()
             doc.SetSource(Me.Reference.ToString())
             doc.Normalize()
-        Catch
-            'ignore error
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -150,7 +151,7 @@ Friend NotInheritable Class ReferenceDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
-            'Ignore
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
