@@ -57,13 +57,13 @@ Partial Friend NotInheritable Class ReviewForm2
 
 				Try
 
-					' Controls that don't implement IEditorControl fail this cast, and the empty
-					' Catch skips them.
-					Dim editControl As IEditorControl = CType(ctl, IEditorControl)
+					' Controls that don't implement IEditorControl are skipped.
+					Dim editControl As IEditorControl = TryCast(ctl, IEditorControl)
 
-					editControl.Databind(Me.Review)
+					If editControl IsNot Nothing Then editControl.Databind(Me.Review)
 
 				Catch ex As Exception
+					MessageBox.Show(ex.Message)
 
 				End Try
 
@@ -107,6 +107,7 @@ Partial Friend NotInheritable Class ReviewForm2
 
 
 		Catch ex As Exception
+			e.Cancel = True
 
 		End Try
 
@@ -172,6 +173,7 @@ Partial Friend NotInheritable Class ReviewForm2
 			r.Normalize()
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -187,6 +189,7 @@ Partial Friend NotInheritable Class ReviewForm2
 			r.PrintReport()
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -203,6 +206,7 @@ Partial Friend NotInheritable Class ReviewForm2
 		Try
 			MyBase.Delete()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 
@@ -260,6 +264,7 @@ Partial Friend NotInheritable Class ReviewForm2
 
 			Dim v As ReviewTypeEditForm = New ReviewTypeEditForm
 			v.ShowDialog()
+			v.Dispose()
 			' Rebinds so that a type added in the dialog shows in the list.
 			Me.ReviewTypeEditor.DataBind(Me.Review)
 		Catch ex As Exception
@@ -278,6 +283,7 @@ Partial Friend NotInheritable Class ReviewForm2
 
 			Dim v As EmployeeForm = New EmployeeForm
 			v.ShowDialog()
+			v.Dispose()
 			Me.EmployeeIdEditor.DataBind(Me.Review)
 		Catch ex As Exception
 
