@@ -52,10 +52,12 @@ Friend NotInheritable Class ReviewTypeDetailView
             For j As Integer = 0 To panel.Controls.Count - 1
                 Dim ctl As System.Windows.Forms.Control = panel.Controls(j)
                 Try
-                    ' Controls that are not IEditorControl fail the cast and are skipped; the rest
-                    ' bind to the current ReviewType.
-                    CType(ctl, IEditorControl).Databind(ReviewType)
+                    ' Controls that are not IEditorControl are skipped; the rest bind to the
+                    ' current ReviewType.
+                    Dim editor As IEditorControl = TryCast(ctl, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(ReviewType)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -69,6 +71,7 @@ Friend NotInheritable Class ReviewTypeDetailView
             ' Copies the edited name into the model during validation.
             ReviewType.Name = ReviewTypeNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -94,6 +97,7 @@ Friend NotInheritable Class ReviewTypeDetailView
             rev.SetSource(ReviewType.ToString)
             rev.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -103,6 +107,7 @@ Friend NotInheritable Class ReviewTypeDetailView
             rev.SetSource(ReviewType.ToString)
             rev.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -114,6 +119,7 @@ Friend NotInheritable Class ReviewTypeDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
