@@ -57,14 +57,15 @@ Friend NotInheritable Class RoleDetailView
         For i As Integer = 0 To PanelManager1.Panels.Count - 1
             Dim pnl As ManagedPanel = CType(PanelManager1.Panels(i), ManagedPanel)
             Dim ctl As System.Windows.Forms.Control
-            ' Only direct children of each panel are bound. Controls without IEditorControl fail
-            ' the cast and are skipped.
+            ' Only direct children of each panel are bound. Controls without IEditorControl are
+            ' skipped.
             For j As Integer = 0 To pnl.Controls.Count - 1
                 ctl = pnl.Controls(j)
                 Try
-                    CType(ctl, Framework.Gui.IEditorControl).Databind(Role)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Role)
                 Catch ex As Exception
-                    ' ctl does not implement IEditorControl
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -74,10 +75,11 @@ Friend NotInheritable Class RoleDetailView
 
     Private Sub Me_RoleValidating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            ' Copies the edited name into Role. The handler never sets Cancel, so it never blocks
-            ' validation.
+            ' Copies the edited name into Role. The handler sets Cancel when that fails, which
+            ' blocks validation.
             Role.Name = RoleNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -101,7 +103,8 @@ Friend NotInheritable Class RoleDetailView
             Dim v As New ReportDocument
             v.SetSource(Role.ToString)
             v.Normalize()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Print()
@@ -109,7 +112,8 @@ Friend NotInheritable Class RoleDetailView
             Dim v As New ReportDocument
             v.SetSource(Role.ToString)
             v.PrintReport()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Refresh()
@@ -119,7 +123,8 @@ Friend NotInheritable Class RoleDetailView
     Public Overrides Sub Delete()
         Try
             MyBase.Delete()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Cut()
