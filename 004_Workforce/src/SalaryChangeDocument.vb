@@ -134,6 +134,7 @@ Friend NotInheritable Class SalaryChangeDocument
         Catch ex As Exception
         Finally
             letter.Close()
+            letter.Dispose()
         End Try
 
     End Sub
