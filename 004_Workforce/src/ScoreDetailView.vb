@@ -47,10 +47,12 @@ Friend NotInheritable Class ScoreDetailView
                 For idx2 = 0 To panel.Controls.Count - 1
                     ctrl = panel.Controls(idx2)
                     Try
-                        ' Controls that do not implement IEditorControl fail the cast and are
-                        ' skipped, so only editors get bound to the current score.
-                        DirectCast(ctrl, Framework.Gui.IEditorControl).Databind(Me.Score)
+                        ' Controls that do not implement IEditorControl are skipped, so only
+                        ' editors get bound to the current score.
+                        Dim editor As Framework.Gui.IEditorControl = TryCast(ctrl, Framework.Gui.IEditorControl)
+                        If editor IsNot Nothing Then editor.Databind(Me.Score)
                     Catch ex As Exception
+                        MessageBox.Show(ex.Message)
                     End Try
                 Next
             Next
@@ -81,11 +83,12 @@ Friend NotInheritable Class ScoreDetailView
                 Me.Score.DateStamp = Now
             End If
 
-            ' Any exception above ends the handler silently, so fields not yet assigned keep their
-            ' previous values.
+            ' Any exception above ends the handler and cancels validation, so fields not yet
+            ' assigned keep their previous values.
             Me.Score.Value = ScoreValueEditor1.Value
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
     Private Function GetDefaultCategoryID() As Integer
@@ -120,6 +123,7 @@ Friend NotInheritable Class ScoreDetailView
             writer.SetSource(Me.Score.ToString)
             writer.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Print()
@@ -129,6 +133,7 @@ Friend NotInheritable Class ScoreDetailView
             writer.SetSource(Me.Score.ToString)
             writer.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Refresh()
@@ -138,6 +143,7 @@ Friend NotInheritable Class ScoreDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Cut()
@@ -165,6 +171,7 @@ Friend NotInheritable Class ScoreDetailView
         Try
             Dim f As New CategoryForm
             f.ShowDialog()
+            f.Dispose()
             ' Rebinding after the dialog closes lets the list show a category added there.
             Me.ScoreCategoryIDEditor1.DataBind(Me.Score)
         Catch ex As Exception
@@ -180,6 +187,7 @@ Friend NotInheritable Class ScoreDetailView
         Try
             Dim f As New ReviewForm
             f.ShowDialog()
+            f.Dispose()
             Me.ScoreReviewIDEditor1.DataBind(Me.Score)
 
         Catch ex As Exception
