@@ -51,6 +51,13 @@ Friend NotInheritable Class SeparatorGradient
 
         Dim penRight6 As New Pen(Color.FromArgb(225, ThemePalette.ThemeColor33()), 1)
         e.Graphics.DrawLine(penRight6, 0, 6, Me.ClientRectangle.Right, 6)
+        penRight.Dispose()
+        penRight1.Dispose()
+        penRight2.Dispose()
+        penRight3.Dispose()
+        penRight4.Dispose()
+        penRight5.Dispose()
+        penRight6.Dispose()
 
     End Sub
 
