@@ -42,14 +42,16 @@ Friend NotInheritable Class StatusEditorView
                             ByVal e As StatusEventArgs)
         If Me.DesignMode Then Exit Sub
         ' Binds every control on every panel. Controls that are not IEditorControl, such as
-        ' Label1, fail the cast and are skipped by the empty Catch.
+        ' Label1, are skipped.
         For z As Integer = 0 To PanelManager1.Panels.Count - 1
             Dim panel As Common.ManagedPanel = PanelManager1.Panels(z)
             For i As Integer = 0 To panel.Controls.Count - 1
                 Dim ctrl As Control = panel.Controls(i)
                 Try
-                    CType(ctrl, Framework.Gui.IEditorControl).Databind(Status)
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctrl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Status)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -68,13 +70,14 @@ Friend NotInheritable Class StatusEditorView
             If (coltype <= 0) Then coltype = GetDefaultStatusTypeID()
 
             ' Status is written only here, while validating. An exception skips the remaining
-            ' fields without notice.
+            ' fields and cancels validation.
             Status.StatusTypeID = coltype
             Status.Blue = col.B
             Status.Green = col.G
             Status.Name = StatusNameEditor1.Text
             Status.Red = col.R
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -106,6 +109,7 @@ Friend NotInheritable Class StatusEditorView
             rep.SetSource(Status.ToString)
             rep.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -115,6 +119,7 @@ Friend NotInheritable Class StatusEditorView
             rep.SetSource(Status.ToString)
             rep.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -126,6 +131,7 @@ Friend NotInheritable Class StatusEditorView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -158,6 +164,7 @@ Friend NotInheritable Class StatusEditorView
         Try
             Dim StatusTypeName As New StatusTypeDialog()
             StatusTypeName.ShowDialog()
+            StatusTypeName.Dispose()
             StatusStatusTypeIDEditor1.DataBind(Status)
         Catch ex As Exception
         End Try
