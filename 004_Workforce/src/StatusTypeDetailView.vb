@@ -56,9 +56,11 @@ Partial Friend NotInheritable Class StatusTypeDetailView
             For j As Integer = 0 To pnl.Controls.Count - 1
                 ctl = pnl.Controls(j)
                 Try
-                    ' Controls that are not IEditorControl fail the cast and are skipped.
-                    CType(ctl, IEditorControl).Databind(Me.StatusType)
+                    ' Controls that are not IEditorControl are skipped.
+                    Dim editor As IEditorControl = TryCast(ctl, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Me.StatusType)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -69,9 +71,10 @@ Partial Friend NotInheritable Class StatusTypeDetailView
 
     Private Sub StatusTypeView_TypeValidating(ByVal sender As Object, ByVal e As CancelEventArgs)
         Try
-            ' Any failure is swallowed and e.Cancel is never set, so validation always proceeds.
+            ' Any failure sets e.Cancel, so validation stops.
             StatusType.Name = Me.StatusTypeNameEditor1.Text
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -97,6 +100,7 @@ Partial Friend NotInheritable Class StatusTypeDetailView
             excel.SetSource(StatusType.ToString)
             excel.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -107,6 +111,7 @@ Partial Friend NotInheritable Class StatusTypeDetailView
             excel.SetSource(StatusType.ToString)
             excel.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -119,6 +124,7 @@ Partial Friend NotInheritable Class StatusTypeDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
