@@ -81,10 +81,12 @@ Friend NotInheritable Class SuccessionDetailView
                 Dim ctlBase As Control = mpPanel.Controls.Item(c)
                 Try
                     ' Every child of each managed panel is offered the record. Children that are
-                    ' not IEditorControl, such as the two sliders, fail the cast and are skipped,
-                    ' so the sliders are set by hand below.
-                    DirectCast(ctlBase, IEditorControl).Databind(Succession)
+                    ' not IEditorControl, such as the two sliders, are skipped, so the sliders
+                    ' are set by hand below.
+                    Dim editor As IEditorControl = TryCast(ctlBase, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(Succession)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
         Next
@@ -128,6 +130,7 @@ Friend NotInheritable Class SuccessionDetailView
             Succession.Risk = slideRisk.Value
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -196,6 +199,7 @@ Friend NotInheritable Class SuccessionDetailView
             dotNetBarPrintDocument.PrintFont = New Font("Tahoma", 10)
             dotNetBarPrintDocument.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -246,6 +250,7 @@ Friend NotInheritable Class SuccessionDetailView
             oExportDialog.Normalize()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -259,6 +264,7 @@ Friend NotInheritable Class SuccessionDetailView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -295,6 +301,7 @@ Friend NotInheritable Class SuccessionDetailView
         Try
             Dim frmDepartment As New DepartmentForm
             frmDepartment.ShowDialog()
+            frmDepartment.Dispose()
 
             ' Rebinding after the dialog closes reloads the list, so an entry added in the dialog
             ' can be chosen.
@@ -315,6 +322,7 @@ Friend NotInheritable Class SuccessionDetailView
         Try
             Dim frmEmployee As New EmployeeForm
             frmEmployee.ShowDialog()
+            frmEmployee.Dispose()
 
             SuccessionEmployeeIDEditor1.DataBind(Succession)
 
@@ -331,6 +339,7 @@ Friend NotInheritable Class SuccessionDetailView
         Try
             Dim frmLocation As New LocationForm
             frmLocation.ShowDialog()
+            frmLocation.Dispose()
 
             SuccessionLocationIDEditor1.DataBind(Succession)
         Catch ex As Exception
@@ -347,6 +356,7 @@ Friend NotInheritable Class SuccessionDetailView
 
             Dim frmPositions As New PositionForm
             frmPositions.ShowDialog()
+            frmPositions.Dispose()
 
             SuccessionPositionIDEditor1.DataBind(Succession)
 
