@@ -58,7 +58,7 @@ Partial Friend NotInheritable Class TargetEditorView
 
     ''' <summary>
     ''' Writes the editor values back into Target when it validates. Steps run in order, so an
-    ''' exception silently stops the rest and leaves the earlier fields already assigned.
+    ''' exception stops the rest, cancels validation and leaves the earlier fields assigned.
     ''' </summary>
     Private Sub Save(ByVal sender As Object, ByVal e As CancelEventArgs)
         Try
@@ -80,6 +80,7 @@ Partial Friend NotInheritable Class TargetEditorView
             Target.Value = CInt(TargetValueEditor1.Value)
             Target.Year = CInt(TargetYearEditor1.Value)
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -110,6 +111,7 @@ Partial Friend NotInheritable Class TargetEditorView
             report.SetSource(Target.ToString)
             report.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -120,6 +122,7 @@ Partial Friend NotInheritable Class TargetEditorView
             report.SetSource(Target.ToString)
             report.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -133,6 +136,7 @@ Partial Friend NotInheritable Class TargetEditorView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -166,6 +170,7 @@ Partial Friend NotInheritable Class TargetEditorView
         Try
             Dim u As New EmployeeForm
             u.ShowDialog()
+            u.Dispose()
             ' Rebinds so an employee added in the dialog shows up in the list.
             TargetEmployeeIDEditor1.DataBind(Target)
         Catch ex As Exception
