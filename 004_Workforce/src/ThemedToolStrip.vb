@@ -53,6 +53,7 @@ Friend NotInheritable Class ThemedToolStrip
             If bounds.Width > 0 AndAlso bounds.Height > 0 Then
                 Dim gradient As Brush = New LinearGradientBrush(bounds, startColor, endColor, LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(gradient, bounds)
+                gradient.Dispose()
             End If
         End If
     End Sub
