@@ -66,6 +66,13 @@ Friend NotInheritable Class ToolGlyph
         Dim penTopShadow7 As New Pen(Color.FromArgb(225, ThemePalette.ThemeColor33()), 1)
         e.Graphics.DrawLine(penTopShadow7, 0, 6, 8, 6)
         e.Graphics.DrawLine(penTopShadow7, 14, 1, 14, 15)
+        penTopShadow.Dispose()
+        penTopShadow2.Dispose()
+        penTopShadow3.Dispose()
+        penTopShadow4.Dispose()
+        penTopShadow5.Dispose()
+        penTopShadow6.Dispose()
+        penTopShadow7.Dispose()
 
     End Sub
 
