@@ -78,6 +78,7 @@ Friend NotInheritable Class UC_ComboPieChart
                 e.Graphics.DrawString(label, Font, Brushes.Black, pie.Right + 24 + Font.Height, y)
                 line += 1
             End If
+            brush.Dispose()
         Next
     End Sub
 #End Region
