@@ -121,8 +121,15 @@ Friend NotInheritable Class UC_LineChart
         linePen.Width = 2
         If points.Count > 1 AndAlso mPlot.GetLine().GetVisible() Then g.DrawLines(linePen, points.ToArray())
         For Each p As PointF In points
-            g.FillEllipse(New SolidBrush(linePen.Color), p.X - 3, p.Y - 3, 6, 6)
+            Using dot As New SolidBrush(linePen.Color)
+                g.FillEllipse(dot, p.X - 3, p.Y - 3, 6, 6)
+            End Using
         Next
+        textBrush.Dispose()
+        center.Dispose()
+        gridPen.Dispose()
+        axisPen.Dispose()
+        linePen.Dispose()
     End Sub
 #End Region
 
