@@ -67,9 +67,11 @@ Friend NotInheritable Class UserDetailView
             For controlIndex As Integer = 0 To CType(pnl, Control).Controls.Count - 1
                 Dim ctl As Control = CType(pnl, Control).Controls(controlIndex)
                 Try
-                    ' Controls that are not editors fail the cast and are skipped.
-                    CType(ctl, Framework.Gui.IEditorControl).Databind(User)
+                    ' Controls that are not editors are skipped.
+                    Dim editor As Framework.Gui.IEditorControl = TryCast(ctl, Framework.Gui.IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(User)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Next
@@ -116,6 +118,7 @@ Friend NotInheritable Class UserDetailView
             Me.User.Name = Me.UserNameEditor.Text
 
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -184,7 +187,8 @@ Friend NotInheritable Class UserDetailView
             r.SetSource(Me.User.ToString)
 
             r.Normalize()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Print()
@@ -193,7 +197,8 @@ Friend NotInheritable Class UserDetailView
             r.SetSource(Me.User.ToString)
 
             r.PrintReport()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
