@@ -37,6 +37,13 @@ Friend NotInheritable Class VerticalShadowPanel
         Dim p11 = New Pen(Color.FromArgb(225, ThemePalette.ThemeColor33()), 1)
 
         e.Graphics.DrawLine(p11, 6, 0, 6, Me.ClientRectangle.Bottom - 1)
+        p1.Dispose()
+        p2.Dispose()
+        p3.Dispose()
+        p4.Dispose()
+        p7.Dispose()
+        p8.Dispose()
+        p11.Dispose()
     End Sub
 
     ''' <summary>
