@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
 
     ''' <summary>
     ''' Pushes VeteranType into each editor on every managed panel. Controls that are not
-    ''' IEditorControl fail the cast and are skipped by the empty Catch.
+    ''' IEditorControl are skipped.
     ''' </summary>
     Private Sub Databind(ByVal sender As Object, ByVal e As Common.VeteranTypeEventArgs)
         If DesignMode = True Then Return
@@ -55,8 +55,10 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
             For index2 As Integer = 0 To pnlManage.Controls.Count - 1
                 Dim Control As Control = pnlManage.Controls(index2)
                 Try
-                    DirectCast(Control, IEditorControl).Databind(VeteranType)
-                Catch
+                    Dim editor As IEditorControl = TryCast(Control, IEditorControl)
+                    If editor IsNot Nothing Then editor.Databind(VeteranType)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Next
 
@@ -70,12 +72,13 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     End Sub
 
     ''' <summary>
-    ''' e.Cancel is never set, so validation is never blocked by this handler.
+    ''' e.Cancel is set when the name cannot be copied, which blocks validation.
     ''' </summary>
     Private Sub Databind(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
             VeteranType.Name = VeteranTypeNameEditor1.Text
         Catch
+            e.Cancel = True
         End Try
 
     End Sub
@@ -110,7 +113,8 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
             printer.PrintFont = New System.Drawing.Font("Tahoma", 10)
 
             printer.Print()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -137,7 +141,8 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
             eng.SetSource(VeteranType.ToString)
             eng.Normalize()
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -148,7 +153,8 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
     Public Overrides Sub Delete()
         Try
             MyBase.Delete()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
