@@ -42,10 +42,11 @@ Friend NotInheritable Class WageTypeView
     Private Sub WagesDeductionView_WageTypeValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
             ' Copies editor text into WageType during validation; an exception skips the rest and
-            ' leaves e.Cancel unchanged.
+            ' sets e.Cancel.
             WageType.Description = Me.DescriptionEditor.Text
             WageType.Name = NameEditor.Text
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
@@ -71,6 +72,7 @@ Friend NotInheritable Class WageTypeView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Public Overrides Sub Cut()
@@ -103,6 +105,7 @@ Friend NotInheritable Class WageTypeView
             report.Normalize()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -115,6 +118,7 @@ Friend NotInheritable Class WageTypeView
             report.PrintReport()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
