@@ -60,6 +60,7 @@ Partial Class WageView
          Wage.Value = WageValueEditor1.Value
 
       Catch ex As Exception
+         e.Cancel = True
 
       End Try
    End Sub
@@ -93,6 +94,7 @@ Partial Class WageView
          Dim App As New EmployeeForm
 
          App.ShowDialog()
+         App.Dispose()
 
          ' Rebinds the editor after the dialog closes so it reflects what was added there.
          Me.WageEmployeeIDEditor1.DataBind(Wage)
@@ -110,6 +112,7 @@ Partial Class WageView
          Dim App As New WageTypeForm
 
          App.ShowDialog()
+         App.Dispose()
 
          Me.WageWageTypeIDEditor1.DataBind(Wage)
 
@@ -134,6 +137,7 @@ Partial Class WageView
          MyBase.Delete()
 
       Catch ex As Exception
+         MessageBox.Show(ex.Message)
 
       End Try
    End Sub
@@ -166,6 +170,7 @@ Partial Class WageView
          App.SetSource(Wage.ToString)
          App.Normalize()
       Catch ex As Exception
+         MessageBox.Show(ex.Message)
 
       End Try
    End Sub
@@ -175,6 +180,7 @@ Partial Class WageView
          App.SetSource(Wage.ToString)
          App.PrintReport()
       Catch ex As Exception
+         MessageBox.Show(ex.Message)
 
       End Try
    End Sub
