@@ -44,12 +44,12 @@ Partial Friend NotInheritable Class WeekDayDetailView
                 For j As Integer = 0 To pnl.Controls.Count - 1
                     Dim ctrl As Control = pnl.Controls(j)
                     Try
-                        ' A control that fails to bind is skipped, and the loop goes on to the
-                        ' rest.
-                        CType(ctrl, Framework.Gui.IEditorControl).Databind(WeekDay)
+                        ' A control that is not an editor is skipped; a failed bind is shown, and
+                        ' the loop goes on to the rest.
+                        Dim editor As Framework.Gui.IEditorControl = TryCast(ctrl, Framework.Gui.IEditorControl)
+                        If editor IsNot Nothing Then editor.Databind(WeekDay)
                     Catch exc As Exception
-                        'do not let this statement crash... 
-                        'unassigned controls do not have DATABIND methods
+                        MessageBox.Show(exc.Message)
                     End Try
                 Next
             Next
@@ -58,10 +58,10 @@ Partial Friend NotInheritable Class WeekDayDetailView
 
     Private Sub WeekDayValidate(ByVal sender As Object, ByVal e As CancelEventArgs)
         Try
-            ' Failures are swallowed and e.Cancel is never set, so validation always passes.
+            ' A failure sets e.Cancel, so validation stops.
             WeekDay.Name = Me.NameEditor.Text
         Catch exc As Exception
-            'do not let this statement crash... 
+            e.Cancel = True
         End Try
 
     End Sub
@@ -77,6 +77,7 @@ Partial Friend NotInheritable Class WeekDayDetailView
             exporter.SetSource(WeekDay.ToString)
             exporter.Normalize()
         Catch exc As Exception
+            MessageBox.Show(exc.Message)
 
         End Try
     End Sub
@@ -86,6 +87,7 @@ Partial Friend NotInheritable Class WeekDayDetailView
             exporter.SetSource(WeekDay.ToString)
             exporter.PrintReport()
         Catch exc As Exception
+            MessageBox.Show(exc.Message)
 
         End Try
     End Sub
@@ -96,6 +98,7 @@ Partial Friend NotInheritable Class WeekDayDetailView
         Try
             MyBase.Delete()
         Catch exc As Exception
+            MessageBox.Show(exc.Message)
 
         End Try
     End Sub
