@@ -38,7 +38,7 @@ Friend NotInheritable Class WeekEditView
 
     ''' <summary>
     ''' Editor values are copied in order end date, name, start date; if one assignment throws, the
-    ''' earlier ones stay applied and the later ones are skipped.
+    ''' earlier ones stay applied, the later ones are skipped and validation is cancelled.
     ''' </summary>
     Private Sub WeekView_WeekEntityValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
@@ -46,6 +46,7 @@ Friend NotInheritable Class WeekEditView
             Week.Name = WeekNameEditor1.Text
             Week.StartDate = WeekStartDateEditor1.Value
         Catch ex As Exception
+            e.Cancel = True
 
         End Try
     End Sub
@@ -62,6 +63,7 @@ Friend NotInheritable Class WeekEditView
         Try
             MyBase.Delete()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -97,6 +99,7 @@ Friend NotInheritable Class WeekEditView
             w.SetSource(Week.ToString)
             w.Normalize()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
@@ -107,6 +110,7 @@ Friend NotInheritable Class WeekEditView
             w.SetSource(Week.ToString)
             w.PrintReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
