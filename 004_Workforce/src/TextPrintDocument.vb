@@ -67,6 +67,7 @@ Friend NotInheritable Class TextPrintDocument
         ' Mid is 1-based, hence the +1 on the 0-based offset.
         e.Graphics.MeasureString(Mid(_text, currentChar + 1), PrintFont, New SizeF(printAreaWidth, printAreaHeight), layoutFormat, charsFitted, linesFilled)
         e.Graphics.DrawString(Mid(_text, currentChar + 1), PrintFont, Brushes.Black, printArea, layoutFormat)
+        layoutFormat.Dispose()
         currentChar += charsFitted
         If currentChar < _text.Length Then
             e.HasMorePages = True
