@@ -199,9 +199,7 @@ Namespace Common.Business
                 colDocument = documentFacade.GetDocumentListWhere(Where)
 
                 ' An empty result leaves Document as Nothing.
-                If colDocument IsNot Nothing AndAlso colDocument.Count > 0 Then
-                    m_Document = colDocument(0)
-                End If
+                m_Document = System.Linq.Enumerable.FirstOrDefault(colDocument)
             End If
         End Sub
         'Lazy Load the associated object
@@ -225,9 +223,7 @@ Namespace Common.Business
                 Dim Where As String = "[UserID]=" & m_UserID.ToString
                 colUser = userFacade.GetUserListWhere(Where)
 
-                If colUser IsNot Nothing AndAlso colUser.Count > 0 Then
-                    m_User = colUser(0)
-                End If
+                m_User = System.Linq.Enumerable.FirstOrDefault(colUser)
             End If
         End Sub
 

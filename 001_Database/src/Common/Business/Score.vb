@@ -189,9 +189,7 @@ Namespace Common.Business
                 Dim objCategoryFacade As Database.CategoryFacade = New Database.CategoryFacade
                 Dim strWhere As String = "[CategoryID]=" & m_CategoryID.ToString()
                 ' Only the first matching row is kept.
-                With objCategoryFacade.GetCategoryListWhere(strWhere)
-                    If .Count > 0 Then m_Category = .Item(0)
-                End With
+                m_Category = System.Linq.Enumerable.FirstOrDefault(objCategoryFacade.GetCategoryListWhere(strWhere))
 
             End If
         End Sub
@@ -203,9 +201,7 @@ Namespace Common.Business
 
                 Dim objReviewFacade As Database.ReviewFacade = New Database.ReviewFacade
                 Dim strWhere As String = "[ReviewID]=" & m_ReviewID.ToString()
-                With objReviewFacade.GetReviewListWhere(strWhere)
-                    If .Count > 0 Then m_Review = .Item(0)
-                End With
+                m_Review = System.Linq.Enumerable.FirstOrDefault(objReviewFacade.GetReviewListWhere(strWhere))
 
             End If
         End Sub

@@ -258,8 +258,7 @@ Public Class Succession
             ' The ID is an Integer, so the filter is always of the form [DepartmentID]=12 and
             ' needs no quoting.
             Dim strWhere As String = "[DepartmentID]=" + m_DepartmentID.ToString()
-            Dim departments As System.Collections.IList = facade.GetDepartmentListWhere(strWhere)
-            If departments.Count > 0 Then m_Department = CType(departments(0), Department)
+            m_Department = System.Linq.Enumerable.FirstOrDefault(facade.GetDepartmentListWhere(strWhere))
         End If
 
     End Sub
@@ -268,8 +267,7 @@ Public Class Succession
         If (m_EmployeeID > 0) Then
             Dim facade As New Database.EmployeeFacade()
             Dim strWhere As String = "[EmployeeID]=" + m_EmployeeID.ToString()
-            Dim employees As System.Collections.IList = facade.GetEmployeeListWhere(strWhere)
-            If employees.Count > 0 Then m_Employee = CType(employees(0), Employee)
+            m_Employee = System.Linq.Enumerable.FirstOrDefault(facade.GetEmployeeListWhere(strWhere))
         End If
 
     End Sub
@@ -278,8 +276,7 @@ Public Class Succession
         If (m_LocationID > 0) Then
             Dim facade As New Database.LocationFacade()
             Dim strWhere As String = "[LocationID]=" + m_LocationID.ToString()
-            Dim locations As System.Collections.IList = facade.GetLocationListWhere(strWhere)
-            If locations.Count > 0 Then m_Location = CType(locations(0), Location)
+            m_Location = System.Linq.Enumerable.FirstOrDefault(facade.GetLocationListWhere(strWhere))
         End If
 
     End Sub
