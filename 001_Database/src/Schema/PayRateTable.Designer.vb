@@ -64,15 +64,6 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal PayRateID As Integer) As PayRateRow
-            If Me.PrimaryKey.Length = 0 Then
-                For Each row As System.Data.DataRow In Me.Rows
-                    If row.RowState <> System.Data.DataRowState.Deleted AndAlso Not row.IsNull(Me.m_PayRateIDColumn) _
-                        AndAlso CInt(row(Me.m_PayRateIDColumn)) = PayRateID Then
-                        Return CType(row, PayRateRow)
-                    End If
-                Next
-                Return Nothing
-            End If
             Return CType(Me.Rows.Find(New Object() {PayRateID}), PayRateRow)
         End Function
 
@@ -101,6 +92,7 @@ Namespace Schema
             Me.m_PayRateIDColumn.AllowDBNull = True
             Me.m_PayRateIDColumn.Caption = "Pay Rate"
             Me.m_PayRateIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_PayRateIDColumn}
 
             Me.m_NameColumn = New System.Data.DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_NameColumn)

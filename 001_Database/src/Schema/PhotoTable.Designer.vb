@@ -71,12 +71,7 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal PhotoID As Integer) As PhotoRow
-            For Each row As System.Data.DataRow In Me.Rows
-                If row.RowState <> System.Data.DataRowState.Deleted AndAlso Not row.IsNull(Me.m_PhotoIDColumn) AndAlso PhotoID.Equals(row(Me.m_PhotoIDColumn)) Then
-                    Return CType(row, PhotoRow)
-                End If
-            Next
-            Return Nothing
+            Return CType(Me.Rows.Find(New Object() {PhotoID}), PhotoRow)
         End Function
 
         Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
@@ -105,6 +100,7 @@ Namespace Schema
             Me.m_PhotoIDColumn.AllowDBNull = True
             Me.m_PhotoIDColumn.Caption = "Photo"
             Me.m_PhotoIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_PhotoIDColumn}
 
             Me.m_EmployeeIDColumn = New System.Data.DataColumn("EmployeeID", GetType(Integer), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_EmployeeIDColumn)

@@ -113,13 +113,7 @@ Namespace Schema
         End Sub
 
         Public Function FindByPrimaryKey(ByVal ReviewID As Integer) As ReviewRow
-            Dim row As ReviewRow
-            For Each row In Me.Rows
-                If row.RowState <> System.Data.DataRowState.Deleted AndAlso ReviewID.Equals(row(Me.m_ReviewIDColumn)) Then
-                    Return row
-                End If
-            Next
-            Return Nothing
+            Return CType(Me.Rows.Find(New Object() {ReviewID}), ReviewRow)
         End Function
 
         Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
@@ -154,6 +148,7 @@ Namespace Schema
             Me.m_ReviewIDColumn.AllowDBNull = True
             Me.m_ReviewIDColumn.Caption = "Review"
             Me.m_ReviewIDColumn.DefaultValue = 0
+            Me.PrimaryKey = New System.Data.DataColumn() {Me.m_ReviewIDColumn}
 
             Me.m_CommentsColumn = New System.Data.DataColumn("Comments", GetType(String), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.m_CommentsColumn)
