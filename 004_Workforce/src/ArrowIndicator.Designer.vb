@@ -19,11 +19,11 @@ Partial Class ArrowIndicator
             If Not _pnlBottomLeftPen Is Nothing Then
                 _pnlBottomLeftPen.Dispose()
             End If
-            If _arrowPath IsNot Nothing Then _arrowPath.Dispose()
-            If _shadowLoopPath IsNot Nothing Then _shadowLoopPath.Dispose()
-            If _shadowLoopRegion IsNot Nothing Then _shadowLoopRegion.Dispose()
-            If _gradientBrush IsNot Nothing Then _gradientBrush.Dispose()
-            If _gradientBrush2 IsNot Nothing Then _gradientBrush2.Dispose()
+            DisposeIfSet(_arrowPath)
+            DisposeIfSet(_shadowLoopPath)
+            DisposeIfSet(_shadowLoopRegion)
+            DisposeIfSet(_gradientBrush)
+            DisposeIfSet(_gradientBrush2)
         End If
         MyBase.Dispose(disposing)
     End Sub
