@@ -78,20 +78,6 @@ Friend NotInheritable Class ApplicationLauncher
     Public Shared Sub Application_ThreadException(ByVal e As SEHException)
 
         ' Shows the inner exception when there is one.
-        Dim shownException As Exception = If(e.InnerException, e)
-        Dim eventWindow As New ErrorReportForm(shownException)
-        Dim dr As DialogResult = eventWindow.ShowDialog()
-        eventWindow.Dispose()
-
-        System.Windows.Forms.Clipboard.SetText(shownException.ToString(), TextDataFormat.UnicodeText)
-
-        Select Case dr
-            Case DialogResult.Ignore
-                ' Ignore
-            Case DialogResult.Abort
-                Application.Exit()
-            Case DialogResult.Yes
-                Process.Start("mailto:support@vendor.example?Subject=Exception%20Text&Body=Paste Exception here.")
-        End Select
+        Application_ThreadException(Nothing, New Threading.ThreadExceptionEventArgs(If(e.InnerException, e)))
     End Sub
 End Class
