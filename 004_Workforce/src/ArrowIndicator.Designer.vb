@@ -10,20 +10,7 @@ Partial Class ArrowIndicator
             If Not components Is Nothing Then
                 components.Dispose()
             End If
-            If Not _disableLinearGradientBrush Is Nothing Then
-                _disableLinearGradientBrush.Dispose()
-            End If
-            If Not _pnlTopRightPen Is Nothing Then
-                _pnlTopRightPen.Dispose()
-            End If
-            If Not _pnlBottomLeftPen Is Nothing Then
-                _pnlBottomLeftPen.Dispose()
-            End If
-            DisposeIfSet(_arrowPath)
-            DisposeIfSet(_shadowLoopPath)
-            DisposeIfSet(_shadowLoopRegion)
-            DisposeIfSet(_gradientBrush)
-            DisposeIfSet(_gradientBrush2)
+            DisposeDrawingObjects()
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -57,7 +57,7 @@ Partial Friend NotInheritable Class ArrowIndicator
         If item IsNot Nothing Then item.Dispose()
     End Sub
 
-    Private Sub CreateArrowPath()
+    Private Sub DisposeDrawingObjects()
         DisposeIfSet(_arrowPath)
         DisposeIfSet(_shadowLoopPath)
         DisposeIfSet(_shadowLoopRegion)
@@ -66,6 +66,10 @@ Partial Friend NotInheritable Class ArrowIndicator
         DisposeIfSet(_pnlBottomLeftPen)
         DisposeIfSet(_disableLinearGradientBrush)
         DisposeIfSet(_gradientBrush2)
+    End Sub
+
+    Private Sub CreateArrowPath()
+        DisposeDrawingObjects()
         _arrowPath = CreateArrowPath(ClientRectangle, ArrangeDirection.Down)
 
         ' The same outline, offset 3 pixels right and down, is the drop shadow.
