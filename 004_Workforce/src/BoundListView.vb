@@ -233,12 +233,7 @@ Friend NotInheritable Class BoundListView
         Dim index As Integer
         For index = 0 To cells.Length - 1
             ' A property value of Nothing shows as an empty cell, as does DBNull.
-            Dim value As Object = Me.itemProperties(index).GetValue(dataItem)
-            If value Is Nothing Then
-                cells(index) = String.Empty
-            Else
-                cells(index) = value.ToString
-            End If
+            cells(index) = Convert.ToString(Me.itemProperties(index).GetValue(dataItem))
         Next
         Return New System.Windows.Forms.ListViewItem(cells)
     End Function
