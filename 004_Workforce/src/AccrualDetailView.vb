@@ -124,6 +124,7 @@ Partial Friend NotInheritable Class AccrualDetailView
         Try
             Dim frmEmployee As EmployeeForm = New EmployeeForm
             frmEmployee.ShowDialog()
+            frmEmployee.Dispose()
 
             ' Rebinding after the dialog lets an employee added there appear in the list.
             AccrualEmployeeIDEditor1.DataBind(Accrual)
@@ -153,6 +154,7 @@ Partial Friend NotInheritable Class AccrualDetailView
         Try
             Dim frmAccounts As AccountForm = New AccountForm
             frmAccounts.ShowDialog()
+            frmAccounts.Dispose()
 
             AccrualAccountIDEditor1.DataBind(Accrual)
         Catch ex As Exception
@@ -206,11 +208,7 @@ Partial Friend NotInheritable Class AccrualDetailView
             labAllowed.Text = String.Format("{0:f2}", Allowed)
             labTaken.Text = String.Format("{0:f2}", Taken)
             labBalance.Text = String.Format("{0:f2}", Balance)
-            If Balance < 0 Then
-                labBalance.ForeColor = Color.Red
-            Else
-                labBalance.ForeColor = Color.Black
-            End If
+            If Balance < 0 Then labBalance.ForeColor = Color.Red
         Catch ex As Exception
 
         End Try
