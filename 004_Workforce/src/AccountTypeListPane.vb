@@ -22,11 +22,11 @@ Partial Friend NotInheritable Class AccountTypeListPane
         Me.Cursor = Cursors.WaitCursor
         Me.BeginInvoke(New RefreshCallback(AddressOf Me.RefreshList))
         Me.DoOthersListeners()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub RefreshList()
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal item As Object)

@@ -31,14 +31,13 @@ Partial Friend NotInheritable Class CategoryTypeListPane
         ' the Load event return.
         BeginInvoke(New RefreshCallback(AddressOf ReloadList))
         WireEvents()
-
-        Me.Cursor = Cursors.Default
     End Sub
 
     Public Delegate Sub RefreshCallback()
     Private Sub ReloadList()
 
         Refresh()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Overrides Sub Databind(ByVal dataSourceID As Object)
@@ -47,11 +46,11 @@ Partial Friend NotInheritable Class CategoryTypeListPane
     End Sub
 
     Private Sub LoadDataSource()
-        ' Reload's text must continue a WHERE clause. For example, "AND X" becomes "1=1 AND X".
         ReloadList()
     End Sub
 
     Public Overrides Sub Reload(ByVal tmpWhere As String)
+        ' Reload's text must continue a WHERE clause. For example, "AND X" becomes "1=1 AND X".
         tmpReload = "1=1 " & tmpWhere
         LoadDataSource()
     End Sub

@@ -24,16 +24,16 @@ Friend NotInheritable Class CountryListPane
 
         Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the load on the message loop, so it runs after this method returns
-        ' and after the cursor is reset below.
+        ' and RefreshText resets the cursor after the load.
         BeginInvoke(New RefreshCallback(AddressOf RefreshText))
         mtLoadControlsDataBinding()
-        Cursor = Cursors.Default
 
     End Sub
 
     Private Sub RefreshText()
 
         Refresh()
+        Cursor = Cursors.Default
 
     End Sub
 
@@ -193,6 +193,7 @@ Friend NotInheritable Class CountryListPane
             Dim objCountry As New Common.Business.Country()
             Dim countryFrm As CountryForm = New CountryForm(objCountry)
             countryFrm.ShowDialog()
+            countryFrm.Dispose()
             Refresh()
 
         Catch ex As Exception
@@ -217,6 +218,7 @@ Friend NotInheritable Class CountryListPane
             Dim dtRow As Schema.CountryRow = CType(Me.CountryGrid.SelectedRows(0).Tag, Schema.CountryRow)
             Dim countryFrm As CountryForm = New CountryForm(New Common.Business.Country(dtRow))
             countryFrm.ShowDialog()
+            countryFrm.Dispose()
             Refresh()
 
             With Me.CountryGrid
