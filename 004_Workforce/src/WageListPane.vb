@@ -52,7 +52,6 @@ Friend NotInheritable Class WageListPane
     End Sub
 
     Private Sub ApplyFilter()
-        If filterText.Length > 0 AndAlso Not filterText.StartsWith(" AND ") Then filterText = " AND " & filterText
         RefreshList()
     End Sub
 
@@ -78,7 +77,7 @@ Friend NotInheritable Class WageListPane
             Dim wWhere As String = Database.Constants.True
 
             If filterText.Length > 0 Then
-                wWhere &= filterText
+                wWhere &= " AND " & filterText
             End If
 
             wWhere &= " ORDER BY " & Database.Columns.Wage.State
