@@ -77,7 +77,7 @@ Friend NotInheritable Class UC_LineChart
         ' Title on top, X title below, Y title turned along the left edge; the plot fills the rest.
         g.DrawString(mTitle.GetText(), mTitle.GetFont(), textBrush, New RectangleF(0, 4, Width, 20), center)
         Dim plot As New Rectangle(60, 30, Width - 80, Height - 80)
-        If plot.Width <= 0 OrElse plot.Height <= 0 Then Return
+        If plot.Width <= 0 OrElse plot.Height <= 0 Then textBrush.Dispose() : center.Dispose() : Return
         g.DrawString(mXAxis.GetTitle().GetText(), Font, textBrush, New RectangleF(plot.Left, Height - 22, plot.Width, 20), center)
         Dim state As GraphicsState = g.Save()
         g.TranslateTransform(4, plot.Top + plot.Height \ 2)
@@ -120,11 +120,11 @@ Friend NotInheritable Class UC_LineChart
         Dim linePen As Pen = mPlot.GetBorder().CreatePen()
         linePen.Width = 2
         If points.Count > 1 AndAlso mPlot.GetLine().GetVisible() Then g.DrawLines(linePen, points.ToArray())
+        Dim dot As New SolidBrush(linePen.Color)
         For Each p As PointF In points
-            Using dot As New SolidBrush(linePen.Color)
-                g.FillEllipse(dot, p.X - 3, p.Y - 3, 6, 6)
-            End Using
+            g.FillEllipse(dot, p.X - 3, p.Y - 3, 6, 6)
         Next
+        dot.Dispose()
         textBrush.Dispose()
         center.Dispose()
         gridPen.Dispose()
