@@ -94,7 +94,7 @@ Partial Class GenderTypeListPane
         Me.SelectAllItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllItem.Text = "Select &All"
         '
-        'SecondSeparator
+        'ThirdSeparator
         '
         Me.ThirdSeparator.Name = "ToolStripMenuItem2"
         Me.ThirdSeparator.Size = New System.Drawing.Size(177, 6)

@@ -97,7 +97,7 @@ Partial Class LogTypePane
     Me.SelectAllMenuItem.Size = New System.Drawing.Size(180, 22)
     Me.SelectAllMenuItem.Text = "Select All"
     ' 
-    ' SeparatorAfterOpen
+    ' SeparatorAfterSelectAll
     ' 
     Me.SeparatorAfterSelectAll.Name = "ToolStripMenuItem2"
     Me.SeparatorAfterSelectAll.Size = New System.Drawing.Size(177, 6)

@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class PlanListPane
         Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
         Me.cmiSelectAll.Text = StringTable.GetString(-2086230519)
         '
-        'ToolStripMenuItem1
+        'ToolStripMenuItem2
         '
         Me.ToolStripMenuItem2.Name = StringTable.GetString(-2086230278)
         Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)

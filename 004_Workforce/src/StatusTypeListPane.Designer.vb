@@ -103,7 +103,7 @@ Partial Class StatusTypeListPane
         Me.SelectAllItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllItem.Text = "Select A&ll"
         '
-        'OpenSeparator
+        'DeleteSeparator
         '
         Me.DeleteSeparator.Name = "ToolStripMenuItem2"
         Me.DeleteSeparator.Size = New System.Drawing.Size(177, 6)

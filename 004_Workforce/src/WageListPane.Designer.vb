@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class WageListPane
         Me.SelectAllMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.SelectAllMenuItem.Text = "Select &All"
         '
-        'OpenSeparator
+        'DeleteSeparator
         '
         Me.DeleteSeparator.Name = "ToolStripMenuItem2"
         Me.DeleteSeparator.Size = New System.Drawing.Size(177, 6)

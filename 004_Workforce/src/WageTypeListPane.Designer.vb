@@ -93,7 +93,7 @@ Partial Class WageTypeListPane
         Me.cmiSelectAll.Size = New System.Drawing.Size(180, 22)
         Me.cmiSelectAll.Text = "Select All"
         '
-        'ToolStripMenuItem1
+        'ToolStripMenuItem2
         '
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
         Me.ToolStripMenuItem2.Size = New System.Drawing.Size(177, 6)
