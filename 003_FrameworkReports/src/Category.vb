@@ -174,8 +174,7 @@ Public Class CategoryReport
                         SheetRow.Cells.Add(ctrlCell2)
 
                         ctrlCell3 = New Cell
-                        ctrlCell3.Value = String.Empty
-                        If objCategory.CategoryType IsNot Nothing Then ctrlCell3.Value = objCategory.CategoryType.Name & ""
+                        ctrlCell3.Value = objCategory.CategoryType?.Name.ToString
                         ctrlCell3.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell3)
 
@@ -185,8 +184,7 @@ Public Class CategoryReport
                         SheetRow.Cells.Add(ctrlCell4)
 
                         ctrlCell6 = New Cell
-                        ctrlCell6.Value = String.Empty
-                        If objCategory.Parent IsNot Nothing Then ctrlCell6.Value = objCategory.Parent.Name & ""
+                        ctrlCell6.Value = objCategory.Parent?.Name.ToString
                         ctrlCell6.CellType = CellTypeEnum.String
                         SheetRow.Cells.Add(ctrlCell6)
 

@@ -129,7 +129,7 @@ Public Class DistrictReport
                     row.Cells.Add(cell_DistrictID)
 
                     Dim cell_Country As New Common.Reports.Cell
-                    cell_Country.Value = If(item.Country Is Nothing OrElse item.Country.Name Is Nothing, String.Empty, item.Country.Name.ToString())
+                    cell_Country.Value = item.Country?.Name.ToString()
                     cell_Country.CellType = Common.Reports.CellTypeEnum.String
                     row.Cells.Add(cell_Country)
 

@@ -156,20 +156,17 @@ Public Class LogReport
           r.Cells.Add(cDescription)
 
           cDocument = New Cell
-          cDocument.Value = ""
-          If oLog.Document IsNot Nothing Then cDocument.Value = oLog.Document.Name.ToString
+          cDocument.Value = oLog.Document?.Name.ToString
           cDocument.CellType = CellTypeEnum.String
           r.Cells.Add(cDocument)
 
           cLogType = New Cell
-          cLogType.Value = ""
-          If oLog.LogType IsNot Nothing Then cLogType.Value = oLog.LogType.Name.ToString
+          cLogType.Value = oLog.LogType?.Name.ToString
           cLogType.CellType = CellTypeEnum.String
           r.Cells.Add(cLogType)
 
           cUser = New Cell
-          cUser.Value = ""
-          If oLog.User IsNot Nothing Then cUser.Value = oLog.User.Name.ToString
+          cUser.Value = oLog.User?.Name.ToString
           cUser.CellType = CellTypeEnum.String
           r.Cells.Add(cUser)
 

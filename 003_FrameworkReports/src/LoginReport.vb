@@ -166,7 +166,7 @@ Public Class LoginReport
           r.Cells.Add(cQuestion)
 
           cUser = New Cell
-          cUser.Value = If(oLogin.User Is Nothing OrElse oLogin.User.Name Is Nothing, "", oLogin.User.Name.ToString)
+          cUser.Value = oLogin.User?.Name.ToString
           cUser.CellType = CellTypeEnum.String
           r.Cells.Add(cUser)
 
