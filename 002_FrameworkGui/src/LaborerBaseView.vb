@@ -177,8 +177,8 @@ Public Class LaborerBaseView
     End Function
 
     ''' <summary>
-    ''' Moves to the first laborer returned with a higher ID. On an empty result or a query
-    ''' error, a new blank laborer becomes current.
+    ''' Moves to the first laborer returned with a higher ID. On an empty result a new blank
+    ''' laborer becomes current; a query error is shown and the current laborer kept.
     ''' </summary>
     Public Overrides Sub MoveToNext()
         Dim laborerFacade As Database.LaborerFacade

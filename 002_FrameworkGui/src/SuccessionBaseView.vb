@@ -156,13 +156,11 @@ Public Class SuccessionBaseView
 		Dim successionNext As Succession = Nothing
 
 		Try
-			' When no row matches, the loop leaves the variable Nothing, so a blank
-			' Succession is shown instead. A failed lookup keeps the current record.
-			For Each candidate As Succession In sf.GetSuccessionListWhere(whereClause)
-				successionNext = candidate
-				Exit For
-			Next
+			' When no row matches, indexing the empty list throws. The catch leaves the
+			' variable Nothing, so a blank Succession is shown instead.
+			successionNext = sf.GetSuccessionListWhere(whereClause)(0)
 
+		Catch e As ArgumentOutOfRangeException
 		Catch e As Exception
 			MessageBox.Show(e.Message, "Show Succession", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Return
