@@ -118,7 +118,7 @@ Public NotInheritable Class DrawingHelper
             Case BackgroundImageLayout.Center
                 g.Clear(control.BackColor)
                 Dim imageSize As Size = image.Size
-                g.DrawImageUnscaled(image, (bounds.Width - imageSize.Width) \ 2, (bounds.Height - imageSize.Height) \ 2)
+                g.DrawImageUnscaled(image, bounds.X + (bounds.Width - imageSize.Width) \ 2, bounds.Y + (bounds.Height - imageSize.Height) \ 2)
             Case BackgroundImageLayout.Tile
                 Dim brush As Brush = New TextureBrush(image)
                 Try
