@@ -27,6 +27,7 @@ Friend Class ElapsedTime
             _di = CInt(_days * 24)
             _mins = CInt(_di * 60)
             _ho = CInt(_days * 8)
+            _ot = String.Empty
             If (_di > 23) Then
                 If (_days = 1) Then
                     _ot = "Day"
