@@ -14,7 +14,7 @@ Friend NotInheritable Class EmployeeStatusChart
 			Me.CustomChart1.PaintWatt(True)
 			BeginInvoke(New LoadStatusDelegate(AddressOf ShowCodeChart))
 		Catch ex As Exception
-
+			System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 		End Try
 	End Sub
 
@@ -57,7 +57,7 @@ Friend NotInheritable Class EmployeeStatusChart
 			Next
 
 		Catch ex As Exception
-
+			System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 		End Try
 	End Sub
 
