@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class ErrorReportForm
 
                 'add the entry assembly version
                 aver = System.Reflection.Assembly.GetEntryAssembly().GetName().Version
-                tmp = tmp & "Assembly:  " & aver.Major & "." & aver.Minor & "." & aver.Revision & "." & aver.Build & Environment.NewLine
+                tmp = tmp & "Assembly:  " & aver.Major & "." & aver.Minor & "." & aver.Build & "." & aver.Revision & Environment.NewLine
             End If
             'add the exceptions callstack
             tmp = tmp & "The Current CallStack:" & Environment.NewLine
@@ -124,7 +124,6 @@ Partial Friend NotInheritable Class ErrorReportForm
             If CheckRegistryKey("SOFTWARE\Clients\Mail\Microsoft Outlook", "DllPathEx", regKey) = True Then
                 strMailClient = "Outlook"
             ElseIf CheckRegistryKey("SOFTWARE\Clients\Mail\Outlook Express", "", regKey) = True Then
-                regKey = regKey & "Crash detail stack trace truncated - email client only supports a limited size body of text"
                 strMailClient = "Outlook Express"
             Else
                 strMailClient = "None"
@@ -158,8 +157,9 @@ Partial Friend NotInheritable Class ErrorReportForm
         'get local machine values
         Dim LKM As RegistryKey = Registry.LocalMachine
         Try
-            Dim LSubKey As RegistryKey = LKM.OpenSubKey(sSubKey)
-            sTargetDir = LSubKey.GetValue(sValue, ControlChars.NullChar).ToString
+            Using LSubKey As RegistryKey = LKM.OpenSubKey(sSubKey)
+                sTargetDir = LSubKey.GetValue(sValue, String.Empty).ToString
+            End Using
         Catch ex As System.Exception
             Console.WriteLine("Error obtaining registry information: " & ex.Message.ToString)
         End Try
@@ -197,6 +197,9 @@ Partial Friend NotInheritable Class ErrorReportForm
             'open mailto url
             System.Diagnostics.Process.Start(str)
         Catch
+            MessageBox.Show("The error report could not be sent. You can manually send a report by contacting technical support for your application.", _
+            "Automatic error report failure", _
+            MessageBoxButtons.OK)
         End Try
     End Sub
 
