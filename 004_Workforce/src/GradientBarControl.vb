@@ -20,8 +20,9 @@ Partial Friend NotInheritable Class GradientBarControl
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
-        ' A hidden bar skips both the repaint and the base resize handling.
+        ' A hidden bar skips the repaint.
         If Not Visible Then
+            MyBase.OnResize(e)
             Exit Sub
         End If
         Invalidate()
