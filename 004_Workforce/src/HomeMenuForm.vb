@@ -69,6 +69,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -79,6 +80,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -88,6 +90,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -97,6 +100,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             Form.ShowDialog()
             Form.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -106,6 +110,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -122,6 +127,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -132,6 +138,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
@@ -142,6 +149,7 @@ Partial Friend NotInheritable Class HomeMenuForm
             W.ShowDialog()
             W.Dispose()
         Catch exp As Exception
+            MessageBox.Show(exp.Message)
 
         End Try
     End Sub
