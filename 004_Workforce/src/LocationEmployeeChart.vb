@@ -42,7 +42,7 @@ Friend NotInheritable Class LocationEmployeeChart
 				Me.CustomChart2.AddChartValue(locationName, iEmployees)
 			Next
 		Catch ex As Exception
-
+			System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 		End Try
 	End Sub
 
