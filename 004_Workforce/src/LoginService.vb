@@ -61,15 +61,18 @@ Friend NotInheritable Class LoginService
             If password <> decodedPass Then
                 Throw New Exception(Constants.UnknownLoginErrorMessage)
             ElseIf login.IsReset Then
-                Dim resetForm As New NewAccountDialog
-                resetForm.txtName.Text = user.Name
-                resetForm.txtOldPassword.Text = password
+                Using resetForm As New NewAccountDialog
+                    resetForm.txtName.Text = user.Name
+                    resetForm.txtOldPassword.Text = password
 
-                If resetForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    '  Change Password
-                    decodedPass = HighBitSwapper.ToggleHighBit(resetForm.txtNewPassword.Text).ToString()
-                    UpdatePassword(login, decodedPass)
-                End If
+                    If resetForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        '  Change Password
+                        decodedPass = HighBitSwapper.ToggleHighBit(resetForm.txtNewPassword.Text).ToString()
+                        UpdatePassword(login, decodedPass)
+                    Else
+                        Return LoginResult.EntryError
+                    End If
+                End Using
 
             End If
 
@@ -99,7 +102,7 @@ Friend NotInheritable Class LoginService
             facade.UpdateLogin(login)
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
