@@ -142,7 +142,7 @@ Partial Friend NotInheritable Class MainForm
             Else
                 InfoLabel.Text = "Disconnect"
                 InfoLabel.ForeColor = Color.Red
-                Me.Visible = True
+                InfoLabel.Visible = True
             End If
         Catch ex As Exception
         End Try
