@@ -135,6 +135,7 @@ Friend NotInheritable Class MaintenanceMenu
             Next
             System.Windows.Forms.MessageBox.Show(Common.Message.UpdateComplete, Common.Message.ResetAnnualTitle, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, Common.Message.ResetAnnualTitle, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -159,7 +160,7 @@ Friend NotInheritable Class MaintenanceMenu
 
     ''' <summary>
     ''' This runs without a confirmation prompt. Every log returned is deleted by ID, one call at a
-    ''' time. If a call fails partway, the logs already deleted stay deleted and no message appears.
+    ''' time. If a call fails partway, the logs already deleted stay deleted and an error message appears.
     ''' </summary>
     Private Sub OnResetLogs(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetLogItem.Click
 
@@ -172,6 +173,7 @@ Friend NotInheritable Class MaintenanceMenu
             Next
             System.Windows.Forms.MessageBox.Show(Common.Message.UpdateComplete, "Resource Update" & " - " & Framework.Message.InformationDialogCaption, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Resource Update", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
