@@ -16,7 +16,7 @@ Friend NotInheritable Class MemoryTrimmer
         GC.WaitForPendingFinalizers()
         If Environment.OSVersion.Platform = PlatformID.Win32NT Then
             ' The trim only runs on NT-based Windows.
-            SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess().Handle, -1, -1)
+            SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess().Handle, New IntPtr(-1), New IntPtr(-1))
         End If
     End Sub
 
@@ -24,5 +24,5 @@ Friend NotInheritable Class MemoryTrimmer
     ''' p0 is the process handle; p1 and p2 are the minimum and maximum working set sizes.
     ''' </summary>
     Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" ( _
-        ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
+        ByVal p0 As IntPtr, ByVal p1 As IntPtr, ByVal p2 As IntPtr) As Integer
 End Class
