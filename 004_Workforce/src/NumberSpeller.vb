@@ -86,9 +86,9 @@ Friend NotInheritable Class NumberSpeller
 
                 ' Same round-thousands test as the six-digit case, shifted one place right.
                 If digits(2) = "0" And digits(3) = "0" Then
-                    result = ConvertTenLakh(tenLakh) & ConvertLakh(digits(1), True) & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
+                    result = ConvertTens(tenLakh & digits(1)) & " लाख" & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
                 Else
-                    result = ConvertTenLakh(tenLakh) & ConvertLakh(digits(1), False) & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
+                    result = ConvertTens(tenLakh & digits(1)) & " लाख" & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
                 End If
 
             ' Eight rupee digits always return this word alone, and the paisa are not spelled.
@@ -113,6 +113,9 @@ Friend NotInheritable Class NumberSpeller
         Dim lastIndex As Integer = digits.Count - 1
         ' A non-digit in this slot matches no case, and the result stays empty.
         Dim tens As String = digits(lastIndex - 1)
+
+        ' From ten upward the paisa use the same two-digit words as the rupee tens.
+        If tens <> "0" Then Return ConvertTens(tens & digits(lastIndex))
 
         Select Case tens
             Case "1"
@@ -431,7 +434,7 @@ Friend NotInheritable Class NumberSpeller
             Case "7" : result &= "सात सय"
             Case "8" : result &= "आठ सय"
             Case "9" : result &= "नौ सय"
-            Case "0" : result &= "सय"
+            Case "0" : result &= ""
         End Select
 
         Return result
@@ -581,23 +584,22 @@ Friend NotInheritable Class NumberSpeller
 
     ''' <summary>
     ''' isRound comes from ConvertDecimal and is True when the following thousands pair is "00".
-    ''' Only digits "1" and "8" give different text for the two flag values. All other digits return
-    ''' the same text either way.
+    ''' Every digit returns the same text for either flag value.
     ''' </summary>
     Private Shared Function ConvertLakh(ByVal digit As String, ByVal isRound As Boolean) As String
 
         Dim result As String = String.Empty
 
         Select Case digit
-            Case "1" : If isRound = True Then result = "खअलब" Else result = "सय"
-            Case "2" : If isRound = True Then result &= "दुई सय" Else result = "दुई सय"
-            Case "3" : If isRound = True Then result = "तीन सय" Else result = "तीन सय"
-            Case "4" : If isRound = True Then result = "चार सय" Else result = "चार सय"
-            Case "5" : If isRound = True Then result = "पाँच सय" Else result = "पाँच सय"
-            Case "6" : If isRound = True Then result = "छ सय" Else result = "छ सय"
-            Case "7" : If isRound = True Then result = "सात सय" Else result = "सात सय"
-            Case "8" : If isRound = True Then result = "आठ्र सय" Else result = "आठ सय"
-            Case "9" : If isRound = True Then result = "नौ सय" Else result = "नौ सय"
+            Case "1" : If isRound = True Then result = "एक लाख" Else result = "एक लाख"
+            Case "2" : If isRound = True Then result &= "दुई लाख" Else result = "दुई लाख"
+            Case "3" : If isRound = True Then result = "तीन लाख" Else result = "तीन लाख"
+            Case "4" : If isRound = True Then result = "चार लाख" Else result = "चार लाख"
+            Case "5" : If isRound = True Then result = "पाँच लाख" Else result = "पाँच लाख"
+            Case "6" : If isRound = True Then result = "छ लाख" Else result = "छ लाख"
+            Case "7" : If isRound = True Then result = "सात लाख" Else result = "सात लाख"
+            Case "8" : If isRound = True Then result = "आठ लाख" Else result = "आठ लाख"
+            Case "9" : If isRound = True Then result = "नौ लाख" Else result = "नौ लाख"
             ' A zero lakh digit adds nothing, whatever isRound is. Example: "1005000.00" has lakh
             ' digit "0".
             Case "0" : result = String.Empty
