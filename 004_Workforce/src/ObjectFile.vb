@@ -23,22 +23,24 @@ Friend NotInheritable Class ObjectFile
         oBinaryFormatter = New BinaryFormatter
 
         Try
+            oBinaryFormatter.Serialize(oMemoryStream, value)
+
+            sObjectBase64 = System.Convert.ToBase64String(oMemoryStream.ToArray)
+            sObjectEncrypted = HighBitSwapper.ToggleHighBit(sObjectBase64)
+
             oStreamWriter = New StreamWriter(filepath, False)
 
             Try
-                oBinaryFormatter.Serialize(oMemoryStream, value)
-
-                sObjectBase64 = System.Convert.ToBase64String(oMemoryStream.GetBuffer)
-                sObjectEncrypted = HighBitSwapper.ToggleHighBit(sObjectBase64)
-
                 oStreamWriter.Write(sObjectEncrypted)
             Catch e As Exception
                 Dim msg As String = e.Message
+                Throw
             Finally
                 oStreamWriter.Flush()
                 oStreamWriter.Close()
             End Try
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
