@@ -152,7 +152,7 @@ Module PathUtilities
                         return_text += UCase(Mid(in_String, intPos, 1))
                     ElseIf (intCode = 46) Then
                         If in_AllowPeriod = True Then
-                            return_text &= ControlChars.Quote
+                            return_text += Mid(in_String, intPos, 1)
                         End If
                     End If
                 Catch ex As Exception
@@ -207,7 +207,7 @@ Module PathUtilities
                     ElseIf (intCode = 39) Then
                         return_text += Mid(in_String, intPos, 1)
                     Else
-                        return_text &= ControlChars.Quote
+                        return_text &= "_"
                     End If
                 Catch ex As Exception
                 End Try
