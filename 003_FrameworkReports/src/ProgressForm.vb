@@ -15,10 +15,11 @@ Partial Public NotInheritable Class ProgressForm
         Try
             Me.lblProgress.Text = text
             If wantInfo Then
-                Dim info As New ErrorDialog(text)
-                info.BringToFront()
-                ' Blocks the caller until the message is dismissed.
-                info.ShowDialog()
+                Using info As New ErrorDialog(text)
+                    info.BringToFront()
+                    ' Blocks the caller until the message is dismissed.
+                    info.ShowDialog()
+                End Using
             End If
             Me.Invalidate()
             Me.BringToFront()
