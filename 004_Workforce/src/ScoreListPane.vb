@@ -56,7 +56,11 @@ Friend NotInheritable Class ScoreListPane
             _where = Database.Columns.Score.ReviewID & " = " & _review.ReviewID.ToString
         End If
 
-        LoadFilteredList()
+        If TypeOf context Is Common.Business.Category OrElse TypeOf context Is Common.Business.Review Then
+            LoadFilteredList()
+        Else
+            LoadList()
+        End If
 
     End Sub
 
@@ -253,8 +257,8 @@ Friend NotInheritable Class ScoreListPane
 
             ScoreList.Print()
 
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
         Return
