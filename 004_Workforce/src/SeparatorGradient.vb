@@ -65,8 +65,8 @@ Friend NotInheritable Class SeparatorGradient
         ' Every line ends at ClientRectangle.Right, so a width change needs a repaint.
         If (Me.Visible) Then
             Invalidate()
-            MyBase.OnResize(e)
         End If
+        MyBase.OnResize(e)
     End Sub
 
     Private Sub UserPreferenceChanged(ByVal sender As Object, ByVal e As Microsoft.Win32.UserPreferenceChangedEventArgs)
