@@ -113,7 +113,7 @@ Partial Friend MustInherit Class TemplateDocument
 
     ''' <summary>
     ''' Runs validation and tag building, asks for an output file only when none is set, then fills
-    ''' the template. Any exception ends the call with no message and no rethrow.
+    ''' the template. Any exception ends the call with an error message and no rethrow.
     ''' </summary>
     Public Sub Generate()
 
@@ -132,7 +132,7 @@ Partial Friend MustInherit Class TemplateDocument
                 Const MS_WORD_EXTENSION As String = ""
                 Const MS_WORD_FILTER As String = ""
 
-                Dim dialog As New SaveFileDialog
+                Using dialog As New SaveFileDialog
 
                 With dialog
 
@@ -144,18 +144,19 @@ Partial Friend MustInherit Class TemplateDocument
                     If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                         Application.DoEvents()
                         Me.outputFilePath = .FileName
-                        .Dispose()
                     Else
                         Return
                     End If
 
                 End With
+                End Using
 
             End If
 
             Me.LoadItemsIntoTemplate()
 
         Catch ex As System.Exception
+            MessageBox.Show(ex.Message, String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
