@@ -33,7 +33,7 @@ Friend NotInheritable Class ThemeColorSource
             Case 6 : Return SystemColors.ControlText
             Case 10 : Return ProfessionalColors.ButtonPressedHighlight
             Case 16 : Return ProfessionalColors.ButtonSelectedHighlight
-            Case 29 : Return SystemColors.ControlDark
+            Case 29, 33 : Return SystemColors.ControlDark
             Case 31 : Return SystemColors.ControlDarkDark
             Case 48 : Return SystemColors.ControlLightLight
             Case Else : Return SystemColors.Control
@@ -51,6 +51,7 @@ Friend NotInheritable Class ThemeColorSource
     Public ReadOnly Property Color09 As Color = Pick(9)
     Public ReadOnly Property Color10 As Color = Pick(10)
     Public ReadOnly Property Color11 As Color = Pick(11)
+    Public ReadOnly Property Color12 As Color = Pick(12)
     Public ReadOnly Property Color13 As Color = Pick(13)
     Public ReadOnly Property Color14 As Color = Pick(14)
     Public ReadOnly Property Color15 As Color = Pick(15)
@@ -71,6 +72,7 @@ Friend NotInheritable Class ThemeColorSource
     Public ReadOnly Property Color30 As Color = Pick(30)
     Public ReadOnly Property Color31 As Color = Pick(31)
     Public ReadOnly Property Color32 As Color = Pick(32)
+    Public ReadOnly Property Color33 As Color = Pick(33)
     Public ReadOnly Property Color34 As Color = Pick(34)
     Public ReadOnly Property Color35 As Color = Pick(35)
     Public ReadOnly Property Color36 As Color = Pick(36)

@@ -96,7 +96,7 @@ Friend NotInheritable Class ThemePalette
     End Function
 
     Public Shared Function ThemeColor12() As Color
-        Return GetColorSource().Color01()
+        Return GetColorSource().Color12()
     End Function
 
     Public Shared Function ThemeColor13() As Color
@@ -199,7 +199,7 @@ Friend NotInheritable Class ThemePalette
     End Function
 
     Public Shared Function ThemeColor33() As Color
-        Return GetColorSource().Color29()
+        Return GetColorSource().Color33()
     End Function
 
     Public Shared Function ThemeColor34() As Color
