@@ -57,9 +57,13 @@ Friend Class ThemedMdiChildForm
 #Region " Class Event Handlers "
     Private Sub ThemedMdiChildForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
-            ' This undoes the enabling in the constructor. If the parent is missing or is not a
-            ' MainForm, the resulting exception is ignored.
-            CType(Me.MdiParent, MainForm).SetMenuItemsEnabled(False)
+            ' This undoes the enabling in the constructor once no other child form is open. If the
+            ' parent is missing or is not a MainForm, the resulting exception is ignored.
+            Dim otherOpen As Boolean = False
+            For Each child As Form In Me.MdiParent.MdiChildren
+                If child IsNot Me Then otherOpen = True
+            Next
+            If Not otherOpen Then CType(Me.MdiParent, MainForm).SetMenuItemsEnabled(False)
         Catch ex As Exception
         End Try
     End Sub
