@@ -28,6 +28,13 @@ Friend NotInheritable Class ThemedToolStrip
         ApplyStyle()
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf OnUserPreferenceChanged
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     Protected Overrides Sub OnRendererChanged(ByVal e As EventArgs)
         MyBase.OnRendererChanged(e)
         ' If another professional renderer is assigned, this one is put back so the background
