@@ -100,7 +100,13 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
 
       ' After this the panel holds at most one child, at index 0, which OpenSubView and
       ' OpenWindowIsActive both rely on.
+      If TypeOf e.ObjectEventArgs Is TableName AndAlso OpenWindowIsActive(CType(CInt(e.ObjectEventArgs), TableName)) Then Exit Sub
+      Dim oldViews(Me.Controls.Count - 1) As Control
+      Me.Controls.CopyTo(oldViews, 0)
       Me.Controls.Clear()
+      For Each oldView As Control In oldViews
+        oldView.Dispose()
+      Next
 
       RaiseEvent LoadingProgress(Me, New FlagCountEventArgs(True, 1))
       Refresh()
@@ -192,6 +198,7 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
       End If
 
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
     Finally
       ' Finally runs on every path, including the early Exit Sub and any exception, so the closing
       ' progress and caption events always reach the main window.
