@@ -67,15 +67,16 @@ Partial Friend NotInheritable Class NavigationPanel2
     End Sub
 
     ''' <summary>
-    ''' The dialog is modal, and any exception from creating or showing it is discarded, so the
-    ''' click then shows nothing.
+    ''' The dialog is modal, and any exception from creating or showing it is shown in a message
+    ''' box.
     ''' </summary>
     Private Sub NewReferralLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles NewReferralLink.LinkClicked
         Try
             Dim fi As New ReferenceForm
             fi.ShowDialog()
             fi.Dispose()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub NewPositionLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles NewPositionLink.LinkClicked
@@ -83,7 +84,8 @@ Partial Friend NotInheritable Class NavigationPanel2
             Dim fi As New PositionForm
             fi.ShowDialog()
             fi.Dispose()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub NewLocationLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles NewLocationLink.LinkClicked
@@ -91,7 +93,8 @@ Partial Friend NotInheritable Class NavigationPanel2
             Dim f As New LocationForm
             f.ShowDialog()
             f.Dispose()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub NewDepartmentLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles NewDepartmentLink.LinkClicked
@@ -99,7 +102,8 @@ Partial Friend NotInheritable Class NavigationPanel2
             Dim fi As New DepartmentForm
             fi.ShowDialog()
             fi.Dispose()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -108,7 +112,8 @@ Partial Friend NotInheritable Class NavigationPanel2
             Dim f As New AccountForm
             f.ShowDialog()
             f.Dispose()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
