@@ -80,6 +80,8 @@ Public Class ShellTests
 
         Assert.Equal(LoginResult.EntryError, LoginService.Authenticate("Admin", "wrong"))
         Assert.Equal(LoginResult.EntryError, LoginService.Authenticate("Nobody", "secret"))
+        ' Cancelling the required reset refuses the sign-in.
+        Assert.Equal({GetType(NewAccountDialog)}, Answering(Sub() Assert.Equal(LoginResult.EntryError, LoginService.Authenticate("Admin", "secret")), Sub(f) f.Close()))
         Assert.Equal({GetType(NewAccountDialog)}, Answering(Sub() Assert.Equal(LoginResult.Success, LoginService.Authenticate("Admin", "secret")),
             Sub(f)
                 CType(f, NewAccountDialog).txtNewPassword.Text = "changed"
