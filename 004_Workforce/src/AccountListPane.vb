@@ -189,6 +189,7 @@ Partial Friend NotInheritable Class AccountListPane
             Me.AccountList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
