@@ -172,6 +172,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
         Try
             Me.AccountTypeGrid.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
