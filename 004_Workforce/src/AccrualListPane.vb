@@ -247,6 +247,7 @@ Partial Friend NotInheritable Class AccrualListPane
             Me.AccrualList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
