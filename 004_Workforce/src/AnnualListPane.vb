@@ -213,6 +213,7 @@ Friend NotInheritable Class AnnualListPane
         Try
             Me.AnnualList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
