@@ -274,6 +274,7 @@ Partial Friend NotInheritable Class ApplicantListPane
         Try
             ApplicantList.Print()
         Catch err As Exception
+            MessageBox.Show(err.Message)
         End Try
     End Sub
 
