@@ -251,7 +251,8 @@ Partial Friend NotInheritable Class ApplicationListPane
     Public Overrides Sub Print()
         Try
             Me.ApplicationList.Print()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
