@@ -201,6 +201,7 @@ Friend NotInheritable Class CategoryListPane
         Try
             CategoryList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
