@@ -196,6 +196,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
         Try
             CategoryTypeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
