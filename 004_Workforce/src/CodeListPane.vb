@@ -188,6 +188,7 @@ Friend NotInheritable Class CodeListPane
         Try
             CodeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
