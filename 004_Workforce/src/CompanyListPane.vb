@@ -251,6 +251,7 @@ Partial Friend NotInheritable Class CompanyListPane
 		Try
             CompanyList.Print()
 		Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
 		End Try
 	End Sub
