@@ -244,6 +244,7 @@ Friend NotInheritable Class CountryListPane
             Exit Sub
 
         Catch Ex As Exception
+            MessageBox.Show(Ex.Message)
 
         End Try
 
