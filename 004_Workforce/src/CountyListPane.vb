@@ -246,6 +246,7 @@ Partial Friend NotInheritable Class CountyListPane
             CountyList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
