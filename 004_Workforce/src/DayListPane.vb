@@ -305,6 +305,7 @@ Partial Class DayListPane
             Me.DayList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
