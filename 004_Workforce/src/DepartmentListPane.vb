@@ -212,6 +212,7 @@ Friend NotInheritable Class DepartmentListPane
         Try
             DepartmentList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
