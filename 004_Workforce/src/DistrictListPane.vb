@@ -333,6 +333,7 @@ Partial Friend NotInheritable Class DistrictListPane
         Try
             DistrictList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
