@@ -394,6 +394,7 @@ Partial Friend NotInheritable Class DocumentListPane
         Try
             DocumentList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
