@@ -186,6 +186,7 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
     Try
       Me.DocumentTypeList.Print()
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
