@@ -366,6 +366,7 @@ Friend NotInheritable Class EmployeeListPane
         Try
             Me.EmployeeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
