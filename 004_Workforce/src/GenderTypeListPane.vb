@@ -253,6 +253,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             Me.Grid.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
