@@ -201,7 +201,8 @@ Friend NotInheritable Class GrantListPane
     Public Overrides Sub Print()
         Try
             Me.GrantList.Print()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
