@@ -225,6 +225,7 @@ Partial Friend NotInheritable Class LaborerListPane
         Try
             LaborerList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
