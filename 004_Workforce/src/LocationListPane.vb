@@ -209,6 +209,7 @@ Friend NotInheritable Class LocationListPane
 		Try
 			LocationList.Print()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 	End Sub
