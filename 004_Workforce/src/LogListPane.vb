@@ -206,6 +206,7 @@ Friend NotInheritable Class LogListPane
 		Try
 			Me.LogList.Print()
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 		End Try
 	End Sub
 
