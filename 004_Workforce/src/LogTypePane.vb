@@ -213,6 +213,7 @@ Friend NotInheritable Class LogTypePane
     Try
       LogTypeList.Print()
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
     End Try
   End Sub
 
