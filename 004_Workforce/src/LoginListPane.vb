@@ -205,7 +205,8 @@ Friend NotInheritable Class LoginListPane
     Public Overrides Sub Print()
         Try
             LoginList.Print()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
