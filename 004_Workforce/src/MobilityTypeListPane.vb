@@ -202,6 +202,7 @@ Friend NotInheritable Class MobilityTypeListPane
         Try
             Me.MobilityTypeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
