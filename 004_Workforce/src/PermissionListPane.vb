@@ -313,6 +313,7 @@ Friend Class PermissionListPane
             PermissionList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             '  Leave
         End Try
 
