@@ -216,6 +216,7 @@ Partial Friend NotInheritable Class PhotoListPane
         Try
             Me.PhotoList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
             'pass
         End Try
     End Sub
