@@ -258,6 +258,7 @@ Partial Friend Class PlanListPane
         Try
             PlanList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
