@@ -202,6 +202,7 @@ Friend NotInheritable Class PositionPane
       Me.PositionList.Print()
 
     Catch ex As Exception
+      MessageBox.Show(ex.Message)
 
     End Try
 
