@@ -214,6 +214,7 @@ Friend Class ReferenceListPane
 
             ReferenceList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
