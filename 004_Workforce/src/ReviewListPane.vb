@@ -249,6 +249,7 @@ Partial Class ReviewListPane
         Try
             ReviewList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
