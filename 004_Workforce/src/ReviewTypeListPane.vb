@@ -184,6 +184,7 @@ Partial Class ReviewTypeListPane
         Try
             Me.ReviewTypeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
