@@ -165,6 +165,7 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
         Try
             RoleList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
