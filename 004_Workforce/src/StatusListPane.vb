@@ -192,6 +192,7 @@ Partial Friend NotInheritable Class StatusListPane
         Try
             StatusList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
