@@ -171,6 +171,7 @@ Partial Friend NotInheritable Class StatusTypeListPane
         Try
             StatusTypeGrid.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
