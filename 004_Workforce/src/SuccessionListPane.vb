@@ -238,6 +238,7 @@ Partial Friend NotInheritable Class SuccessionListPane
         Try
             SuccessionList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
