@@ -235,6 +235,7 @@ Friend NotInheritable Class TargetListPane
         Try
             Me.TargetList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
