@@ -260,6 +260,7 @@ Partial Friend NotInheritable Class UserListPane
             UserList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
