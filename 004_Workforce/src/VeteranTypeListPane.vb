@@ -284,6 +284,7 @@ Partial Friend NotInheritable Class VeteranTypeListPane
             VeteranTypeList.Print()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
