@@ -220,6 +220,7 @@ Friend NotInheritable Class WageListPane
         Try
             WageGrid.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
