@@ -304,6 +304,7 @@ Friend NotInheritable Class WageTypeListPane
             'print all
             Me.WageTypeList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
