@@ -195,6 +195,7 @@ Friend NotInheritable Class WeekDayListPane
         Try
             WeekDayList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
