@@ -205,6 +205,7 @@ Partial Friend NotInheritable Class WeekListPane
         Try
             WeekList.Print()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
