@@ -190,14 +190,17 @@ Friend NotInheritable Class DepartmentListPane
             If DepartmentList.SelectedRows.Count <= 0 Then
                 Return
             End If
-            ' The row is remembered by position, not by ID. Refresh re-sorts by name, so the same
-            ' index may hold a different department afterwards.
+            ' The row is found again by ID after Refresh, because Refresh re-sorts by name and the
+            ' same index may hold a different department afterwards.
             mintCurrentIndex = DepartmentList.SelectedRows(0).Index
             Dim dcitem As DepartmentRow = CType(DepartmentList.SelectedRows(0).Tag, DepartmentRow)
             Dim fm3 As New DepartmentForm(New Common.Business.Department(dcitem))
             fm3.ShowDialog()
             fm3.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In DepartmentList.Rows
+                If CType(objRow.Tag, DepartmentRow).DepartmentID = dcitem.DepartmentID Then mintCurrentIndex = objRow.Index
+            Next
             With DepartmentList
                 .Rows(0).Selected = False
                 .Rows(mintCurrentIndex).Selected = True
