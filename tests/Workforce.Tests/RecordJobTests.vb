@@ -514,6 +514,22 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
+    Public Sub J18_DepartmentRenamedFromTheListStaysSelected()
+        TestDatabase.UseFreshDatabase()
+        For Each name As String In {"Audit", "Sales"}
+            Call New Database.DepartmentFacade().InsertDepartment(New Department With {.Name = name})
+        Next
+        Dim pane As DepartmentListPane = Shown(New DepartmentListPane())
+        SelectRow(pane.DepartmentList, 0)
+        Driving(Of DepartmentForm)(Sub(form)
+                                       form.DepartmentView1.DepartmentNameEditor1.Text = "Tax"
+                                       Click(form, "SaveAndCloseButton")
+                                   End Sub, AddressOf pane.Open)
+        Assert.Equal({"Sales", "Tax"}, Shows(pane.DepartmentList))
+        Assert.Equal("Tax", CStr(CType(pane.DepartmentList.SelectedRows(0).Tag, DataRow)("Name")))
+    End Sub
+
+    <Fact>
     Public Sub J19_CityAddedEditedKeepingItsOtherFieldsAndDeleted()
         TestDatabase.UseFreshDatabase()
         Dim city As New City()
