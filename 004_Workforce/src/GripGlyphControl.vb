@@ -62,11 +62,11 @@ Partial Friend NotInheritable Class GripGlyphControl
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
-        ' While the control is hidden, no repaint is queued and the base handler does not run, so
-        ' Resize subscribers are not notified.
+        ' While the control is hidden, no repaint is queued; the base handler always runs, so
+        ' Resize subscribers are notified.
         If Me.Visible Then
             Me.Invalidate()
-            MyBase.OnResize(e)
         End If
+        MyBase.OnResize(e)
     End Sub
 End Class
