@@ -211,8 +211,8 @@ Partial Friend NotInheritable Class ImageTextButton
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         If Me.Visible Then
             Invalidate()
-            MyBase.OnResize(e)
         End If
+        MyBase.OnResize(e)
     End Sub
 
     Private Function CreateRoundRectangle(ByVal r As RectangleF) _
