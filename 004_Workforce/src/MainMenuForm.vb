@@ -46,7 +46,7 @@ Partial Class MainMenuForm
             frApplicant.ShowDialog()
             frApplicant.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -56,7 +56,7 @@ Partial Class MainMenuForm
             frDepartment.ShowDialog()
             frDepartment.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -66,7 +66,7 @@ Partial Class MainMenuForm
             frPosition.ShowDialog()
             frPosition.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -76,7 +76,7 @@ Partial Class MainMenuForm
             frEmployee.ShowDialog()
             frEmployee.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -87,6 +87,7 @@ Partial Class MainMenuForm
             form.ShowDialog()
             form.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
