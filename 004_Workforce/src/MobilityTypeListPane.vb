@@ -39,14 +39,12 @@ Friend NotInheritable Class MobilityTypeListPane
     End Sub
 
     Private Sub LoadTable()
-        ' Reload("Name LIKE 'A%'") gives "Deleted = 0 AND Name LIKE 'A%'".
-        If strCriteria.Length > 0 Then strCriteria = "Deleted = 0 AND " & strCriteria
-
         Databind_Menu()
     End Sub
 
     Public Overrides Sub Reload(ByVal Criteria As String)
-        strCriteria = Criteria
+        ' Reload("Name LIKE 'A%'") gives "Deleted = 0 AND Name LIKE 'A%'".
+        strCriteria = If(Criteria.Length > 0, "Deleted = 0 AND " & Criteria, Criteria)
         LoadTable()
     End Sub
 
