@@ -14,6 +14,8 @@ Imports DevComponents.DotNetBar.Rendering
 Friend NotInheritable Class PhotoEditView
     Inherits Framework.Gui.PhotoBaseView
 
+    Private m_FileImage As System.Drawing.Image
+
 #Region " Private Events "
 
     ''' <summary>
@@ -154,7 +156,7 @@ Friend NotInheritable Class PhotoEditView
     Private Sub PhotoView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
 
-            Dim open As New OpenFileDialog
+            Using open As New OpenFileDialog
             With open
 
                 .Title = "Select Photo"
@@ -172,6 +174,7 @@ Friend NotInheritable Class PhotoEditView
                 End If
 
             End With
+            End Using
 
         Catch ex As Exception
 
@@ -189,18 +192,23 @@ Friend NotInheritable Class PhotoEditView
             Dim strImagePath As String = Me.PhotoFileURLEditor1.Text
             ' The built-in bitmap is shown when the path is empty or the file does not exist.
             Dim Image As System.Drawing.Image = CType(Resources2.GetBitmap35(), System.Drawing.Image)
+            Dim FileImage As System.Drawing.Image = Nothing
 
             If strImagePath.Length > 0 Then
 
                 If System.IO.File.Exists(strImagePath) Then
                     ' Image.FromFile keeps the file open for as long as the image is in use.
-                    Image = System.Drawing.Image.FromFile(strImagePath)
+                    FileImage = System.Drawing.Image.FromFile(strImagePath)
+                    Image = FileImage
 
                 End If
 
             End If
 
             picImage.Image = Image
+            ' The file image shown before is released, and with it the file it holds open.
+            If m_FileImage IsNot Nothing Then m_FileImage.Dispose()
+            m_FileImage = FileImage
             ImageFitter.FitImage(picPanel, picImage, ImageFitMode.Right)
 
         Catch ex As Exception
