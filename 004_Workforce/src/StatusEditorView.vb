@@ -26,8 +26,6 @@ Friend NotInheritable Class StatusEditorView
 
     Public Overrides Sub InitializeView()
         OnStatusChanged(Nothing, Nothing)
-        ' Set after binding, so the picker starts red on every InitializeView.
-        ColorPicker1.SelectedColor = Color.Red
     End Sub
 
     Private Sub SetupEvents()
@@ -55,6 +53,8 @@ Friend NotInheritable Class StatusEditorView
                 End Try
             Next
         Next
+        ' The picker is no editor: it shows the stored colour, and a new status starts red.
+        ColorPicker1.SelectedColor = If(Status.StatusID > 0, Color.FromArgb(Status.Red, Status.Green, Status.Blue), Color.Red)
         ' The employee page lists only holders of the current StatusID.
         EmployeeListPane1.Reload("StatusID=" & Status.StatusID.ToString)
     End Sub
