@@ -158,6 +158,16 @@ Public Class RecordFormTests
     End Sub
 
     <Fact>
+    Public Sub StatusSavedKeepsItsColour()
+        TestDatabase.UseFreshDatabase()
+        Dim statuses As New Database.StatusFacade()
+        Dim id As Integer = statuses.InsertStatus(New Common.Business.Status With {.Name = "Blue", .Blue = 255})
+        Assert.True(ShowDialog("StatusView", statuses.GetStatus(id), Sub(form) Click(form, "SaveAndCloseButton")))
+        Dim saved As Common.Business.Status = statuses.GetStatus(id)
+        Assert.Equal({0, 0, 255}, {saved.Red, saved.Green, saved.Blue})
+    End Sub
+
+    <Fact>
     Public Sub EmployeeFormShowsEveryPanel()
         TestDatabase.UseFreshDatabase()
         ShowDialog("EmployeeForm", New Common.Business.Employee(),
