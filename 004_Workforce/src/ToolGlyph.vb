@@ -79,8 +79,8 @@ Friend NotInheritable Class ToolGlyph
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
         If (Me.Visible) Then
             Invalidate()
-            MyBase.OnResize(e)
         End If
+        MyBase.OnResize(e)
     End Sub
 
     Private Sub UserPreferenceChanged(ByVal sender As Object, ByVal e As Microsoft.Win32.UserPreferenceChangedEventArgs)
