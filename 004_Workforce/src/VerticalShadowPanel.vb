@@ -48,13 +48,13 @@ Friend NotInheritable Class VerticalShadowPanel
 
     ''' <summary>
     ''' Every line's length depends on the height, so a resize needs a full repaint. While hidden,
-    ''' neither the repaint nor the base handler runs.
+    ''' only the base handler runs.
     ''' </summary>
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
         If (Me.Visible) Then
             Invalidate()
-            MyBase.OnResize(e)
         End If
+        MyBase.OnResize(e)
     End Sub
 
     ''' <summary>
