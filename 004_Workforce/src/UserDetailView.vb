@@ -111,9 +111,7 @@ Friend NotInheritable Class UserDetailView
                 Me.User.DateStamp = Now
             End If
 
-            If Not Me.User.Name.Contains("drarifen") Then
-                Me.User.IsDisabled = Me.UserIsDisabledEditor.Checked
-            End If
+            Me.User.IsDisabled = Me.UserIsDisabledEditor.Checked
 
             Me.User.Name = Me.UserNameEditor.Text
 
@@ -213,13 +211,9 @@ Friend NotInheritable Class UserDetailView
     Public Overrides Sub Delete()
         Try
 
-            ' Deletion is refused for user ID 1 or the exact reserved name. The message is shown
-            ' as a warning and MyBase.Delete is not called.
+            ' Deletion is refused for user ID 1. The message is shown as a warning and
+            ' MyBase.Delete is not called.
             If Me.User.UserID = 1 Then
-                Throw New Exception("Cannot Delete the Admin User")
-            End If
-
-            If Me.User.Name = "drarifen" Then
                 Throw New Exception("Cannot Delete the Admin User")
             End If
 
