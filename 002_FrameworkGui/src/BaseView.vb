@@ -12,4 +12,13 @@ Public Class BaseView : Inherits MDIControl
 
     End Sub
 
+    ''' <summary>
+    ''' The views hook their Resize handler on Load, after the host has already sized them, so one
+    ''' Resize here fits them to that size.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        OnResize(EventArgs.Empty)
+    End Sub
+
 End Class
