@@ -163,8 +163,8 @@ Partial Friend NotInheritable Class AccountListPane
     Public Overloads Overrides Sub Open()
         Try
             If (Me.AccountList.SelectedRows.Count <= 0) Then Exit Sub
-            ' The position is remembered because Refresh rebinds the rows. It reselects that
-            ' position, which may hold a different account after the rebind.
+            ' The position is remembered because Refresh rebinds the rows. The account is then
+            ' found again by its ID, since a rename may move it in the name order.
             m_selectedRowIndex = Me.AccountList.SelectedRows(0).Index
 
             Dim account As Schema.AccountRow = CType(Me.AccountList.SelectedRows(0).Tag, Schema.AccountRow)
@@ -173,6 +173,9 @@ Partial Friend NotInheritable Class AccountListPane
             child.ShowDialog()
             child.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.AccountList.Rows
+                If CType(objRow.Tag, Schema.AccountRow).AccountID = account.AccountID Then m_selectedRowIndex = objRow.Index
+            Next
             With Me.AccountList
                 .Rows(0).Selected = False
                 ' If the list is shorter after the refresh, this throws, the exception is
