@@ -158,6 +158,9 @@ Partial Friend NotInheritable Class AccountTypeListPane
             f.ShowDialog()
             f.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In Me.AccountTypeGrid.Rows
+                If CType(objRow.Tag, Schema.AccountTypeRow).AccountTypeID = s.AccountTypeID Then mIndex = objRow.Index
+            Next
             With Me.AccountTypeGrid
                 .Rows(0).Selected = False
                 .Rows(mIndex).Selected = True
