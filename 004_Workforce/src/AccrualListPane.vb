@@ -228,6 +228,9 @@ Partial Friend NotInheritable Class AccrualListPane
             popup.ShowDialog()
             popup.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In Me.AccrualList.Rows
+                If CType(objRow.Tag, Schema.AccrualRow).AccrualID = accrualobj.AccrualID Then lastselectedrow = objRow.Index
+            Next
             With Me.AccrualList
                 ' If the grid now has fewer rows, these indexes throw and the Catch ends the
                 ' method silently.
