@@ -257,8 +257,11 @@ Partial Friend NotInheritable Class ApplicantListPane
             f.Dispose()
 
             Refresh()
+            For Each objRow As DataGridViewRow In ApplicantList.Rows
+                If DirectCast(objRow.Tag, Schema.ApplicantRow).ApplicantID = applicantRow.ApplicantID Then selectedRow = objRow.Index
+            Next
 
-            ' The row is selected again by position in the re-sorted list, not by applicant. An
+            ' The row is selected again where the applicant now sits in the re-sorted list. An
             ' index past the end throws here and is caught below.
             With ApplicantList
                 .Rows(0).Selected = False
