@@ -186,9 +186,12 @@ Friend NotInheritable Class CategoryListPane
             frm.ShowDialog()
             frm.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.CategoryList.Rows
+                If CType(objRow.Tag, Schema.CategoryRow).CategoryID = r.CategoryID Then m_SelectRowIndex = objRow.Index
+            Next
             With CategoryList
-                ' Reselects by position, not by category, so a changed row count can move or break
-                ' the selection. Errors are swallowed.
+                ' Reselects the category found by ID, else the old position, which a changed row
+                ' count can move or break. Errors are swallowed.
                 .Rows.Item(0).Selected = False
                 .Rows.Item(m_SelectRowIndex).Selected = True
                 .CurrentCell = .Rows(m_SelectRowIndex).Cells(0)
