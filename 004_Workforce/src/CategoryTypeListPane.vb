@@ -178,6 +178,9 @@ Partial Friend NotInheritable Class CategoryTypeListPane
                 mCategoryType.ShowDialog()
                 mCategoryType.Dispose()
                 Refresh()
+                For Each objRow As DataGridViewRow In CategoryTypeList.Rows
+                    If CType(objRow.Tag, Schema.CategoryTypeRow).CategoryTypeID = mCategoryTypeRow.CategoryTypeID Then mLastSelectedRow = objRow.Index
+                Next
 
                 With CategoryTypeList
                     ' Row 0 is cleared before the remembered row is reselected. If the list now
