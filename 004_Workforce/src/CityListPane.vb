@@ -210,6 +210,9 @@ Friend NotInheritable Class CityListPane
             dlg.Dispose()
             'The objects have been updated, so lets refresh the grid with the current objects
             Refresh()
+            For Each objRow As DataGridViewRow In Me.CityList.Rows
+                If CType(objRow.Tag, CityRow).CityID = obj.CityID Then Me.currentRow = objRow.Index
+            Next
 
             'Select our current row
             With Me.CityList
