@@ -161,8 +161,8 @@ Friend NotInheritable Class CodeListPane
     Public Overloads Overrides Sub Open()
         Try
             If CodeList.SelectedRows.Count <= 0 Then Exit Sub
-            ' Keeps the row position, not the record, because the reload rebuilds rows sorted by
-            ' name; a renamed code may move elsewhere.
+            ' Keeps the row position; after the reload, which sorts by name, the code is found
+            ' again by its ID, since a renamed code may move elsewhere.
             icdbo = CodeList.SelectedRows(0).Index
 
             Dim ctRow As Schema.CodeRow = CodeList.SelectedRows(0).Tag
@@ -171,6 +171,9 @@ Friend NotInheritable Class CodeListPane
             End Using
 
             Refresh()
+            For Each objRow As DataGridViewRow In CodeList.Rows
+                If CType(objRow.Tag, Schema.CodeRow).CodeID = ctRow.CodeID Then icdbo = objRow.Index
+            Next
 
             With CodeList
                 .Rows(0).Selected = False
