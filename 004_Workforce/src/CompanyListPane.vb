@@ -225,8 +225,8 @@ Partial Friend NotInheritable Class CompanyListPane
     Public Overrides Sub Open()
         Try
             If Me.CompanyList.SelectedRows.Count <= 0 Then Exit Sub
-            ' The position is kept, not the company; if the reloaded list is shorter, selecting it
-            ' throws and the Catch swallows it.
+            ' The position is kept, then the company is found again by ID; if it is gone and the
+            ' reloaded list is shorter, selecting it throws and the Catch swallows it.
             m_hilite = CompanyList.SelectedRows(0).Index
             Dim CompanyRow As Schema.CompanyRow = _
                     CType(Me.CompanyList.SelectedRows(0).Tag, _
@@ -236,6 +236,9 @@ Partial Friend NotInheritable Class CompanyListPane
             ws.ShowDialog()
             ws.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In Me.CompanyList.Rows
+                If CType(objRow.Tag, Schema.CompanyRow).CompanyID = CompanyRow.CompanyID Then m_hilite = objRow.Index
+            Next
             With CompanyList
               .Rows(0).Selected = False
               .Rows(m_hilite).Selected = True
