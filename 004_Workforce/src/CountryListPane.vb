@@ -220,6 +220,9 @@ Friend NotInheritable Class CountryListPane
             countryFrm.ShowDialog()
             countryFrm.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In Me.CountryGrid.Rows
+                If CType(objRow.Tag, Schema.CountryRow).CountryID = dtRow.CountryID Then RowIndex = objRow.Index
+            Next
 
             With Me.CountryGrid
                 .Rows(0).Selected = False
