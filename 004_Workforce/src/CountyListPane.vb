@@ -216,14 +216,17 @@ Partial Friend NotInheritable Class CountyListPane
         Try
 
             If CountyList.SelectedRows.Count <= 0 Then Return
-            ' Selection is restored by position, not by county. A renamed county may sort
-            ' elsewhere, and a shorter list makes the later lookup throw, which is swallowed.
+            ' Selection is restored by county ID, as a renamed county may sort elsewhere, else by
+            ' position; a shorter list makes the later lookup throw, which is swallowed.
             mintSelectedIndex = CountyList.SelectedRows(0).Index
             Dim drow As Schema.CountyRow = CountyList.SelectedRows(0).Tag
             Dim dlg As New CountyForm(New Common.Business.County(drow))
             dlg.ShowDialog()
             dlg.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In CountyList.Rows
+                If CType(objRow.Tag, Schema.CountyRow).CountyID = drow.CountyID Then mintSelectedIndex = objRow.Index
+            Next
 
             With CountyList
                 .Rows(0).Selected = False
