@@ -311,6 +311,9 @@ Partial Friend NotInheritable Class DistrictListPane
             d.Dispose()
 
             Refresh()
+            For Each objRow As DataGridViewRow In DistrictList.Rows
+                If DirectCast(objRow.Tag, Schema.DistrictRow).DistrictID = m.DistrictID Then _lastindex = objRow.Index
+            Next
 
             With DistrictList
                 ' After Refresh the first row may be selected; clearing it leaves only the
