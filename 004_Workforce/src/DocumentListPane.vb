@@ -368,6 +368,9 @@ Partial Friend NotInheritable Class DocumentListPane
                 mobject_detail.Dispose()
 
                 Refresh()
+                For Each objRow As DataGridViewRow In DocumentList.Rows
+                    If CType(objRow.Tag, Schema.DocumentRow).DocumentID = row.DocumentID Then row_selected = objRow.Index
+                Next
 
                 With DocumentList
                     ' Row 0 is deselected so only the restored row stays selected. If the list now
