@@ -170,6 +170,9 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
       dlg.ShowDialog()
       dlg.Dispose()
       Me.Refresh()
+      For Each objRow As DataGridViewRow In Me.DocumentTypeList.Rows
+        If CType(objRow.Tag, Schema.DocumentTypeRow).DocumentTypeID = doc.DocumentTypeID Then Me.rowToSelect = objRow.Index
+      Next
       With Me.DocumentTypeList
         ' Row 0 is cleared so that only the restored row stays selected. Any error here is
         ' swallowed by the Catch.
