@@ -336,8 +336,8 @@ Friend NotInheritable Class EmployeeListPane
                 Exit Sub
             End If
 
-            ' The row is re-selected by position, not by employee ID, so if an edit moves the
-            ' record in the last-name order, a different row is selected afterwards.
+            ' The row is re-selected by employee ID, so an edit that moves the record in the
+            ' last-name order keeps it selected; the position is the fallback.
             Me.pOpenRowIndex = Me.EmployeeList.SelectedRows(0).Index
             i = Me.EmployeeList.SelectedRows(0).Tag
             openEmp = New EmployeeForm(New Common.Business.Employee(i))
@@ -346,6 +346,9 @@ Friend NotInheritable Class EmployeeListPane
 
             ' re-select that one
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.EmployeeList.Rows
+                If CType(objRow.Tag, Schema.EmployeeRow).EmployeeID = i.EmployeeID Then Me.pOpenRowIndex = objRow.Index
+            Next
 
             With Me.EmployeeList
                 ' Row 0 is cleared explicitly before selecting the remembered row. If the
