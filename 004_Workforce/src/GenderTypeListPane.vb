@@ -225,7 +225,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             End If
 
             ' The position is saved because Refresh rebinds the grid; the selection is restored by
-            ' position, not by ID.
+            ' ID, and by this position when the ID is gone.
             intSelectedRowIndex = Me.Grid.SelectedRows(0).Index
 
             'Edit only one item
@@ -236,6 +236,9 @@ Partial Friend NotInheritable Class GenderTypeListPane
             uiGenderTypeDetail.ShowDialog()
             uiGenderTypeDetail.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.Grid.Rows
+                If CType(objRow.Tag, Schema.GenderTypeRow).GenderTypeID = uiGenderTypeRow.GenderTypeID Then intSelectedRowIndex = objRow.Index
+            Next
             With Me.Grid
                 .Rows(0).Selected = False
                 .Rows(intSelectedRowIndex).Selected = True
