@@ -186,6 +186,9 @@ Friend NotInheritable Class GrantListPane
                 f.ShowDialog()
                 f.Dispose()
                 Refresh()
+                For Each objRow As DataGridViewRow In GrantList.Rows
+                    If CType(objRow.Tag, Schema.GrantRow).GrantID = r.GrantID Then Me.m_currentIndex = objRow.Index
+                Next
                 With GrantList
                     ' If the list has shrunk and the saved index is out of range, the Catch skips
                     ' the rest of this block.
