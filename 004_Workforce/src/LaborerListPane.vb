@@ -199,8 +199,8 @@ Partial Friend NotInheritable Class LaborerListPane
             If LaborerList.SelectedRows.Count <= 0 Then
                 Exit Sub
             End If
-            ' The index is kept because Refresh rebinds the grid. The same position is reselected
-            ' afterwards, not the same laborer.
+            ' The index is kept because Refresh rebinds the grid. The same laborer is reselected
+            ' afterwards by its ID, or this position when it is gone.
             m_currentRow = LaborerList.SelectedRows(0).Index
 
             Dim theRow As Schema.LaborerRow = CType(LaborerList.SelectedRows(0).Tag, Schema.LaborerRow)
@@ -209,6 +209,9 @@ Partial Friend NotInheritable Class LaborerListPane
             f.ShowDialog()
             f.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In LaborerList.Rows
+                If CType(objRow.Tag, Schema.LaborerRow).LaborerID = theRow.LaborerID Then m_currentRow = objRow.Index
+            Next
 
             With LaborerList
                 .Rows(0).Selected = False
