@@ -182,8 +182,8 @@ Friend NotInheritable Class LocationListPane
 		Try
 			If LocationList.SelectedRows.Count <= 0 Then Exit Sub
 
-			' Captured before Refresh rebinds the grid; restored by index, so a renamed location
-			' may reselect a different row.
+			' Captured before Refresh rebinds the grid; a renamed location is then found again by
+			' its ID, so it stays selected.
 			Me.selectedItem = LocationList.SelectedRows(0).Index
 
 			Dim selDisRow As Schema.LocationRow = CType(LocationList.SelectedRows(0).Tag, Schema.LocationRow)
@@ -193,6 +193,9 @@ Friend NotInheritable Class LocationListPane
 			frmDistributor.Dispose()
 
 			Refresh()
+			For Each objRow As DataGridViewRow In LocationList.Rows
+				If CType(objRow.Tag, Schema.LocationRow).LocationID = selDisRow.LocationID Then Me.selectedItem = objRow.Index
+			Next
 
 			With LocationList
 				' Clears the first row, which is selected by default after binding.
