@@ -179,8 +179,8 @@ Friend NotInheritable Class LogListPane
 			If LogList.SelectedRows.Count <= 0 Then
 				Return
 			End If
-			' Keep the position before Refresh rebinds the grid. It is a row index, not a log ID,
-			' so after a change it may point at another entry.
+			' Keep the position before Refresh rebinds the grid. After it, the entry is found again
+			' by its log ID, since a change may move it.
 			lastitemsel = LogList.SelectedRows(0).Index
 
 			Dim row As Schema.LogRow = CType(LogList.SelectedRows(0).Tag, Schema.LogRow)
@@ -190,6 +190,9 @@ Friend NotInheritable Class LogListPane
 			item.Dispose()
 
 			Me.Refresh()
+			For Each objRow As DataGridViewRow In LogList.Rows
+				If CType(objRow.Tag, Schema.LogRow).LogID = row.LogID Then lastitemsel = objRow.Index
+			Next
 
 			With Me.LogList
 
