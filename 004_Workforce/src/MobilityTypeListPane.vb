@@ -183,6 +183,9 @@ Friend NotInheritable Class MobilityTypeListPane
             gii.ShowDialog()
             gii.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In MobilityTypeList.Rows
+                If CType(objRow.Tag, Schema.MobilityTypeRow).MobilityTypeID = MobilityType.MobilityTypeID Then iRowIndex = objRow.Index
+            Next
             With MobilityTypeList
                 .Rows(0).Selected = False
                 ' If Refresh returned fewer rows, this throws and the catch leaves the selection
