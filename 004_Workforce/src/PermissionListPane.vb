@@ -289,6 +289,9 @@ Friend Class PermissionListPane
 
             '  Refresh
             Me.Refresh()
+            For Each objRow As DataGridViewRow In PermissionList.Rows
+                If CType(objRow.Tag, PermissionRow).PermissionID = record.PermissionID Then selectedRowIndex = objRow.Index
+            Next
 
             With PermissionList
                 '  Disable Selection
