@@ -238,6 +238,9 @@ Partial Friend Class PlanListPane
 
             ' reload from database to reflect changes
             Refresh()
+            For Each objRow As DataGridViewRow In PlanList.Rows
+                If CType(objRow.Tag, PlanRow).PlanID = row.PlanID Then _LastSelectedIndex = objRow.Index
+            Next
 
             With PlanList
                 ' Row 0 is deselected so that only the reopened row stays selected. If the table
