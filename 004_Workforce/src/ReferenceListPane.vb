@@ -199,6 +199,9 @@ Friend Class ReferenceListPane
             win.ShowDialog()
             win.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In ReferenceList.Rows
+                If CType(objRow.Tag, Schema.ReferenceRow).ReferenceID = drRef.ReferenceID Then lastindex = objRow.Index
+            Next
             With ReferenceList
                 .Rows(0).Selected = False
                 .Rows(lastindex).Selected = True
