@@ -230,6 +230,9 @@ Partial Class ReviewListPane
             dialog.ShowDialog()
             dialog.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In ReviewList.Rows
+                If DirectCast(objRow.Tag, ReviewRow).ReviewID = row.ReviewID Then rowIndex = objRow.Index
+            Next
 
             ' Reset the selected row index
             With ReviewList
