@@ -161,15 +161,18 @@ Partial Class ReviewTypeListPane
         Try
 
             If (Me.ReviewTypeList.SelectedRows.Count <= 0) Then Return
-            ' The position is restored, not the ID. Because rows are sorted by name, a renamed
-            ' type may sit elsewhere after Refresh. If the list shrank below this index, the
-            ' reselect throws and is swallowed.
+            ' The type is found again by ID, because rows are sorted by name and a renamed type
+            ' may sit elsewhere after Refresh. If it is gone and the list shrank below this index,
+            ' the reselect throws and is swallowed.
             intCurrentSelectedItem = Me.ReviewTypeList.SelectedRows(0).Index
             Dim m_ReviewTypeRow As Schema.ReviewTypeRow = CType(Me.ReviewTypeList.SelectedRows(0).Tag, Schema.ReviewTypeRow)
             Dim m_eventsForm As New ReviewTypeEditForm(New Common.Business.ReviewType(m_ReviewTypeRow))
             m_eventsForm.ShowDialog()
             m_eventsForm.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In Me.ReviewTypeList.Rows
+                If CType(objRow.Tag, Schema.ReviewTypeRow).ReviewTypeID = m_ReviewTypeRow.ReviewTypeID Then intCurrentSelectedItem = objRow.Index
+            Next
             With Me.ReviewTypeList
                 .Rows(0).Selected = False
                 .Rows(intCurrentSelectedItem).Selected = True
