@@ -139,14 +139,17 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
     Public Overrides Sub Open()
         Try
             If RoleList.SelectedRows.Count <= 0 Then Exit Sub
-            ' Keep the position before Refresh rebinds the grid, so the same index can be
-            ' reselected afterwards; it may then hold a different role.
+            ' Keep the position before Refresh rebinds the grid; afterwards the role is found
+            ' again by its ID, as a rename may move it, and this index is the fallback.
             m_SelectedRowIndex = Me.RoleList.SelectedRows(0).Index
             Dim role As Schema.RoleRow = CType(RoleList.SelectedRows(0).Tag, Schema.RoleRow)
             Dim detail As New RoleEditForm(New Common.Business.Role(role))
             detail.ShowDialog()
             detail.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In RoleList.Rows
+                If CType(objRow.Tag, Schema.RoleRow).RoleID = role.RoleID Then m_SelectedRowIndex = objRow.Index
+            Next
             With RoleList
                 'unselect first row
                 .Rows(0).Selected = False
