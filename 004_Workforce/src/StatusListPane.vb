@@ -179,6 +179,9 @@ Partial Friend NotInheritable Class StatusListPane
             detailForm.ShowDialog()
             detailForm.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In StatusList.Rows
+                If CType(objRow.Tag, Schema.StatusRow).StatusID = CurObj.StatusID Then lastSelectedIndex = objRow.Index
+            Next
             With StatusList
                 .Rows(0).Selected = False
                 .Rows(lastSelectedIndex).Selected = True
