@@ -155,6 +155,9 @@ Partial Friend NotInheritable Class StatusTypeListPane
             dialog.ShowDialog()
             dialog.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In StatusTypeGrid.Rows
+                If CType(objRow.Tag, Schema.StatusTypeRow).StatusTypeID = obj.StatusTypeID Then SelectionIndex = objRow.Index
+            Next
             With StatusTypeGrid
                 ' Select the row that they had before
                 .Rows(0).Selected = False
