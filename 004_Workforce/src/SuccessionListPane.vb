@@ -222,6 +222,9 @@ Partial Friend NotInheritable Class SuccessionListPane
             codeProps.ShowDialog()
             codeProps.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In SuccessionList.Rows
+                If CType(objRow.Tag, Schema.SuccessionRow).SuccessionID = succession.SuccessionID Then CurrentIndex = objRow.Index
+            Next
             ' Check to see if Clicking on list selects row zero	
             With SuccessionList
                 ' This throws when the list is empty after the dialog closes.
