@@ -220,6 +220,9 @@ Friend NotInheritable Class TargetListPane
             editor.ShowDialog()
             editor.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.TargetList.Rows
+                If CType(objRow.Tag, TargetRow).TargetID = target.TargetID Then m_IndexOfLastSelectedRow = objRow.Index
+            Next
             With Me.TargetList
                 ' If the rebound list is shorter than the saved index, this throws and the outer
                 ' Catch absorbs it.
