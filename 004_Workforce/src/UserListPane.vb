@@ -243,6 +243,9 @@ Partial Friend NotInheritable Class UserListPane
 
 
             Refresh()
+            For Each objRow As DataGridViewRow In UserList.Rows
+                If CType(objRow.Tag, Schema.UserRow).UserID = userrow.UserID Then m_selectedIndex = objRow.Index
+            Next
 
             With UserList
                 .Rows(0).Selected = False
