@@ -263,6 +263,9 @@ Partial Friend NotInheritable Class VeteranTypeListPane
             oDialog.Dispose()
 
             Refresh()
+            For Each objRow As DataGridViewRow In VeteranTypeList.Rows
+                If CType(objRow.Tag, Schema.VeteranTypeRow).VeteranTypeID = oVeteranType.VeteranTypeID Then _LastRow = objRow.Index
+            Next
 
 
             With VeteranTypeList
