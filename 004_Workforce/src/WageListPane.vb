@@ -206,6 +206,9 @@ Friend NotInheritable Class WageListPane
             wWindow.Dispose()
 
             Refresh()
+            For Each objRow As DataGridViewRow In WageGrid.Rows
+                If CType(objRow.Tag, Schema.WageRow).WageID = wData.WageID Then selectedIndex = objRow.Index
+            Next
 
             WageGrid.Rows(0).Selected = False
             WageGrid.Rows(selectedIndex).Selected = True
