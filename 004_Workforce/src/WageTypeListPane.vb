@@ -287,6 +287,9 @@ Friend NotInheritable Class WageTypeListPane
 
             'refresh
             Me.Refresh()
+            For Each objRow As DataGridViewRow In Me.WageTypeList.Rows
+                If CType(objRow.Tag, Schema.WageTypeRow).WageTypeID = object_item.WageTypeID Then currentRowIndex = objRow.Index
+            Next
 
             'set current index
             Me.WageTypeList.Rows(0).Selected = False
