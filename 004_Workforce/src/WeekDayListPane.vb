@@ -178,6 +178,9 @@ Friend NotInheritable Class WeekDayListPane
             f.ShowDialog()
             f.Dispose()
             Me.Refresh()
+            For Each objRow As DataGridViewRow In WeekDayList.Rows
+                If DirectCast(objRow.Tag, Schema.WeekDayRow).WeekDayID = tableRow.WeekDayID Then _selectedIndex = objRow.Index
+            Next
 
             With WeekDayList
                 .Rows(0).Selected = False
