@@ -182,8 +182,8 @@ Partial Friend NotInheritable Class WeekListPane
                 Return
             End If
 
-            ' Selection is restored by position, not by WeekID, so a rename that moves the week in
-            ' name order selects a different row afterwards.
+            ' Selection is restored by WeekID, so a rename that moves the week in name order
+            ' keeps it selected; the position is used when the week is gone.
             SelectedRowIndex = WeekList.SelectedRows(0).Index
 
             Dim vo As Schema.WeekRow = WeekList.SelectedRows.Item(0).Tag
@@ -193,6 +193,9 @@ Partial Friend NotInheritable Class WeekListPane
             window.ShowDialog()
             window.Dispose()
             Refresh()
+            For Each objRow As DataGridViewRow In WeekList.Rows
+                If CType(objRow.Tag, Schema.WeekRow).WeekID = vo.WeekID Then SelectedRowIndex = objRow.Index
+            Next
             WeekList.Rows(0).Selected = False
             WeekList.Rows(SelectedRowIndex).Selected = True
             WeekList.CurrentCell = WeekList.Rows(SelectedRowIndex).Cells(0)
