@@ -175,8 +175,8 @@ Friend NotInheritable Class PositionPane
 
       If Not (Me.PositionList.SelectedRows.Count > 0) Then Exit Sub
 
-      ' The index is saved because Refresh rebinds the grid. The same index is reselected
-      ' afterwards, which may be a different row if a rename changed the sort order.
+      ' The index is saved because Refresh rebinds the grid. Afterwards the position is found
+      ' again by its ID, since a rename may change the sort order.
       iSelectedIndex = Me.PositionList.SelectedRows.Item(0).Index
       position = Me.PositionList.SelectedRows(0).Tag
 
@@ -184,6 +184,9 @@ Friend NotInheritable Class PositionPane
       frm.ShowDialog()
       frm.Dispose()
       Refresh()
+      For Each objRow As DataGridViewRow In Me.PositionList.Rows
+        If CType(objRow.Tag, Schema.PositionRow).PositionID = position.PositionID Then iSelectedIndex = objRow.Index
+      Next
 
       With Me.PositionList
         .Rows.Item(0).Selected = False
