@@ -194,6 +194,9 @@ Friend NotInheritable Class LogTypePane
       oDialog.Dispose()
 
       Refresh()
+      For Each objRow As DataGridViewRow In LogTypeList.Rows
+        If CType(objRow.Tag, Schema.LogTypeRow).LogTypeID = oLogTypeRow.LogTypeID Then iLastRowIndex = objRow.Index
+      Next
 
       With LogTypeList
 
