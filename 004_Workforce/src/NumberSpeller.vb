@@ -84,12 +84,8 @@ Friend NotInheritable Class NumberSpeller
                 Dim thousands As String = digits(2) & digits(3)
                 Dim tens As String = digits(5) & digits(6)
 
-                ' Same round-thousands test as the six-digit case, shifted one place right.
-                If digits(2) = "0" And digits(3) = "0" Then
-                    result = ConvertTens(tenLakh & digits(1)) & " लाख" & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
-                Else
-                    result = ConvertTens(tenLakh & digits(1)) & " लाख" & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
-                End If
+                ' The ten-lakh and lakh digits are spelled as one two-digit number before lakh.
+                result = ConvertTens(tenLakh & digits(1)) & " लाख" & ConvertThousands(thousands) & ConvertHundreds(digits(4)) & ConvertTens(tens) & ConvertPaisa(digits)
 
             ' Eight rupee digits always return this word alone, and the paisa are not spelled.
             Case 8 : result = "अशँख्य" 'Asankhya
@@ -603,29 +599,6 @@ Friend NotInheritable Class NumberSpeller
             ' A zero lakh digit adds nothing, whatever isRound is. Example: "1005000.00" has lakh
             ' digit "0".
             Case "0" : result = String.Empty
-        End Select
-        Return result
-
-    End Function
-
-    ''' <summary>
-    ''' Ten-lakh is the leading digit of a seven-digit rupee amount. "0" returns an empty string so
-    ''' that position adds no word.
-    ''' </summary>
-    Private Shared Function ConvertTenLakh(ByVal digit As String) As String
-
-        Dim result As String = String.Empty
-        Select Case digit
-            Case "0" : result = String.Empty
-            Case "1" : result = "दश"
-            Case "2" : result = "दुई दश"
-            Case "3" : result = "तीन दश"
-            Case "4" : result = "चार दश"
-            Case "5" : result = "पाँच दश"
-            Case "6" : result = "छ दश"
-            Case "7" : result = "सात दश"
-            Case "8" : result = "आठ दश"
-            Case "9" : result = "नौ दश"
         End Select
         Return result
 
