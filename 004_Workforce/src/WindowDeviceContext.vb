@@ -24,10 +24,12 @@ Partial Friend NotInheritable Class WindowDeviceContext
     Public Sub Dispose() Implements IDisposable.Dispose
         If cachedGraphics IsNot Nothing Then
             cachedGraphics.Dispose()
+            cachedGraphics = Nothing
         End If
         If deviceContext.Handle <> IntPtr.Zero Then
             Dim owner As New HandleRef(Nothing, IntPtr.Zero)
             ReleaseDC(owner, deviceContext)
+            deviceContext = New HandleRef(Nothing, IntPtr.Zero)
         End If
     End Sub
 
