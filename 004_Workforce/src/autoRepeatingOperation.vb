@@ -38,12 +38,11 @@ Friend NotInheritable Class AutoRepeatingOperation
         Else
             myMouseButton = 1 ' left
         End If
-        ' Create and run a timer to poll the mouse state.
+        ' Create a timer to poll the mouse state; it runs from a press until the button is up.
         timer = New System.Windows.Forms.Timer()
         timer.Interval = 20 ' ms
-        ' The timer starts enabled, so Repeating is True from construction until TimerEnabled is
-        ' set to False.
-        timer.Enabled = True
+        ' The timer starts disabled, so Repeating is False until the first press.
+        timer.Enabled = False
     End Sub
 
     Public Sub OperationMouseDown(ByVal sender As Object, ByVal args As EventArgs)
@@ -56,12 +55,13 @@ Friend NotInheritable Class AutoRepeatingOperation
         ' the delay has passed.
 
         myMouseDown = DateTime.Now
-        ' With the timer enabled, the first call is left to the tick. In the subsequent-press
+        ' The first press is handled at once and starts the timer. In the subsequent-press
         ' branch, the start time is moved back by the delay plus 100 ms, so with 350 ms it is 450
         ' ms in the past and the next tick fires.
         If (Not Repeating) Then
             ' Handle initial press:
             DoOp()
+            timer.Enabled = True
         ElseIf (Not myReturnOnMouseDown) AndAlso 0 <> GetAsyncKeyState(myMouseButton) Then
             ' This is a subsequent press (a mouse down event when the
             ' mouse button is already down). Normally these don't
@@ -108,7 +108,10 @@ Friend NotInheritable Class AutoRepeatingOperation
     Private Sub mouse_down(ByVal sender As Object, ByVal args As EventArgs) Handles timer.Tick
         ' DoOp clears myArgs, so each staged press causes at most one timer call.
         If myArgs Is Nothing Then
-            ' Nothing staged.
+            ' Nothing staged; stop polling once the button is up.
+            If 0 = GetAsyncKeyState(myMouseButton) Then
+                timer.Enabled = False
+            End If
             Return
         End If
         ' Check to see if the interval is elapsed.
