@@ -39,7 +39,7 @@ Partial Friend NotInheritable Class WeekListPane
     End Sub
 
     Private Sub RefreshDataGrid()
-        _where = " AND CompanyID = " & _where
+        If _where.Length > 0 AndAlso Not _where.StartsWith(" AND ") Then _where = " AND CompanyID = " & _where
 
         RefreshList()
     End Sub
@@ -59,14 +59,14 @@ Partial Friend NotInheritable Class WeekListPane
 
     ''' <summary>
     ''' With no filter the condition is " 1=1", giving " 1=1 Order by " plus the week name column;
-    ''' _where is inserted verbatim as SQL text.
+    ''' _where is appended to it verbatim as SQL text.
     ''' </summary>
     Public Overrides Sub Refresh()
         Try
             Dim fac As New Database.WeekFacade
             Dim condition As String = " 1=1"
             If (_where.Length > 0) Then
-                condition = _where
+                condition = condition & _where
             End If
             condition = condition & " Order by " + Database.Columns.Week.Name
 

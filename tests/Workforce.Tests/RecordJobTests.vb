@@ -167,6 +167,7 @@ Public Class RecordJobTests
     <Theory>
     <InlineData("CategoryType", " AND [Name]='B'")> <InlineData("Code", " AND [Name]='B'")>
     <InlineData("Country", "[Name]='B'")> <InlineData("County", "[Name]='B'")>
+    <InlineData("Week", " AND [Name]='B'")>
     Public Sub ListPaneBoundAgainShowsNewRowsAndFilters(ByVal entity As String, ByVal filter As String)
         TestDatabase.UseFreshDatabase()
         Dim data As Reflection.Assembly = GetType(Database.AccessDb).Assembly
