@@ -343,23 +343,23 @@ Namespace Schema
             Me.m_ApplicantIDColumn.Caption = "Applicant"
             ' Defaults fill rows made by NewApplicantRow. The value-list AddApplicantRow sets
             ' every column, so they never show there.
-            Me.m_ApplicantIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_ApplicantIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_ApplicantIDColumn}
             m_Address1Column = New DataColumn("Address1", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address1Column)
             Me.m_Address1Column.AllowDBNull = True
             Me.m_Address1Column.Caption = "Address1"
-            Me.m_Address1Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address1Column.DefaultValue = String.Empty
             m_Address2Column = New DataColumn("Address2", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address2Column)
             Me.m_Address2Column.AllowDBNull = True
             Me.m_Address2Column.Caption = "Address2"
-            Me.m_Address2Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address2Column.DefaultValue = String.Empty
             m_Address3Column = New DataColumn("Address3", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address3Column)
             Me.m_Address3Column.AllowDBNull = True
             Me.m_Address3Column.Caption = "Address3"
-            Me.m_Address3Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address3Column.DefaultValue = String.Empty
             m_ApplicationDateColumn = New DataColumn("ApplicationDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ApplicationDateColumn)
             Me.m_ApplicationDateColumn.AllowDBNull = True
@@ -374,22 +374,22 @@ Namespace Schema
             MyBase.Columns.Add(m_CellPhoneColumn)
             Me.m_CellPhoneColumn.AllowDBNull = True
             Me.m_CellPhoneColumn.Caption = "Cell Phone"
-            Me.m_CellPhoneColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_CellPhoneColumn.DefaultValue = String.Empty
             m_CityColumn = New DataColumn("City", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_CityColumn)
             Me.m_CityColumn.AllowDBNull = True
             Me.m_CityColumn.Caption = "City"
-            Me.m_CityColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_CityColumn.DefaultValue = String.Empty
             m_CodeIDColumn = New DataColumn("CodeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_CodeIDColumn)
             Me.m_CodeIDColumn.AllowDBNull = True
             Me.m_CodeIDColumn.Caption = "Code"
-            Me.m_CodeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_CodeIDColumn.DefaultValue = 0
             m_CommentsColumn = New DataColumn("Comments", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_CommentsColumn)
             Me.m_CommentsColumn.AllowDBNull = True
             Me.m_CommentsColumn.Caption = "Comments"
-            Me.m_CommentsColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_CommentsColumn.DefaultValue = String.Empty
             m_DateHiredColumn = New DataColumn("DateHired", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateHiredColumn)
             Me.m_DateHiredColumn.AllowDBNull = True
@@ -404,42 +404,42 @@ Namespace Schema
             MyBase.Columns.Add(m_DegreesColumn)
             Me.m_DegreesColumn.AllowDBNull = True
             Me.m_DegreesColumn.Caption = "Degrees"
-            Me.m_DegreesColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_DegreesColumn.DefaultValue = String.Empty
             m_DistrictIDColumn = New DataColumn("DistrictID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DistrictIDColumn)
             Me.m_DistrictIDColumn.AllowDBNull = True
             Me.m_DistrictIDColumn.Caption = "District"
-            Me.m_DistrictIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_DistrictIDColumn.DefaultValue = 0
             m_EmailColumn = New DataColumn("Email", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EmailColumn)
             Me.m_EmailColumn.AllowDBNull = True
             Me.m_EmailColumn.Caption = "Email"
-            Me.m_EmailColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_EmailColumn.DefaultValue = String.Empty
             m_ExemptionsColumn = New DataColumn("Exemptions", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ExemptionsColumn)
             Me.m_ExemptionsColumn.AllowDBNull = True
             Me.m_ExemptionsColumn.Caption = "Exemptions"
-            Me.m_ExemptionsColumn.DefaultValue = CType(0, Integer)
+            Me.m_ExemptionsColumn.DefaultValue = 0
             m_FaxPhoneColumn = New DataColumn("FaxPhone", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_FaxPhoneColumn)
             Me.m_FaxPhoneColumn.AllowDBNull = True
             Me.m_FaxPhoneColumn.Caption = "Fax Phone"
-            Me.m_FaxPhoneColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_FaxPhoneColumn.DefaultValue = String.Empty
             m_FirstNameColumn = New DataColumn("FirstName", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_FirstNameColumn)
             Me.m_FirstNameColumn.AllowDBNull = True
             Me.m_FirstNameColumn.Caption = "First Name"
-            Me.m_FirstNameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_FirstNameColumn.DefaultValue = String.Empty
             m_GenderTypeIDColumn = New DataColumn("GenderTypeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_GenderTypeIDColumn)
             Me.m_GenderTypeIDColumn.AllowDBNull = True
             Me.m_GenderTypeIDColumn.Caption = "Gender Type"
-            Me.m_GenderTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_GenderTypeIDColumn.DefaultValue = 0
             m_HomePhoneColumn = New DataColumn("HomePhone", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_HomePhoneColumn)
             Me.m_HomePhoneColumn.AllowDBNull = True
             Me.m_HomePhoneColumn.Caption = "Home Phone"
-            Me.m_HomePhoneColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_HomePhoneColumn.DefaultValue = String.Empty
             m_IsMobileColumn = New DataColumn("IsMobile", GetType(Boolean), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_IsMobileColumn)
             Me.m_IsMobileColumn.AllowDBNull = True
@@ -449,42 +449,42 @@ Namespace Schema
             MyBase.Columns.Add(m_LanguagesColumn)
             Me.m_LanguagesColumn.AllowDBNull = True
             Me.m_LanguagesColumn.Caption = "Languages"
-            Me.m_LanguagesColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_LanguagesColumn.DefaultValue = String.Empty
             m_LastNameColumn = New DataColumn("LastName", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_LastNameColumn)
             Me.m_LastNameColumn.AllowDBNull = True
             Me.m_LastNameColumn.Caption = "Last Name"
-            Me.m_LastNameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_LastNameColumn.DefaultValue = String.Empty
             m_MiddleNameColumn = New DataColumn("MiddleName", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_MiddleNameColumn)
             Me.m_MiddleNameColumn.AllowDBNull = True
             Me.m_MiddleNameColumn.Caption = "Middle Name"
-            Me.m_MiddleNameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_MiddleNameColumn.DefaultValue = String.Empty
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
             m_OfficePhoneColumn = New DataColumn("OfficePhone", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_OfficePhoneColumn)
             Me.m_OfficePhoneColumn.AllowDBNull = True
             Me.m_OfficePhoneColumn.Caption = "Office Phone"
-            Me.m_OfficePhoneColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_OfficePhoneColumn.DefaultValue = String.Empty
             m_ReferenceIDColumn = New DataColumn("ReferenceID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ReferenceIDColumn)
             Me.m_ReferenceIDColumn.AllowDBNull = True
             Me.m_ReferenceIDColumn.Caption = "Reference"
-            Me.m_ReferenceIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_ReferenceIDColumn.DefaultValue = 0
             m_TaxNumberColumn = New DataColumn("TaxNumber", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_TaxNumberColumn)
             Me.m_TaxNumberColumn.AllowDBNull = True
             Me.m_TaxNumberColumn.Caption = "Tax Number"
-            Me.m_TaxNumberColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_TaxNumberColumn.DefaultValue = String.Empty
             m_VeteranTypeIDColumn = New DataColumn("VeteranTypeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_VeteranTypeIDColumn)
             Me.m_VeteranTypeIDColumn.AllowDBNull = True
             Me.m_VeteranTypeIDColumn.Caption = "Veteran Type"
-            Me.m_VeteranTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_VeteranTypeIDColumn.DefaultValue = 0
             m_WagesColumn = New DataColumn("Wages", GetType(Double), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_WagesColumn)
             Me.m_WagesColumn.AllowDBNull = True
@@ -494,7 +494,7 @@ Namespace Schema
             MyBase.Columns.Add(m_ZipColumn)
             Me.m_ZipColumn.AllowDBNull = True
             Me.m_ZipColumn.Caption = "Zip"
-            Me.m_ZipColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_ZipColumn.DefaultValue = String.Empty
         End Sub 'InitClass
 
         Public Function NewApplicantRow() As ApplicantRow

@@ -135,13 +135,13 @@ Namespace Schema
             Me.m_ApplicationIDColumn.Caption = "Application"
             ' Defaults fill rows made by NewApplicationRow. The value-list AddApplicationRow sets
             ' every column, so they never show there.
-            Me.m_ApplicationIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_ApplicationIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_ApplicationIDColumn}
             m_ApplicantIDColumn = New DataColumn("ApplicantID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ApplicantIDColumn)
             Me.m_ApplicantIDColumn.AllowDBNull = True
             Me.m_ApplicantIDColumn.Caption = "Applicant"
-            Me.m_ApplicantIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_ApplicantIDColumn.DefaultValue = 0
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
             Me.m_DateStampColumn.AllowDBNull = True
@@ -151,12 +151,12 @@ Namespace Schema
             MyBase.Columns.Add(m_DepartmentIDColumn)
             Me.m_DepartmentIDColumn.AllowDBNull = True
             Me.m_DepartmentIDColumn.Caption = "Department"
-            Me.m_DepartmentIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_DepartmentIDColumn.DefaultValue = 0
             m_PositionIDColumn = New DataColumn("PositionID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_PositionIDColumn)
             Me.m_PositionIDColumn.AllowDBNull = True
             Me.m_PositionIDColumn.Caption = "Position"
-            Me.m_PositionIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_PositionIDColumn.DefaultValue = 0
         End Sub 'InitClass
 
         Public Function NewApplicationRow() As ApplicationRow

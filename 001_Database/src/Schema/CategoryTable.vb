@@ -161,44 +161,44 @@ Public Class CategoryTable
         ' DBNull.
         Me.m_CategoryIDColumn.AllowDBNull = True
         Me.m_CategoryIDColumn.Caption = "Category"
-        Me.m_CategoryIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_CategoryIDColumn.DefaultValue = 0
         Me.PrimaryKey = New DataColumn() {Me.m_CategoryIDColumn}
 
         Me.m_AcronymColumn = New DataColumn("Acronym", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_AcronymColumn)
         Me.m_AcronymColumn.AllowDBNull = True
         Me.m_AcronymColumn.Caption = "Acronym"
-        Me.m_AcronymColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_AcronymColumn.DefaultValue = String.Empty
 
         Me.m_CategoryTypeIDColumn = New DataColumn("CategoryTypeID", GetType(Int32), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_CategoryTypeIDColumn)
         Me.m_CategoryTypeIDColumn.AllowDBNull = True
         Me.m_CategoryTypeIDColumn.Caption = "Category Type"
-        Me.m_CategoryTypeIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_CategoryTypeIDColumn.DefaultValue = 0
 
         Me.m_DescriptionColumn = New DataColumn("Description", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_DescriptionColumn)
         Me.m_DescriptionColumn.AllowDBNull = True
         Me.m_DescriptionColumn.Caption = "Description"
-        Me.m_DescriptionColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_DescriptionColumn.DefaultValue = String.Empty
 
         Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_NameColumn)
         Me.m_NameColumn.AllowDBNull = True
         Me.m_NameColumn.Caption = "Name"
-        Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_NameColumn.DefaultValue = String.Empty
 
         Me.m_ParentIDColumn = New DataColumn("ParentID", GetType(Int32), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_ParentIDColumn)
         Me.m_ParentIDColumn.AllowDBNull = True
         Me.m_ParentIDColumn.Caption = "Parent"
-        Me.m_ParentIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_ParentIDColumn.DefaultValue = 0
 
         Me.m_SequenceColumn = New DataColumn("Sequence", GetType(Int32), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_SequenceColumn)
         Me.m_SequenceColumn.AllowDBNull = True
         Me.m_SequenceColumn.Caption = "Sequence"
-        Me.m_SequenceColumn.DefaultValue = CType(0, Int32)
+        Me.m_SequenceColumn.DefaultValue = 0
     End Sub
 
     Public Function NewCategoryRow() As CategoryRow

@@ -107,7 +107,7 @@ Public Class CategoryTypeTable
         Me.Columns.Add(Me.m_CategoryTypeIDColumn)
         Me.m_CategoryTypeIDColumn.AllowDBNull = True
         Me.m_CategoryTypeIDColumn.Caption = "Category Type"
-        Me.m_CategoryTypeIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_CategoryTypeIDColumn.DefaultValue = 0
         Me.PrimaryKey = New DataColumn() {Me.m_CategoryTypeIDColumn}
 
         Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
@@ -115,7 +115,7 @@ Public Class CategoryTypeTable
         ' Nulls are allowed, but a new row starts with the default rather than DBNull.
         Me.m_NameColumn.AllowDBNull = True
         Me.m_NameColumn.Caption = "Name"
-        Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_NameColumn.DefaultValue = String.Empty
     End Sub
 
     Public Function NewCategoryTypeRow() As CategoryTypeRow

@@ -127,7 +127,7 @@ Public Class CityTable
         Me.Columns.Add(Me.m_CityIDColumn)
         Me.m_CityIDColumn.AllowDBNull = True
         Me.m_CityIDColumn.Caption = "City"
-        Me.m_CityIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_CityIDColumn.DefaultValue = 0
         Me.PrimaryKey = New DataColumn() {Me.m_CityIDColumn}
 
         Me.m_IsActiveColumn = New DataColumn("IsActive", GetType(Boolean), Nothing, System.Data.MappingType.Element)
@@ -142,14 +142,14 @@ Public Class CityTable
         Me.Columns.Add(Me.m_NameColumn)
         Me.m_NameColumn.AllowDBNull = True
         Me.m_NameColumn.Caption = "Name"
-        Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_NameColumn.DefaultValue = String.Empty
 
         ' Stored as text, so a value such as "007" keeps its leading zeros.
         Me.m_NumberColumn = New DataColumn("Number", GetType(String), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_NumberColumn)
         Me.m_NumberColumn.AllowDBNull = True
         Me.m_NumberColumn.Caption = "Number"
-        Me.m_NumberColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_NumberColumn.DefaultValue = String.Empty
 
         Me.m_TaxColumn = New DataColumn("Tax", GetType(Double), Nothing, System.Data.MappingType.Element)
         Me.Columns.Add(Me.m_TaxColumn)
@@ -157,7 +157,7 @@ Public Class CityTable
         Me.m_TaxColumn.Caption = "Tax"
         ' The Int32 zero is converted to the column's Double type, so new rows start with a tax of
         ' 0.
-        Me.m_TaxColumn.DefaultValue = CType(0, Int32)
+        Me.m_TaxColumn.DefaultValue = 0
     End Sub
 
     Public Function NewCityRow() As CityRow

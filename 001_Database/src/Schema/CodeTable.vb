@@ -106,7 +106,7 @@ Public Class CodeTable
         Me.Columns.Add(Me.m_CodeIDColumn)
         Me.m_CodeIDColumn.AllowDBNull = True
         Me.m_CodeIDColumn.Caption = "Code"
-        Me.m_CodeIDColumn.DefaultValue = CType(0, Int32)
+        Me.m_CodeIDColumn.DefaultValue = 0
         Me.PrimaryKey = New DataColumn() {Me.m_CodeIDColumn}
 
         Me.m_NameColumn = New DataColumn("Name", GetType(String), Nothing, System.Data.MappingType.Element)
@@ -114,7 +114,7 @@ Public Class CodeTable
         ' Nulls are allowed, but a new row starts with the default rather than DBNull.
         Me.m_NameColumn.AllowDBNull = True
         Me.m_NameColumn.Caption = "Name"
-        Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+        Me.m_NameColumn.DefaultValue = String.Empty
     End Sub
 
     Public Function NewCodeRow() As CodeRow

@@ -509,23 +509,23 @@ Public Class EmployeeTable
         MyBase.Columns.Add(m_EmployeeIDColumn)
         m_EmployeeIDColumn.AllowDBNull = True
         m_EmployeeIDColumn.Caption = "Employee"
-        m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+        m_EmployeeIDColumn.DefaultValue = 0
         MyBase.PrimaryKey = New DataColumn() {m_EmployeeIDColumn}
         m_Address1Column = New DataColumn("Address1", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Address1Column)
         m_Address1Column.AllowDBNull = True
         m_Address1Column.Caption = "Address1"
-        m_Address1Column.DefaultValue = CType(String.Empty, String)
+        m_Address1Column.DefaultValue = String.Empty
         m_Address2Column = New DataColumn("Address2", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Address2Column)
         m_Address2Column.AllowDBNull = True
         m_Address2Column.Caption = "Address2"
-        m_Address2Column.DefaultValue = CType(String.Empty, String)
+        m_Address2Column.DefaultValue = String.Empty
         m_Address3Column = New DataColumn("Address3", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Address3Column)
         m_Address3Column.AllowDBNull = True
         m_Address3Column.Caption = "Address3"
-        m_Address3Column.DefaultValue = CType(String.Empty, String)
+        m_Address3Column.DefaultValue = String.Empty
         ' The default is the value of DateTime.Now when the table is built. Every row created
         ' later gets that same instant, not the time the row was made. The other date columns
         ' follow the same rule.
@@ -533,218 +533,218 @@ Public Class EmployeeTable
         MyBase.Columns.Add(m_BirthDateColumn)
         m_BirthDateColumn.AllowDBNull = True
         m_BirthDateColumn.Caption = "Birth Date"
-        m_BirthDateColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_BirthDateColumn.DefaultValue = System.DateTime.Now
         m_BonusPercentColumn = New DataColumn("BonusPercent", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_BonusPercentColumn)
         m_BonusPercentColumn.AllowDBNull = True
         m_BonusPercentColumn.Caption = "Bonus Percent"
-        m_BonusPercentColumn.DefaultValue = CType(0, Integer)
+        m_BonusPercentColumn.DefaultValue = 0
         m_CellPhoneColumn = New DataColumn("CellPhone", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_CellPhoneColumn)
         m_CellPhoneColumn.AllowDBNull = True
         m_CellPhoneColumn.Caption = "Cell Phone"
-        m_CellPhoneColumn.DefaultValue = CType(String.Empty, String)
+        m_CellPhoneColumn.DefaultValue = String.Empty
         m_CityIDColumn = New DataColumn("CityID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_CityIDColumn)
         m_CityIDColumn.AllowDBNull = True
         m_CityIDColumn.Caption = "City"
-        m_CityIDColumn.DefaultValue = CType(0, Integer)
+        m_CityIDColumn.DefaultValue = 0
         m_CodeIDColumn = New DataColumn("CodeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_CodeIDColumn)
         m_CodeIDColumn.AllowDBNull = True
         m_CodeIDColumn.Caption = "Code"
-        m_CodeIDColumn.DefaultValue = CType(0, Integer)
+        m_CodeIDColumn.DefaultValue = 0
         m_CommentsColumn = New DataColumn("Comments", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_CommentsColumn)
         m_CommentsColumn.AllowDBNull = True
         m_CommentsColumn.Caption = "Comments"
-        m_CommentsColumn.DefaultValue = CType(String.Empty, String)
+        m_CommentsColumn.DefaultValue = String.Empty
         ' Like BirthDate, the stamp defaults to the table's construction time, so a row not given
         ' a stamp shows when the table was built.
         m_DateStampColumn = New DataColumn("DateStamp", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_DateStampColumn)
         m_DateStampColumn.AllowDBNull = True
         m_DateStampColumn.Caption = "Date Stamp"
-        m_DateStampColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_DateStampColumn.DefaultValue = System.DateTime.Now
         m_DegreesColumn = New DataColumn("Degrees", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_DegreesColumn)
         m_DegreesColumn.AllowDBNull = True
         m_DegreesColumn.Caption = "Degrees"
-        m_DegreesColumn.DefaultValue = CType(String.Empty, String)
+        m_DegreesColumn.DefaultValue = String.Empty
         m_DepartmentIDColumn = New DataColumn("DepartmentID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_DepartmentIDColumn)
         m_DepartmentIDColumn.AllowDBNull = True
         m_DepartmentIDColumn.Caption = "Department"
-        m_DepartmentIDColumn.DefaultValue = CType(0, Integer)
+        m_DepartmentIDColumn.DefaultValue = 0
         m_DistrictIDColumn = New DataColumn("DistrictID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_DistrictIDColumn)
         m_DistrictIDColumn.AllowDBNull = True
         m_DistrictIDColumn.Caption = "District"
-        m_DistrictIDColumn.DefaultValue = CType(0, Integer)
+        m_DistrictIDColumn.DefaultValue = 0
         m_Email1Column = New DataColumn("Email1", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Email1Column)
         m_Email1Column.AllowDBNull = True
         m_Email1Column.Caption = "Email1"
-        m_Email1Column.DefaultValue = CType(String.Empty, String)
+        m_Email1Column.DefaultValue = String.Empty
         m_Email2Column = New DataColumn("Email2", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_Email2Column)
         m_Email2Column.AllowDBNull = True
         m_Email2Column.Caption = "Email2"
-        m_Email2Column.DefaultValue = CType(String.Empty, String)
+        m_Email2Column.DefaultValue = String.Empty
         m_ExemptionsColumn = New DataColumn("Exemptions", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_ExemptionsColumn)
         m_ExemptionsColumn.AllowDBNull = True
         m_ExemptionsColumn.Caption = "Exemptions"
-        m_ExemptionsColumn.DefaultValue = CType(0, Integer)
+        m_ExemptionsColumn.DefaultValue = 0
         m_FaxPhoneColumn = New DataColumn("FaxPhone", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_FaxPhoneColumn)
         m_FaxPhoneColumn.AllowDBNull = True
         m_FaxPhoneColumn.Caption = "Fax Phone"
-        m_FaxPhoneColumn.DefaultValue = CType(String.Empty, String)
+        m_FaxPhoneColumn.DefaultValue = String.Empty
         m_FirstNameColumn = New DataColumn("FirstName", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_FirstNameColumn)
         m_FirstNameColumn.AllowDBNull = True
         m_FirstNameColumn.Caption = "First Name"
-        m_FirstNameColumn.DefaultValue = CType(String.Empty, String)
+        m_FirstNameColumn.DefaultValue = String.Empty
         m_GenderTypeIDColumn = New DataColumn("GenderTypeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_GenderTypeIDColumn)
         m_GenderTypeIDColumn.AllowDBNull = True
         m_GenderTypeIDColumn.Caption = "Gender Type"
-        m_GenderTypeIDColumn.DefaultValue = CType(0, Integer)
+        m_GenderTypeIDColumn.DefaultValue = 0
         m_HireDateColumn = New DataColumn("HireDate", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_HireDateColumn)
         m_HireDateColumn.AllowDBNull = True
         m_HireDateColumn.Caption = "Hire Date"
-        m_HireDateColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_HireDateColumn.DefaultValue = System.DateTime.Now
         m_HomePhoneColumn = New DataColumn("HomePhone", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_HomePhoneColumn)
         m_HomePhoneColumn.AllowDBNull = True
         m_HomePhoneColumn.Caption = "Home Phone"
-        m_HomePhoneColumn.DefaultValue = CType(String.Empty, String)
+        m_HomePhoneColumn.DefaultValue = String.Empty
         ' The default is the string "False". The Boolean column converts it to its own type, so
         ' new rows hold False.
         m_IsHourlyColumn = New DataColumn("IsHourly", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_IsHourlyColumn)
         m_IsHourlyColumn.AllowDBNull = True
         m_IsHourlyColumn.Caption = "Is Hourly"
-        m_IsHourlyColumn.DefaultValue = CType(Boolean.FalseString, String)
+        m_IsHourlyColumn.DefaultValue = Boolean.FalseString
         ' Same conversion as IsHourly: the default string "False" becomes the Boolean False.
         m_IsRehirableColumn = New DataColumn("IsRehirable", GetType(System.Boolean), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_IsRehirableColumn)
         m_IsRehirableColumn.AllowDBNull = True
         m_IsRehirableColumn.Caption = "Is Rehirable"
-        m_IsRehirableColumn.DefaultValue = CType(Boolean.FalseString, String)
+        m_IsRehirableColumn.DefaultValue = Boolean.FalseString
         m_LaborerIDColumn = New DataColumn("LaborerID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_LaborerIDColumn)
         m_LaborerIDColumn.AllowDBNull = True
         m_LaborerIDColumn.Caption = "Laborer"
-        m_LaborerIDColumn.DefaultValue = CType(0, Integer)
+        m_LaborerIDColumn.DefaultValue = 0
         m_LanguagesColumn = New DataColumn("Languages", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_LanguagesColumn)
         m_LanguagesColumn.AllowDBNull = True
         m_LanguagesColumn.Caption = "Languages"
-        m_LanguagesColumn.DefaultValue = CType(String.Empty, String)
+        m_LanguagesColumn.DefaultValue = String.Empty
         m_LastNameColumn = New DataColumn("LastName", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_LastNameColumn)
         m_LastNameColumn.AllowDBNull = True
         m_LastNameColumn.Caption = "Last Name"
-        m_LastNameColumn.DefaultValue = CType(String.Empty, String)
+        m_LastNameColumn.DefaultValue = String.Empty
         m_LocationIDColumn = New DataColumn("LocationID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_LocationIDColumn)
         m_LocationIDColumn.AllowDBNull = True
         m_LocationIDColumn.Caption = "Location"
-        m_LocationIDColumn.DefaultValue = CType(0, Integer)
+        m_LocationIDColumn.DefaultValue = 0
         m_MiddleNameColumn = New DataColumn("MiddleName", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_MiddleNameColumn)
         m_MiddleNameColumn.AllowDBNull = True
         m_MiddleNameColumn.Caption = "Middle Name"
-        m_MiddleNameColumn.DefaultValue = CType(String.Empty, String)
+        m_MiddleNameColumn.DefaultValue = String.Empty
         m_MobilityTypeIDColumn = New DataColumn("MobilityTypeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_MobilityTypeIDColumn)
         m_MobilityTypeIDColumn.AllowDBNull = True
         m_MobilityTypeIDColumn.Caption = "Mobility Type"
-        m_MobilityTypeIDColumn.DefaultValue = CType(0, Integer)
+        m_MobilityTypeIDColumn.DefaultValue = 0
         m_NameColumn = New DataColumn("Name", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_NameColumn)
         m_NameColumn.AllowDBNull = True
         m_NameColumn.Caption = "Name"
-        m_NameColumn.DefaultValue = CType(String.Empty, String)
+        m_NameColumn.DefaultValue = String.Empty
         m_NumberColumn = New DataColumn("Number", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_NumberColumn)
         m_NumberColumn.AllowDBNull = True
         m_NumberColumn.Caption = "Number"
-        m_NumberColumn.DefaultValue = CType(String.Empty, String)
+        m_NumberColumn.DefaultValue = String.Empty
         m_OfficePhoneColumn = New DataColumn("OfficePhone", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_OfficePhoneColumn)
         m_OfficePhoneColumn.AllowDBNull = True
         m_OfficePhoneColumn.Caption = "Office Phone"
-        m_OfficePhoneColumn.DefaultValue = CType(String.Empty, String)
+        m_OfficePhoneColumn.DefaultValue = String.Empty
         m_PlanIDColumn = New DataColumn("PlanID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_PlanIDColumn)
         m_PlanIDColumn.AllowDBNull = True
         m_PlanIDColumn.Caption = "Plan"
-        m_PlanIDColumn.DefaultValue = CType(0, Integer)
+        m_PlanIDColumn.DefaultValue = 0
         m_PositionDateColumn = New DataColumn("PositionDate", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_PositionDateColumn)
         m_PositionDateColumn.AllowDBNull = True
         m_PositionDateColumn.Caption = "Position Date"
-        m_PositionDateColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_PositionDateColumn.DefaultValue = System.DateTime.Now
         m_PositionIDColumn = New DataColumn("PositionID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_PositionIDColumn)
         m_PositionIDColumn.AllowDBNull = True
         m_PositionIDColumn.Caption = "Position"
-        m_PositionIDColumn.DefaultValue = CType(0, Integer)
+        m_PositionIDColumn.DefaultValue = 0
         m_ReferenceIDColumn = New DataColumn("ReferenceID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_ReferenceIDColumn)
         m_ReferenceIDColumn.AllowDBNull = True
         m_ReferenceIDColumn.Caption = "Reference"
-        m_ReferenceIDColumn.DefaultValue = CType(0, Integer)
+        m_ReferenceIDColumn.DefaultValue = 0
         m_ReviewDateColumn = New DataColumn("ReviewDate", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_ReviewDateColumn)
         m_ReviewDateColumn.AllowDBNull = True
         m_ReviewDateColumn.Caption = "Review Date"
-        m_ReviewDateColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_ReviewDateColumn.DefaultValue = System.DateTime.Now
         ' The Integer default 0 is converted to the column's Double type, giving 0.0.
         m_SalaryColumn = New DataColumn("Salary", GetType(System.Double), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_SalaryColumn)
         m_SalaryColumn.AllowDBNull = True
         m_SalaryColumn.Caption = "Salary"
-        m_SalaryColumn.DefaultValue = CType(0, Integer)
+        m_SalaryColumn.DefaultValue = 0
         m_SeparationDateColumn = New DataColumn("SeparationDate", GetType(System.DateTime), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_SeparationDateColumn)
         m_SeparationDateColumn.AllowDBNull = True
         m_SeparationDateColumn.Caption = "Separation Date"
-        m_SeparationDateColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_SeparationDateColumn.DefaultValue = System.DateTime.Now
         m_StatusIDColumn = New DataColumn("StatusID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_StatusIDColumn)
         m_StatusIDColumn.AllowDBNull = True
         m_StatusIDColumn.Caption = "Status"
-        m_StatusIDColumn.DefaultValue = CType(0, Integer)
+        m_StatusIDColumn.DefaultValue = 0
         m_SupervisorEmployeeIDColumn = New DataColumn("SupervisorEmployeeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_SupervisorEmployeeIDColumn)
         m_SupervisorEmployeeIDColumn.AllowDBNull = True
         m_SupervisorEmployeeIDColumn.Caption = "Supervisor Employee"
-        m_SupervisorEmployeeIDColumn.DefaultValue = CType(0, Integer)
+        m_SupervisorEmployeeIDColumn.DefaultValue = 0
         m_TaxNumberColumn = New DataColumn("TaxNumber", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_TaxNumberColumn)
         m_TaxNumberColumn.AllowDBNull = True
         m_TaxNumberColumn.Caption = "Tax Number"
-        m_TaxNumberColumn.DefaultValue = CType(String.Empty, String)
+        m_TaxNumberColumn.DefaultValue = String.Empty
         m_VeteranTypeIDColumn = New DataColumn("VeteranTypeID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_VeteranTypeIDColumn)
         m_VeteranTypeIDColumn.AllowDBNull = True
         m_VeteranTypeIDColumn.Caption = "Veteran Type"
-        m_VeteranTypeIDColumn.DefaultValue = CType(0, Integer)
+        m_VeteranTypeIDColumn.DefaultValue = 0
         m_W4StatusIDColumn = New DataColumn("W4StatusID", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_W4StatusIDColumn)
         m_W4StatusIDColumn.AllowDBNull = True
         m_W4StatusIDColumn.Caption = "W4 Status"
-        m_W4StatusIDColumn.DefaultValue = CType(0, Integer)
+        m_W4StatusIDColumn.DefaultValue = 0
         m_ZipCodeColumn = New DataColumn("ZipCode", GetType(System.String), Nothing, System.Data.MappingType.Element)
         MyBase.Columns.Add(m_ZipCodeColumn)
         m_ZipCodeColumn.AllowDBNull = True
         m_ZipCodeColumn.Caption = "Zip Code"
-        m_ZipCodeColumn.DefaultValue = CType(String.Empty, String)
+        m_ZipCodeColumn.DefaultValue = String.Empty
     End Sub
 
     ''' <summary>
@@ -752,7 +752,7 @@ Public Class EmployeeTable
     ''' to AddEmployeeRow.
     ''' </summary>
     Public Function NewEmployeeRow() As EmployeeRow
-        m_DateStampColumn.DefaultValue = CType(System.DateTime.Now, Date)
+        m_DateStampColumn.DefaultValue = System.DateTime.Now
         Return CType(Me.NewRow(), EmployeeRow)
     End Function
 

@@ -114,13 +114,13 @@ Namespace Schema
             Me.m_GenderTypeIDColumn.Caption = "Gender Type"
             ' Defaults fill rows made by NewGenderTypeRow. The value-list AddGenderTypeRow sets
             ' every column, so they never show there.
-            Me.m_GenderTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_GenderTypeIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_GenderTypeIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
         End Sub 'InitClass
 
         Public Function NewGenderTypeRow() As GenderTypeRow

@@ -158,7 +158,7 @@ Namespace Schema
             ' AllowDBNull is True, so GrantID may hold DBNull like every other column here.
             Me.m_GrantIDColumn.AllowDBNull = True
             Me.m_GrantIDColumn.Caption = "Grant"
-            Me.m_GrantIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_GrantIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_GrantIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
@@ -166,44 +166,44 @@ Namespace Schema
             Me.m_DateStampColumn.Caption = "Date Stamp"
             ' NewGrantRow reads DateTime.Now again, so a new row defaults to when it was made.
             ' EligibilityDate below keeps the moment the table was built.
-            Me.m_DateStampColumn.DefaultValue = CType(DateTime.Now, DateTime)
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             m_EligibilityDateColumn = New DataColumn("EligibilityDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EligibilityDateColumn)
             Me.m_EligibilityDateColumn.AllowDBNull = True
             Me.m_EligibilityDateColumn.Caption = "Eligibility Date"
-            Me.m_EligibilityDateColumn.DefaultValue = CType(DateTime.Now, DateTime)
+            Me.m_EligibilityDateColumn.DefaultValue = DateTime.Now
             m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EmployeeIDColumn)
             Me.m_EmployeeIDColumn.AllowDBNull = True
             Me.m_EmployeeIDColumn.Caption = "Employee"
-            Me.m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_EmployeeIDColumn.DefaultValue = 0
             m_IsEnrolledColumn = New DataColumn("IsEnrolled", GetType(Boolean), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_IsEnrolledColumn)
             Me.m_IsEnrolledColumn.AllowDBNull = True
             Me.m_IsEnrolledColumn.Caption = "Is Enrolled"
             ' The string "False" is converted to the column's Boolean type when set, so new rows
             ' start not enrolled.
-            Me.m_IsEnrolledColumn.DefaultValue = CType(Boolean.FalseString, String)
+            Me.m_IsEnrolledColumn.DefaultValue = Boolean.FalseString
             m_NotesColumn = New DataColumn("Notes", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NotesColumn)
             Me.m_NotesColumn.AllowDBNull = True
             Me.m_NotesColumn.Caption = "Notes"
-            Me.m_NotesColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NotesColumn.DefaultValue = String.Empty
             m_NumberColumn = New DataColumn("Number", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NumberColumn)
             Me.m_NumberColumn.AllowDBNull = True
             Me.m_NumberColumn.Caption = "Number"
-            Me.m_NumberColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NumberColumn.DefaultValue = String.Empty
             m_ValueColumn = New DataColumn("Value", GetType(Double), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ValueColumn)
             Me.m_ValueColumn.AllowDBNull = True
             Me.m_ValueColumn.Caption = "Value"
             ' The Integer 0 is stored as the Double 0.0 to match the column type.
-            Me.m_ValueColumn.DefaultValue = CType(0, Integer)
+            Me.m_ValueColumn.DefaultValue = 0
         End Sub 'InitClass
 
         Public Function NewGrantRow() As GrantRow
-            Me.m_DateStampColumn.DefaultValue = CType(DateTime.Now, DateTime)
+            Me.m_DateStampColumn.DefaultValue = DateTime.Now
             Return CType(Me.NewRow(), GrantRow)
         End Function 'NewGrantRow
 

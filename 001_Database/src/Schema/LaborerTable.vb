@@ -107,13 +107,13 @@ Namespace Schema
             MyBase.Columns.Add(m_LaborerIDColumn)
             Me.m_LaborerIDColumn.AllowDBNull = True
             Me.m_LaborerIDColumn.Caption = "Laborer"
-            Me.m_LaborerIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_LaborerIDColumn.DefaultValue = 0
             MyBase.PrimaryKey = New DataColumn() {m_LaborerIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
         End Sub 'InitClass
 
         Public Function NewLaborerRow() As LaborerRow

@@ -218,75 +218,75 @@ Namespace Schema
             ' DBNull.
             Me.m_LocationIDColumn.AllowDBNull = True
             Me.m_LocationIDColumn.Caption = "Location"
-            Me.m_LocationIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_LocationIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_LocationIDColumn}
             m_Address1Column = New DataColumn("Address1", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address1Column)
             Me.m_Address1Column.AllowDBNull = True
             Me.m_Address1Column.Caption = "Address1"
-            Me.m_Address1Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address1Column.DefaultValue = String.Empty
             m_Address2Column = New DataColumn("Address2", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address2Column)
             Me.m_Address2Column.AllowDBNull = True
             Me.m_Address2Column.Caption = "Address2"
-            Me.m_Address2Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address2Column.DefaultValue = String.Empty
             m_Address3Column = New DataColumn("Address3", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Address3Column)
             Me.m_Address3Column.AllowDBNull = True
             Me.m_Address3Column.Caption = "Address3"
-            Me.m_Address3Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Address3Column.DefaultValue = String.Empty
             m_CompanyIDColumn = New DataColumn("CompanyID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_CompanyIDColumn)
             Me.m_CompanyIDColumn.AllowDBNull = True
             Me.m_CompanyIDColumn.Caption = "Company"
             ' CompanyID and CountryID default to 0 on rows from NewLocationRow. The value-list
             ' AddLocationRow replaces these defaults with whatever it is passed.
-            Me.m_CompanyIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_CompanyIDColumn.DefaultValue = 0
             m_CountryIDColumn = New DataColumn("CountryID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_CountryIDColumn)
             Me.m_CountryIDColumn.AllowDBNull = True
             Me.m_CountryIDColumn.Caption = "Country"
-            Me.m_CountryIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_CountryIDColumn.DefaultValue = 0
             m_FaxNumberColumn = New DataColumn("FaxNumber", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_FaxNumberColumn)
             Me.m_FaxNumberColumn.AllowDBNull = True
             Me.m_FaxNumberColumn.Caption = "Fax Number"
-            Me.m_FaxNumberColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_FaxNumberColumn.DefaultValue = String.Empty
             m_LocalityColumn = New DataColumn("Locality", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_LocalityColumn)
             Me.m_LocalityColumn.AllowDBNull = True
             Me.m_LocalityColumn.Caption = "Locality"
-            Me.m_LocalityColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_LocalityColumn.DefaultValue = String.Empty
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
             m_Phone1Column = New DataColumn("Phone1", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Phone1Column)
             Me.m_Phone1Column.AllowDBNull = True
             Me.m_Phone1Column.Caption = "Phone1"
-            Me.m_Phone1Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Phone1Column.DefaultValue = String.Empty
             m_Phone2Column = New DataColumn("Phone2", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_Phone2Column)
             Me.m_Phone2Column.AllowDBNull = True
             Me.m_Phone2Column.Caption = "Phone2"
-            Me.m_Phone2Column.DefaultValue = CType(String.Empty, String)
+            Me.m_Phone2Column.DefaultValue = String.Empty
             m_PostalCodeColumn = New DataColumn("PostalCode", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_PostalCodeColumn)
             Me.m_PostalCodeColumn.AllowDBNull = True
             Me.m_PostalCodeColumn.Caption = "Postal Code"
-            Me.m_PostalCodeColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_PostalCodeColumn.DefaultValue = String.Empty
             m_ShortNameColumn = New DataColumn("ShortName", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ShortNameColumn)
             Me.m_ShortNameColumn.AllowDBNull = True
             Me.m_ShortNameColumn.Caption = "Short Name"
-            Me.m_ShortNameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_ShortNameColumn.DefaultValue = String.Empty
             m_TerritoryColumn = New DataColumn("Territory", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_TerritoryColumn)
             Me.m_TerritoryColumn.AllowDBNull = True
             Me.m_TerritoryColumn.Caption = "Territory"
-            Me.m_TerritoryColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_TerritoryColumn.DefaultValue = String.Empty
         End Sub 'InitClass
 
         Public Function NewLocationRow() As LocationRow

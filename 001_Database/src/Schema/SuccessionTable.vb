@@ -167,7 +167,7 @@ Namespace Schema
             Me.m_SuccessionIDColumn.Caption = "Succession"
             ' Defaults fill rows made by NewSuccessionRow. The value-list AddSuccessionRow sets
             ' every column, so they never show there.
-            Me.m_SuccessionIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_SuccessionIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_SuccessionIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
@@ -178,7 +178,7 @@ Namespace Schema
             MyBase.Columns.Add(m_DepartmentIDColumn)
             Me.m_DepartmentIDColumn.AllowDBNull = True
             Me.m_DepartmentIDColumn.Caption = "Department"
-            Me.m_DepartmentIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_DepartmentIDColumn.DefaultValue = 0
             m_EligibilityDateColumn = New DataColumn("EligibilityDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EligibilityDateColumn)
             Me.m_EligibilityDateColumn.AllowDBNull = True
@@ -188,27 +188,27 @@ Namespace Schema
             MyBase.Columns.Add(m_EmployeeIDColumn)
             Me.m_EmployeeIDColumn.AllowDBNull = True
             Me.m_EmployeeIDColumn.Caption = "Employee"
-            Me.m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_EmployeeIDColumn.DefaultValue = 0
             m_LocationIDColumn = New DataColumn("LocationID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_LocationIDColumn)
             Me.m_LocationIDColumn.AllowDBNull = True
             Me.m_LocationIDColumn.Caption = "Location"
-            Me.m_LocationIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_LocationIDColumn.DefaultValue = 0
             m_PositionIDColumn = New DataColumn("PositionID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_PositionIDColumn)
             Me.m_PositionIDColumn.AllowDBNull = True
             Me.m_PositionIDColumn.Caption = "Position"
-            Me.m_PositionIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_PositionIDColumn.DefaultValue = 0
             m_ProbabilityColumn = New DataColumn("Probability", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ProbabilityColumn)
             Me.m_ProbabilityColumn.AllowDBNull = True
             Me.m_ProbabilityColumn.Caption = "Probability"
-            Me.m_ProbabilityColumn.DefaultValue = CType(0, Integer)
+            Me.m_ProbabilityColumn.DefaultValue = 0
             m_RiskColumn = New DataColumn("Risk", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_RiskColumn)
             Me.m_RiskColumn.AllowDBNull = True
             Me.m_RiskColumn.Caption = "Risk"
-            Me.m_RiskColumn.DefaultValue = CType(0, Integer)
+            Me.m_RiskColumn.DefaultValue = 0
         End Sub 'InitClass
 
         Public Function NewSuccessionRow() As SuccessionRow

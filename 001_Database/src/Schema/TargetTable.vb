@@ -151,7 +151,7 @@ Namespace Schema
             Me.m_TargetIDColumn.Caption = "Target"
             ' Defaults fill rows made by NewTargetRow. The value-list AddTargetRow sets
             ' every column, so they never show there.
-            Me.m_TargetIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_TargetIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_TargetIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
@@ -162,7 +162,7 @@ Namespace Schema
             MyBase.Columns.Add(m_EmployeeIDColumn)
             Me.m_EmployeeIDColumn.AllowDBNull = True
             Me.m_EmployeeIDColumn.Caption = "Employee"
-            Me.m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_EmployeeIDColumn.DefaultValue = 0
             m_IsEligibleColumn = New DataColumn("IsEligible", GetType(Boolean), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_IsEligibleColumn)
             Me.m_IsEligibleColumn.AllowDBNull = True
@@ -172,17 +172,17 @@ Namespace Schema
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
             m_ValueColumn = New DataColumn("Value", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ValueColumn)
             Me.m_ValueColumn.AllowDBNull = True
             Me.m_ValueColumn.Caption = "Value"
-            Me.m_ValueColumn.DefaultValue = CType(0, Integer)
+            Me.m_ValueColumn.DefaultValue = 0
             m_YearColumn = New DataColumn("Year", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_YearColumn)
             Me.m_YearColumn.AllowDBNull = True
             Me.m_YearColumn.Caption = "Year"
-            Me.m_YearColumn.DefaultValue = CType(0, Integer)
+            Me.m_YearColumn.DefaultValue = 0
         End Sub 'InitClass
 
         Public Function NewTargetRow() As TargetRow

@@ -143,7 +143,7 @@ Namespace Schema
             Me.m_UserIDColumn.Caption = "User"
             ' Defaults fill rows made by NewUserRow. The value-list AddUserRow sets
             ' every column, so they never show there.
-            Me.m_UserIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_UserIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_UserIDColumn}
             m_DateStampColumn = New DataColumn("DateStamp", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DateStampColumn)
@@ -159,17 +159,17 @@ Namespace Schema
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
             m_PermissionIDColumn = New DataColumn("PermissionID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_PermissionIDColumn)
             Me.m_PermissionIDColumn.AllowDBNull = True
             Me.m_PermissionIDColumn.Caption = "Permission"
-            Me.m_PermissionIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_PermissionIDColumn.DefaultValue = 0
             m_RoleIDColumn = New DataColumn("RoleID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_RoleIDColumn)
             Me.m_RoleIDColumn.AllowDBNull = True
             Me.m_RoleIDColumn.Caption = "Role"
-            Me.m_RoleIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_RoleIDColumn.DefaultValue = 0
         End Sub 'InitClass
 
         Public Function NewUserRow() As UserRow

@@ -111,13 +111,13 @@ Namespace Schema
             Me.m_VeteranTypeIDColumn.Caption = "Veteran Type"
             ' Defaults fill rows made by NewVeteranTypeRow. The value-list AddVeteranTypeRow sets
             ' every column, so they never show there.
-            Me.m_VeteranTypeIDColumn.DefaultValue = CType(0, Integer)
+            Me.m_VeteranTypeIDColumn.DefaultValue = 0
             Me.PrimaryKey = New DataColumn() {Me.m_VeteranTypeIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             Me.m_NameColumn.AllowDBNull = True
             Me.m_NameColumn.Caption = "Name"
-            Me.m_NameColumn.DefaultValue = CType(String.Empty, String)
+            Me.m_NameColumn.DefaultValue = String.Empty
         End Sub 'InitClass
 
         Public Function NewVeteranTypeRow() As VeteranTypeRow

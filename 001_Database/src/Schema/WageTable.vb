@@ -217,13 +217,13 @@ Namespace Schema
             MyBase.Columns.Add(m_WageIDColumn)
             m_WageIDColumn.AllowDBNull = True
             m_WageIDColumn.Caption = "Wage"
-            m_WageIDColumn.DefaultValue = CType(0, Integer)
+            m_WageIDColumn.DefaultValue = 0
             MyBase.PrimaryKey = New DataColumn() {m_WageIDColumn}
             m_EmployeeIDColumn = New DataColumn("EmployeeID", GetType(Integer), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EmployeeIDColumn)
             m_EmployeeIDColumn.AllowDBNull = True
             m_EmployeeIDColumn.Caption = "Employee"
-            m_EmployeeIDColumn.DefaultValue = CType(0, Integer)
+            m_EmployeeIDColumn.DefaultValue = 0
             m_FederalColumn = New DataColumn("Federal", GetType(Double), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_FederalColumn)
             m_FederalColumn.AllowDBNull = True
@@ -263,7 +263,7 @@ Namespace Schema
             MyBase.Columns.Add(m_TaxStatusColumn)
             m_TaxStatusColumn.AllowDBNull = True
             m_TaxStatusColumn.Caption = "Tax Status"
-            m_TaxStatusColumn.DefaultValue = CType(0, Integer)
+            m_TaxStatusColumn.DefaultValue = 0
             m_ValueColumn = New DataColumn("Value", GetType(Double), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_ValueColumn)
             m_ValueColumn.AllowDBNull = True
@@ -273,7 +273,7 @@ Namespace Schema
             MyBase.Columns.Add(m_WageTypeIDColumn)
             m_WageTypeIDColumn.AllowDBNull = True
             m_WageTypeIDColumn.Caption = "Wage Type"
-            m_WageTypeIDColumn.DefaultValue = CType(0, Integer)
+            m_WageTypeIDColumn.DefaultValue = 0
         End Sub
 
         ''' <summary>

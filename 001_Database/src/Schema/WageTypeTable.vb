@@ -125,18 +125,18 @@ Namespace Schema
             MyBase.Columns.Add(m_WageTypeIDColumn)
             m_WageTypeIDColumn.AllowDBNull = True
             m_WageTypeIDColumn.Caption = "Wage Type"
-            m_WageTypeIDColumn.DefaultValue = CType(0, Integer)
+            m_WageTypeIDColumn.DefaultValue = 0
             MyBase.PrimaryKey = New DataColumn() {m_WageTypeIDColumn}
             m_DescriptionColumn = New DataColumn("Description", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_DescriptionColumn)
             m_DescriptionColumn.AllowDBNull = True
             m_DescriptionColumn.Caption = "Description"
-            m_DescriptionColumn.DefaultValue = CType(String.Empty, String)
+            m_DescriptionColumn.DefaultValue = String.Empty
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             m_NameColumn.AllowDBNull = True
             m_NameColumn.Caption = "Name"
-            m_NameColumn.DefaultValue = CType(String.Empty, String)
+            m_NameColumn.DefaultValue = String.Empty
         End Sub
 
         Public Function NewWageTypeRow() As WageTypeRow

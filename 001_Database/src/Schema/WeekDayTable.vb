@@ -114,13 +114,13 @@ Namespace Schema
             MyBase.Columns.Add(m_WeekDayIDColumn)
             m_WeekDayIDColumn.AllowDBNull = True
             m_WeekDayIDColumn.Caption = "Week Day"
-            m_WeekDayIDColumn.DefaultValue = CType(0, Integer)
+            m_WeekDayIDColumn.DefaultValue = 0
             MyBase.PrimaryKey = New DataColumn() {m_WeekDayIDColumn}
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             m_NameColumn.AllowDBNull = True
             m_NameColumn.Caption = "Name"
-            m_NameColumn.DefaultValue = CType(String.Empty, String)
+            m_NameColumn.DefaultValue = String.Empty
         End Sub
 
         Public Function NewWeekDayRow() As WeekDayRow

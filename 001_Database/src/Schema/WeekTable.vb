@@ -127,7 +127,7 @@ Namespace Schema
             MyBase.Columns.Add(m_WeekIDColumn)
             m_WeekIDColumn.AllowDBNull = True
             m_WeekIDColumn.Caption = "Week"
-            m_WeekIDColumn.DefaultValue = CType(0, Integer)
+            m_WeekIDColumn.DefaultValue = 0
             MyBase.PrimaryKey = New DataColumn() {m_WeekIDColumn}
             m_EndDateColumn = New DataColumn("EndDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_EndDateColumn)
@@ -136,19 +136,19 @@ Namespace Schema
             ' DateTime.Now is read once, when InitClass runs, so every new row gets the moment
             ' this table was built, not the moment the row was made. A table built at 9:00 gives
             ' 9:00 to a row made at 17:00.
-            m_EndDateColumn.DefaultValue = CType(System.DateTime.Now, DateTime)
+            m_EndDateColumn.DefaultValue = System.DateTime.Now
             m_NameColumn = New DataColumn("Name", GetType(String), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_NameColumn)
             m_NameColumn.AllowDBNull = True
             m_NameColumn.Caption = "Name"
-            m_NameColumn.DefaultValue = CType(String.Empty, String)
+            m_NameColumn.DefaultValue = String.Empty
             m_StartDateColumn = New DataColumn("StartDate", GetType(DateTime), Nothing, MappingType.Element)
             MyBase.Columns.Add(m_StartDateColumn)
             m_StartDateColumn.AllowDBNull = True
             m_StartDateColumn.Caption = "Start Date"
             ' StartDate gets the same default instant as EndDate. The table does not relate the
             ' two, so any order between them is kept by callers.
-            m_StartDateColumn.DefaultValue = CType(System.DateTime.Now, DateTime)
+            m_StartDateColumn.DefaultValue = System.DateTime.Now
         End Sub
 
         Public Function NewWeekRow() As WeekRow
