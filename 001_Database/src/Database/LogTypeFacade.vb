@@ -28,8 +28,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetLogType(ByVal LogTypeID As Integer) As LogType
-		Dim item As LogType = m_LogTypeDAO.GetByPrimaryKey(LogTypeID)
-		Return item
+		Return m_LogTypeDAO.GetByPrimaryKey(LogTypeID)
 	End Function
 
 	Public Function GetLogTypeListWhere(ByVal sql As String) As List(Of LogType)
@@ -54,8 +53,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllLogTypes() As List(Of LogType)
-		Dim valList As List(Of LogType) = m_LogTypeDAO.GetAllLogTypes()
-		Return valList
+		Return m_LogTypeDAO.GetAllLogTypes()
 	End Function
 End Class
 End Namespace

@@ -28,8 +28,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetMobilityType(ByVal MobilityTypeID As Integer) As MobilityType
-		Dim item As MobilityType = m_MobilityTypeDAO.GetByPrimaryKey(MobilityTypeID)
-		Return item
+		Return m_MobilityTypeDAO.GetByPrimaryKey(MobilityTypeID)
 	End Function
 
 	Public Function GetMobilityTypeListWhere(ByVal sql As String) As List(Of MobilityType)
@@ -54,8 +53,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllMobilityTypes() As List(Of MobilityType)
-		Dim valList As List(Of MobilityType) = m_MobilityTypeDAO.GetAllMobilityTypes()
-		Return valList
+		Return m_MobilityTypeDAO.GetAllMobilityTypes()
 	End Function
 End Class
 End Namespace

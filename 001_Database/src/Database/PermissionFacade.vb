@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetPermission(ByVal PermissionID As Integer) As Permission
-		Dim item As Permission = m_PermissionDAO.GetByPrimaryKey(PermissionID)
-		Return item
+		Return m_PermissionDAO.GetByPrimaryKey(PermissionID)
 	End Function
 
 	Public Function GetPermissionListWhere(ByVal sql As String) As List(Of Permission)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllPermissions() As List(Of Permission)
-		Dim valList As List(Of Permission) = m_PermissionDAO.GetAllPermissions()
-		Return valList
+		Return m_PermissionDAO.GetAllPermissions()
 	End Function
 End Class
 End Namespace

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetPhoto(ByVal PhotoID As Integer) As Photo
-		Dim item As Photo = m_PhotoDAO.GetByPrimaryKey(PhotoID)
-		Return item
+		Return m_PhotoDAO.GetByPrimaryKey(PhotoID)
 	End Function
 
 	Public Function GetPhotoListWhere(ByVal sql As String) As List(Of Photo)
@@ -52,8 +51,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllPhotos() As List(Of Photo)
-		Dim valList As List(Of Photo) = m_PhotoDAO.GetAllPhotos()
-		Return valList
+		Return m_PhotoDAO.GetAllPhotos()
 	End Function
 
 	Public Function GetPhotosByEmployeeID(ByVal EmployeeID As Integer) As List(Of Photo)

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetPlan(ByVal PlanID As Integer) As Plan
-		Dim item As Plan = m_PlanDAO.GetByPrimaryKey(PlanID)
-		Return item
+		Return m_PlanDAO.GetByPrimaryKey(PlanID)
 	End Function
 
 	Public Function GetPlanListWhere(ByVal sql As String) As List(Of Plan)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllPlans() As List(Of Plan)
-		Dim valList As List(Of Plan) = m_PlanDAO.GetAllPlans()
-		Return valList
+		Return m_PlanDAO.GetAllPlans()
 	End Function
 End Class
 End Namespace

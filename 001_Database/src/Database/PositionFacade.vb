@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetPosition(ByVal PositionID As Integer) As Position
-		Dim item As Position = m_PositionDAO.GetByPrimaryKey(PositionID)
-		Return item
+		Return m_PositionDAO.GetByPrimaryKey(PositionID)
 	End Function
 
 	Public Function GetPositionListWhere(ByVal sql As String) As List(Of Position)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllPositions() As List(Of Position)
-		Dim valList As List(Of Position) = m_PositionDAO.GetAllPositions()
-		Return valList
+		Return m_PositionDAO.GetAllPositions()
 	End Function
 End Class
 End Namespace

@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetReference(ByVal ReferenceID As Integer) As Reference
-		Dim item As Reference = m_ReferenceDAO.GetByPrimaryKey(ReferenceID)
-		Return item
+		Return m_ReferenceDAO.GetByPrimaryKey(ReferenceID)
 	End Function
 
 	Public Function GetReferenceListWhere(ByVal sql As String) As List(Of Reference)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllReferences() As List(Of Reference)
-		Dim valList As List(Of Reference) = m_ReferenceDAO.GetAllReferences()
-		Return valList
+		Return m_ReferenceDAO.GetAllReferences()
 	End Function
 End Class
 End Namespace

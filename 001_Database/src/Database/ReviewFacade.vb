@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetReview(ByVal ReviewID As Integer) As Review
-		Dim item As Review = m_ReviewDAO.GetByPrimaryKey(ReviewID)
-		Return item
+		Return m_ReviewDAO.GetByPrimaryKey(ReviewID)
 	End Function
 
 	Public Function GetReviewListWhere(ByVal sql As String) As List(Of Review)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllReviews() As List(Of Review)
-		Dim valList As List(Of Review) = m_ReviewDAO.GetAllReviews()
-		Return valList
+		Return m_ReviewDAO.GetAllReviews()
 	End Function
 
 	Public Function GetReviewsByEmployeeID(ByVal EmployeeID As Integer) As List(Of Review)

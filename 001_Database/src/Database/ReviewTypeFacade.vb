@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetReviewType(ByVal ReviewTypeID As Integer) As ReviewType
-		Dim item As ReviewType = m_ReviewTypeDAO.GetByPrimaryKey(ReviewTypeID)
-		Return item
+		Return m_ReviewTypeDAO.GetByPrimaryKey(ReviewTypeID)
 	End Function
 
 	Public Function GetReviewTypeListWhere(ByVal sql As String) As List(Of ReviewType)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllReviewTypes() As List(Of ReviewType)
-		Dim valList As List(Of ReviewType) = m_ReviewTypeDAO.GetAllReviewTypes()
-		Return valList
+		Return m_ReviewTypeDAO.GetAllReviewTypes()
 	End Function
 End Class
 End Namespace

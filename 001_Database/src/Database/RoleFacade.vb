@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetRole(ByVal RoleID As Integer) As Role
-		Dim item As Role = m_RoleDAO.GetByPrimaryKey(RoleID)
-		Return item
+		Return m_RoleDAO.GetByPrimaryKey(RoleID)
 	End Function
 
 	Public Function GetRoleListWhere(ByVal sql As String) As List(Of Role)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllRoles() As List(Of Role)
-		Dim valList As List(Of Role) = m_RoleDAO.GetAllRoles()
-		Return valList
+		Return m_RoleDAO.GetAllRoles()
 	End Function
 End Class
 End Namespace

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetScore(ByVal ScoreID As Integer) As Score
-		Dim item As Score = m_ScoreDAO.GetByPrimaryKey(ScoreID)
-		Return item
+		Return m_ScoreDAO.GetByPrimaryKey(ScoreID)
 	End Function
 
 	Public Function GetScoreListWhere(ByVal sql As String) As List(Of Score)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllScores() As List(Of Score)
-		Dim valList As List(Of Score) = m_ScoreDAO.GetAllScores()
-		Return valList
+		Return m_ScoreDAO.GetAllScores()
 	End Function
 
 	Public Function GetScoresByCategoryID(ByVal CategoryID As Integer) As List(Of Score)

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetStatus(ByVal StatusID As Integer) As Status
-		Dim item As Status = m_StatusDAO.GetByPrimaryKey(StatusID)
-		Return item
+		Return m_StatusDAO.GetByPrimaryKey(StatusID)
 	End Function
 
 	Public Function GetStatusListWhere(ByVal sql As String) As List(Of Status)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllStatuses() As List(Of Status)
-		Dim valList As List(Of Status) = m_StatusDAO.GetAllStatuses()
-		Return valList
+		Return m_StatusDAO.GetAllStatuses()
 	End Function
 
 	Public Function GetStatusesByStatusTypeID(ByVal StatusTypeID As Integer) As List(Of Status)

@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetStatusType(ByVal StatusTypeID As Integer) As StatusType
-		Dim item As StatusType = m_StatusTypeDAO.GetByPrimaryKey(StatusTypeID)
-		Return item
+		Return m_StatusTypeDAO.GetByPrimaryKey(StatusTypeID)
 	End Function
 
 	Public Function GetStatusTypeListWhere(ByVal sql As String) As List(Of StatusType)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllStatusTypes() As List(Of StatusType)
-		Dim valList As List(Of StatusType) = m_StatusTypeDAO.GetAllStatusTypes()
-		Return valList
+		Return m_StatusTypeDAO.GetAllStatusTypes()
 	End Function
 End Class
 End Namespace

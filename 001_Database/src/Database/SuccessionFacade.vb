@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetSuccession(ByVal SuccessionID As Integer) As Succession
-		Dim item As Succession = m_SuccessionDAO.GetByPrimaryKey(SuccessionID)
-		Return item
+		Return m_SuccessionDAO.GetByPrimaryKey(SuccessionID)
 	End Function
 
 	Public Function GetSuccessionListWhere(ByVal sql As String) As List(Of Succession)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllSuccessions() As List(Of Succession)
-		Dim valList As List(Of Succession) = m_SuccessionDAO.GetAllSuccessions()
-		Return valList
+		Return m_SuccessionDAO.GetAllSuccessions()
 	End Function
 
 	Public Function GetSuccessionsByDepartmentID(ByVal DepartmentID As Integer) As List(Of Succession)

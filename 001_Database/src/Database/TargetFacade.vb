@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetTarget(ByVal TargetID As Integer) As Target
-		Dim item As Target = m_TargetDAO.GetByPrimaryKey(TargetID)
-		Return item
+		Return m_TargetDAO.GetByPrimaryKey(TargetID)
 	End Function
 
 	Public Function GetTargetListWhere(ByVal sql As String) As List(Of Target)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllTargets() As List(Of Target)
-		Dim valList As List(Of Target) = m_TargetDAO.GetAllTargets()
-		Return valList
+		Return m_TargetDAO.GetAllTargets()
 	End Function
 
 	Public Function GetTargetsByEmployeeID(ByVal EmployeeID As Integer) As List(Of Target)

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetUser(ByVal UserID As Integer) As User
-		Dim item As User = m_UserDAO.GetByPrimaryKey(UserID)
-		Return item
+		Return m_UserDAO.GetByPrimaryKey(UserID)
 	End Function
 
 	Public Function GetUserListWhere(ByVal sql As String) As List(Of User)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllUsers() As List(Of User)
-		Dim valList As List(Of User) = m_UserDAO.GetAllUsers()
-		Return valList
+		Return m_UserDAO.GetAllUsers()
 	End Function
 
 	Public Function GetUsersByPermissionID(ByVal PermissionID As Integer) As List(Of User)

@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetVeteranType(ByVal VeteranTypeID As Integer) As VeteranType
-		Dim item As VeteranType = m_VeteranTypeDAO.GetByPrimaryKey(VeteranTypeID)
-		Return item
+		Return m_VeteranTypeDAO.GetByPrimaryKey(VeteranTypeID)
 	End Function
 
 	Public Function GetVeteranTypeListWhere(ByVal sql As String) As List(Of VeteranType)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllVeteranTypes() As List(Of VeteranType)
-		Dim valList As List(Of VeteranType) = m_VeteranTypeDAO.GetAllVeteranTypes()
-		Return valList
+		Return m_VeteranTypeDAO.GetAllVeteranTypes()
 	End Function
 End Class
 End Namespace

@@ -27,8 +27,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetWage(ByVal WageID As Integer) As Wage
-		Dim item As Wage = m_WageDAO.GetByPrimaryKey(WageID)
-		Return item
+		Return m_WageDAO.GetByPrimaryKey(WageID)
 	End Function
 
 	Public Function GetWageListWhere(ByVal sql As String) As List(Of Wage)
@@ -53,8 +52,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllWages() As List(Of Wage)
-		Dim valList As List(Of Wage) = m_WageDAO.GetAllWages()
-		Return valList
+		Return m_WageDAO.GetAllWages()
 	End Function
 
 	Public Function GetWagesByEmployeeID(ByVal EmployeeID As Integer) As List(Of Wage)

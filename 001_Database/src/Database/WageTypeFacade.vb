@@ -30,8 +30,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetWageType(ByVal WageTypeID As Integer) As WageType
-		Dim item As WageType = m_WageTypeDAO.GetByPrimaryKey(WageTypeID)
-		Return item
+		Return m_WageTypeDAO.GetByPrimaryKey(WageTypeID)
 	End Function
 
 	Public Function GetWageTypeListWhere(ByVal sql As String) As List(Of WageType)
@@ -56,8 +55,7 @@ Namespace Database
 	End Sub
 
 	Public Function GetAllWageTypes() As List(Of WageType)
-		Dim valList As List(Of WageType) = m_WageTypeDAO.GetAllWageTypes()
-		Return valList
+		Return m_WageTypeDAO.GetAllWageTypes()
 	End Function
 End Class
 End Namespace

@@ -33,8 +33,7 @@ Namespace Database
         End Sub
 
         Public Function GetWeekDay(ByVal WeekDayID As Integer) As WeekDay
-            Dim weekDayItem As WeekDay = m_WeekDayDAO.GetByPrimaryKey(WeekDayID)
-            Return weekDayItem
+            Return m_WeekDayDAO.GetByPrimaryKey(WeekDayID)
         End Function
 
         ''' <summary>
@@ -61,8 +60,7 @@ Namespace Database
         End Sub
 
         Public Function GetAllWeekDays() As List(Of WeekDay)
-            Dim l As List(Of WeekDay) = m_WeekDayDAO.GetAllWeekDays()
-            Return l
+            Return m_WeekDayDAO.GetAllWeekDays()
         End Function
 
 

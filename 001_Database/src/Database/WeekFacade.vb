@@ -33,8 +33,7 @@ Namespace Database
         End Sub
 
         Public Function GetWeek(ByVal WeekID As Integer) As Week
-            Dim weekItem As Week = m_WeekDAO.GetByPrimaryKey(WeekID)
-            Return weekItem
+            Return m_WeekDAO.GetByPrimaryKey(WeekID)
         End Function
 
         ''' <summary>
@@ -61,8 +60,7 @@ Namespace Database
         End Sub
 
         Public Function GetAllWeeks() As List(Of Week)
-            Dim l As List(Of Week) = m_WeekDAO.GetAllWeeks()
-            Return l
+            Return m_WeekDAO.GetAllWeeks()
         End Function
 
 

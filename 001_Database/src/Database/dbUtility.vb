@@ -72,8 +72,7 @@ Public Class dbUtility
 		If IsThisNull Then
 			' Fallback for null or non-date values. Callers can compare a result against this date
 			' to detect a missing value.
-			Dim DefaultDate As New DateTime(1918, 1, 1)
-			Return DefaultDate
+			Return New DateTime(1918, 1, 1)
 		Else
 			Return Convert.ToDateTime(o)
 		End If

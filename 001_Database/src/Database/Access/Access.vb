@@ -115,8 +115,7 @@ Public Class MobilityTypeDAO
         sSQL.Append(") VALUES ( ")
         sSQL.Append(""""c & biz.Name.ToString.Replace("""", """""") & """"c)
         sSQL.Append(")")
-        Dim id As Integer = CInt(AccessDb.Insert(sSQL.ToString, True))
-        Return id
+        Return CInt(AccessDb.Insert(sSQL.ToString, True))
     End Function
 
     Public Sub Update(ByVal biz As MobilityType)
@@ -368,8 +367,7 @@ Public Class PermissionDAO
         sSQL.Append(", ")
         sSQL.Append(""""c & biz.Name.ToString.Replace("""", """""") & """"c)
         sSQL.Append(")")
-        Dim id As Integer = CInt(AccessDb.Insert(sSQL.ToString, True))
-        Return id
+        Return CInt(AccessDb.Insert(sSQL.ToString, True))
     End Function
 
     Public Sub Update(ByVal biz As Permission)

@@ -107,8 +107,7 @@ Public Class AccountTypeDAO
         sql.Append(") VALUES ( ")
         sql.Append("""" & biz.Name.ToString.Replace("""", """""") & """")
         sql.Append(")")
-        Dim result As Integer = AccessDb.Insert(sql.ToString, True)
-        Return result
+        Return AccessDb.Insert(sql.ToString, True)
     End Function
 
     Public Sub Update(ByVal biz As AccountType)

@@ -149,8 +149,7 @@ Public Class AccrualDAO
         sql.Append(", ")
         sql.Append("'" & biz.Taken.ToString & "'")
         sql.Append(")")
-        Dim result As Integer = AccessDb.Insert(sql.ToString, True)
-        Return result
+        Return AccessDb.Insert(sql.ToString, True)
     End Function
 
     Public Sub Update(ByVal biz As Accrual)

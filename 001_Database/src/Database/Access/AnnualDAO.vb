@@ -135,8 +135,7 @@ Public Class AnnualDAO
         sql.Append(", ")
         sql.Append("'" & biz.Value.ToString & "'")
         sql.Append(")")
-        Dim result As Integer = AccessDb.Insert(sql.ToString, True)
-        Return result
+        Return AccessDb.Insert(sql.ToString, True)
     End Function
 
     Public Sub Update(ByVal biz As Annual)

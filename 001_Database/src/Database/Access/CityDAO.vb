@@ -143,8 +143,7 @@ Public Class CityDAO
         sqlCMD.Append("'" & biz.Tax.ToString & "'")
         sqlCMD.Append(")")
 
-        Dim id As Integer = AccessDb.Insert(sqlCMD.ToString, True)
-        Return id
+        Return AccessDb.Insert(sqlCMD.ToString, True)
     End Function
 
     Public Sub Update(ByVal biz As Common.Business.City)

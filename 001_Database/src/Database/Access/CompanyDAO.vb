@@ -499,8 +499,7 @@ Namespace Database.Access
             insertSQL.Append(", ")
             insertSQL.Append("" & biz.DepartmentsSetup.ToString & "")
             insertSQL.Append(")")
-            Dim id As Integer = CInt(AccessDb.Insert(insertSQL.ToString, True))
-            Return id
+            Return CInt(AccessDb.Insert(insertSQL.ToString, True))
         End Function
 
         '<summary>

@@ -131,8 +131,7 @@ Public Class CountryDAO
         strSQL.Append("""" & biz.ShortName.ToString.Replace("""", """""") & """")
         strSQL.Append(")")
 
-        Dim intReturn As Integer = AccessDb.Insert(strSQL.ToString, True)
-        Return intReturn
+        Return AccessDb.Insert(strSQL.ToString, True)
     End Function
 
     Public Sub [Update](ByVal biz As Common.Business.Country)

@@ -131,8 +131,7 @@ Public Class CountyDAO
         strSQL.Append("'" & biz.Tax.ToString & "'")
         strSQL.Append(")")
 
-        Dim intReturn As Integer = AccessDb.Insert(strSQL.ToString, True)
-        Return intReturn
+        Return AccessDb.Insert(strSQL.ToString, True)
     End Function
 
     Public Sub [Update](ByVal biz As Common.Business.County)

@@ -165,9 +165,7 @@ Public Class DayDAO
         sql.Append("'" & biz.WeekID.ToString & "'")
         sql.Append(")")
 
-        Dim result As Integer = AccessDb.Insert(sql.ToString, True)
-
-        Return result
+        Return AccessDb.Insert(sql.ToString, True)
 
     End Function
 

@@ -473,8 +473,7 @@ Namespace Database.Access
             SQL.Append("""" & EscapeText(biz.ZipCode.ToString()) & """")
             SQL.Append(")")
 
-            Dim newID As Integer = AccessDb.Insert(SQL.ToString(), True)
-            Return newID
+            Return AccessDb.Insert(SQL.ToString(), True)
 
         End Function
 

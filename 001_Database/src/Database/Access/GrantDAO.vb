@@ -193,8 +193,7 @@ Namespace Database.Access
             sql.Append("'" & biz.Value.ToString & "'")
             sql.Append(")")
 
-            Dim key As Int32 = CInt(AccessDb.Insert(sql.ToString, True))
-            Return key
+            Return CInt(AccessDb.Insert(sql.ToString, True))
         End Function 'Insert
 #End Region 'Insert
 

@@ -152,8 +152,7 @@ Namespace Database.Access
             sql.Append("""" & biz.Name.ToString.Replace("""", """""") & """")
             sql.Append(")")
 
-            Dim key As Int32 = CInt(AccessDb.Insert(sql.ToString, True))
-            Return key
+            Return CInt(AccessDb.Insert(sql.ToString, True))
         End Function 'Insert
 #End Region 'Insert
 

@@ -143,9 +143,7 @@ Public Class PhotoDAO
 
         sql.Append(")")
 
-        Dim PhotoID As Integer = AccessDb.Insert(sql.ToString, True)
-
-        Return PhotoID
+        Return AccessDb.Insert(sql.ToString, True)
 
     End Function
 

@@ -135,9 +135,7 @@ Public Class PlanDAO
 
         sql.Append(")")
 
-        Dim PlanID As Integer = AccessDb.Insert(sql.ToString, True)
-
-        Return PlanID
+        Return AccessDb.Insert(sql.ToString, True)
 
     End Function
 

@@ -109,8 +109,7 @@ Namespace Database.Access
 
             sb.Append(")")
 
-            Dim key As Integer = AccessDb.Insert(sb.ToString, True)
-            Return key
+            Return AccessDb.Insert(sb.ToString, True)
 
         End Function 'Insert
 

@@ -161,9 +161,7 @@ Namespace Database.Access
             sql.Append("'" + biz.RoleID.ToString + "'")
             sql.Append(")")
 
-            Dim ID As Integer = CInt(AccessDb.Insert(sql.ToString, True))
-
-            Return ID
+            Return CInt(AccessDb.Insert(sql.ToString, True))
 
         End Function
 

@@ -137,8 +137,7 @@ Public Class WeekDAO
 		SQL.Append(")")
 		' WeekID is left out of the column list; whatever AccessDb.Insert returns is passed
 		' through CInt and handed back.
-		Dim intID As Integer = CInt(AccessDb.Insert(SQL.ToString, True))
-		Return intID
+		Return CInt(AccessDb.Insert(SQL.ToString, True))
 	End Function
 
 	Public Sub Update(ByVal biz As Common.Business.Week)

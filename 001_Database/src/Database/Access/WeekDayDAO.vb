@@ -121,8 +121,7 @@ Public Class WeekDayDAO
 		SQL.Append(")")
 		' WeekDayID is not inserted; the value AccessDb.Insert returns goes through CInt and is
 		' returned.
-		Dim intID As Integer = CInt(AccessDb.Insert(SQL.ToString, True))
-		Return intID
+		Return CInt(AccessDb.Insert(SQL.ToString, True))
 	End Function
 
 	Public Sub Update(ByVal biz As Common.Business.WeekDay)
