@@ -44,7 +44,7 @@ Public Class PositionDAO
 
     Dim biz As Common.Business.Position
     Dim dr As DataRow = Nothing
-    Dim dbz As New List(Of Common.Business.Position)
+    Dim list As New List(Of Common.Business.Position)
     For x As Integer = 0 To dt.Rows.Count - 1
       dr = dt.Rows(x)
 
@@ -58,11 +58,11 @@ Public Class PositionDAO
       biz.Name = dbUtility.NullToString(dr("Name"))
       biz.Points = dbUtility.NullToZero(dr("Points"))
 
-      dbz.Add(biz)
+      list.Add(biz)
 
     Next
 
-    Return dbz
+    Return list
 
   End Function
 
@@ -108,7 +108,7 @@ Public Class PositionDAO
 
     Dim biz As Common.Business.Position
     Dim dr As DataRow = Nothing
-    Dim dbz As New List(Of Common.Business.Position)
+    Dim list As New List(Of Common.Business.Position)
     For x As Integer = 0 To dt.Rows.Count - 1
       dr = dt.Rows(x)
 
@@ -122,11 +122,11 @@ Public Class PositionDAO
       biz.Name = dbUtility.NullToString(dr("Name"))
       biz.Points = dbUtility.NullToZero(dr("Points"))
 
-      dbz.Add(biz)
+      list.Add(biz)
 
     Next
 
-    Return dbz
+    Return list
 
   End Function
 

@@ -80,12 +80,12 @@ Public Class ReviewDAO
         Dim dr As DataRow = Nothing
         Dim i As Integer
 
-        Dim set1 As New Schema.ReviewTable
+        Dim table As New Schema.ReviewTable
         Dim row As Schema.ReviewRow = Nothing
 
         For i = 0 To dt.Rows.Count - 1
             dr = dt.Rows(i)
-            row = set1.NewReviewRow
+            row = table.NewReviewRow
 
             row.ReviewID = dbUtility.NullToZero(dr.Item("ReviewID"))
             row.Comments = dbUtility.NullToString(dr.Item("Comments"))
@@ -96,10 +96,10 @@ Public Class ReviewDAO
             row.ReviewDate = dbUtility.NullToDate(dr.Item("ReviewDate"))
             row.ReviewTypeID = dbUtility.NullToZero(dr.Item("ReviewTypeID"))
             row.Score = dbUtility.NullToZero(dr.Item("Score"))
-            set1.AddReviewRow(row)
+            table.AddReviewRow(row)
         Next
 
-        Return set1
+        Return table
     End Function
 
     Public Function GetAllReviews() As List(Of Business.Review)

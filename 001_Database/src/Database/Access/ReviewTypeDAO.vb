@@ -65,19 +65,19 @@ Public Class ReviewTypeDAO
         Dim dr As DataRow = Nothing
         Dim i As Integer
 
-        Dim set1 As New Schema.ReviewTypeTable
+        Dim table As New Schema.ReviewTypeTable
         Dim row As Schema.ReviewTypeRow = Nothing
 
         For i = 0 To dt.Rows.Count - 1
             dr = dt.Rows(i)
-            row = set1.NewReviewTypeRow
+            row = table.NewReviewTypeRow
 
             row.ReviewTypeID = dbUtility.NullToZero(dr.Item("ReviewTypeID"))
             row.Name = dbUtility.NullToString(dr.Item("Name"))
-            set1.AddReviewTypeRow(row)
+            table.AddReviewTypeRow(row)
         Next
 
-        Return set1
+        Return table
     End Function
 
     Public Function GetAllReviewTypes() As List(Of Business.ReviewType)

@@ -65,19 +65,19 @@ Public Class RoleDAO
         Dim dr As DataRow = Nothing
         Dim i As Integer
 
-        Dim set1 As New Schema.RoleTable
+        Dim table As New Schema.RoleTable
         Dim row As Schema.RoleRow = Nothing
 
         For i = 0 To dt.Rows.Count - 1
             dr = dt.Rows(i)
-            row = set1.NewRoleRow
+            row = table.NewRoleRow
 
             row.RoleID = dbUtility.NullToZero(dr.Item("RoleID"))
             row.Name = dbUtility.NullToString(dr.Item("Name"))
-            set1.AddRoleRow(row)
+            table.AddRoleRow(row)
         Next
 
-        Return set1
+        Return table
     End Function
 
     Public Function GetAllRoles() As List(Of Business.Role)
