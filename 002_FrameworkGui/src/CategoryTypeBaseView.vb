@@ -173,9 +173,7 @@ Public Class CategoryTypeBaseView
     Private Function ConfirmDelete() As DialogResult
 
         Dim message As String = "You are about to delete this categorytype from the database.  " + Environment.NewLine + "Are you sure that you want to do this?"
-        Dim result As DialogResult = MessageBox.Show(message, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-
-        Return result
+        Return MessageBox.Show(message, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
 
     End Function
 

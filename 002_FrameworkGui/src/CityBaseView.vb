@@ -189,9 +189,7 @@ Public Class CityBaseView
     Private Function ConfirmDelete() As DialogResult
 
         Dim message As String = "You are about to delete this city from the database.  " + Environment.NewLine + "Are you sure that you want to do this?"
-        Dim result As DialogResult = MessageBox.Show(message, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-
-        Return result
+        Return MessageBox.Show(message, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
 
     End Function
 

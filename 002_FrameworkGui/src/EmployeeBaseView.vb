@@ -312,8 +312,7 @@ Public Class EmployeeBaseView : Inherits BaseView
         ''' CONFIRMATION MESSAGE BOX
         Dim strMsg As String = "You are about to delete this employee from the database.  " & Environment.NewLine & "Are you sure that you want to do this?"
         ' The box offers only Yes and No, and the result is passed back unchanged.
-        Dim result = MessageBox.Show(strMsg, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-        Return result
+        Return MessageBox.Show(strMsg, "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
     End Function
     Public Overloads Overrides Sub MoveToNext()
         Dim f As New EmployeeFacade()
