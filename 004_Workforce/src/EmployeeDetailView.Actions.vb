@@ -8,51 +8,51 @@ Partial Friend NotInheritable Class EmployeeDetailView
     ''' eleven and then selects its own panel, so a new section needs a Checked = False line added
     ''' to every handler.
     ''' </summary>
-    Private Sub OnPanelOneSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnGrantPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         GrantNav.Checked = True
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
         TargetNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = False
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = False
         SectionHost.SelectedPanel = GrantPanel
     End Sub
 
-    Private Sub OnPanelTwoSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPhotoPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         PhotoNav.Checked = True
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         ReviewNav.Checked = False
         TargetNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = False
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = False
         SectionHost.SelectedPanel = PhotoPanel
     End Sub
 
-    Private Sub OnPanelThreeSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReviewPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         ReviewNav.Checked = True
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         TargetNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = False
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = False
         SectionHost.SelectedPanel = ReviewPanel
     End Sub
 
@@ -60,95 +60,95 @@ Partial Friend NotInheritable Class EmployeeDetailView
     ''' In this handler and the next three, the checked button is set in its place among the others
     ''' rather than first. The outcome is the same as in the handlers above.
     ''' </summary>
-    Private Sub OnPanelFourSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnContactPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         TargetNav.Checked = False
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = True
-        FifthNav.Checked = False
-        SectionHost.SelectedPanel = FourthPanel
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = True
+        positionNav.Checked = False
+        SectionHost.SelectedPanel = ContactPanel
     End Sub
 
-    Private Sub OnPanelFiveSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPositionPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         TargetNav.Checked = False
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = True
-        SectionHost.SelectedPanel = FifthPanel
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = True
+        SectionHost.SelectedPanel = PositionPanel
     End Sub
 
-    Private Sub OnPanelSixSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDetailPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         TargetNav.Checked = False
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = True
-        FourthNav.Checked = False
-        FifthNav.Checked = False
-        SectionHost.SelectedPanel = SixthPanel
+        commentNav.Checked = False
+        detailNav.Checked = True
+        contactNav.Checked = False
+        positionNav.Checked = False
+        SectionHost.SelectedPanel = DetailPanel
     End Sub
 
-    Private Sub OnPanelSevenSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommentPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         TargetNav.Checked = False
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
-        SeventhNav.Checked = True
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = False
-        SectionHost.SelectedPanel = SeventhPanel
+        commentNav.Checked = True
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = False
+        SectionHost.SelectedPanel = CommentPanel
     End Sub
 
-    Private Sub OnPanelEightSelected(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTargetPanelSelected(ByVal sender As Object, ByVal e As System.EventArgs)
         TargetNav.Checked = True
         GeneralNav.Checked = False
-        DetailsNav.Checked = False
+        AccrualNav.Checked = False
         AnnualNav.Checked = False
         DocumentNav.Checked = False
         GrantNav.Checked = False
         PhotoNav.Checked = False
         ReviewNav.Checked = False
-        SeventhNav.Checked = False
-        SixthNav.Checked = False
-        FourthNav.Checked = False
-        FifthNav.Checked = False
+        commentNav.Checked = False
+        detailNav.Checked = False
+        contactNav.Checked = False
+        positionNav.Checked = False
         SectionHost.SelectedPanel = TargetPanel
     End Sub
 
-    Private Sub OnFirstLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        ShowFirstReport()
+    Private Sub OnAgreementLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        ShowOfferDocument()
     End Sub
 
-    Private Sub OnSecondLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OnSeparationLinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         ShowSummaryReport()
     End Sub
 
-    Private Sub ShowFirstReport()
+    Private Sub ShowOfferDocument()
         Try
             ' The document is built for the Employee current at click time. Any exception while
             ' opening it is caught, so the link click then shows nothing.
@@ -236,7 +236,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
 #Region " Sections' Buttons Clicked Events "
 
-    Private Sub OnDialogOneClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewStatus(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The cursor is reset after the Try block. Because the catch swallows any exception from
         ' the dialog or the rebind, the cursor always returns to the default.
         Cursor = Cursors.WaitCursor
@@ -255,8 +255,8 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnCategoryChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Visibility is worked out again from the status combo's current value on every category
+    Private Sub OnStatusChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Visibility is worked out again from the status combo's current value on every status
         ' change, so it never depends on the value before the change.
         UpdateDependentControlVisibility()
     End Sub
@@ -277,7 +277,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         End Try
     End Sub
 
-    Private Sub OnDialogTwoClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewCity(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -292,7 +292,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnDialogThreeClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewCode(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -307,7 +307,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnDialogFourClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewDepartment(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -323,7 +323,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     End Sub
 
 
-    Private Sub OnDialogFiveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewDistrict(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -339,7 +339,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     End Sub
 
 
-    Private Sub OnDialogSixClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewGenderType(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -353,7 +353,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogSevenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewLaborer(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -367,7 +367,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogEightClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewLocation(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -381,7 +381,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogNineClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewMobilityType(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -395,7 +395,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogTenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewPlan(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -409,7 +409,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogElevenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewPosition(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -423,7 +423,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogTwelveClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewReference(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -437,7 +437,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogThirteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewSupervisor(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -453,7 +453,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
 
         Cursor = Cursors.Default
     End Sub
-    Private Sub OnDialogFourteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewVeteranType(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -468,7 +468,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub OnDialogFifteenClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnAddNewW4Status(ByVal sender As Object, ByVal e As System.EventArgs)
         Cursor = Cursors.WaitCursor
 
         Try
@@ -476,7 +476,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
             dlg.ShowDialog()
             dlg.Dispose()
 
-            ' This opens the same StatusView as OnDialogOneClicked, but binds the W4 status editor
+            ' This opens the same StatusView as OnAddNewStatus, but binds the W4 status editor
             ' again instead of StatusEditor.
             W4StatusEditor.DataBind(Employee)
         Catch ex As Exception

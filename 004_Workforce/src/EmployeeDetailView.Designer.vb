@@ -1057,8 +1057,9 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
     End Sub
 
 #Region " Other names "
-    ' The code files name these controls three ways: Get...() in .vb, the .2.vb names, and a few
-    ' lower-case ones. Each name below returns the control declared above.
+    ' The code files name these controls three ways: Get...() in EmployeeDetailView.vb, the names
+    ' in EmployeeDetailView.Actions.vb, and a few lower-case ones. Each name below returns the
+    ' control declared above.
     Private Function GetAccrualNav() As DevComponents.DotNetBar.ButtonItem
         Return _accrualNav
     End Function
@@ -1209,7 +1210,7 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
     Private Function GetStatusEditor() As Framework.Gui.Editors.EmployeeStatusID
         Return _statusEditor
     End Function
-    Private Function GetSuccessionNav() As DevComponents.DotNetBar.ButtonItem
+    Private Function GetTargetNav() As DevComponents.DotNetBar.ButtonItem
         Return _targetNav
     End Function
     Private Function GetSupervisorEditor() As Framework.Gui.Editors.EmployeeSupervisorEmployeeID
@@ -1257,7 +1258,7 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
             Return _generalNav
         End Get
     End Property
-    Private ReadOnly Property DetailsNav() As DevComponents.DotNetBar.ButtonItem
+    Private ReadOnly Property AccrualNav() As DevComponents.DotNetBar.ButtonItem
         Get
             Return _accrualNav
         End Get
@@ -1292,26 +1293,6 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
             Return _targetNav
         End Get
     End Property
-    Private ReadOnly Property FourthNav() As DevComponents.DotNetBar.ButtonItem
-        Get
-            Return _contactNav
-        End Get
-    End Property
-    Private ReadOnly Property FifthNav() As DevComponents.DotNetBar.ButtonItem
-        Get
-            Return _positionNav
-        End Get
-    End Property
-    Private ReadOnly Property SixthNav() As DevComponents.DotNetBar.ButtonItem
-        Get
-            Return _detailNav
-        End Get
-    End Property
-    Private ReadOnly Property SeventhNav() As DevComponents.DotNetBar.ButtonItem
-        Get
-            Return _commentNav
-        End Get
-    End Property
     Private ReadOnly Property SectionHost() As Common.PanelManager
         Get
             Return _panelManager
@@ -1337,22 +1318,22 @@ Partial Friend NotInheritable Class EmployeeDetailView : Inherits Framework.Gui.
             Return _targetPanel
         End Get
     End Property
-    Private ReadOnly Property FourthPanel() As Common.ManagedPanel
+    Private ReadOnly Property ContactPanel() As Common.ManagedPanel
         Get
             Return _contactPanel
         End Get
     End Property
-    Private ReadOnly Property FifthPanel() As Common.ManagedPanel
+    Private ReadOnly Property PositionPanel() As Common.ManagedPanel
         Get
             Return _positionPanel
         End Get
     End Property
-    Private ReadOnly Property SixthPanel() As Common.ManagedPanel
+    Private ReadOnly Property DetailPanel() As Common.ManagedPanel
         Get
             Return _detailPanel
         End Get
     End Property
-    Private ReadOnly Property SeventhPanel() As Common.ManagedPanel
+    Private ReadOnly Property CommentPanel() As Common.ManagedPanel
         Get
             Return _commentPanel
         End Get

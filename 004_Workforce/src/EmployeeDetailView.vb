@@ -37,34 +37,34 @@ Partial Friend NotInheritable Class EmployeeDetailView
     AddHandler GetAccrualNav().Click, AddressOf ExecuteNavigateAccrualPanel
     AddHandler GetAnnualNav().Click, AddressOf ExecuteNavigateAnnualPanel
     AddHandler GetDocumentNav().Click, AddressOf ExecuteNavigateDocumentPanel
-    AddHandler GetGrantNav().Click, AddressOf OnPanelOneSelected
-    AddHandler GetPhotoNav().Click, AddressOf OnPanelTwoSelected
-    AddHandler GetReviewNav().Click, AddressOf OnPanelThreeSelected
-    AddHandler GetSuccessionNav().Click, AddressOf OnPanelEightSelected
-    AddHandler detailNav.Click, AddressOf OnPanelSixSelected
-    AddHandler commentNav.Click, AddressOf OnPanelSevenSelected
-    AddHandler positionNav.Click, AddressOf OnPanelFiveSelected
-    AddHandler contactNav.Click, AddressOf OnPanelFourSelected
+    AddHandler GetGrantNav().Click, AddressOf OnGrantPanelSelected
+    AddHandler GetPhotoNav().Click, AddressOf OnPhotoPanelSelected
+    AddHandler GetReviewNav().Click, AddressOf OnReviewPanelSelected
+    AddHandler GetTargetNav().Click, AddressOf OnTargetPanelSelected
+    AddHandler detailNav.Click, AddressOf OnDetailPanelSelected
+    AddHandler commentNav.Click, AddressOf OnCommentPanelSelected
+    AddHandler positionNav.Click, AddressOf OnPositionPanelSelected
+    AddHandler contactNav.Click, AddressOf OnContactPanelSelected
 
     ' Letters, the status change and the combos' add-new buttons
-    AddHandler _agreementLink.LinkClicked, AddressOf OnFirstLinkClicked
-    AddHandler _separationLink.LinkClicked, AddressOf OnSecondLinkClicked
-    AddHandler StatusEditor.SelectedValueChanged, AddressOf OnCategoryChanged
-    AddHandler StatusEditor.AddNewItemClicked, AddressOf OnDialogOneClicked
-    AddHandler CityIdEditor.AddNewItemClicked, AddressOf OnDialogTwoClicked
-    AddHandler CodeEditor.AddNewItemClicked, AddressOf OnDialogThreeClicked
-    AddHandler DepartmentIdEditor.AddNewItemClicked, AddressOf OnDialogFourClicked
-    AddHandler DistrictEditor.AddNewItemClicked, AddressOf OnDialogFiveClicked
-    AddHandler GenderTypeEditor.AddNewItemClicked, AddressOf OnDialogSixClicked
-    AddHandler LaborerEditor.AddNewItemClicked, AddressOf OnDialogSevenClicked
-    AddHandler LocationEditor.AddNewItemClicked, AddressOf OnDialogEightClicked
-    AddHandler MobilityTypeEditor.AddNewItemClicked, AddressOf OnDialogNineClicked
-    AddHandler PlanEditor.AddNewItemClicked, AddressOf OnDialogTenClicked
-    AddHandler PositionEditor.AddNewItemClicked, AddressOf OnDialogElevenClicked
-    AddHandler ReferenceEditor.AddNewItemClicked, AddressOf OnDialogTwelveClicked
-    AddHandler SupervisorEditor.AddNewItemClicked, AddressOf OnDialogThirteenClicked
-    AddHandler VeteranTypeEditor.AddNewItemClicked, AddressOf OnDialogFourteenClicked
-    AddHandler W4StatusEditor.AddNewItemClicked, AddressOf OnDialogFifteenClicked
+    AddHandler _agreementLink.LinkClicked, AddressOf OnAgreementLinkClicked
+    AddHandler _separationLink.LinkClicked, AddressOf OnSeparationLinkClicked
+    AddHandler StatusEditor.SelectedValueChanged, AddressOf OnStatusChanged
+    AddHandler StatusEditor.AddNewItemClicked, AddressOf OnAddNewStatus
+    AddHandler CityIdEditor.AddNewItemClicked, AddressOf OnAddNewCity
+    AddHandler CodeEditor.AddNewItemClicked, AddressOf OnAddNewCode
+    AddHandler DepartmentIdEditor.AddNewItemClicked, AddressOf OnAddNewDepartment
+    AddHandler DistrictEditor.AddNewItemClicked, AddressOf OnAddNewDistrict
+    AddHandler GenderTypeEditor.AddNewItemClicked, AddressOf OnAddNewGenderType
+    AddHandler LaborerEditor.AddNewItemClicked, AddressOf OnAddNewLaborer
+    AddHandler LocationEditor.AddNewItemClicked, AddressOf OnAddNewLocation
+    AddHandler MobilityTypeEditor.AddNewItemClicked, AddressOf OnAddNewMobilityType
+    AddHandler PlanEditor.AddNewItemClicked, AddressOf OnAddNewPlan
+    AddHandler PositionEditor.AddNewItemClicked, AddressOf OnAddNewPosition
+    AddHandler ReferenceEditor.AddNewItemClicked, AddressOf OnAddNewReference
+    AddHandler SupervisorEditor.AddNewItemClicked, AddressOf OnAddNewSupervisor
+    AddHandler VeteranTypeEditor.AddNewItemClicked, AddressOf OnAddNewVeteranType
+    AddHandler W4StatusEditor.AddNewItemClicked, AddressOf OnAddNewW4Status
 
   End Sub
 
@@ -397,7 +397,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     GetGrantNav().Checked = False
     GetPhotoNav().Checked = False
     GetReviewNav().Checked = False
-    GetSuccessionNav().Checked = False
+    GetTargetNav().Checked = False
     commentNav.Checked = False
     detailNav.Checked = False
     contactNav.Checked = False
@@ -416,7 +416,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     GetGrantNav().Checked = False
     GetPhotoNav().Checked = False
     GetReviewNav().Checked = False
-    GetSuccessionNav().Checked = False
+    GetTargetNav().Checked = False
     commentNav.Checked = False
     detailNav.Checked = False
     contactNav.Checked = False
@@ -435,7 +435,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     GetGrantNav().Checked = False
     GetPhotoNav().Checked = False
     GetReviewNav().Checked = False
-    GetSuccessionNav().Checked = False
+    GetTargetNav().Checked = False
     commentNav.Checked = False
     detailNav.Checked = False
     contactNav.Checked = False
@@ -454,7 +454,7 @@ Partial Friend NotInheritable Class EmployeeDetailView
     GetGrantNav().Checked = False
     GetPhotoNav().Checked = False
     GetReviewNav().Checked = False
-    GetSuccessionNav().Checked = False
+    GetTargetNav().Checked = False
     commentNav.Checked = False
     detailNav.Checked = False
     contactNav.Checked = False
