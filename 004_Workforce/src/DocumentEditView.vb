@@ -46,7 +46,7 @@ Friend NotInheritable Class DocumentEditView
 		' Cycle through all editor controls and call their Databind() function
 
 		For panelIndex As Integer = 0 To MainPanels.Panels.Count - 1
-			Dim item As Common.ManagedPanel = CType(MainPanels.Panels(panelIndex), Common.ManagedPanel)
+			Dim item As Common.ManagedPanel = MainPanels.Panels(panelIndex)
 			For controlIndex As Integer = 0 To item.Controls.Count - 1
 				Dim ctrl As Control = item.Controls(controlIndex)
 				Try

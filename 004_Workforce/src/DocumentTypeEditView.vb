@@ -53,7 +53,7 @@ Partial Class DocumentTypeEditView : Inherits Framework.Gui.DocumentTypeBaseView
         ' Every control on every managed panel is tried as an editor; a control that is not an
         ' IEditorControl is skipped.
         For i As Integer = 0 To PanelSwitcher.Panels.Count - 1
-            Dim pnl As ManagedPanel = CType(PanelSwitcher.Panels(i), ManagedPanel)
+            Dim pnl As ManagedPanel = PanelSwitcher.Panels(i)
             For j As Integer = 0 To pnl.Controls.Count - 1
                 Dim editor As Control = pnl.Controls(j)
                 Try

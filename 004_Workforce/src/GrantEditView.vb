@@ -43,7 +43,7 @@ Friend NotInheritable Class GrantEditView
         If Me.DesignMode Then Exit Sub
 
         For i = 0 To PanelManager1.Panels.Count - 1
-            panel = CType(PanelManager1.Panels.Item(i), ManagedPanel)
+            panel = PanelManager1.Panels.Item(i)
 
             For j = 0 To panel.Controls.Count - 1
                 c = panel.Controls.Item(j)

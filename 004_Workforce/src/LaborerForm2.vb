@@ -61,7 +61,7 @@ Partial Friend NotInheritable Class LaborerForm2 : Inherits LaborerBaseView
         If Me.DesignMode Then Exit Sub
 
         For i As Integer = 0 To Me.PanelHost.Panels.Count - 1
-            Dim mp As ManagedPanel = CType(Me.PanelHost.Panels(i), ManagedPanel)
+            Dim mp As ManagedPanel = Me.PanelHost.Panels(i)
             For j As Integer = 0 To mp.Controls.Count - 1
                 Dim ctrl As Control = mp.Controls(j)
                 Try

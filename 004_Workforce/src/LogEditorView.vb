@@ -58,7 +58,7 @@ Partial Class LogEditorView
         Dim ix As Integer
         For ix = 0 To Me.PanelManager1.Panels.Count - 1
             'Dimmi il pannello corrente
-            Dim mp As Common.ManagedPanel = CType(Me.PanelManager1.Panels.Item(ix), Common.ManagedPanel)
+            Dim mp As Common.ManagedPanel = Me.PanelManager1.Panels.Item(ix)
             Dim ie As Integer
             For ie = 0 To mp.Controls.Count - 1
                 'Scorre tutti i controlli del pannello

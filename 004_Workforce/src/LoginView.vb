@@ -131,7 +131,7 @@ Partial Class LoginView : Inherits LoginBaseView
 		For il As Integer = 0 To Me.PanelManager1.Panels.Count - 1
 
 			' get the current panel
-			mypanel = CType(Me.PanelManager1.Panels(il), ManagedPanel)
+			mypanel = Me.PanelManager1.Panels(il)
 
 			' now itterate through all of the controls within it
 			For ig As Integer = 0 To mypanel.Controls.Count - 1
