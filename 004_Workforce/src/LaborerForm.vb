@@ -59,7 +59,7 @@ Partial Class LaborerForm
    End Sub
    ''' <summary>
    ''' Save runs first, and the blocking sound then holds the UI thread until it ends. Only after
-   ''' that does Close14 shut the form. A failing Save stops both.
+   ''' that does CloseForm shut the form. A failing Save stops both.
    ''' </summary>
    Public Overrides Sub SaveAndClose()
       Me.LaborerView.Save()
