@@ -28,10 +28,10 @@ Partial Class DayListPane
 #Region " Overriding Form Functions "
 
     Private Sub DayListPane_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        Responsabilities()
+        LoadDays()
     End Sub
 
-    Public Sub Responsabilities()
+    Public Sub LoadDays()
         ' BeginInvoke defers the refresh until the message loop runs, and the wait cursor is
         ' restored once the list is filled.
         Me.Cursor = Cursors.WaitCursor

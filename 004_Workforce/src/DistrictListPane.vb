@@ -75,11 +75,11 @@ Partial Friend NotInheritable Class DistrictListPane
             _filter = Database.Columns.District.CountryID + " = " + _currentcountry.CountryID.ToString
         End If
 
-        LoadReports()
+        ApplyFilter()
 
     End Sub
 
-    Private Sub LoadReports()
+    Private Sub ApplyFilter()
 
         ' Each call puts "1=1 AND " in front of _filter, so _filter must hold only a bare condition
         ' beforehand, as Reload and Databind set it.
@@ -94,7 +94,7 @@ Partial Friend NotInheritable Class DistrictListPane
     Public Overrides Sub Reload(ByVal filter As String)
 
         _filter = filter
-        LoadReports()
+        ApplyFilter()
 
     End Sub
 

@@ -53,9 +53,9 @@ Partial Friend NotInheritable Class DocumentListPane
     Public Sub BeginRefresh()
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        ' BeginInvoke queues Rel on the UI thread's message queue, so the grid fills only after
-        ' Load has returned, and this method does not wait for it.
-        Me.BeginInvoke(New RefreshCallback(AddressOf Rel))
+        ' BeginInvoke queues DoRefresh on the UI thread's message queue, so the grid fills only
+        ' after Load has returned, and this method does not wait for it.
+        Me.BeginInvoke(New RefreshCallback(AddressOf DoRefresh))
 
         ' assign relationship events
         AddEvents()
@@ -64,10 +64,10 @@ Partial Friend NotInheritable Class DocumentListPane
     End Sub
 
     ''' <summary>
-    ''' Rel Method
+    ''' DoRefresh Method
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub Rel()
+    Private Sub DoRefresh()
 
 
         Refresh()
@@ -94,19 +94,19 @@ Partial Friend NotInheritable Class DocumentListPane
             _WhereClause = Database.Columns.Document.EmployeeID & " = " & _Employee.EmployeeID.ToString
         End If
 
-        ThreadDatabind()
+        ApplyFilter()
     End Sub
 
     ''' <summary>
-    ''' ThreadDatabind Method
+    ''' ApplyFilter Method
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub ThreadDatabind()
+    Private Sub ApplyFilter()
         ' Prefixes the filter, so a DocumentType with ID 7 gives "1=1 AND " followed by the
         ' DocumentTypeID column and " = 7".
         If _WhereClause.Length > 0 Then _WhereClause = "1=1 AND " & _WhereClause
 
-        Rel()
+        DoRefresh()
     End Sub
 
     ''' <summary>
@@ -115,10 +115,10 @@ Partial Friend NotInheritable Class DocumentListPane
     ''' <param name="where"></param>
     ''' <remarks></remarks>
     Public Overloads Overrides Sub Reload(ByVal where As String)
-        ' The caller passes a bare condition with no leading AND, because ThreadDatabind adds the
+        ' The caller passes a bare condition with no leading AND, because ApplyFilter adds the
         ' "1=1 AND " prefix.
         _WhereClause = where
-        ThreadDatabind()
+        ApplyFilter()
     End Sub
 
     ''' <summary>
@@ -143,7 +143,7 @@ Partial Friend NotInheritable Class DocumentListPane
 
         ' On any failure the message is shown, and the grid keeps whatever it showed before.
         Try
-            Dim documentss As Schema.DocumentTable
+            Dim documents As Schema.DocumentTable
 
             Dim oDocumentFacade As New Database.DocumentFacade
 
@@ -154,9 +154,9 @@ Partial Friend NotInheritable Class DocumentListPane
             End If
             strWhere = strWhere & " ORDER BY " & Database.Columns.Document.Name
 
-            documentss = oDocumentFacade.GetDocumentTableWhere(strWhere)
+            documents = oDocumentFacade.GetDocumentTableWhere(strWhere)
 
-            DocumentList.DataBind(documentss)
+            DocumentList.DataBind(documents)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 

@@ -33,17 +33,17 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
   End Sub
 
   Public Overrides Sub Databind(ByVal ds As Object)
-    Me.FirstDatabind()
+    Me.ApplyFilter()
   End Sub
 
-  Private Sub FirstDatabind()
+  Private Sub ApplyFilter()
     If Me.sql.Length > 0 Then Me.sql = "1=1 AND " + Me.sql
     Me.TableRefresh()
   End Sub
 
   Public Overloads Overrides Sub Reload(ByVal where As String)
     Me.sql = where
-    Me.FirstDatabind()
+    Me.ApplyFilter()
   End Sub
 
   Public Overrides Sub Check()
@@ -147,8 +147,8 @@ Partial Friend NotInheritable Class DocumentTypeListPane : Inherits BaseListPane
 
   Public Overrides Sub CreateNew()
     Try
-      Dim [mod] As New Common.Business.DocumentType
-      Dim dlg As New DocumentTypeForm([mod])
+      Dim newDocumentType As New Common.Business.DocumentType
+      Dim dlg As New DocumentTypeForm(newDocumentType)
       dlg.ShowDialog()
       dlg.Dispose()
       ' The list reloads whatever the dialog result was.

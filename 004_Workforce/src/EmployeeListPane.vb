@@ -60,13 +60,13 @@ Friend NotInheritable Class EmployeeListPane
         Me.Cursor = Cursors.WaitCursor
 
         ' call in BeginInvoke as OutLook bar slows down UI
-        Me.BeginInvoke(New RefreshCallback(AddressOf Paneopen2))
+        Me.BeginInvoke(New RefreshCallback(AddressOf DoRefresh))
 
         ' create event handlers
         Me.AttachHandlers()
     End Sub
 
-    Private Sub Paneopen2()
+    Private Sub DoRefresh()
         Me.Refresh()
         ' set not busy
         Me.Cursor = Cursors.Default
@@ -140,7 +140,7 @@ Friend NotInheritable Class EmployeeListPane
     Private Sub FormatCriteria()
         Me.pCriteria = "" & Me.pCriteria
         ' Reloads the list with the current criteria.
-        Me.Paneopen2()
+        Me.DoRefresh()
     End Sub
 
     ''' <summary>
@@ -328,7 +328,7 @@ Friend NotInheritable Class EmployeeListPane
         Me.Cursor = Cursors.WaitCursor
 
         Dim openEmp As EmployeeForm
-        Dim i As Schema.EmployeeRow
+        Dim row As Schema.EmployeeRow
         Try
             If Me.EmployeeList.SelectedRows.Count <= 0 Then
                 ' Exit Sub skips the cursor reset at the end of the method, so it is done here.
@@ -339,15 +339,15 @@ Friend NotInheritable Class EmployeeListPane
             ' The row is re-selected by employee ID, so an edit that moves the record in the
             ' last-name order keeps it selected; the position is the fallback.
             Me.pOpenRowIndex = Me.EmployeeList.SelectedRows(0).Index
-            i = Me.EmployeeList.SelectedRows(0).Tag
-            openEmp = New EmployeeForm(New Common.Business.Employee(i))
+            row = Me.EmployeeList.SelectedRows(0).Tag
+            openEmp = New EmployeeForm(New Common.Business.Employee(row))
             openEmp.ShowDialog()
             openEmp.Dispose()
 
             ' re-select that one
             Me.Refresh()
             For Each objRow As DataGridViewRow In Me.EmployeeList.Rows
-                If CType(objRow.Tag, Schema.EmployeeRow).EmployeeID = i.EmployeeID Then Me.pOpenRowIndex = objRow.Index
+                If CType(objRow.Tag, Schema.EmployeeRow).EmployeeID = row.EmployeeID Then Me.pOpenRowIndex = objRow.Index
             Next
 
             With Me.EmployeeList

@@ -148,7 +148,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
             End If
 
             'Delete multiple selected items
-            Dim filter As New Database.GenderTypeFacade
+            Dim facade As New Database.GenderTypeFacade
             Dim intCounter As Integer
             Dim uiDataGridRow As DataGridViewRow = Nothing
 
@@ -161,7 +161,7 @@ Partial Friend NotInheritable Class GenderTypeListPane
                     ' deleted.
                     Dim dataItem As Schema.GenderTypeRow = CType(Me.Grid.SelectedRows(intCounter).Tag, Schema.GenderTypeRow)
 
-                    filter.DeleteGenderType(dataItem.GenderTypeID)
+                    facade.DeleteGenderType(dataItem.GenderTypeID)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
 

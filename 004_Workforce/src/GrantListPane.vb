@@ -4,7 +4,7 @@ Friend NotInheritable Class GrantListPane
     Private m_currentIndex As Integer = 0
 
 
-    Private m_e As Common.Business.Employee
+    Private m_employee As Common.Business.Employee
 
     Private m_where As String = String.Empty
 
@@ -32,9 +32,9 @@ Friend NotInheritable Class GrantListPane
 
     Public Overloads Overrides Sub Databind(ByVal value As Object)
         If TypeOf value Is Common.Business.Employee Then
-            Me.m_e = CType(value, Common.Business.Employee)
+            Me.m_employee = CType(value, Common.Business.Employee)
 
-            Me.m_where = Database.Columns.Grant.EmployeeID & " = " & Me.m_e.EmployeeID.ToString
+            Me.m_where = Database.Columns.Grant.EmployeeID & " = " & Me.m_employee.EmployeeID.ToString
 
         End If
         Me.ApplyFilter()
@@ -161,8 +161,8 @@ Friend NotInheritable Class GrantListPane
         Try
             Dim f As Common.Business.Grant = New Common.Business.Grant
             ' Without a bound employee, the new grant is created with no EmployeeID set.
-            If Not Me.m_e Is Nothing Then
-                f.EmployeeID = Me.m_e.EmployeeID
+            If Not Me.m_employee Is Nothing Then
+                f.EmployeeID = Me.m_employee.EmployeeID
             End If
 
             Dim g As New GrantForm(f)

@@ -37,14 +37,14 @@ Partial Friend NotInheritable Class LaborerListPane
 
         ' BeginInvoke queues the query on the UI message loop, so the grid fills after Load
         ' returns and the cursor is reset after that.
-        Me.BeginInvoke(New RefreshCallback(AddressOf Laborer_Change))
+        Me.BeginInvoke(New RefreshCallback(AddressOf DoRefresh))
 
         ' Each call adds another copy of every handler, so calling ReloadGrid a second time makes
         ' each click or double-click run its action twice.
         setupHandlers()
     End Sub
 
-    Private Sub Laborer_Change()
+    Private Sub DoRefresh()
 
         Refresh()
         Me.Cursor = Cursors.Default
@@ -58,7 +58,7 @@ Partial Friend NotInheritable Class LaborerListPane
 
     Private Sub databind_local()
 
-        Laborer_Change()
+        DoRefresh()
 
     End Sub
 

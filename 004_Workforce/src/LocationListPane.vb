@@ -96,7 +96,7 @@ Friend NotInheritable Class LocationListPane
 	End Sub
 
     Private Sub InitEventsHandler()
-        AddHandler LocationList.SelectionChanged, AddressOf FmiCompany_SelectionChanged
+        AddHandler LocationList.SelectionChanged, AddressOf LocationList_SelectionChanged
         AddHandler LocationList.DoubleClick, AddressOf fmiOpen_Click
         AddHandler cmiNew.Click, AddressOf fmiNew_Click
         AddHandler cmiDelete.Click, AddressOf fmiDelete_Click
@@ -105,7 +105,7 @@ Friend NotInheritable Class LocationListPane
         AddHandler cmiOpen.Click, AddressOf fmiOpen_Click
     End Sub
 
-    Private Sub FmiCompany_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LocationList_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
     End Sub
 
@@ -186,15 +186,15 @@ Friend NotInheritable Class LocationListPane
 			' its ID, so it stays selected.
 			Me.selectedItem = LocationList.SelectedRows(0).Index
 
-			Dim selDisRow As Schema.LocationRow = CType(LocationList.SelectedRows(0).Tag, Schema.LocationRow)
+			Dim selLocRow As Schema.LocationRow = CType(LocationList.SelectedRows(0).Tag, Schema.LocationRow)
 
-			Dim frmDistributor As New LocationForm(New Common.Business.Location(selDisRow))
-			frmDistributor.ShowDialog()
-			frmDistributor.Dispose()
+			Dim frmLocation As New LocationForm(New Common.Business.Location(selLocRow))
+			frmLocation.ShowDialog()
+			frmLocation.Dispose()
 
 			Refresh()
 			For Each objRow As DataGridViewRow In LocationList.Rows
-				If CType(objRow.Tag, Schema.LocationRow).LocationID = selDisRow.LocationID Then Me.selectedItem = objRow.Index
+				If CType(objRow.Tag, Schema.LocationRow).LocationID = selLocRow.LocationID Then Me.selectedItem = objRow.Index
 			Next
 
 			With LocationList

@@ -45,17 +45,17 @@ Friend NotInheritable Class LogListPane
 			filter = Database.Columns.Log.UserID & "=" & User.UserID.ToString
 		End If
 
-		InitializeGrid()
+		ApplyFilter()
 	End Sub
 
-	Private Sub InitializeGrid()
+	Private Sub ApplyFilter()
 		If filter.Length > 0 Then filter = "1=1 AND " & filter
 		Me.RefreshList()
 	End Sub
 
 	Public Overrides Sub Reload(ByVal filter As String)
 		Me.filter = filter
-		InitializeGrid()
+		ApplyFilter()
 	End Sub
 
 	Public Overrides Sub Check()

@@ -40,11 +40,11 @@ Friend NotInheritable Class LoginListPane
     Public Sub ReloadGrid()
         Me.Cursor = Cursors.WaitCursor
         ' The refresh is queued on the message loop, so it runs after this method returns and
-        ' UpdateAnswer resets the wait cursor after it.
-        Me.BeginInvoke(New RefreshHandler(AddressOf UpdateAnswer))
+        ' DoRefresh resets the wait cursor after it.
+        Me.BeginInvoke(New RefreshHandler(AddressOf DoRefresh))
         AttachContextMenu()
     End Sub
-    Private Sub UpdateAnswer()
+    Private Sub DoRefresh()
         Refresh()
         Me.Cursor = Cursors.Default
     End Sub
@@ -65,7 +65,7 @@ Friend NotInheritable Class LoginListPane
         ' _QueryString must hold only a bare condition here, and is then replaced by the full
         ' condition.
         If _QueryString.Length > 0 Then _QueryString = "1=1 AND " & _QueryString
-        UpdateAnswer()
+        DoRefresh()
     End Sub
     Public Overrides Sub Reload(ByVal data As String)
         _QueryString = data
