@@ -63,12 +63,11 @@ Friend Partial Class DayEditorView
                 statusID = DefaultStatusID()
             End If
             If weekDayID <= 0 Then
-                ' This calls the parameterless overload, which returns the first week day without
-                ' opening a dialog.
-                weekDayID = OnAddNewWeekDay()
+                ' This returns the first week day without opening a dialog.
+                weekDayID = DefaultWeekDayID()
             End If
             If weekID <= 0 Then
-                weekID = OnAddNewWeek()
+                weekID = DefaultWeekID()
             End If
 
             Day.EmployeeID = employeeID
@@ -113,7 +112,7 @@ Friend Partial Class DayEditorView
     ''' <summary>
     ''' Same rule for week days: the first entry, or 0 on an empty list or failure.
     ''' </summary>
-    Private Function OnAddNewWeekDay() As Integer
+    Private Function DefaultWeekDayID() As Integer
         Dim objFacade As New Database.WeekDayFacade
         Try
             Return objFacade.GetAllWeekDays()(0).WeekDayID
@@ -125,7 +124,7 @@ Friend Partial Class DayEditorView
     ''' <summary>
     ''' Same rule for weeks: the first entry, or 0 on an empty list or failure.
     ''' </summary>
-    Private Function OnAddNewWeek() As Integer
+    Private Function DefaultWeekID() As Integer
         Dim objFacade As New Database.WeekFacade
         Try
             Return objFacade.GetAllWeeks()(0).WeekID

@@ -26,12 +26,12 @@ Partial Friend NotInheritable Class DepartmentView
     Public Overrides Sub InitializeView()
         ' Runs the same binding and reload as a DepartmentChanged event. The handler never reads
         ' its arguments, so Nothing is passed.
-        DepartmentDetailsView_Detailsontextchanged(Nothing, Nothing)
+        DepartmentDetailsView_DepartmentChanged(Nothing, Nothing)
 
     End Sub
 
     Private Sub LoadEvents()
-        AddHandler Me.DepartmentChanged, AddressOf DepartmentDetailsView_Detailsontextchanged
+        AddHandler Me.DepartmentChanged, AddressOf DepartmentDetailsView_DepartmentChanged
         AddHandler Me.DepartmentValidating, AddressOf DepartmentDetailsView_Validating
         AddHandler navGeneral.Click, AddressOf NavGeneralOnClick
         AddHandler navApplication.Click, AddressOf NavApplicationOnClick
@@ -40,7 +40,7 @@ Partial Friend NotInheritable Class DepartmentView
         AddHandler Me.Resize, AddressOf OnResized
     End Sub
 
-    Private Sub DepartmentDetailsView_Detailsontextchanged(ByVal sender As System.Object, ByVal e As Common.DepartmentEventArgs)
+    Private Sub DepartmentDetailsView_DepartmentChanged(ByVal sender As System.Object, ByVal e As Common.DepartmentEventArgs)
 
         If DesignMode Then
             Exit Sub

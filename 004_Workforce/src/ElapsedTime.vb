@@ -5,11 +5,11 @@
 Friend Class ElapsedTime
 
 #Region " Class Properties "
-    Private _di As Long
-    Private _ho As Long
+    Private _hours As Long
+    Private _workShifts As Long
     Private _mins As Long
     Private _days As Long
-    Private _ot As String
+    Private _text As String
 #End Region
 
 #Region " Constructors "
@@ -24,44 +24,44 @@ Friend Class ElapsedTime
             ' is before from.
             _days = DateDiff(DateInterval.Day, from, [to], FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1)
             ' For a two-day span: 48 hours, 2880 minutes, and 16 for the work-shift value.
-            _di = CInt(_days * 24)
-            _mins = CInt(_di * 60)
-            _ho = CInt(_days * 8)
-            _ot = String.Empty
-            If (_di > 23) Then
+            _hours = CInt(_days * 24)
+            _mins = CInt(_hours * 60)
+            _workShifts = CInt(_days * 8)
+            _text = String.Empty
+            If (_hours > 23) Then
                 If (_days = 1) Then
-                    _ot = "Day"
+                    _text = "Day"
                 ElseIf (_days = 0) Then
-                    _ot = String.Empty
+                    _text = String.Empty
                 Else
-                    _ot = (_days & " Day")
+                    _text = (_days & " Day")
                 End If
             End If
-            If (_di = 1) Then
-                _ot &= " Hour"
+            If (_hours = 1) Then
+                _text &= " Hour"
             Else
-                _ot &= (_di & " Hours")
+                _text &= (_hours & " Hours")
             End If
             If (_mins = 1) Then
-                _ot &= " Minute"
+                _text &= " Minute"
             Else
-                _ot &= (_mins & " Minutes")
+                _text &= (_mins & " Minutes")
             End If
         Catch x As Exception
             ' CInt throws OverflowException once minutes pass the Integer range, at about
             ' 1,491,308 days. The message then becomes the text, and fields assigned before the
             ' throw keep their values.
-            _ot = x.Message.ToString()
+            _text = x.Message.ToString()
         End Try
     End Sub
 #End Region
 
 #Region " Class Properties "
     Public Function GetHours() As Long
-        Return _di
+        Return _hours
     End Function
     Public Function GetWorkShifts() As Long
-        Return _ho
+        Return _workShifts
     End Function
     Public Function GetMinutes() As Long
         Return _mins
@@ -70,7 +70,7 @@ Friend Class ElapsedTime
         Return _days
     End Function
     Public Overrides Function ToString() As String
-        Return _ot
+        Return _text
     End Function
 #End Region
 End Class

@@ -5,16 +5,16 @@ Imports Common.Base
 ''' stay selected.
 ''' </summary>
 Friend NotInheritable Class EmployeeEditForm
-    Dim _requisitionPaper As Common.Business.Employee
-    Sub New(ByVal requisitionPaper As Common.Business.Employee)
+    Dim _employee As Common.Business.Employee
+    Sub New(ByVal employee As Common.Business.Employee)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        _requisitionPaper = requisitionPaper
+        _employee = employee
     End Sub
-    Private Sub CallEditLocationDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EmployeeEditForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' BeginInvoke queues the load to run after this handler, so SetDates and SetEvents
             ' below run before the lists are filled.
@@ -40,8 +40,8 @@ Friend NotInheritable Class EmployeeEditForm
         cboPosition.DataSource = t.GetAllPositions
         cboPosition.DisplayMember = Database.Columns.Position.Name
         cboPosition.ValueMember = Database.Columns.Position.PositionID
-        If Not _requisitionPaper Is Nothing Then
-            cboPosition.SelectedValue = _requisitionPaper.PositionID
+        If Not _employee Is Nothing Then
+            cboPosition.SelectedValue = _employee.PositionID
         End If
     End Sub
     Private Sub LoadSupervisor()
@@ -51,8 +51,8 @@ Friend NotInheritable Class EmployeeEditForm
         cboSuper.DataSource = t.GetEmployeeListWhere(facadeCriteria)
         cboSuper.DisplayMember = Database.Columns.Employee.Name
         cboSuper.ValueMember = Database.Columns.Employee.EmployeeID
-        If Not _requisitionPaper Is Nothing Then
-            cboSuper.SelectedValue = _requisitionPaper.SupervisorEmployeeID
+        If Not _employee Is Nothing Then
+            cboSuper.SelectedValue = _employee.SupervisorEmployeeID
         End If
     End Sub
     Private Sub LoadLocations()
@@ -76,7 +76,7 @@ Friend NotInheritable Class EmployeeEditForm
         End Try
     End Sub
     Private Sub SetEvents()
-        AddHandler cboPosition.SelectedValueChanged, AddressOf CallChangeSupernSalary
+        AddHandler cboPosition.SelectedValueChanged, AddressOf CallChangeSalary
     End Sub
     Private Sub CallSaveEmployee(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
@@ -87,7 +87,7 @@ Friend NotInheritable Class EmployeeEditForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub CallChangeSupernSalary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPosition.SelectedValueChanged
+    Private Sub CallChangeSalary(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPosition.SelectedValueChanged
         Try
             If cboPosition.SelectedItem Is Nothing Then Exit Sub
             Dim t As Common.Business.Position = CType(cboPosition.SelectedItem, Common.Business.Position)
@@ -97,7 +97,7 @@ Friend NotInheritable Class EmployeeEditForm
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub CallEnableDifference(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkIncentive.Click
+    Private Sub chkIncentive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkIncentive.Click
         numYearEligible.Enabled = chkIncentive.Checked
         numBonus.Enabled = chkIncentive.Checked
     End Sub

@@ -101,9 +101,9 @@ Friend NotInheritable Class EmployeeOfferDocument
                     Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", Convert.ToDouble(.numSalary.Value / 26))))
                     Me.Tags.Add(New Tag("", Now.AddDays(14).ToShortDateString()))
 
-                    Dim tepValue As Double = Convert.ToDouble(letter.numBonus.Value)
+                    Dim bonusValue As Double = Convert.ToDouble(letter.numBonus.Value)
 
-                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", tepValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", bonusValue)))
                     Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numDifference.Value)))
                     ' Vacation and holiday counts are tags only this letter adds.
                     Me.Tags.Add(New Tag("", .numVacation.Value.ToString()))

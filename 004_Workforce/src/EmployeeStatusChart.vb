@@ -38,7 +38,7 @@ Friend NotInheritable Class EmployeeStatusChart
 				Dim columnName As String = Database.Columns.Employee.CodeIDColumn & "=" & iFieldIndex.ToString
 
 				' count employees with this code
-				Dim empList As Integer = empTable.Select(columnName).Length
+				Dim employeeCount As Integer = empTable.Select(columnName).Length
 
 				Dim chartKey As String = String.Empty
 
@@ -46,14 +46,14 @@ Friend NotInheritable Class EmployeeStatusChart
 				' their slice has no label. With 10 or fewer, every code is named. The count is
 				' added either way.
 				If total > 10 Then
-					If empList > 15 Then
+					If employeeCount > 15 Then
 						chartKey = CodeItem.GetCodeName(iFieldIndex)
 					End If
 				Else
 					chartKey = CodeItem.GetCodeName(iFieldIndex)
 				End If
 
-				Me.CustomChart1.AddChartValue(chartKey, empList)
+				Me.CustomChart1.AddChartValue(chartKey, employeeCount)
 			Next
 
 		Catch ex As Exception

@@ -21,7 +21,7 @@ Partial Friend NotInheritable Class GenderTypeView
   End Sub
 
   Private Sub GenderTypeView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-    GenderTypeView_Resize()
+    LoadLayout()
     ' Handlers are attached on Load, not in the constructor, so GenderType changes and resizes
     ' that happen before the view loads are not handled here.
     SetupEventHandlers()
@@ -33,7 +33,7 @@ Partial Friend NotInheritable Class GenderTypeView
     PanelManager1.Width = Me.Width - 170
   End Sub
 
-  Private Sub GenderTypeView_Resize()
+  Private Sub LoadLayout()
   End Sub
 
   Public Overrides Sub InitializeView()

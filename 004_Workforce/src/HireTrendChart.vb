@@ -37,7 +37,7 @@ Friend NotInheritable Class HireTrendChart
             Dim recordCount As Integer
             Dim totalEmployeesHired As Integer = 0
             Dim chartKey As String = String.Empty
-            Dim totalCodeIDCount As Integer
+            Dim monthlyAverage As Integer
 
             Dim newDate As Date
 
@@ -89,11 +89,11 @@ Friend NotInheritable Class HireTrendChart
             ' The Y maximum is the average hires per month plus 25. For example, 100 hires gives
             ' 100 \ 12 = 8, so the maximum is 33. Under 12 hires the average is 0 and the maximum
             ' is 25.
-            totalCodeIDCount = (totalEmployeesHired \ 12)
+            monthlyAverage = (totalEmployeesHired \ 12)
 
 
-            If totalCodeIDCount > 0 Then
-                Me.LineChart1.GetYAxis().GetRange().SetMaximum(totalCodeIDCount + 25)
+            If monthlyAverage > 0 Then
+                Me.LineChart1.GetYAxis().GetRange().SetMaximum(monthlyAverage + 25)
             Else
                 Me.LineChart1.GetYAxis().GetRange().SetMaximum(25)
             End If

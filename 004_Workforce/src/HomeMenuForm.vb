@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         RaiseEvent Change(sender, e)
     End Sub
 
-    Private Sub W_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub HomeMenuForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Try
             ' Only CaptionTop is docked, so XpCaption2 is resized by hand to follow the panel. At
             ' the designer width of 195 it becomes 193, which leaves a 2-pixel margin.
@@ -74,7 +74,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         End Try
     End Sub
 
-    Private Sub lnkPolicy_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAccrual.LinkClicked
+    Private Sub lnkAccrual_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAccrual.LinkClicked
         Try
             Dim W As New AccrualForm
             W.ShowDialog()
@@ -84,7 +84,7 @@ Partial Friend NotInheritable Class HomeMenuForm
 
         End Try
     End Sub
-    Private Sub lnkReport_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkTarget.LinkClicked
+    Private Sub lnkTarget_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkTarget.LinkClicked
         Try
             Dim W As New TargetForm
             W.ShowDialog()
@@ -94,7 +94,7 @@ Partial Friend NotInheritable Class HomeMenuForm
 
         End Try
     End Sub
-    Private Sub lnkWorklog_LinkClicked(ByVal W As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles DocumentLink.LinkClicked
+    Private Sub DocumentLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles DocumentLink.LinkClicked
         Try
             Dim Form As New DocumentForm
             Form.ShowDialog()
@@ -104,7 +104,7 @@ Partial Friend NotInheritable Class HomeMenuForm
 
         End Try
     End Sub
-    Private Sub lnkPlan_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ReviewLink.LinkClicked
+    Private Sub ReviewLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ReviewLink.LinkClicked
         Try
             Dim W As New ReviewForm
             W.ShowDialog()
@@ -115,13 +115,13 @@ Partial Friend NotInheritable Class HomeMenuForm
         End Try
     End Sub
 
-    Private Sub lnkReportBuilder_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EmployeeListLink.LinkClicked
+    Private Sub EmployeeListLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles EmployeeListLink.LinkClicked
         ' This link opens no dialog. It asks the host, through the Change event, to switch to the
         ' employee list.
         RaiseEvent Change(Me, New Framework.Gui.ChangeEventArgs(TableName.Employees))
     End Sub
 
-    Private Sub lnkMemorandum_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PhotoLink.LinkClicked
+    Private Sub PhotoLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PhotoLink.LinkClicked
         Try
             Dim W As New PhotoForm
             W.ShowDialog()
@@ -132,7 +132,7 @@ Partial Friend NotInheritable Class HomeMenuForm
         End Try
     End Sub
 
-    Private Sub lnkPersonalActionForm_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PlanLink.LinkClicked
+    Private Sub PlanLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles PlanLink.LinkClicked
         Try
             Dim W As New SuccessionView
             W.ShowDialog()

@@ -16,7 +16,7 @@ Partial Friend NotInheritable Class LocationDetailView
     End Sub
 
     Private Sub OnLoad(ByVal sender As Object, ByVal e As System.EventArgs)
-        OnResized()
+        LoadLayout()
         InitializeTab()
     End Sub
 
@@ -26,7 +26,7 @@ Partial Friend NotInheritable Class LocationDetailView
         Me.PanelManager1.Width = Me.Width - 170
     End Sub
 
-    Private Sub OnResized()
+    Private Sub LoadLayout()
     End Sub
 
 
@@ -217,7 +217,7 @@ Partial Friend NotInheritable Class LocationDetailView
 
     End Sub
 
-    Private Sub XPComboLabel1_AddNewItemClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationCountryIDEditor1.AddNewItemClicked
+    Private Sub LocationCountryIDEditor1_AddNewItemClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationCountryIDEditor1.AddNewItemClicked
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim frm As New CountryForm

@@ -17,11 +17,11 @@ Friend NotInheritable Class LocationEmployeeChart
 	''' The load is only queued here. BeginInvoke runs it on the UI thread once the Load handler has
 	''' returned.
 	''' </summary>
-	Private Sub UserControl_Paint(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-		BeginInvoke(New LoadLocationsDelegate(AddressOf AddALocationChartern))
+	Private Sub UserControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+		BeginInvoke(New LoadLocationsDelegate(AddressOf FillLocationChart))
 	End Sub
 
-	Private Sub AddALocationChartern()
+	Private Sub FillLocationChart()
 		Try
 
 			Dim lf As Database.LocationFacade = New Database.LocationFacade

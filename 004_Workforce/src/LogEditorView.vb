@@ -162,9 +162,9 @@ Partial Class LogEditorView
 
     Public Overrides Sub Export()
         Try
-            Dim loStuff As New ReportDocument
-            loStuff.SetSource(Log.ToString)
-            loStuff.Normalize()
+            Dim loReport As New ReportDocument
+            loReport.SetSource(Log.ToString)
+            loReport.Normalize()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -172,9 +172,9 @@ Partial Class LogEditorView
 
     Public Overrides Sub Print()
         Try
-            Dim loStuff As New ReportDocument
-            loStuff.SetSource(Log.ToString)
-            loStuff.PrintReport()
+            Dim loReport As New ReportDocument
+            loReport.SetSource(Log.ToString)
+            loReport.PrintReport()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
