@@ -81,7 +81,7 @@ Friend NotInheritable Class DepartmentListPane
 
     Public Overrides Sub Refresh()
         Try
-            Dim ads As New DepartmentFacade()
+            Dim facade As New DepartmentFacade()
             ' "1 = 1" keeps the WHERE clause valid when no criteria is set.
             Dim sqlWhere As String = "1 = 1"
             If strCriteria.Length > 0 Then
@@ -90,7 +90,7 @@ Friend NotInheritable Class DepartmentListPane
 
             ' ORDER BY is appended here, so the criteria passed to Reload must be a condition
             ' only.
-            Dim dcitems As DepartmentTable = ads.GetDepartmentTableWhere(sqlWhere & " ORDER BY " & Columns.Department.Name)
+            Dim dcitems As DepartmentTable = facade.GetDepartmentTableWhere(sqlWhere & " ORDER BY " & Columns.Department.Name)
             DepartmentList.DataBind(dcitems)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -177,9 +177,9 @@ Friend NotInheritable Class DepartmentListPane
             If Me.mobjLocation IsNot Nothing Then
                 objChild.LocationID = Me.mobjLocation.LocationID
             End If
-            Dim fm3 As New DepartmentForm(objChild)
-            fm3.ShowDialog()
-            fm3.Dispose()
+            Dim frm As New DepartmentForm(objChild)
+            frm.ShowDialog()
+            frm.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -194,9 +194,9 @@ Friend NotInheritable Class DepartmentListPane
             ' same index may hold a different department afterwards.
             mintCurrentIndex = DepartmentList.SelectedRows(0).Index
             Dim dcitem As DepartmentRow = CType(DepartmentList.SelectedRows(0).Tag, DepartmentRow)
-            Dim fm3 As New DepartmentForm(New Common.Business.Department(dcitem))
-            fm3.ShowDialog()
-            fm3.Dispose()
+            Dim frm As New DepartmentForm(New Common.Business.Department(dcitem))
+            frm.ShowDialog()
+            frm.Dispose()
             Refresh()
             For Each objRow As DataGridViewRow In DepartmentList.Rows
                 If CType(objRow.Tag, DepartmentRow).DepartmentID = dcitem.DepartmentID Then mintCurrentIndex = objRow.Index

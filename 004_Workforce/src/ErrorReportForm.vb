@@ -5,7 +5,7 @@ Partial Friend NotInheritable Class ErrorReportForm
 
 #Region " Variable Definitions "
 
-    Dim _ae As System.Exception
+    Dim _exception As System.Exception
 
 #End Region
 
@@ -14,7 +14,7 @@ Partial Friend NotInheritable Class ErrorReportForm
     Public Sub New(ByVal e As System.Exception)
         MyBase.New()
         ' Kept so BuildReport can append the exception text later.
-        _ae = e
+        _exception = e
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -58,7 +58,7 @@ Partial Friend NotInheritable Class ErrorReportForm
             tmp = tmp & "The Current CallStack:" & Environment.NewLine
 
             'get the exceptions details
-            tmp = tmp & _ae.ToString
+            tmp = tmp & _exception.ToString
 
             'return the system information
             Return tmp

@@ -97,23 +97,23 @@ Friend NotInheritable Class LocationListPane
 
     Private Sub InitEventsHandler()
         AddHandler LocationList.SelectionChanged, AddressOf LocationList_SelectionChanged
-        AddHandler LocationList.DoubleClick, AddressOf fmiOpen_Click
-        AddHandler cmiNew.Click, AddressOf fmiNew_Click
-        AddHandler cmiDelete.Click, AddressOf fmiDelete_Click
-        AddHandler cmiSelectAll.Click, AddressOf fmiSelectAll_Click
-        AddHandler cmiPrint.Click, AddressOf fmiPrint_Click
-        AddHandler cmiOpen.Click, AddressOf fmiOpen_Click
+        AddHandler LocationList.DoubleClick, AddressOf cmiOpen_Click
+        AddHandler cmiNew.Click, AddressOf cmiNew_Click
+        AddHandler cmiDelete.Click, AddressOf cmiDelete_Click
+        AddHandler cmiSelectAll.Click, AddressOf cmiSelectAll_Click
+        AddHandler cmiPrint.Click, AddressOf cmiPrint_Click
+        AddHandler cmiOpen.Click, AddressOf cmiOpen_Click
     End Sub
 
     Private Sub LocationList_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
     End Sub
 
-    Private Sub fmiNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 		CreateNew()
     End Sub
 
-    Private Sub fmiDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 		Delete()
     End Sub
 
@@ -144,7 +144,7 @@ Friend NotInheritable Class LocationListPane
 		End Try
 	End Sub
 
-    Private Sub fmiSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiSelectAll_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 		SelectAll()
     End Sub
 
@@ -152,7 +152,7 @@ Friend NotInheritable Class LocationListPane
 		LocationList.SelectAll()
 	End Sub
 
-    Private Sub fmiPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
 			If LocationList.SelectedRows.Count <= 0 Then Exit Sub
 			Print()
@@ -160,7 +160,7 @@ Friend NotInheritable Class LocationListPane
 		End Try
     End Sub
 
-    Private Sub fmiOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 		Open()
     End Sub
 
