@@ -156,7 +156,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Handle State Change "
+#Region " Handle Progress Change "
     ''' <summary>
     ''' A False flag hides the bar and sets Maximum from Count. A True flag shows it and sets Value.
     ''' Refresh and DoEvents repaint it while the UI thread is busy.
@@ -177,7 +177,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Handle Progress Change "
+#Region " Handle State Change "
     Private Sub ApplyStatusUpdate(ByVal sender As Object, ByVal e As FlagTextEventArgs)
         Try
             ToolbarHost.SetStatusText(e.Message)
@@ -209,8 +209,8 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Form Load "
-    Private Sub ShowEbDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsItem.Click, MenuItem3.Click
+#Region " Handle Applicant Dialog "
+    Private Sub ShowApplicantDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReportsItem.Click, MenuItem3.Click
         Try
             Dim fm As New ApplicantForm
             fm.ShowDialog()
@@ -220,7 +220,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Close All Windows "
+#Region " Handle Delete "
     Private Sub DeleteActivePane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click, MenuItem17.Click
         Try
             If SideHost.Controls.Count > 0 Then
@@ -235,8 +235,8 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Handle Help Windows "
-    Private Sub ShowHelpDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem53.Click, MenuItem5.Click
+#Region " Handle Employee Dialog "
+    Private Sub ShowEmployeeDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem53.Click, MenuItem5.Click
         Try
             Dim fm As New EmployeeForm
             fm.ShowDialog()
@@ -246,8 +246,8 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Handle Application Settings "
-    Private Sub ShowPreferencesDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferencesItem.Click
+#Region " Handle Applicant Offer Dialog "
+    Private Sub ShowApplicantOfferDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferencesItem.Click
         Try
             Dim fm As New ApplicantOfferForm
             fm.ShowDialog()
@@ -283,8 +283,8 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 #End Region
 
-#Region " Handle Cascade Layout "
-    Private Sub ShowColorSchemeDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorSchemeItem.Click, MenuItem6.Click
+#Region " Handle Accrual Dialog "
+    Private Sub ShowAccrualDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorSchemeItem.Click, MenuItem6.Click
         Try
             Dim fm As New AccrualForm
             fm.ShowDialog()
