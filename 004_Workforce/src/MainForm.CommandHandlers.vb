@@ -18,11 +18,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenUtilityDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem52.Click
+    Private Sub OpenAboutDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem52.Click
         Try
-            Dim image As New AboutForm()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As New AboutForm()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -54,11 +54,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenLookupDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem9.Click
+    Private Sub OpenDocumentDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem9.Click
         Try
-            Dim image As DocumentForm = New DocumentForm()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As DocumentForm = New DocumentForm()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -141,11 +141,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenEhDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem27.Click
+    Private Sub OpenCompanyDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem27.Click
         Try
-            Dim image As New CompanyForm()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As New CompanyForm()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -174,11 +174,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenJmDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
+    Private Sub OpenReviewDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
         Try
-            Dim image As New ReviewForm()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As New ReviewForm()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -194,11 +194,11 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenKkDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem8.Click
+    Private Sub OpenTargetDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem8.Click
         Try
-            Dim image As New TargetForm()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As New TargetForm()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -289,13 +289,13 @@ Partial Friend NotInheritable Class MainForm
     Private Sub GenerateAnnualReport(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem43.Click
         Me.Cursor = Cursors.WaitCursor
         Dim annualReport As Framework.Reports.AnnualReport
-        Dim image As Database.AccountFacade
-        Dim view As String
+        Dim facade As Database.AccountFacade
+        Dim criteria As String
         Dim accountid As Integer
         Try
-            image = New Database.AccountFacade
-            view = Database.Columns.Account.NameColumn & StringTable.GetString(-2086211832)
-            accountid = image.GetAccountListWhere(view)(0).AccountID
+            facade = New Database.AccountFacade
+            criteria = Database.Columns.Account.NameColumn & StringTable.GetString(-2086211832)
+            accountid = facade.GetAccountListWhere(criteria)(0).AccountID
             annualReport = New Framework.Reports.AnnualReport
             annualReport.FilterBy = Database.Columns.Annual.AccountIDColumn & StringTable.GetString(-2086211602) & accountid.ToString
             annualReport.Generate()
@@ -358,9 +358,9 @@ Partial Friend NotInheritable Class MainForm
     Private Sub GenerateEmployeeReportByStatus(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem49.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim image As Database.StatusFacade = New Database.StatusFacade
-            Dim order As String = Database.Columns.Status.NameColumn & StringTable.GetString(-2086211995)
-            Dim statusId As Integer = image.GetStatusListWhere(order)(0).StatusID
+            Dim facade As Database.StatusFacade = New Database.StatusFacade
+            Dim criteria As String = Database.Columns.Status.NameColumn & StringTable.GetString(-2086211995)
+            Dim statusId As Integer = facade.GetStatusListWhere(criteria)(0).StatusID
             Dim report As New Framework.Reports.EmployeeReport()
             report.FilterBy = Database.Columns.Employee.StatusIDColumn & StringTable.GetString(-2086211602) & statusId.ToString
             report.OrderBy = "ORDER BY " & Database.Columns.Employee.LastNameColumn
@@ -370,20 +370,20 @@ Partial Friend NotInheritable Class MainForm
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub OpenHgDialog(ByVal sender As Object, ByVal e As EventArgs) Handles NewItem.Click
+    Private Sub OpenGrantDialog(ByVal sender As Object, ByVal e As EventArgs) Handles NewItem.Click
         Try
-            Dim frmOptions As GrantForm = New GrantForm
-            frmOptions.ShowDialog()
-            frmOptions.Dispose()
+            Dim form As GrantForm = New GrantForm
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub OpenImDialog(ByVal sender As Object, ByVal e As EventArgs) Handles OpenItem.Click
+    Private Sub OpenPhotoDialog(ByVal sender As Object, ByVal e As EventArgs) Handles OpenItem.Click
         Try
-            Dim frmAbout As PhotoForm = New PhotoForm
-            frmAbout.ShowDialog()
-            frmAbout.Dispose()
+            Dim form As PhotoForm = New PhotoForm
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -392,7 +392,7 @@ Partial Friend NotInheritable Class MainForm
         SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Home))
     End Sub
 
-    Private Sub OpenIlDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
+    Private Sub OpenPlanDialog(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
         Try
             Dim forms As New PlanForm()
             forms.ShowDialog()
@@ -421,7 +421,7 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenDiagram(ByVal e As Object, ByVal e2 As EventArgs) Handles ReplaceItem.Click
+    Private Sub OpenDiagram(ByVal sender As Object, ByVal e As EventArgs) Handles ReplaceItem.Click
         Try
             ContentHost.btnGroup.Checked = True
             SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Diagram))
@@ -429,7 +429,7 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub OpenLists(ByVal e As Object, ByVal e2 As EventArgs) Handles UndoItem.Click
+    Private Sub OpenLists(ByVal sender As Object, ByVal e As EventArgs) Handles UndoItem.Click
         Try
             ContentHost.btnLists.Checked = True
             SideHost.OnChangeRaised(Me, New Framework.Gui.ChangeEventArgs(TableName.Lists))
@@ -454,9 +454,9 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OpenAnnualRateDialog(ByVal sender As Object, ByVal e As EventArgs) Handles CutItem.Click
         Try
-            Dim image As New AnnualRateDialog()
-            image.ShowDialog()
-            image.Dispose()
+            Dim form As New AnnualRateDialog()
+            form.ShowDialog()
+            form.Dispose()
         Catch ex As Exception
         End Try
     End Sub
