@@ -193,16 +193,16 @@ Partial Friend NotInheritable Class MainForm
     Public Sub SetMenuItemsEnabled(ByVal bValue As Boolean)
         Try
             RefreshItem.Enabled = bValue
-            ActionItem1.Enabled = bValue
+            OpenActionItem.Enabled = bValue
             PrintItem.Enabled = bValue
             MenuItem54.Enabled = bValue
-            ActionItem2.Enabled = bValue
-            ActionItem3.Enabled = bValue
-            ActionItem4.Enabled = bValue
-            ActionItem5.Enabled = bValue
-            ActionItem6.Enabled = bValue
-            ActionItem7.Enabled = bValue
-            ActionItem8.Enabled = bValue
+            PrintActionItem.Enabled = bValue
+            DeleteActionItem.Enabled = bValue
+            SelectAllActionItem.Enabled = bValue
+            ActiveActionItem.Enabled = bValue
+            InactiveActionItem.Enabled = bValue
+            ExportActionItem.Enabled = bValue
+            RefreshActionItem.Enabled = bValue
 
         Catch
         End Try

@@ -145,42 +145,42 @@ Partial Friend NotInheritable Class MainForm
     ''' The eight items InitializeComponent creates disabled (Open, Print, Delete, Select All, Active,
     ''' Inactive, Export, Refresh); SetMenuItemsEnabled switches them with the active pane.
     ''' </summary>
-    Friend ReadOnly Property ActionItem1() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property OpenActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem11
         End Get
     End Property
-    Friend ReadOnly Property ActionItem2() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property PrintActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem14
         End Get
     End Property
-    Friend ReadOnly Property ActionItem3() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property DeleteActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem17
         End Get
     End Property
-    Friend ReadOnly Property ActionItem4() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property SelectAllActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem18
         End Get
     End Property
-    Friend ReadOnly Property ActionItem5() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property ActiveActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem19
         End Get
     End Property
-    Friend ReadOnly Property ActionItem6() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property InactiveActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem20
         End Get
     End Property
-    Friend ReadOnly Property ActionItem7() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property ExportActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem24
         End Get
     End Property
-    Friend ReadOnly Property ActionItem8() As DevComponents.DotNetBar.ButtonItem
+    Friend ReadOnly Property RefreshActionItem() As DevComponents.DotNetBar.ButtonItem
         Get
             Return MenuItem25
         End Get
