@@ -563,9 +563,9 @@ Friend NotInheritable Class MainForm2
             ' edited in its own modal form.
             Dim oAccrual As Business.Accrual = New Business.Accrual
             oAccrual.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New AccrualForm(oAccrual)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oAccrualView As New AccrualForm(oAccrual)
+            oAccrualView.ShowDialog()
+            oAccrualView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -576,9 +576,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oReview As Business.Review = New Business.Review
             oReview.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New ReviewForm(oReview)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oReviewView As New ReviewForm(oReview)
+            oReviewView.ShowDialog()
+            oReviewView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -589,9 +589,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oTargetHeader As Business.Target = New Business.Target
             oTargetHeader.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New TargetForm(oTargetHeader)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oTargetView As New TargetForm(oTargetHeader)
+            oTargetView.ShowDialog()
+            oTargetView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -602,9 +602,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oDocument As Business.Document = New Business.Document
             oDocument.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New DocumentForm(oDocument)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oDocumentView As New DocumentForm(oDocument)
+            oDocumentView.ShowDialog()
+            oDocumentView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -615,9 +615,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oOptionGrant As Business.Grant = New Business.Grant
             oOptionGrant.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New GrantForm(oOptionGrant)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oGrantView As New GrantForm(oOptionGrant)
+            oGrantView.ShowDialog()
+            oGrantView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -628,9 +628,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oPhoto As Business.Photo = New Business.Photo
             oPhoto.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New PhotoForm(oPhoto)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oPhotoView As New PhotoForm(oPhoto)
+            oPhotoView.ShowDialog()
+            oPhotoView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -641,9 +641,9 @@ Friend NotInheritable Class MainForm2
             If _oEmployee Is Nothing Then Throw New Exception("Please select an Employee")
             Dim oSuccession As Business.Succession = New Business.Succession
             oSuccession.EmployeeID = _oEmployee.EmployeeID
-            Dim oxcView As New SuccessionView(oSuccession)
-            oxcView.ShowDialog()
-            oxcView.Dispose()
+            Dim oSuccessionView As New SuccessionView(oSuccession)
+            oSuccessionView.ShowDialog()
+            oSuccessionView.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

@@ -163,9 +163,9 @@ Friend NotInheritable Class MobilityTypeListPane
     Public Overrides Sub CreateNew()
         Try
             Dim MobilityType As New Common.Business.MobilityType
-            Dim gii As New MobilityTypeForm(MobilityType)
-            gii.ShowDialog()
-            gii.Dispose()
+            Dim form As New MobilityTypeForm(MobilityType)
+            form.ShowDialog()
+            form.Dispose()
             Refresh()
         Catch ex As Exception
         End Try
@@ -179,9 +179,9 @@ Friend NotInheritable Class MobilityTypeListPane
             iRowIndex = MobilityTypeList.SelectedRows(0).Index
             Dim MobilityType As Schema.MobilityTypeRow = Me.MobilityTypeList.SelectedRows(0).Tag
 
-            Dim gii As New MobilityTypeForm(New Common.Business.MobilityType(MobilityType))
-            gii.ShowDialog()
-            gii.Dispose()
+            Dim form As New MobilityTypeForm(New Common.Business.MobilityType(MobilityType))
+            form.ShowDialog()
+            form.Dispose()
             Refresh()
             For Each objRow As DataGridViewRow In MobilityTypeList.Rows
                 If CType(objRow.Tag, Schema.MobilityTypeRow).MobilityTypeID = MobilityType.MobilityTypeID Then iRowIndex = objRow.Index

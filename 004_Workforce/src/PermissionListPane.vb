@@ -249,13 +249,13 @@ Friend Class PermissionListPane
         Try
 
             '  Create New Permission
-            Dim hardware As New Common.Business.Permission
+            Dim permission As New Common.Business.Permission
 
-            Dim hardwareForm As New PermissionForm(hardware)
+            Dim permissionForm As New PermissionForm(permission)
 
             '  Open As Dialog
-            hardwareForm.ShowDialog()
-            hardwareForm.Dispose()
+            permissionForm.ShowDialog()
+            permissionForm.Dispose()
 
             '  Refresh
             Me.Refresh()

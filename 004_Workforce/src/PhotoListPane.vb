@@ -123,8 +123,8 @@ Partial Friend NotInheritable Class PhotoListPane
             If Me.PhotoList.SelectedRows.Count <= 0 Then
                 Return
             End If
-            Dim productGateway As Database.PhotoFacade
-            productGateway = New Database.PhotoFacade
+            Dim photoFacade As Database.PhotoFacade
+            photoFacade = New Database.PhotoFacade
             Dim i As Int32
             Dim row As System.Windows.Forms.DataGridViewRow = Nothing
             For i = 0 To Me.PhotoList.SelectedRows.Count - 1
@@ -132,7 +132,7 @@ Partial Friend NotInheritable Class PhotoListPane
                 Try
                     row = Me.PhotoList.SelectedRows(i)
                     Dim data As Schema.PhotoRow = CType(Me.PhotoList.SelectedRows(i).Tag, Schema.PhotoRow)
-                    productGateway.DeletePhoto(data.PhotoID)
+                    photoFacade.DeletePhoto(data.PhotoID)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try

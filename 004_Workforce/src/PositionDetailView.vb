@@ -172,9 +172,9 @@ Partial Class PositionDetailView
 
     Public Overrides Sub Print()
         Try
-            Dim str As New TextPrintDocument(GetAllDefaultProperties)
-            str.PrintFont = New System.Drawing.Font("Tahoma", 10)
-            str.Print()
+            Dim doc As New TextPrintDocument(GetAllDefaultProperties)
+            doc.PrintFont = New System.Drawing.Font("Tahoma", 10)
+            doc.Print()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 
@@ -210,10 +210,10 @@ Partial Class PositionDetailView
 
     Public Overrides Sub Export()
         Try
-            Dim str As New ReportDocument()
+            Dim doc As New ReportDocument()
 
-            str.SetSource(Me.Position.ToString)
-            str.Normalize()
+            doc.SetSource(Me.Position.ToString)
+            doc.Normalize()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -156,8 +156,8 @@ Friend NotInheritable Class PositionPane
   Public Overrides Sub CreateNew()
     Try
 
-      Dim groupbusiness As New Common.Business.Position
-      Dim frm As New PositionForm(groupbusiness)
+      Dim position As New Common.Business.Position
+      Dim frm As New PositionForm(position)
       frm.ShowDialog()
       frm.Dispose()
       Refresh()

@@ -179,9 +179,9 @@ Friend NotInheritable Class ReportSelectionForm
 #Region " - - - - - Other Methods - - - - - - "
     Private Sub ShowReport()
         Dim report As Common.Reports.XLReport = Nothing
-        Dim sdf As Database.StatusFacade
-        Dim sSort As String
-        Dim iCriteria As Integer
+        Dim statusFacade As Database.StatusFacade
+        Dim sWhere As String
+        Dim iStatusID As Integer
 
         Try
             Select Case m_asReportType
@@ -235,15 +235,15 @@ Friend NotInheritable Class ReportSelectionForm
                     report = New ScoreReport()
 
                 Case DataSection.Terminations
-                    sdf = New Database.StatusFacade()
-                    sSort = Database.Columns.Status.NameColumn & " = 'Terminated'"
+                    statusFacade = New Database.StatusFacade()
+                    sWhere = Database.Columns.Status.NameColumn & " = 'Terminated'"
                     ' The status ID is looked up by its name 'Terminated'. If no such status
                     ' exists, indexing the empty result throws, and the catch below shows the
                     ' generic error instead of a report.
-                    iCriteria = sdf.GetStatusListWhere(sSort)(0).StatusID
+                    iStatusID = statusFacade.GetStatusListWhere(sWhere)(0).StatusID
                     report = New EmployeeReport()
                     report.Name &= " (Termination)"
-                    report.FilterBy = Database.Columns.Employee.StatusIDColumn & " = " & iCriteria.ToString()
+                    report.FilterBy = Database.Columns.Employee.StatusIDColumn & " = " & iStatusID.ToString()
 
 
             End Select

@@ -137,10 +137,10 @@ Partial Friend NotInheritable Class ReviewForm2
 
 		Dim rID As Integer
 
-		Dim EF As New Database.ReviewTypeFacade
+		Dim facade As New Database.ReviewTypeFacade
 
 		Try
-			rID = EF.GetAllReviewTypes()(0).ReviewTypeID
+			rID = facade.GetAllReviewTypes()(0).ReviewTypeID
 		Catch ex As Exception
 
 		End Try

@@ -99,7 +99,7 @@ Partial Class ReviewTypeListPane
         Try
             If (Me.ReviewTypeList.SelectedRows.Count <= 0) Then Return
 
-            Dim m_AttorneyFacade As New Database.ReviewTypeFacade()
+            Dim m_ReviewTypeFacade As New Database.ReviewTypeFacade()
             Dim index As Integer
             Dim m_pdata As DataGridViewRow = Nothing
             For index = 0 To Me.ReviewTypeList.SelectedRows.Count - 1
@@ -109,9 +109,9 @@ Partial Class ReviewTypeListPane
                     m_pdata = Me.ReviewTypeList.SelectedRows(index)
 
                     ' Each grid row's Tag must hold a ReviewTypeRow.
-                    Dim report As Schema.ReviewTypeRow = CType(Me.ReviewTypeList.SelectedRows(index).Tag, Schema.ReviewTypeRow)
+                    Dim m_ReviewTypeRow As Schema.ReviewTypeRow = CType(Me.ReviewTypeList.SelectedRows(index).Tag, Schema.ReviewTypeRow)
 
-                    m_AttorneyFacade.DeleteReviewType(report.ReviewTypeID)
+                    m_ReviewTypeFacade.DeleteReviewType(m_ReviewTypeRow.ReviewTypeID)
                 Catch delException As Exception
                     MessageBox.Show(delException.Message)
 
@@ -147,9 +147,9 @@ Partial Class ReviewTypeListPane
     Public Overrides Sub CreateNew()
         Try
             Dim m_ReviewType As New Common.Business.ReviewType()
-            Dim m_eventsForm As New ReviewTypeEditForm(m_ReviewType)
-            m_eventsForm.ShowDialog()
-            m_eventsForm.Dispose()
+            Dim m_ReviewTypeForm As New ReviewTypeEditForm(m_ReviewType)
+            m_ReviewTypeForm.ShowDialog()
+            m_ReviewTypeForm.Dispose()
             ' The list reloads whether the dialog was saved or cancelled.
             Refresh()
         Catch exp As Exception
@@ -166,9 +166,9 @@ Partial Class ReviewTypeListPane
             ' the reselect throws and is swallowed.
             intCurrentSelectedItem = Me.ReviewTypeList.SelectedRows(0).Index
             Dim m_ReviewTypeRow As Schema.ReviewTypeRow = CType(Me.ReviewTypeList.SelectedRows(0).Tag, Schema.ReviewTypeRow)
-            Dim m_eventsForm As New ReviewTypeEditForm(New Common.Business.ReviewType(m_ReviewTypeRow))
-            m_eventsForm.ShowDialog()
-            m_eventsForm.Dispose()
+            Dim m_ReviewTypeForm As New ReviewTypeEditForm(New Common.Business.ReviewType(m_ReviewTypeRow))
+            m_ReviewTypeForm.ShowDialog()
+            m_ReviewTypeForm.Dispose()
             Refresh()
             For Each objRow As DataGridViewRow In Me.ReviewTypeList.Rows
                 If CType(objRow.Tag, Schema.ReviewTypeRow).ReviewTypeID = m_ReviewTypeRow.ReviewTypeID Then intCurrentSelectedItem = objRow.Index

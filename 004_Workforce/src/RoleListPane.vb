@@ -127,8 +127,8 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
     End Sub
     Public Overrides Sub CreateNew()
         Try
-            Dim lesson As New Common.Business.Role
-            Dim detail As New RoleEditForm(lesson)
+            Dim role As New Common.Business.Role
+            Dim detail As New RoleEditForm(role)
             detail.ShowDialog()
             detail.Dispose()
             ' Reloads whatever the dialog returned, including a cancel.
