@@ -191,7 +191,7 @@ Friend NotInheritable Class MaintenanceMenu
     ''' <summary>
     ''' The Labor Types item raises Laborers.
     ''' </summary>
-    Private Sub OnViewNationality(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaborItem.Click
+    Private Sub OnViewLaborers(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaborItem.Click
         RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Laborers))
     End Sub
 

@@ -20,9 +20,6 @@ Friend NotInheritable Class MemoryTrimmer
         End If
     End Sub
 
-    ''' <summary>
-    ''' p0 is the process handle; p1 and p2 are the minimum and maximum working set sizes.
-    ''' </summary>
     Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" ( _
-        ByVal p0 As IntPtr, ByVal p1 As IntPtr, ByVal p2 As IntPtr) As Integer
+        ByVal process As IntPtr, ByVal minimumWorkingSetSize As IntPtr, ByVal maximumWorkingSetSize As IntPtr) As Integer
 End Class

@@ -31,11 +31,11 @@ Partial Friend NotInheritable Class PhotoListPane
         Me.Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the refresh until the current message finishes, so the grid loads
         ' only after Load returns.
-        Me.BeginInvoke(New RefreshCallback(AddressOf Blank))
+        Me.BeginInvoke(New RefreshCallback(AddressOf RefreshGrid))
         Me.SetHandlers()
     End Sub
 
-    Private Sub Blank()
+    Private Sub RefreshGrid()
         Me.Refresh()
         Me.Cursor = Cursors.Default
     End Sub
@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class PhotoListPane
 
     Private Sub RefreshList()
         If _Criteria.Length > 0 Then _Criteria = "1=1 AND " + _Criteria
-        Me.Blank()
+        Me.RefreshGrid()
     End Sub
 
     Public Overrides Sub Reload(ByVal Criteria As String)

@@ -18,10 +18,10 @@ Partial Friend Class PlanListPane
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Me.Load, AddressOf EmployeeExpirationPending_Load
+        AddHandler Me.Load, AddressOf PlanListPane_Load
     End Sub
 
-    Private Sub EmployeeExpirationPending_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PlanListPane_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
         RefreshAsync()
 

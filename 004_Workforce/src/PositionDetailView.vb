@@ -11,13 +11,13 @@ Partial Class PositionDetailView
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        AddHandler Me.Load, AddressOf ApplicationView_Load
+        AddHandler Me.Load, AddressOf PositionView_Load
     End Sub
 
 
 #Region "Page Events"
 
-    Private Sub ApplicationView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PositionView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
         PositionView_SizeChanged()
         ' PositionChanged, the navigation and Resize handlers are attached only when Load fires,
         ' not in the constructor.

@@ -22,24 +22,24 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
         Me.Cursor = Cursors.Default
     End Sub
 #Region "Pseudo - MVP Implementation"
-    Dim m_SortOrder As String = String.Empty
+    Dim m_Filter As String = String.Empty
 #Region "Databind Workaround"
     ''' <summary>
     ''' The data argument is not used; the grid always reloads from the database.
     ''' </summary>
     Public Overrides Sub Databind(ByVal data As Object)
-        ApplySortOrder()
+        ApplyFilter()
     End Sub
-    Private Sub ApplySortOrder()
+    Private Sub ApplyFilter()
         'constraint/filter
-        If m_SortOrder.Length > 0 Then m_SortOrder = "1=1 AND " & m_SortOrder
+        If m_Filter.Length > 0 Then m_Filter = "1=1 AND " & m_Filter
         'force refresh current listview per sorted column and filter if any
         RefreshView()
     End Sub
 #End Region
     Public Overloads Overrides Sub Reload(ByVal constraint As String)
-        m_SortOrder = constraint
-        ApplySortOrder()
+        m_Filter = constraint
+        ApplyFilter()
     End Sub
     Public Overrides Sub Check()
         'empty
@@ -52,9 +52,9 @@ Friend NotInheritable Class RoleListPane : Inherits Framework.Gui.BaseListPane
             Dim roles As Schema.RoleTable
             Dim facade As New Database.RoleFacade
             Dim cmd As String = "1=1"
-            ' With an empty sort order the filter "1=1" is sent; otherwise the stored "1=1 AND
+            ' With an empty filter the condition "1=1" is sent; otherwise the stored "1=1 AND
             ' ..." clause is used. The sort by the name column is appended in both cases.
-            If m_SortOrder.Length > 0 Then cmd = m_SortOrder
+            If m_Filter.Length > 0 Then cmd = m_Filter
             cmd = cmd & " ORDER BY " & Database.Columns.Role.Name
             roles = facade.GetRoleTableWhere(cmd)
             Me.RoleList.DataBind(roles)
