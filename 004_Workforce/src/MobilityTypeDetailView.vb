@@ -31,7 +31,7 @@ Class MobilityTypeDetailView
         If Me.DesignMode Then Return
 
         For panelindex As Integer = 0 To Me.PanelManager1.Panels.Count - 1
-            Dim pnl As ManagedPanel = CType(Me.PanelManager1.Panels(panelindex), ManagedPanel)
+            Dim pnl As ManagedPanel = Me.PanelManager1.Panels(panelindex)
             For itemIndex As Integer = 0 To pnl.Controls.Count - 1
                 Dim c As Control = pnl.Controls(itemIndex)
                 Try

@@ -43,7 +43,7 @@ Friend NotInheritable Class PermissionDetailView
         If Me.DesignMode Then Return
         Dim pnl As ManagedPanel
         For i As Integer = 0 To Me.PanelManager1.Panels.Count - 1
-            pnl = CType(Me.PanelManager1.Panels(i), ManagedPanel)
+            pnl = Me.PanelManager1.Panels(i)
             For n As Integer = 0 To pnl.Controls.Count - 1
                 Dim c As Control = pnl.Controls(n)
                 Try

@@ -74,7 +74,7 @@ Friend NotInheritable Class PhotoEditView
         'Bind each EditorControl to the same new object
         For counter As Integer = 0 To PanelManager1.Panels.Count - 1
 
-            Dim EditorPanel As ManagedPanel = CType(PanelManager1.Panels.Item(counter), ManagedPanel)
+            Dim EditorPanel As ManagedPanel = PanelManager1.Panels.Item(counter)
 
             For counter2 As Integer = 0 To EditorPanel.Controls.Count - 1
 

@@ -39,7 +39,7 @@ Partial Friend NotInheritable Class PlanDetailView
         End If
 
         For lcv As Integer = 0 To PanelManager1.Panels.Count - 1
-            pnl = CType(PanelManager1.Panels(lcv), Common.ManagedPanel)
+            pnl = PanelManager1.Panels(lcv)
             For Index As Integer = 0 To pnl.Controls.Count - 1
                 Dim ctrl As Control = pnl.Controls(Index)
                 Try

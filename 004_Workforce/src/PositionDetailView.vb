@@ -76,7 +76,7 @@ Partial Class PositionDetailView
         With Me.PanelManager1
             Dim i As Integer
             For i = 0 To .Panels.Count - 1
-                Dim p As Common.ManagedPanel = CType(.Panels(i), Common.ManagedPanel)
+                Dim p As Common.ManagedPanel = .Panels(i)
                 Dim z As Integer
                 For z = 0 To p.Controls.Count - 1
                     Dim c As Control = p.Controls(z)

@@ -47,7 +47,7 @@ Friend NotInheritable Class ReviewTypeDetailView
 
         Dim panel As ManagedPanel
         For i As Integer = 0 To PanelManager1.Panels.Count - 1
-            panel = CType(PanelManager1.Panels(i), ManagedPanel)
+            panel = PanelManager1.Panels(i)
             ' Set the data source on all controls in all panels
             For j As Integer = 0 To panel.Controls.Count - 1
                 Dim ctl As System.Windows.Forms.Control = panel.Controls(j)

@@ -55,7 +55,7 @@ Friend NotInheritable Class RoleDetailView
             Exit Sub
         End If
         For i As Integer = 0 To PanelManager1.Panels.Count - 1
-            Dim pnl As ManagedPanel = CType(PanelManager1.Panels(i), ManagedPanel)
+            Dim pnl As ManagedPanel = PanelManager1.Panels(i)
             Dim ctl As System.Windows.Forms.Control
             ' Only direct children of each panel are bound. Controls without IEditorControl are
             ' skipped.
