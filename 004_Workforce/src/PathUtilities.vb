@@ -20,32 +20,24 @@ Module PathUtilities
             SettingsAccess.GetSettings().DataDirectory = Path.Combine(GetParentDirectoryPath(), "Data") & Path.DirectorySeparatorChar
             SettingsAccess.GetSettings().Save()
         End If
-        Dim Var_str As String
-        Var_str = SettingsAccess.GetSettings().DataDirectory
-        Return Var_str
+        Return SettingsAccess.GetSettings().DataDirectory
     End Function
 
     Friend Function GetParentDirectoryPath() As String
-        Dim Str_CurrentPath As String
         ' If the startup folder is a drive root, Parent is Nothing and the next line throws.
         Dim E_path As New DirectoryInfo(Application.StartupPath)
-        Str_CurrentPath = E_path.Parent.FullName
-        Return Str_CurrentPath
+        Return E_path.Parent.FullName
     End Function
 
     Friend Function GetParentDirectoryName() As String
-        Dim Str_CurrentfolderName As String
         Dim E_path As New DirectoryInfo(Application.StartupPath)
         ' Only the folder name is returned, not a full path, and it ends with a backslash.
-        Str_CurrentfolderName = E_path.Parent.Name & "\"
-        Return Str_CurrentfolderName
+        Return E_path.Parent.Name & "\"
     End Function
 
     Friend Function GetDataDirectoryPath() As String
-        Dim Str_path As String
         ' This is the parent of the startup folder with "\Program Files" appended.
-        Str_path = GetParentDirectoryPath() & "\Program Files"
-        Return Str_path
+        Return GetParentDirectoryPath() & "\Program Files"
     End Function
 
     Friend Function GetParentDirectoryDisplayName() As String
