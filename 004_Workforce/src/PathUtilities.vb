@@ -53,17 +53,17 @@ Module PathUtilities
         Dim out_string As String
         Try
             Dim txt_Letter As String
-            Dim Int As Integer
+            Dim intPos As Integer
 
             out_string = String.Empty
             ' Removes every double-quote character and keeps everything else in order. The ByRef
             ' argument is read but never changed.
-            For Int = 1 To Len(in_string)
-                txt_Letter = Mid$(in_string, Int, 1)
+            For intPos = 1 To Len(in_string)
+                txt_Letter = Mid$(in_string, intPos, 1)
                 If txt_Letter <> ControlChars.Quote Then
                     out_string &= txt_Letter
                 End If
-            Next Int
+            Next intPos
 
             Return out_string
         Catch ex As Exception
