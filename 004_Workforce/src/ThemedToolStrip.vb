@@ -47,7 +47,7 @@ Friend NotInheritable Class ThemedToolStrip
             Dim startColor, endColor As Color
             Dim bounds As Rectangle
             Dim professional As ToolStripProfessionalRenderer = CType(Renderer, ToolStripProfessionalRenderer)
-            If _style = CType(0, ToolbarStyle) Then
+            If _style = ToolbarStyle.Header Then
                 startColor = professional.ColorTable.OverflowButtonGradientMiddle
                 endColor = professional.ColorTable.OverflowButtonGradientEnd
             Else
@@ -67,7 +67,7 @@ Friend NotInheritable Class ThemedToolStrip
 
     Private Sub ApplyStyle()
         Dim menuFont As Font = SystemFonts.MenuFont
-        If _style = CType(0, ToolbarStyle) Then
+        If _style = ToolbarStyle.Header Then
             ' 3.75 points larger than the menu font. For example, a 9 pt menu font gives 12.75 pt
             ' bold.
             Font = New Font(StringTable.GetString(-2086210548), menuFont.SizeInPoints + 3.75F, FontStyle.Bold)
