@@ -153,7 +153,7 @@ Partial Friend NotInheritable Class SuccessionListPane
 
                 Try
 
-                    row = CType(SuccessionList.SelectedRows(iCounter), DataGridViewRow)
+                    row = SuccessionList.SelectedRows(iCounter)
                     ' The cast relies on each row's Tag being a Schema.SuccessionRow; otherwise it
                     ' throws and that row is skipped.
                     Dim succession As Schema.SuccessionRow = CType(SuccessionList.SelectedRows.Item(iCounter).Tag, Schema.SuccessionRow)
