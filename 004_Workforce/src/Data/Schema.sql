@@ -441,7 +441,7 @@ CREATE TABLE [WeekDays] (
   [Name] TEXT
 );
 
--- Seed rows: only those a job needs under a fixed id or as the first row.
+-- Seed rows: only those the program needs under a fixed id or as the first row.
 -- Companies 1: Company settings (CompanySettingsView.RetrieveCompany) edit GetAllCompanies()(0).
 INSERT INTO [Companies] ([CompanyID], [Name], [FirstDayOfWeekDayID]) VALUES (1, 'My Company', 2);
 -- WeekDays 1-7, Sunday first (as WeekDay() counts): Company.FirstDayOfWeekDayID defaults to 2, Monday.
