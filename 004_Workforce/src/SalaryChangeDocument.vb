@@ -120,9 +120,9 @@ Friend NotInheritable Class SalaryChangeDocument
                     ' This date is 14 days after today.
                     Me.Tags.Add(New Tag("", Now.AddDays(14).ToShortDateString()))
 
-                    Dim tepValue As Double = Convert.ToDouble(letter.numBonus.Value)
+                    Dim bonusValue As Double = Convert.ToDouble(letter.numBonus.Value)
 
-                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", tepValue)))
+                    Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", bonusValue)))
                     Me.Tags.Add(New Tag("", String.Format("{0:$0.00###}", .numDifference.Value)))
 
                 End With

@@ -23,9 +23,9 @@ Friend NotInheritable Class ShapeBorder
         Return kind
     End Function
 
-    Public Sub SetBorderWidth(ByVal byame As BorderKind)
-        If kind <> byame Then
-            kind = byame
+    Public Sub SetBorderWidth(ByVal value As BorderKind)
+        If kind <> value Then
+            kind = value
             owner.Invalidate()
         End If
     End Sub

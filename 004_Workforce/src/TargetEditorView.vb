@@ -91,9 +91,9 @@ Partial Friend NotInheritable Class TargetEditorView
     Private Function GetSystemEmployeeID() As Integer
 
         Dim sysEmp As Integer
-        Dim ic As New Database.EmployeeFacade()
+        Dim employeeFacade As New Database.EmployeeFacade()
         Try
-            sysEmp = ic.GetAllEmployees()(0).EmployeeID
+            sysEmp = employeeFacade.GetAllEmployees()(0).EmployeeID
         Catch ex As Exception
 
         End Try
@@ -168,9 +168,9 @@ Partial Friend NotInheritable Class TargetEditorView
     Private Sub AddNewItemClicked(ByVal sender As Object, ByVal e As EventArgs) Handles TargetEmployeeIDEditor1.AddNewItemClicked
         Cursor = Cursors.WaitCursor
         Try
-            Dim u As New EmployeeForm
-            u.ShowDialog()
-            u.Dispose()
+            Dim employeeForm As New EmployeeForm
+            employeeForm.ShowDialog()
+            employeeForm.Dispose()
             ' Rebinds so an employee added in the dialog shows up in the list.
             TargetEmployeeIDEditor1.DataBind(Target)
         Catch ex As Exception

@@ -144,9 +144,9 @@ Friend NotInheritable Class UserDetailView
 
         'Gets the default id for role
         'this will retreive the first in the list
-        Dim contrr As New Database.RoleFacade
+        Dim roleFacade As New Database.RoleFacade
         Try
-            rid = contrr.GetAllRoles()(0).RoleID
+            rid = roleFacade.GetAllRoles()(0).RoleID
         Catch ex As Exception
 
         End Try

@@ -209,9 +209,9 @@ Partial Friend NotInheritable Class UserListPane
                 U.RoleID = m_role.RoleID
             End If
 
-            Dim fe As New UserForm(U)
-            fe.ShowDialog()
-            fe.Dispose()
+            Dim userForm As New UserForm(U)
+            userForm.ShowDialog()
+            userForm.Dispose()
 
             ' The list is reloaded however the dialog was closed.
             Refresh()
@@ -225,7 +225,7 @@ Partial Friend NotInheritable Class UserListPane
 
         Try
 
-            Dim etd As UserForm
+            Dim userForm As UserForm
 
             If UserList.SelectedRows.Count <= 0 Then
                 Exit Sub
@@ -236,10 +236,10 @@ Partial Friend NotInheritable Class UserListPane
             ' silently.
             m_selectedIndex = UserList.SelectedRows(0).Index
             Dim userrow As Schema.UserRow = CType(UserList.SelectedRows(0).Tag, Schema.UserRow)
-            etd = New UserForm(New Common.Business.User(userrow))
+            userForm = New UserForm(New Common.Business.User(userrow))
 
-            etd.ShowDialog()
-            etd.Dispose()
+            userForm.ShowDialog()
+            userForm.Dispose()
 
 
             Refresh()

@@ -136,10 +136,10 @@ Partial Friend NotInheritable Class VeteranTypeDetailView
 
     Public Overrides Sub Export()
         Try
-            Dim eng As New ReportDocument
+            Dim report As New ReportDocument
 
-            eng.SetSource(VeteranType.ToString)
-            eng.Normalize()
+            report.SetSource(VeteranType.ToString)
+            report.Normalize()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

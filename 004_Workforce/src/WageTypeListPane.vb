@@ -179,14 +179,14 @@ Friend NotInheritable Class WageTypeListPane
                 Exit Sub
             End If
 
-            Dim ad As New Database.WageTypeFacade
+            Dim facade As New Database.WageTypeFacade
             Dim i As Integer
             Dim dr As DataGridViewRow = Nothing
             For i = 0 To Me.WageTypeList.SelectedRows.Count - 1
                 Try
                     dr = Me.WageTypeList.SelectedRows(i)
                     Dim object_item As Schema.WageTypeRow = Me.WageTypeList.SelectedRows(i).Tag
-                    ad.DeleteWageType(object_item.WageTypeID)
+                    facade.DeleteWageType(object_item.WageTypeID)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try

@@ -161,10 +161,10 @@ Partial Friend NotInheritable Class WeekListPane
 
     Public Overrides Sub CreateNew()
         Try
-            Dim mdi As New Common.Business.Week
+            Dim week As New Common.Business.Week
 
 
-            Dim window As WeekForm = New WeekForm(mdi)
+            Dim window As WeekForm = New WeekForm(week)
             ' ShowDialog blocks until the form closes; the list reloads whether the user saved or
             ' cancelled.
             window.ShowDialog()
@@ -188,8 +188,8 @@ Partial Friend NotInheritable Class WeekListPane
 
             Dim vo As Schema.WeekRow = WeekList.SelectedRows.Item(0).Tag
 
-            Dim pom As New Common.Business.Week(vo)
-            Dim window As New WeekForm(pom)
+            Dim week As New Common.Business.Week(vo)
+            Dim window As New WeekForm(week)
             window.ShowDialog()
             window.Dispose()
             Refresh()
