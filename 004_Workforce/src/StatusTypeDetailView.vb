@@ -96,9 +96,9 @@ Partial Friend NotInheritable Class StatusTypeDetailView
 
     Public Overrides Sub Export()
         Try
-            Dim excel As ReportDocument = New ReportDocument
-            excel.SetSource(StatusType.ToString)
-            excel.Normalize()
+            Dim report As ReportDocument = New ReportDocument
+            report.SetSource(StatusType.ToString)
+            report.Normalize()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 
@@ -107,9 +107,9 @@ Partial Friend NotInheritable Class StatusTypeDetailView
 
     Public Overrides Sub Print()
         Try
-            Dim excel As ReportDocument = New ReportDocument
-            excel.SetSource(StatusType.ToString)
-            excel.PrintReport()
+            Dim report As ReportDocument = New ReportDocument
+            report.SetSource(StatusType.ToString)
+            report.PrintReport()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 

@@ -194,10 +194,10 @@ Friend NotInheritable Class SuccessionDetailView
 
     Public Overrides Sub Print()
         Try
-            Dim dotNetBarPrintDocument As New TextPrintDocument(RtfOutput())
+            Dim printDocument As New TextPrintDocument(RtfOutput())
 
-            dotNetBarPrintDocument.PrintFont = New Font("Tahoma", 10)
-            dotNetBarPrintDocument.Print()
+            printDocument.PrintFont = New Font("Tahoma", 10)
+            printDocument.Print()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

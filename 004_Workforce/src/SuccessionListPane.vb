@@ -198,14 +198,14 @@ Partial Friend NotInheritable Class SuccessionListPane
 
     Public Overrides Sub CreateNew()
         Try
-            Dim myCode As New Succession
-            If Not businessDepartment Is Nothing Then myCode.DepartmentID = businessDepartment.DepartmentID
-            If Not businessEmployee Is Nothing Then myCode.EmployeeID = businessEmployee.EmployeeID
-            If Not businessLocation Is Nothing Then myCode.LocationID = businessLocation.LocationID
-            If Not businessPosition Is Nothing Then myCode.PositionID = businessPosition.PositionID
-            Dim codeprops As New SuccessionView(myCode)
-            codeprops.ShowDialog()
-            codeprops.Dispose()
+            Dim newSuccession As New Succession
+            If Not businessDepartment Is Nothing Then newSuccession.DepartmentID = businessDepartment.DepartmentID
+            If Not businessEmployee Is Nothing Then newSuccession.EmployeeID = businessEmployee.EmployeeID
+            If Not businessLocation Is Nothing Then newSuccession.LocationID = businessLocation.LocationID
+            If Not businessPosition Is Nothing Then newSuccession.PositionID = businessPosition.PositionID
+            Dim detailForm As New SuccessionView(newSuccession)
+            detailForm.ShowDialog()
+            detailForm.Dispose()
             Refresh()
         Catch eX As Exception
         End Try
@@ -218,9 +218,9 @@ Partial Friend NotInheritable Class SuccessionListPane
             CurrentIndex = SuccessionList.SelectedRows(0).Index
             'Get what is selected 
             Dim succession As Schema.SuccessionRow = CType(SuccessionList.SelectedRows(0).Tag, Schema.SuccessionRow)
-            Dim codeProps As New SuccessionView(New Succession(succession))
-            codeProps.ShowDialog()
-            codeProps.Dispose()
+            Dim detailForm As New SuccessionView(New Succession(succession))
+            detailForm.ShowDialog()
+            detailForm.Dispose()
             Refresh()
             For Each objRow As DataGridViewRow In SuccessionList.Rows
                 If CType(objRow.Tag, Schema.SuccessionRow).SuccessionID = succession.SuccessionID Then CurrentIndex = objRow.Index

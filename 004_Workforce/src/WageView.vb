@@ -91,10 +91,10 @@ Partial Class WageView
       Me.Cursor = Cursors.WaitCursor
 
       Try
-         Dim App As New EmployeeForm
+         Dim employeeForm As New EmployeeForm
 
-         App.ShowDialog()
-         App.Dispose()
+         employeeForm.ShowDialog()
+         employeeForm.Dispose()
 
          ' Rebinds the editor after the dialog closes so it reflects what was added there.
          Me.WageEmployeeIDEditor1.DataBind(Wage)
@@ -109,10 +109,10 @@ Partial Class WageView
       Me.Cursor = Cursors.WaitCursor
 
       Try
-         Dim App As New WageTypeForm
+         Dim wageTypeForm As New WageTypeForm
 
-         App.ShowDialog()
-         App.Dispose()
+         wageTypeForm.ShowDialog()
+         wageTypeForm.Dispose()
 
          Me.WageWageTypeIDEditor1.DataBind(Wage)
 
@@ -166,9 +166,9 @@ Partial Class WageView
    End Sub
    Public Overrides Sub Export()
       Try
-         Dim App As New ReportDocument
-         App.SetSource(Wage.ToString)
-         App.Normalize()
+         Dim report As New ReportDocument
+         report.SetSource(Wage.ToString)
+         report.Normalize()
       Catch ex As Exception
          MessageBox.Show(ex.Message)
 
@@ -176,9 +176,9 @@ Partial Class WageView
    End Sub
    Public Overrides Sub Print()
       Try
-         Dim App As New ReportDocument
-         App.SetSource(Wage.ToString)
-         App.PrintReport()
+         Dim report As New ReportDocument
+         report.SetSource(Wage.ToString)
+         report.PrintReport()
       Catch ex As Exception
          MessageBox.Show(ex.Message)
 
