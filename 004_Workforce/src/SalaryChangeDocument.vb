@@ -1,7 +1,7 @@
 Imports Workforce.Templates
 
 ''' <summary>
-''' Salary change letter. templateDirectory supplies the file name and is appended to the configured
+''' Salary change letter. templateFile supplies the file name and is appended to the configured
 ''' template directory to form the path.
 ''' </summary>
 Friend NotInheritable Class SalaryChangeDocument
@@ -9,17 +9,17 @@ Friend NotInheritable Class SalaryChangeDocument
 
 #Region "Fields"
 
-    Private templateEmployeeList As String = String.Empty
+    Private templateFile As String = String.Empty
 
 #End Region
 
 #Region "Constructors"
 
-    Public Sub New(selectedEmployee As Common.Business.Employee, templateDirectory As String)
-        MyBase.New(IO.Path.GetFileNameWithoutExtension(templateDirectory))
+    Public Sub New(selectedEmployee As Common.Business.Employee, templateFile As String)
+        MyBase.New(IO.Path.GetFileNameWithoutExtension(templateFile))
 
         ' Field initializers run after MyBase.New, so this assignment must follow the base call.
-        Me.templateEmployeeList = templateDirectory
+        Me.templateFile = templateFile
 
         ' Employee must be set before InitializeComponent, which reads Employee.Name. Setting it
         ' also loads the employee tags.
@@ -36,8 +36,8 @@ Friend NotInheritable Class SalaryChangeDocument
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
 
-        Me.FileName = Me.templateEmployeeList & "" & Me.Employee.Name
-        Me.TemplatePath = IO.Path.Combine(SettingsAccess.GetSettings().TemplateDirectory, Me.templateEmployeeList)
+        Me.FileName = Me.templateFile & "" & Me.Employee.Name
+        Me.TemplatePath = IO.Path.Combine(SettingsAccess.GetSettings().TemplateDirectory, Me.templateFile)
 
     End Sub
 

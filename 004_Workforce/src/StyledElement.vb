@@ -4,9 +4,9 @@ Imports System.ComponentModel
 ''' Base class for elements that combine border, fill, text and alignment settings.
 ''' </summary>
 <TypeConverter(GetType(ExpandableObjectConverter))> Friend MustInherit Class StyledElement
-    Private mouter As TextAppearance
+    Private mTitle As TextAppearance
     Private mfont As TextStyle
-    Private mlayout As LineStyle
+    Private mBorder As LineStyle
     Private m_Alignment As AnchorPoint = Nothing
     Private m_Placement As AnchorPoint = AnchorPoint.Top
     Private parent As Control = Nothing
@@ -18,18 +18,18 @@ Imports System.ComponentModel
     ''' </summary>
     Friend Sub New(ByVal parent As Control)
         Me.parent = parent
-        Me.mlayout = New LineStyle(parent)
+        Me.mBorder = New LineStyle(parent)
         Me.mfont = New TextStyle(parent)
-        Me.mouter = New TextAppearance(parent)
+        Me.mTitle = New TextAppearance(parent)
     End Sub
 
     ''' <summary>
-    ''' Gets the border appearance.
+    ''' Gets the title appearance.
     ''' </summary>
     Public Function GetTitle() As TextAppearance
         ' The same instance comes back on every call, so changes made through it apply to this
         ' element.
-        Return Me.mouter
+        Return Me.mTitle
     End Function
 
     ''' <summary>
@@ -71,10 +71,10 @@ Imports System.ComponentModel
     End Property
 
     ''' <summary>
-    ''' Gets the fill style.
+    ''' Gets the border style.
     ''' </summary>
     Public Function GetBorder() As LineStyle
-        Return Me.mlayout
+        Return Me.mBorder
     End Function
 
     ''' <summary>

@@ -8,7 +8,7 @@ Friend NotInheritable Class TextAppearance
 
     Private mForeColor As Color = Color.Empty
     Private mFont As Font = Nothing
-    Private mDateFormat As String = String.Empty
+    Private mText As String = String.Empty
     Private mControl As Control = Nothing
 
     Friend Sub New(ByVal control As Control)
@@ -57,15 +57,15 @@ Friend NotInheritable Class TextAppearance
     End Function
 
     Public Function GetText() As String
-        Return mDateFormat
+        Return mText
     End Function
 
     Public Sub SetText(ByVal value As String)
         If value Is Nothing Then
             value = String.Empty
         End If
-        If mDateFormat <> value Then
-            mDateFormat = value
+        If mText <> value Then
+            mText = value
             mControl.Invalidate()
         End If
     End Sub
