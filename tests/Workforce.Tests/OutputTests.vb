@@ -2,8 +2,8 @@ Imports System.Xml.Linq
 Imports Common.Business
 Imports Workforce
 
-' Output jobs (004): a letter written from its template (J24), a record's printed page (J25) and
-' the Compensation report, EmployeeReport2 (J22).
+' Output jobs (004): a letter written from its template, a record's printed page and
+' the Compensation report, EmployeeReport2.
 Public Class OutputTests
 
     <Fact>

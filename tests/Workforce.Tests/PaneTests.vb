@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Xml.Linq
 Imports Workforce
 
-' The left pane and the views it opens (J5), the Home chart (J23) and the report picker (J22).
+' The left pane and the views it opens, the Home chart and the report picker.
 Public Class PaneTests
 
     ' Shows the controls in a window of their own, so that their Load runs, and lets queued work run.

@@ -1,7 +1,7 @@
 Imports Common.Business
 Imports Workforce
 
-' The record jobs (J10-J21) as a user does them: a list pane shows the rows, opens a record in its
+' The record jobs as a user does them: a list pane shows the rows, opens a record in its
 ' form, saves a new one and an edit, deletes, and the views' child lists follow their record.
 Public Class RecordJobTests
     Implements IDisposable
@@ -249,7 +249,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J10_EmployeeAddedWithANewCityEditedAndDeleted()
+    Public Sub EmployeeAddedWithANewCityEditedAndDeleted()
         TestDatabase.UseFreshDatabase()
         Dim pane As EmployeeListPane = Shown(New EmployeeListPane())
         Driving(Of EmployeeForm)(Sub(form)
@@ -275,7 +275,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J11_ApplicantAddedWithANewDistrictThenConvertedToAnEmployee()
+    Public Sub ApplicantAddedWithANewDistrictThenConvertedToAnEmployee()
         TestDatabase.UseFreshDatabase()
         Dim pane As ApplicantListPane = Shown(New ApplicantListPane())
         Driving(Of ApplicantForm)(Sub(form)
@@ -297,7 +297,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J12_AnnualRatesByAccountAndTheMaintenanceResets()
+    Public Sub AnnualRatesByAccountAndTheMaintenanceResets()
         TestDatabase.UseFreshDatabase()
         Dim annual As Integer = Insert("Account", "AccountTypeID", 13), other As Integer = Insert("Account", "AccountTypeID", 14)
         For Each account As Integer In New Integer() {annual, annual, other}
@@ -330,7 +330,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J12_AccrualShowsItsEmployeesBalanceOnTheAccount()
+    Public Sub AccrualShowsItsEmployeesBalanceOnTheAccount()
         TestDatabase.UseFreshDatabase()
         Dim employee As Integer = Insert("Employee", Nothing, 0), account As Integer = Insert("Account", Nothing, 0)
         Dim other As Integer = Insert("Account", Nothing, 0)
@@ -376,7 +376,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J13_DaysOfThisYearListedWithANewWeek()
+    Public Sub DaysOfThisYearListedWithANewWeek()
         TestDatabase.UseFreshDatabase()
         Dim pane As DayListPane = Shown(New DayListPane())
         Driving(Of DayForm)(Sub(form)
@@ -391,7 +391,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J14_WageOfANewTypeKeepsItsTypeWhenEdited()
+    Public Sub WageOfANewTypeKeepsItsTypeWhenEdited()
         TestDatabase.UseFreshDatabase()
         Insert("WageType", Nothing, 0)
         Dim pane As WageListPane = Shown(New WageListPane())
@@ -413,7 +413,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J15_ReviewOfANewReviewTypeListedAndDeleted()
+    Public Sub ReviewOfANewReviewTypeListedAndDeleted()
         TestDatabase.UseFreshDatabase()
         Dim pane As ReviewListPane = Shown(New ReviewListPane())
         Driving(Of ReviewForm)(Sub(form)
@@ -429,7 +429,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J16_GrantForANewEmployeeListedByEligibility()
+    Public Sub GrantForANewEmployeeListedByEligibility()
         TestDatabase.UseFreshDatabase()
         Dim pane As GrantListPane = Shown(New GrantListPane())
         Driving(Of GrantForm)(Sub(form)
@@ -442,7 +442,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J16_DepartmentAndMobilityTypePlansListedAndOneOpened()
+    Public Sub DepartmentAndMobilityTypePlansListedAndOneOpened()
         TestDatabase.UseFreshDatabase()
         For Each name As String In {"Stock", "Bonus"}
             Dim plan As New Plan()
@@ -472,7 +472,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J17_DocumentOfANewTypeWithItsFileOpened()
+    Public Sub DocumentOfANewTypeWithItsFileOpened()
         Dim file As String = TestDatabase.UseFreshDatabase()
         Dim pane As DocumentListPane = Shown(New DocumentListPane())
         Driving(Of DocumentForm)(Sub(form)
@@ -494,7 +494,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J18_DepartmentAtANewLocationAndOnlyActiveCompanies()
+    Public Sub DepartmentAtANewLocationAndOnlyActiveCompanies()
         TestDatabase.UseFreshDatabase()
         Dim pane As DepartmentListPane = Shown(New DepartmentListPane())
         Driving(Of DepartmentForm)(Sub(form)
@@ -515,7 +515,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J18_DepartmentRenamedFromTheListStaysSelected()
+    Public Sub DepartmentRenamedFromTheListStaysSelected()
         TestDatabase.UseFreshDatabase()
         For Each name As String In {"Audit", "Sales"}
             Call New Database.DepartmentFacade().InsertDepartment(New Department With {.Name = name})
@@ -531,7 +531,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J19_CityAddedEditedKeepingItsOtherFieldsAndDeleted()
+    Public Sub CityAddedEditedKeepingItsOtherFieldsAndDeleted()
         TestDatabase.UseFreshDatabase()
         Dim city As New City()
         city.Name = "Paris"
@@ -565,7 +565,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J20_UsersAndLoginsWithTheChecksTheirViewsMake()
+    Public Sub UsersAndLoginsWithTheChecksTheirViewsMake()
         TestDatabase.UseFreshDatabase()
         Dim users As UserListPane = Shown(New UserListPane())
         Driving(Of UserForm)(Sub(form)
@@ -594,7 +594,7 @@ Public Class RecordJobTests
     End Sub
 
     <Fact>
-    Public Sub J21_CompanySettingsSavedTheDatabaseBackedUpAndMoved()
+    Public Sub CompanySettingsSavedTheDatabaseBackedUpAndMoved()
         Dim dataFile As String = TestDatabase.UseFreshDatabase()
         Dim pane As CompanyListPane = Shown(New CompanyListPane())
         SelectRow(pane.CompanyList, 0)
@@ -625,7 +625,7 @@ Public Class RecordJobTests
         settings.Save()
     End Sub
     <Fact>
-    Public Sub J21_CompanyAddedFromTheListOpensAsItselfAndOptionsKeepTheFirst()
+    Public Sub CompanyAddedFromTheListOpensAsItselfAndOptionsKeepTheFirst()
         TestDatabase.UseFreshDatabase()
         Dim pane As CompanyListPane = Shown(New CompanyListPane())
         Driving(Of CompanyForm)(Sub(form)

@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 Imports Common.Business
 
-' Reports (J22): a report reads its rows through the facades and Generate writes them as an
+' Reports: a report reads its rows through the facades and Generate writes them as an
 ' Excel 2003 XML workbook, <Name>.xml in the temporary folder.
 Public Class ReportTests
 
