@@ -99,7 +99,7 @@ Public Class GuiTests
             End Get
         End Property
 
-        Public Sub Show(ByVal record As City)
+        Public Sub ShowRecord(ByVal record As City)
             NotifyChange(Me, New ChangeEventArgs(New CityEventArgs(record)))
         End Sub
     End Class
@@ -111,7 +111,7 @@ Public Class GuiTests
         Dim view As New CityView()
         Dim ids As New List(Of Integer)
         For Each name As String In New String() {"A", "B", "C"}
-            view.Show(New City())
+            view.ShowRecord(New City())
             view.NameToSave = name
             view.Save()
             ids.Add(view.Current.CityID)
@@ -123,14 +123,14 @@ Public Class GuiTests
         Assert.Equal("C2", facade.GetCityListWhere("[CityID]=" & ids(2))(0).Name)
 
         ' A cancelled validation after a passed one is refused with a message, not saved.
-        view.Show(New City())
+        view.ShowRecord(New City())
         view.NameToSave = "Refused"
         view.Refuse = True
         Assert.Equal(1, Answering(DialogResult.OK, AddressOf view.Save))
         Assert.Equal(3, facade.GetAllCities().Count)
         view.Refuse = False
 
-        view.Show(facade.GetCityListWhere("[CityID]=" & ids(2))(0))
+        view.ShowRecord(facade.GetCityListWhere("[CityID]=" & ids(2))(0))
         view.MoveToPrevious()
         Assert.Equal(ids(1), view.Current.CityID)
         view.MoveToNext()
