@@ -6,8 +6,8 @@ Imports System.ComponentModel
 <TypeConverter(GetType(ExpandableObjectConverter))> _
 Friend NotInheritable Class ControlStyleSettings
 
-    Private _alignment As DrawAlignment = CType(0, DrawAlignment)
-    Private _spacing As DrawAlignment = CType(2, DrawAlignment)
+    Private _alignment As DrawAlignment = DrawAlignment.None
+    Private _spacing As DrawAlignment = DrawAlignment.BeforeData
     Private _layout As LineStyle = Nothing
     ''' <summary>
     ''' The owner control is invalidated whenever Alignment or Spacing changes.

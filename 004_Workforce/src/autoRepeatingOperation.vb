@@ -34,9 +34,9 @@ Friend NotInheritable Class AutoRepeatingOperation
         ' GetAsyncKeyState reads physical buttons, so the primary button is the physical right one
         ' (key code 2) when buttons are swapped.
         If SystemInformation.MouseButtonsSwapped Then
-            myMouseButton = 2
+            myMouseButton = Keys.RButton
         Else
-            myMouseButton = 1 ' left
+            myMouseButton = Keys.LButton ' left
         End If
         ' Create a timer to poll the mouse state; it runs from a press until the button is up.
         timer = New System.Windows.Forms.Timer()
