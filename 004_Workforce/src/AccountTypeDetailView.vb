@@ -138,11 +138,9 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Cut()
     Try
-      Dim editControl As Common.IEditControl
       ' A non-editing or absent active control throws here, and the catch turns the command into a
       ' no-op.
-      editControl = CType(Me.ActiveControl, Common.IEditControl)
-      editControl.Cut()
+      CType(Me.ActiveControl, Common.IEditControl).Cut()
     Catch ex As Exception
 
     End Try
@@ -150,9 +148,7 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Copy()
     Try
-      Dim editControl As Common.IEditControl
-      editControl = CType(Me.ActiveControl, Common.IEditControl)
-      editControl.Copy()
+      CType(Me.ActiveControl, Common.IEditControl).Copy()
     Catch ex As Exception
 
     End Try
@@ -160,9 +156,7 @@ Friend NotInheritable Class AccountTypeDetailView
 
   Public Overrides Sub Paste()
     Try
-      Dim editControl As Common.IEditControl
-      editControl = CType(Me.ActiveControl, Common.IEditControl)
-      editControl.Paste()
+      CType(Me.ActiveControl, Common.IEditControl).Paste()
     Catch ex As Exception
 
     End Try

@@ -141,8 +141,7 @@ Partial Friend NotInheritable Class AccrualDetailView
             ' Only an Employee item updates the balance. Any other selection leaves the previous
             ' employee in place.
             If TypeOf (objCombo.SelectedItem) Is Common.Business.Employee Then
-                Dim temp As Common.Business.Employee = CType(objCombo.SelectedItem, Common.Business.Employee)
-                _Employee = temp
+                _Employee = CType(objCombo.SelectedItem, Common.Business.Employee)
                 InitBalance()
             End If
         Catch ex As Exception
@@ -166,8 +165,7 @@ Partial Friend NotInheritable Class AccrualDetailView
         Try
             Dim objCombo As ComboBox = CType(sender, ComboBox)
             If TypeOf (objCombo.SelectedItem) Is Common.Business.Account Then
-                Dim temp As Common.Business.Account = CType(objCombo.SelectedItem, Common.Business.Account)
-                _Account = temp
+                _Account = CType(objCombo.SelectedItem, Common.Business.Account)
                 InitBalance()
             End If
         Catch ex As Exception

@@ -57,8 +57,7 @@ Friend NotInheritable Class CategoryTypeView
                     Try
                         ' Controls that are not IEditorControl fail this cast and are skipped by
                         ' the empty Catch; a failing Databind is skipped the same way.
-                        Dim eb As IEditorControl = CType(ctrl, IEditorControl)
-                        eb.Databind(Me.CategoryType)
+                        CType(ctrl, IEditorControl).Databind(Me.CategoryType)
                     Catch ex As Exception
                     End Try
                 Next
