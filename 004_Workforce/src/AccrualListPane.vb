@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class AccrualListPane
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private ColumnName As String = String.Empty
+    Private _Filter As String = String.Empty
 
     ''' <summary>
     ''' Account is tested first. An Employee replaces the filter, and any other type keeps the
@@ -55,11 +55,11 @@ Partial Friend NotInheritable Class AccrualListPane
     Public Overrides Sub Databind(ByVal obj As Object)
         If TypeOf obj Is Common.Business.Account Then
             _Account = CType(obj, Common.Business.Account)
-            ColumnName = Database.Columns.Accrual.AccountID + " = " + _Account.AccountID.ToString
+            _Filter = Database.Columns.Accrual.AccountID + " = " + _Account.AccountID.ToString
         End If
         If TypeOf obj Is Common.Business.Employee Then
             _Employee = CType(obj, Common.Business.Employee)
-            ColumnName = Database.Columns.Accrual.EmployeeID + " = " + _Employee.EmployeeID.ToString
+            _Filter = Database.Columns.Accrual.EmployeeID + " = " + _Employee.EmployeeID.ToString
 
         End If
         BindList()
@@ -68,12 +68,12 @@ Partial Friend NotInheritable Class AccrualListPane
     Private _Employee As Common.Business.Employee
     Private Sub BindList()
         ' Every call puts "1 = 1 AND " in front of the current filter again.
-        If ColumnName.Length > 0 Then ColumnName = "1 = 1 AND " + ColumnName
+        If _Filter.Length > 0 Then _Filter = "1 = 1 AND " + _Filter
         UpdateList()
     End Sub
 
     Public Overrides Sub Reload(ByVal filter As String)
-        ColumnName = filter
+        _Filter = filter
         BindList()
     End Sub
 
@@ -94,8 +94,8 @@ Partial Friend NotInheritable Class AccrualListPane
             ' With no filter, the always-true condition still gives the Order by clause something
             ' to follow.
             wherestring = " 1 = 1 "
-            If ColumnName.Length > 0 Then
-                wherestring = ColumnName
+            If _Filter.Length > 0 Then
+                wherestring = _Filter
             End If
 
             ' Produces, for example, "<EmployeeID column> = 7 Order by <EndDate column>".

@@ -9,7 +9,7 @@ Friend NotInheritable Class AnnualListPane
     Private CurrentAccount As Common.Business.Account
     Private CurrentEmployee As Common.Business.Employee
 
-    Private StoredProcedureFilter As String = String.Empty
+    Private CurrentFilter As String = String.Empty
 
     Public Sub New()
         MyBase.New()
@@ -43,25 +43,25 @@ Friend NotInheritable Class AnnualListPane
     Public Overrides Sub Databind(ByVal o As Object)
         If TypeOf o Is Account Then
             Me.CurrentAccount = CType(o, Account)
-            Me.StoredProcedureFilter = Database.Columns.Annual.AccountID & " = " & Me.CurrentAccount.AccountID.ToString
+            Me.CurrentFilter = Database.Columns.Annual.AccountID & " = " & Me.CurrentAccount.AccountID.ToString
         End If
 
         ' An object that is neither type keeps the previous filter and still reloads.
         If TypeOf o Is Employee Then
             Me.CurrentEmployee = CType(o, Employee)
-            Me.StoredProcedureFilter = Database.Columns.Annual.EmployeeID & " = " & Me.CurrentEmployee.EmployeeID.ToString
+            Me.CurrentFilter = Database.Columns.Annual.EmployeeID & " = " & Me.CurrentEmployee.EmployeeID.ToString
         End If
 
         ItemizeView()
     End Sub
 
     Private Sub ItemizeView()
-        If Me.StoredProcedureFilter.Length > 0 Then Me.StoredProcedureFilter = "1=1 AND " & Me.StoredProcedureFilter
+        If Me.CurrentFilter.Length > 0 Then Me.CurrentFilter = "1=1 AND " & Me.CurrentFilter
         RefreshList()
     End Sub
 
     Public Overrides Sub Reload(ByVal filter As String)
-        Me.StoredProcedureFilter = filter
+        Me.CurrentFilter = filter
         ItemizeView()
     End Sub
 
@@ -79,8 +79,8 @@ Friend NotInheritable Class AnnualListPane
             Dim strSql As String = "1=1"
 
             ' An empty filter falls back to "1=1", so every row matches.
-            If Me.StoredProcedureFilter.Length > 0 Then
-                strSql = Me.StoredProcedureFilter
+            If Me.CurrentFilter.Length > 0 Then
+                strSql = Me.CurrentFilter
             End If
             ' Rows are ordered by AnnualID so a reload keeps the same order, which Open relies on
             ' to reselect a row by its position.
@@ -129,8 +129,8 @@ Friend NotInheritable Class AnnualListPane
             For i = 0 To AnnualList.SelectedRows.Count - 1
                 Try
                     DRow = AnnualList.SelectedRows(i)
-                    Dim Proposal As Schema.AnnualRow = CType(AnnualList.SelectedRows(i).Tag, Schema.AnnualRow)
-                    Db.DeleteAnnual(Proposal.AnnualID)
+                    Dim annualRow As Schema.AnnualRow = CType(AnnualList.SelectedRows(i).Tag, Schema.AnnualRow)
+                    Db.DeleteAnnual(annualRow.AnnualID)
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -169,16 +169,16 @@ Friend NotInheritable Class AnnualListPane
     Public Overrides Sub CreateNew()
         Try
 
-            Dim propser As New Common.Business.Annual
+            Dim annual As New Common.Business.Annual
             ' Earlier IDs are never cleared, so a pane bound first to an account and then to an
             ' employee fills in both.
             If Me.CurrentAccount IsNot Nothing Then
-                propser.AccountID = CurrentAccount.AccountID
+                annual.AccountID = CurrentAccount.AccountID
             End If
             If Me.CurrentEmployee IsNot Nothing Then
-                propser.EmployeeID = CurrentEmployee.EmployeeID
+                annual.EmployeeID = CurrentEmployee.EmployeeID
             End If
-            Dim frm As New AnnualForm(propser)
+            Dim frm As New AnnualForm(annual)
             ' The list reloads after the dialog closes, whether it was saved or cancelled.
             frm.ShowDialog()
             frm.Dispose()

@@ -28,30 +28,30 @@ Friend Class AnnualRateDialog
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         Me.Cursor = Cursors.WaitCursor
         Dim pg As Framework.Reports.ProgressForm = Nothing
-        Dim nBER As Annual
+        Dim annual As Annual
         Try
             ' Without a selected account, or with an ID of zero or below, nothing is saved; the
             ' Finally block still restores the cursor.
             If _account Is Nothing Then Return
             If _account.AccountID <= 0 Then Return
-            Dim fin As New AnnualFacade
+            Dim facade As New AnnualFacade
             Dim cri As String = Columns.Annual.AccountID & " = " & _account.AccountID.ToString
             Dim nbrOfUpdated As Int32 = 0
             pg = New Framework.Reports.ProgressForm("Modifying Annual ...")
             pg.Show()
             pg.ShowStatus("Retrieving Annual(s) ...", False)
-            Dim nBERList As List(Of Annual) = fin.GetAnnualListWhere(cri)
+            Dim annuals As List(Of Annual) = facade.GetAnnualListWhere(cri)
             ' The maximum equals the record count, so the value set after each save never exceeds
             ' it. With no records the loop is skipped and the dialog still returns OK.
-            pg.ProgressIndicator.Maximum = nBERList.Count
+            pg.ProgressIndicator.Maximum = annuals.Count
             pg.ProgressIndicator.Value = 0
             pg.ShowStatus("Loading Annual(s) by " & _account.Name & "...", False)
-            For Each nBER In nBERList
+            For Each annual In annuals
                 ' Cancel is checked before each record, so records saved earlier keep the new
                 ' value.
                 If pg.IsCancelRequested() Then Exit For
-                nBER.Value = numAnnual.Value
-                fin.UpdateAnnual(nBER)
+                annual.Value = numAnnual.Value
+                facade.UpdateAnnual(annual)
                 nbrOfUpdated += 1
                 pg.ProgressIndicator.Value = nbrOfUpdated
                 Me.Refresh()
@@ -74,9 +74,9 @@ Friend Class AnnualRateDialog
     End Sub
 
     Private Function GetID() As Int32
-        Dim fry As New Database.AccountFacade
+        Dim facade As New Database.AccountFacade
         Try
-            Return fry.GetAllAccounts()(0).AccountID
+            Return facade.GetAllAccounts()(0).AccountID
         Catch ex As Exception
         End Try
     End Function

@@ -24,8 +24,8 @@ Friend NotInheritable Class ApplicationLauncher
             ' open the report dialog instead of ending the process.
             AddHandler Application.ThreadException, AddressOf Application_ThreadException
 
-            Dim managers As New StartupTaskList()
-            For Each task As StartupTask In managers
+            Dim startupTasks As New StartupTaskList()
+            For Each task As StartupTask In startupTasks
                 task.Init()
                 Application.DoEvents()
             Next
@@ -34,8 +34,8 @@ Friend NotInheritable Class ApplicationLauncher
             Application.DoEvents()
 
             ' Runs only after the main window has closed and Application.Run has returned.
-            Dim da As New EmptyStartupTask()
-            da.Init()
+            Dim finalTask As New EmptyStartupTask()
+            finalTask.Init()
         Catch sehEx As SEHException
             ApplicationLauncher.Application_ThreadException(sehEx)
         End Try

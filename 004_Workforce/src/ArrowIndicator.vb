@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class ArrowIndicator
     Private _borderColor As Color = Color.LightGray
     Private _pnlTopRightPen As Pen
     Private _pnlBottomLeftPen As Pen
-    Private _value As Single
+    Private _penWidth As Single
     Private _arrangeDirection As ArrangeDirection
     Private _disableLinearGradientBrush As Drawing2D.LinearGradientBrush
     Private _arrowPath As Drawing2D.GraphicsPath
@@ -21,7 +21,7 @@ Partial Friend NotInheritable Class ArrowIndicator
     Public Sub New()
         InitializeComponent()
         ' Width of both outline pens. It must be set before CreateArrowPath builds them.
-        _value = 1.0F
+        _penWidth = 1.0F
         ' Built here from the 16 by 16 designer size. It is rebuilt on each resize once Load has
         ' hooked SizeChanged.
         CreateArrowPath()
@@ -87,8 +87,8 @@ Partial Friend NotInheritable Class ArrowIndicator
         _gradientBrush.CenterPoint = New PointF(0, 0)
 
         _pnlTopRightPen = New Pen(Color.FromArgb(100, _
-        SystemColors.ControlLightLight), _value)
-        _pnlBottomLeftPen = New Pen(SystemColors.InactiveBorder, _value)
+        SystemColors.ControlLightLight), _penWidth)
+        _pnlBottomLeftPen = New Pen(SystemColors.InactiveBorder, _penWidth)
 
         _disableLinearGradientBrush = _
            New Drawing2D.LinearGradientBrush( _

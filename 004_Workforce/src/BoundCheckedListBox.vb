@@ -6,10 +6,10 @@ Friend NotInheritable Class BoundCheckedListBox
     Inherits System.Windows.Forms.CheckedListBox
 
     ''' <summary>
-    ''' Also serves as the allow-changes flag: when False, OnItemCheck keeps each item's current
+    ''' The allow-changes flag: when False, OnItemCheck keeps each item's current
     ''' check state.
     ''' </summary>
-    Private needRefreshItem As Boolean = True ' it is always initialized as TRUE.
+    Private allowChanges As Boolean = True ' it is always initialized as TRUE.
     Private m_sDataSource As String
     Private m_dtTable As DataTable
     Private preventOthers As Boolean = False
@@ -32,12 +32,12 @@ Friend NotInheritable Class BoundCheckedListBox
     Private Sub refreshItem()
 
         ' The allow-changes flag is forced on while the items are rebuilt, then put back.
-        Dim tmpNeedRefreshItem As Boolean = needRefreshItem
+        Dim tmpAllowChanges As Boolean = allowChanges
 
         Try
 
-            If (needRefreshItem = False) Then
-                needRefreshItem = True
+            If (allowChanges = False) Then
+                allowChanges = True
             End If
 
             ' With no table set, the loop below throws after this Clear, so the list stays empty
@@ -50,7 +50,7 @@ Friend NotInheritable Class BoundCheckedListBox
 
         Catch ex As Exception
         Finally
-            needRefreshItem = tmpNeedRefreshItem
+            allowChanges = tmpAllowChanges
         End Try
     End Sub
 
@@ -59,15 +59,15 @@ Friend NotInheritable Class BoundCheckedListBox
     End Sub
 
     Public Function GetAllowChanges() As Boolean
-        Return needRefreshItem
+        Return allowChanges
     End Function
 
     Public Sub SetAllowChanges(ByVal value As Boolean)
-        needRefreshItem = value
+        allowChanges = value
     End Sub
 
     Protected Overrides Sub OnItemCheck(ByVal e As System.Windows.Forms.ItemCheckEventArgs)
-        If needRefreshItem = False Then
+        If allowChanges = False Then
             e.NewValue = e.CurrentValue
         End If
 
@@ -106,14 +106,14 @@ Friend NotInheritable Class BoundCheckedListBox
     ''' </summary>
     Public Sub SetItemCheckedQuietly(ByVal index As Integer, ByVal value As Boolean)
 
-        Dim tmpNeedRefreshItem As Boolean = needRefreshItem
+        Dim tmpAllowChanges As Boolean = allowChanges
 
-        If (needRefreshItem = False) Then
-            needRefreshItem = True
+        If (allowChanges = False) Then
+            allowChanges = True
         End If
 
         MyBase.SetItemChecked(index, value)
-        needRefreshItem = tmpNeedRefreshItem
+        allowChanges = tmpAllowChanges
     End Sub
 
     Public Function GetDisplayValue(ByVal index As Integer) As String

@@ -76,13 +76,13 @@ Friend NotInheritable Class CategoryListPane
     Public Overrides Sub Refresh()
         Try
             Dim dtTable As Schema.CategoryTable
-            Dim oFoodFacility As New Database.CategoryFacade()
+            Dim facade As New Database.CategoryFacade()
             Dim sql As String = "1=1"
             If (m_CategoryWhere.Length > 0) Then
                 sql = m_CategoryWhere
             End If
             sql = sql & Database.Parameters.OrderBy & Database.Columns.Category.Name
-            dtTable = oFoodFacility.GetCategoryTableWhere(sql)
+            dtTable = facade.GetCategoryTableWhere(sql)
             Me.CategoryList.DataBind(dtTable)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -117,7 +117,7 @@ Friend NotInheritable Class CategoryListPane
         Try
             If Me.CategoryList.SelectedRows.Count <= 0 Then Exit Sub
 
-            Dim cateng As New Database.CategoryFacade
+            Dim facade As New Database.CategoryFacade
             Dim i As Integer
             Dim dgOCRow As DataGridViewRow = Nothing
             ' A failure on one row is skipped and the rest are still deleted. The grid reloads
@@ -126,7 +126,7 @@ Friend NotInheritable Class CategoryListPane
                 Try
                     dgOCRow = Me.CategoryList.SelectedRows.Item(i)
                     Dim r As Schema.CategoryRow = CType(Me.CategoryList.SelectedRows.Item(i).Tag, Schema.CategoryRow)
-                    cateng.DeleteCategory(r.CategoryID)
+                    facade.DeleteCategory(r.CategoryID)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try

@@ -110,7 +110,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
         Try
             If CategoryTypeList.SelectedRows.Count > 0 Then
 
-                Dim prospect As New Database.CategoryTypeFacade
+                Dim facade As New Database.CategoryTypeFacade
                 Dim idx As Integer
                 Dim row As DataGridViewRow = Nothing
                 For idx = 0 To CategoryTypeList.SelectedRows.Count - 1
@@ -120,7 +120,7 @@ Partial Friend NotInheritable Class CategoryTypeListPane
                         ' Each row's Tag holds its CategoryTypeRow. The grid is not rebound until
                         ' the loop ends, so the indexes in SelectedRows stay valid while deleting.
                         Dim tmp As Schema.CategoryTypeRow = CategoryTypeList.SelectedRows.Item(idx).Tag
-                        prospect.DeleteCategoryType(tmp.CategoryTypeID)
+                        facade.DeleteCategoryType(tmp.CategoryTypeID)
                     Catch ex As Exception
 
                     End Try

@@ -349,13 +349,13 @@ Partial Friend NotInheritable Class ChartControl
             ' Grid step is the largest of the three values divided by 5 and rounded up. For 10, 20
             ' and 30 the step is 6 and the scale reads 0, 6 ... 30. For a largest value of 32 it
             ' is 7 and the scale reads up to 35.
-            Dim largestToday As Integer = CInt(Math.Ceiling(Math.Max(Math.Max(mChartData(0).Value, mChartData(1).Value), mChartData(2).Value) / 5.0))
+            Dim scaleStep As Integer = CInt(Math.Ceiling(Math.Max(Math.Max(mChartData(0).Value, mChartData(1).Value), mChartData(2).Value) / 5.0))
 
 
             ' Scale
             count = 0
             While count <= 5
-                g.DrawString((largestToday * count).ToString(), Me.Font, volumeTextBrush, CType(clientArea.Left + stepx * count, Single) _
+                g.DrawString((scaleStep * count).ToString(), Me.Font, volumeTextBrush, CType(clientArea.Left + stepx * count, Single) _
                     , CType(clientArea.Bottom, Single), sfTextPrimary)
 
                 count += 1
@@ -366,7 +366,7 @@ Partial Friend NotInheritable Class ChartControl
             Dim width As Integer = stepx * 5
             ' maxWidth is at least the largest value, so no bar passes the last grid line. When
             ' every value is 0 the division is skipped and all bars stay 0 wide.
-            Dim maxWidth As Integer = largestToday * 5
+            Dim maxWidth As Integer = scaleStep * 5
 
             Dim barWidth As Integer = 0
             count = 0

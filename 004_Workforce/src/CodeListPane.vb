@@ -1,7 +1,7 @@
 Friend NotInheritable Class CodeListPane
     Inherits Framework.Gui.BaseListPane
 
-    Dim icdbo As Integer = 0
+    Dim m_SelectedRowIndex As Integer = 0
     Private m_Where As String = String.Empty
 
     Public Delegate Sub RefreshCallback()
@@ -163,7 +163,7 @@ Friend NotInheritable Class CodeListPane
             If CodeList.SelectedRows.Count <= 0 Then Exit Sub
             ' Keeps the row position; after the reload, which sorts by name, the code is found
             ' again by its ID, since a renamed code may move elsewhere.
-            icdbo = CodeList.SelectedRows(0).Index
+            m_SelectedRowIndex = CodeList.SelectedRows(0).Index
 
             Dim ctRow As Schema.CodeRow = CodeList.SelectedRows(0).Tag
             Using dlg As CodeForm = New CodeForm(New Common.Business.Code(ctRow))
@@ -172,15 +172,15 @@ Friend NotInheritable Class CodeListPane
 
             Refresh()
             For Each objRow As DataGridViewRow In CodeList.Rows
-                If CType(objRow.Tag, Schema.CodeRow).CodeID = ctRow.CodeID Then icdbo = objRow.Index
+                If CType(objRow.Tag, Schema.CodeRow).CodeID = ctRow.CodeID Then m_SelectedRowIndex = objRow.Index
             Next
 
             With CodeList
                 .Rows(0).Selected = False
-                ' If the list is now shorter than icdbo, this throws and the restore is silently
+                ' If the list is now shorter than m_SelectedRowIndex, this throws and the restore is silently
                 ' skipped.
-                .Rows(icdbo).Selected = True
-                .CurrentCell = .Rows(icdbo).Cells(0)
+                .Rows(m_SelectedRowIndex).Selected = True
+                .CurrentCell = .Rows(m_SelectedRowIndex).Cells(0)
             End With
 
         Catch ex As Exception

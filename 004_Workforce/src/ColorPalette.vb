@@ -3,14 +3,14 @@
 ''' </summary>
 Friend NotInheritable Class ColorPalette
 
-    Private Shared workOrderClassColors() As System.Drawing.Color = {Drawing.Color.Tomato, Drawing.Color.LimeGreen, Drawing.Color.Orange, Drawing.Color.DarkSeaGreen, Drawing.Color.SteelBlue, Drawing.Color.MediumOrchid,
+    Private Shared paletteColors() As System.Drawing.Color = {Drawing.Color.Tomato, Drawing.Color.LimeGreen, Drawing.Color.Orange, Drawing.Color.DarkSeaGreen, Drawing.Color.SteelBlue, Drawing.Color.MediumOrchid,
                                                               Drawing.Color.Goldenrod, Drawing.Color.LightBlue, Drawing.Color.LightGreen, Drawing.Color.Coral, Drawing.Color.Aquamarine, Drawing.Color.DeepSkyBlue,
                                                               Drawing.Color.LightSalmon, Drawing.Color.SkyBlue}
 
-    Public Shared Sub SetPaletteColor(ByVal index As Integer, ByVal rtpColor As Color)
+    Public Shared Sub SetPaletteColor(ByVal index As Integer, ByVal newColor As Color)
         ' An index outside 0 to 13 is ignored without notice.
-        If index < 0 Or index >= workOrderClassColors.Length Then Return
-        workOrderClassColors(index) = rtpColor
+        If index < 0 Or index >= paletteColors.Length Then Return
+        paletteColors(index) = newColor
     End Sub
 
     ''' <summary>
@@ -18,8 +18,8 @@ Friend NotInheritable Class ColorPalette
     ''' colors, index 15 gives LimeGreen with each channel +1. A negative index throws.
     ''' </summary>
     Public Shared Function GetPaletteColor(ByVal index As Integer) As Color
-        Dim rtnColor As Color = workOrderClassColors(index Mod workOrderClassColors.Length)
-        Dim colorRotationCount As Integer = index \ workOrderClassColors.Length
+        Dim rtnColor As Color = paletteColors(index Mod paletteColors.Length)
+        Dim colorRotationCount As Integer = index \ paletteColors.Length
         If colorRotationCount > 0 Then
             rtnColor = Color.FromArgb(System.Math.Min(rtnColor.R + colorRotationCount, 255),
                                       System.Math.Min(rtnColor.G + colorRotationCount, 255),

@@ -308,8 +308,8 @@ Partial Friend Class CompanySettingsView
     Private Function HasSetupCompanyInfo() As Boolean
         Try
             ' Company info counts as set up once the name box has at least one character.
-            Dim compenv As Boolean = CompanyNameEditor1.Text.Length > 0
-            If compenv Then
+            Dim hasName As Boolean = CompanyNameEditor1.Text.Length > 0
+            If hasName Then
                 Return True
             Else
                 Return False

@@ -129,12 +129,12 @@ Friend NotInheritable Class CountryListPane
             Dim objCountry As Database.CountryFacade = New Database.CountryFacade
 
             Dim ii As Integer
-            Dim ewRow As DataGridViewRow = Nothing
+            Dim row As DataGridViewRow = Nothing
 
             For ii = 0 To Me.CountryGrid.SelectedRows.Count - 1
 
                 Try
-                    ewRow = Me.CountryGrid.SelectedRows.Item(ii)
+                    row = Me.CountryGrid.SelectedRows.Item(ii)
                     ' Each row's Tag must hold a CountryRow. A failing row is skipped, and the
                     ' loop goes on with the rest.
                     Dim dtRow As Schema.CountryRow = CType(Me.CountryGrid.SelectedRows.Item(ii).Tag, Schema.CountryRow)
