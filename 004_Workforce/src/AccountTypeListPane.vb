@@ -30,16 +30,16 @@ Partial Friend NotInheritable Class AccountTypeListPane
     End Sub
 
     Public Overrides Sub Databind(ByVal item As Object)
-        Sort()
+        ReloadList()
     End Sub
 
-    Private Sub Sort()
+    Private Sub ReloadList()
         RefreshList()
     End Sub
 
     Public Overrides Sub Reload(ByVal filter As String)
         mFilter = filter
-        Sort()
+        ReloadList()
     End Sub
 
     Public Overrides Sub Check()

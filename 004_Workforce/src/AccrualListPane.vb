@@ -114,7 +114,7 @@ Partial Friend NotInheritable Class AccrualListPane
     Private Sub AttachHandlers()
         AddHandler AccrualList.SelectionChanged, AddressOf AccrualList_SelectionChanged
         AddHandler AccrualList.DoubleClick, AddressOf cmiOpen_Click
-        AddHandler cmiNew.Click, AddressOf Irefresh
+        AddHandler cmiNew.Click, AddressOf cmiNew_Click
         AddHandler cmiDelete.Click, AddressOf cmiDelete_Click
         AddHandler cmiSelectAll.Click, AddressOf cmiSelectAll_Click
         AddHandler cmiPrint.Click, AddressOf cmiPrint_Click
@@ -124,7 +124,7 @@ Partial Friend NotInheritable Class AccrualListPane
     Private Sub AccrualList_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Irefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmiNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         CreateNew()
     End Sub
 

@@ -52,17 +52,17 @@ Friend NotInheritable Class AnnualListPane
             Me.CurrentFilter = Database.Columns.Annual.EmployeeID & " = " & Me.CurrentEmployee.EmployeeID.ToString
         End If
 
-        ItemizeView()
+        ApplyFilter()
     End Sub
 
-    Private Sub ItemizeView()
+    Private Sub ApplyFilter()
         If Me.CurrentFilter.Length > 0 Then Me.CurrentFilter = "1=1 AND " & Me.CurrentFilter
         RefreshList()
     End Sub
 
     Public Overrides Sub Reload(ByVal filter As String)
         Me.CurrentFilter = filter
-        ItemizeView()
+        ApplyFilter()
     End Sub
 
     Public Overrides Sub [Check]()

@@ -46,10 +46,10 @@ Friend NotInheritable Class CategoryListPane
             m_CategoryType = CType(entity, Common.Business.CategoryType)
             m_CategoryWhere = Database.Columns.Category.CategoryTypeID & Database.Parameters.Equal & m_CategoryType.CategoryTypeID.ToString
         End If
-        Me.RefreshTreeSelect()
+        Me.ReloadList()
     End Sub
 
-    Private Sub RefreshTreeSelect()
+    Private Sub ReloadList()
         ' The DAO adds the WHERE keyword, so conditions passed to Reload or built in Databind must
         ' not include it.
         Me.RefreshList()
@@ -60,7 +60,7 @@ Friend NotInheritable Class CategoryListPane
     ''' </summary>
     Public Overrides Sub Reload(ByVal where As String)
         m_CategoryWhere = where
-        Me.RefreshTreeSelect()
+        Me.ReloadList()
     End Sub
 
     Public Overrides Sub Check()

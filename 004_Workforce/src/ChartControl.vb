@@ -267,18 +267,18 @@ Partial Friend NotInheritable Class ChartControl
         ' Bars and category names are skipped when the control is 110 px wide or less or a row is
         ' 1 px high or less. The title is still drawn.
         If Width > 110 AndAlso YVolumeRectHeight > 1 Then
-            GraphCataRegions(e.Graphics)
-            GraphOdds(e.Graphics)
+            GraphCategoryNames(e.Graphics)
+            GraphBars(e.Graphics)
         End If
 
-        GraphEvent(e.Graphics)
+        GraphTitle(e.Graphics)
     End Sub
 
     ''' <summary>
     ''' Graphs the category names.
     ''' </summary>
     ''' <param name="g">The Graphics object to paint on.</param>
-    Private Sub GraphCataRegions(ByVal g As Graphics)
+    Private Sub GraphCategoryNames(ByVal g As Graphics)
         Try
 
             ' With no data only the title is painted.
@@ -306,7 +306,7 @@ Partial Friend NotInheritable Class ChartControl
     ''' Graphs the title text.
     ''' </summary>
     ''' <param name="g">The <see cref="T:System.Drawing.Graphics"/> object.</param>
-    Private Sub GraphEvent(ByVal g As Graphics)
+    Private Sub GraphTitle(ByVal g As Graphics)
         If (Text Is Nothing) Then
             Return
         End If
@@ -324,7 +324,7 @@ Partial Friend NotInheritable Class ChartControl
     ''' Graphs the grid, the scale and the bars.
     ''' </summary>
     ''' <param name="g">The Graphics object to paint on.</param>
-    Private Sub GraphOdds(ByVal g As Graphics)
+    Private Sub GraphBars(ByVal g As Graphics)
         Try
             If (mChartData Is Nothing) Then
 

@@ -59,10 +59,10 @@ Friend NotInheritable Class CityListPane
     End Sub
 
     Public Overrides Sub Databind(ByVal obj As Object)
-        RealignView()
+        ReloadList()
     End Sub
 
-    Private Sub RealignView()
+    Private Sub ReloadList()
 
         Me.LoadData()
 
@@ -73,7 +73,7 @@ Friend NotInheritable Class CityListPane
     ''' </summary>
     Public Overrides Sub Reload(ByVal where As String)
         Me.WhereClause = where
-        Me.RealignView()
+        Me.ReloadList()
     End Sub
 
     Public Overrides Sub Check()

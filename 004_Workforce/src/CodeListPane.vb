@@ -37,10 +37,10 @@ Friend NotInheritable Class CodeListPane
     End Sub
 
     Public Overloads Overrides Sub Databind(ByVal data As Object)
-        DataGridView()
+        ReloadList()
     End Sub
 
-    Private Sub DataGridView()
+    Private Sub ReloadList()
         RefreshGrid()
     End Sub
 
@@ -48,7 +48,7 @@ Friend NotInheritable Class CodeListPane
         ' Prepends the base filter, so a Reload condition must start with a connector, e.g. " AND
         ' Active=1" gives "CodeID > -1 AND Active=1".
         m_Where = "CodeID > -1" & Where
-        DataGridView()
+        ReloadList()
     End Sub
 
     Public Overloads Overrides Sub Check()

@@ -24,13 +24,13 @@ Friend NotInheritable Class CountryListPane
 
         Cursor = Cursors.WaitCursor
         ' BeginInvoke queues the load on the message loop, so it runs after this method returns
-        ' and RefreshText resets the cursor after the load.
-        BeginInvoke(New RefreshCallback(AddressOf RefreshText))
-        mtLoadControlsDataBinding()
+        ' and RefreshList resets the cursor after the load.
+        BeginInvoke(New RefreshCallback(AddressOf RefreshList))
+        AttachHandlers()
 
     End Sub
 
-    Private Sub RefreshText()
+    Private Sub RefreshList()
 
         Refresh()
         Cursor = Cursors.Default
@@ -44,7 +44,7 @@ Friend NotInheritable Class CountryListPane
     Private Sub LoadList()
 
         ' Refresh sends Criteria as it stands; the facade writes the WHERE itself.
-        RefreshText()
+        RefreshList()
 
     End Sub
 
@@ -95,7 +95,7 @@ Friend NotInheritable Class CountryListPane
     ''' <summary>
     ''' Each call attaches every handler again, so this must run only once per pane.
     ''' </summary>
-    Private Sub mtLoadControlsDataBinding()
+    Private Sub AttachHandlers()
 
         AddHandler CountryGrid.SelectionChanged, AddressOf CountryListGrid_SelectionChanged
         AddHandler Me.CountryGrid.DoubleClick, AddressOf CountryList_DoubleClick

@@ -27,20 +27,20 @@ Partial Friend Class CountyDetailView
 
    Public Overrides Sub InitializeView()
       ' Both arguments can be Nothing because the handler reads only County.
-      LinkCountyValidation(Nothing, Nothing)
+      BindCounty(Nothing, Nothing)
    End Sub
 
    Private Sub LinkEvents()
-      AddHandler CountyChanged, AddressOf LinkCountyValidation
+      AddHandler CountyChanged, AddressOf BindCounty
       ' Runs on validation, copying the editor text into County.
-      AddHandler CountyValidating, AddressOf CompaniesViewer
+      AddHandler CountyValidating, AddressOf ValidateCounty
       '' Connect event between pane and editor.
       AddHandler navGeneral.Click, AddressOf ChangeToGeneral
       AddHandler navCompany.Click, AddressOf ChangeToCompany
       AddHandler Me.Resize, AddressOf ViewResized
    End Sub
 
-   Private Sub LinkCountyValidation(ByVal sender As Object, ByVal e As Common.CountyEventArgs)
+   Private Sub BindCounty(ByVal sender As Object, ByVal e As Common.CountyEventArgs)
       If DesignMode Then
          Exit Sub
       End If
@@ -60,7 +60,7 @@ Partial Friend Class CountyDetailView
       CompanyListPane1.Reload("CountyID=" & County.CountyID.ToString)
    End Sub
 
-   Private Sub CompaniesViewer(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+   Private Sub ValidateCounty(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
       Try
          '' Update entity object with values from controls.
          County.Name = CountyNameEditor1.Text

@@ -44,11 +44,11 @@ Partial Friend NotInheritable Class CountyListPane
 
     Public Overloads Overrides Sub Databind(ByVal objData As Object)
 
-        updateSorting()
+        ApplyFilter()
 
     End Sub
 
-    Private Sub updateSorting()
+    Private Sub ApplyFilter()
 
         ' The prefix means an explicit clause always follows an always-true term. For example,
         ' Reload("X") gives "1 = 1 AND X".
@@ -62,7 +62,7 @@ Partial Friend NotInheritable Class CountyListPane
     Overrides Sub Reload(ByVal WhereClause As String)
 
         mstrWhereClause = WhereClause
-        updateSorting()
+        ApplyFilter()
 
     End Sub
 

@@ -105,7 +105,7 @@ Friend NotInheritable Class AutoRepeatingOperation
         End Set
     End Property
 
-    Private Sub mouse_down(ByVal sender As Object, ByVal args As EventArgs) Handles timer.Tick
+    Private Sub timer_Tick(ByVal sender As Object, ByVal args As EventArgs) Handles timer.Tick
         ' DoOp clears myArgs, so each staged press causes at most one timer call.
         If myArgs Is Nothing Then
             ' Nothing staged; stop polling once the button is up.
