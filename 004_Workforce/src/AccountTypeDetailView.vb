@@ -40,8 +40,8 @@ Friend NotInheritable Class AccountTypeDetailView
     AddHandler AccountTypeValidating, AddressOf Saving
 
     'General 
-    AddHandler navGeneral.Click, AddressOf ChangePanel1
-    AddHandler navAccount.Click, AddressOf ChangePanel2
+    AddHandler navGeneral.Click, AddressOf navGeneral_Click
+    AddHandler navAccount.Click, AddressOf navAccount_Click
 
     'Resize tabs control.
     AddHandler Me.Resize, AddressOf myresize
@@ -81,7 +81,7 @@ Friend NotInheritable Class AccountTypeDetailView
 #End Region
 
 #Region " Navigations "
-  Private Sub ChangePanel1(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub navGeneral_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     ' Keeps exactly one navigation button checked, matching the shown panel.
     navGeneral.Checked = True
     navAccount.Checked = False
@@ -89,7 +89,7 @@ Friend NotInheritable Class AccountTypeDetailView
   End Sub
 
 
-  Private Sub ChangePanel2(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub navAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     navAccount.Checked = True
     navGeneral.Checked = False
     PanelManager1.SelectedPanel = pnlAccount

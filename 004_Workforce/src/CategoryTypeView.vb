@@ -39,8 +39,8 @@ Friend NotInheritable Class CategoryTypeView
 
         AddHandler Me.CategoryTypeChanged, AddressOf View_CategoryTypeChanged
         AddHandler Me.CategoryTypeValidating, AddressOf View_CategoryTypeValidating
-        AddHandler navGeneral.Click, AddressOf Navigate
-        AddHandler navCategory.Click, AddressOf Navigate1
+        AddHandler navGeneral.Click, AddressOf navGeneral_Click
+        AddHandler navCategory.Click, AddressOf navCategory_Click
         AddHandler Me.Resize, AddressOf Resize_Panel
 
     End Sub
@@ -76,7 +76,7 @@ Friend NotInheritable Class CategoryTypeView
         End Try
 
     End Sub
-    Private Sub Navigate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navGeneral_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Me.navGeneral.Checked = True
         Me.navCategory.Checked = False
@@ -84,7 +84,7 @@ Friend NotInheritable Class CategoryTypeView
 
 
     End Sub
-    Private Sub Navigate1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Me.navCategory.Checked = True
         Me.navGeneral.Checked = False

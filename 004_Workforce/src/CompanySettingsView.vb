@@ -95,11 +95,11 @@ Partial Friend Class CompanySettingsView
     Private Sub InitializeEventHandlers()
         AddHandler Me.CompanyChanged, AddressOf Me_CompanyChanged
         AddHandler Me.CompanyValidating, AddressOf Me_CompanyValidating
-        AddHandler navGeneral.Click, AddressOf Me_NavigationSelectionChanged
-        AddHandler navLocation.Click, AddressOf Me_NavigationSelectionChanged_1
-        AddHandler navAddress.Click, AddressOf Me_NavigationSelectionChanged_2
-        AddHandler navOptions.Click, AddressOf Me_NavigationSelectionChanged_3
-        AddHandler navFiles.Click, AddressOf Me_NavigationSelectionChanged_4
+        AddHandler navGeneral.Click, AddressOf navGeneral_Click
+        AddHandler navLocation.Click, AddressOf navLocation_Click
+        AddHandler navAddress.Click, AddressOf navAddress_Click
+        AddHandler navOptions.Click, AddressOf navOptions_Click
+        AddHandler navFiles.Click, AddressOf navFiles_Click
         AddHandler Me.Resize, AddressOf Me_Resize
     End Sub
 
@@ -239,7 +239,7 @@ Partial Friend Class CompanySettingsView
     ''' Each navigation handler checks its own button and clears the other four. Adding a page means
     ''' updating all five handlers.
     ''' </summary>
-    Private Sub Me_NavigationSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navGeneral_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navGeneral.Checked = True
         Me.navLocation.Checked = False
         Me.navAddress.Checked = False
@@ -248,7 +248,7 @@ Partial Friend Class CompanySettingsView
         Me.PanelManager1.SelectedPanel = Me.pnlGeneral
     End Sub
 
-    Private Sub Me_NavigationSelectionChanged_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navLocation.Checked = True
         Me.navGeneral.Checked = False
         Me.navAddress.Checked = False
@@ -257,7 +257,7 @@ Partial Friend Class CompanySettingsView
         Me.PanelManager1.SelectedPanel = Me.pnlLocation
     End Sub
 
-    Private Sub Me_NavigationSelectionChanged_2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navAddress_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navLocation.Checked = False
         Me.navGeneral.Checked = False
         Me.navAddress.Checked = True
@@ -266,7 +266,7 @@ Partial Friend Class CompanySettingsView
         Me.PanelManager1.SelectedPanel = Me.pnlAddress
     End Sub
 
-    Private Sub Me_NavigationSelectionChanged_3(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navLocation.Checked = False
         Me.navGeneral.Checked = False
         Me.navAddress.Checked = False
@@ -275,7 +275,7 @@ Partial Friend Class CompanySettingsView
         Me.PanelManager1.SelectedPanel = Me.pnlOptions
     End Sub
 
-    Private Sub Me_NavigationSelectionChanged_4(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub navFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Me.navLocation.Checked = False
         Me.navGeneral.Checked = False
         Me.navAddress.Checked = False
