@@ -124,9 +124,9 @@ Friend NotInheritable Class AnnualDetailView
 
     Public Overrides Sub Export()
         Try
-            Dim wordprocess As New ReportDocument
-            wordprocess.SetSource(Annual.ToString)
-            wordprocess.Normalize()
+            Dim report As New ReportDocument
+            report.SetSource(Annual.ToString)
+            report.Normalize()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -134,9 +134,9 @@ Friend NotInheritable Class AnnualDetailView
 
     Public Overrides Sub Print()
         Try
-            Dim wordprocess As New ReportDocument
-            wordprocess.SetSource(Annual.ToString)
-            wordprocess.PrintReport()
+            Dim report As New ReportDocument
+            report.SetSource(Annual.ToString)
+            report.PrintReport()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -69,7 +69,7 @@ Friend NotInheritable Class CountryListPane
 
         Try
             Dim dtCountry As Schema.CountryTable
-            Dim oCountry As Database.CountryFacade = New Database.CountryFacade
+            Dim facade As Database.CountryFacade = New Database.CountryFacade
 
             ' "1=1" gives the ORDER BY a condition to follow when there is no criteria, e.g. "1=1
             ' Order By " plus the name column.
@@ -81,7 +81,7 @@ Friend NotInheritable Class CountryListPane
 
             tmpCriteria = tmpCriteria & " Order By " & Database.Columns.Country.Name
 
-            dtCountry = oCountry.GetCountryTableWhere(tmpCriteria)
+            dtCountry = facade.GetCountryTableWhere(tmpCriteria)
 
             Me.CountryGrid.DataBind(dtCountry)
 
@@ -126,7 +126,7 @@ Friend NotInheritable Class CountryListPane
                 Exit Sub
             End If
 
-            Dim objCountry As Database.CountryFacade = New Database.CountryFacade
+            Dim facade As Database.CountryFacade = New Database.CountryFacade
 
             Dim ii As Integer
             Dim row As DataGridViewRow = Nothing
@@ -138,7 +138,7 @@ Friend NotInheritable Class CountryListPane
                     ' Each row's Tag must hold a CountryRow. A failing row is skipped, and the
                     ' loop goes on with the rest.
                     Dim dtRow As Schema.CountryRow = CType(Me.CountryGrid.SelectedRows.Item(ii).Tag, Schema.CountryRow)
-                    objCountry.DeleteCountry(dtRow.CountryID)
+                    facade.DeleteCountry(dtRow.CountryID)
 
                 Catch ex As Exception
 

@@ -87,18 +87,18 @@ Partial Friend Class CountyDetailView
 
    Public Overrides Sub Export()
       Try
-         Dim Templator As New ReportDocument()
-         Templator.SetSource(County.ToString)
-         Templator.Normalize()
+         Dim report As New ReportDocument()
+         report.SetSource(County.ToString)
+         report.Normalize()
       Catch
       End Try
    End Sub
 
    Public Overrides Sub Print()
       Try
-         Dim Templator As New ReportDocument()
-         Templator.SetSource(County.ToString)
-         Templator.PrintReport()
+         Dim report As New ReportDocument()
+         report.SetSource(County.ToString)
+         report.PrintReport()
       Catch ex As Exception
          MessageBox.Show(ex.Message)
       End Try
