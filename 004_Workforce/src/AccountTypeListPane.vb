@@ -21,7 +21,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
     Public Sub LoadData()
         Me.Cursor = Cursors.WaitCursor
         Me.BeginInvoke(New RefreshCallback(AddressOf Me.RefreshList))
-        Me.DoOthersListeners()
+        Me.AttachHandlers()
     End Sub
 
     Private Sub RefreshList()
@@ -69,7 +69,7 @@ Partial Friend NotInheritable Class AccountTypeListPane
 
     End Sub
 
-    Private Sub DoOthersListeners()
+    Private Sub AttachHandlers()
         AddHandler Me.AccountTypeGrid.SelectionChanged, AddressOf Me.AccountTypeGrid_SelectionChanged
         AddHandler Me.AccountTypeGrid.DoubleClick, AddressOf Me.AccountTypeGrid_DoubleClick
         AddHandler Me.NewItem.Click, AddressOf NewItem_Click

@@ -32,11 +32,11 @@ Partial Friend NotInheritable Class ApplicationListPane
         Me.Cursor = Cursors.WaitCursor
         ' This queues Refresh on the message loop, so it runs after this method and the Load
         ' handler have returned.
-        Me.BeginInvoke(New RefreshCallback(AddressOf _Invoke))
+        Me.BeginInvoke(New RefreshCallback(AddressOf RefreshList))
         Me.HookupEvents()
     End Sub
 
-    Private Sub _Invoke()
+    Private Sub RefreshList()
         Me.Refresh()
         Me.Cursor = Cursors.Default
     End Sub
@@ -77,7 +77,7 @@ Partial Friend NotInheritable Class ApplicationListPane
     ''' </summary>
     Private Overloads Sub Reload()
         If Me.strwhere.Length > 0 Then Me.strwhere = "1=1 AND " & Me.strwhere
-        Me._Invoke()
+        Me.RefreshList()
     End Sub
 
     ''' <summary>

@@ -107,7 +107,7 @@ Partial Friend NotInheritable Class CountyListPane
         AddHandler cmiNew.Click, AddressOf Me.OnNew
         AddHandler cmiDelete.Click, AddressOf Me.OnDelete
         AddHandler cmiSelectAll.Click, AddressOf Me.cmiSelectAll_Click
-        AddHandler cmiPrint.Click, AddressOf Me.OnPrintPreview
+        AddHandler cmiPrint.Click, AddressOf Me.cmiPrint_Click
         ' The Open menu item uses the same path as a double-click.
         AddHandler cmiOpen.Click, AddressOf Me.OnDoubleClick
 
@@ -172,7 +172,7 @@ Partial Friend NotInheritable Class CountyListPane
 
     End Sub
 
-    Private Sub OnPrintPreview(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmiPrint_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         Try
 
