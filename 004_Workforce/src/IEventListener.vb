@@ -1,5 +1,5 @@
 ''' <summary>
-''' Base of the start-up tasks (ApplicationClass.vb) and of the commands run as one (cmdLogin). The
+''' Base of the start-up tasks (StartupTasks.vb) and of the commands run as one (cmdLogin). The
 ''' launcher calls Init; each task does its work in Execute.
 ''' </summary>
 Friend Class IEventListener
