@@ -1,5 +1,5 @@
 ''' <summary>
-''' Menu panel that performs no navigation itself. Each button or menu item raises MasterForm with a
+''' Menu panel that performs no navigation itself. Each button or menu item raises SelectionChanged with a
 ''' TableName, and the subscriber decides what to open.
 ''' </summary>
 Friend NotInheritable Class MaintenanceMenu
@@ -11,7 +11,7 @@ Friend NotInheritable Class MaintenanceMenu
     ''' <summary>
     ''' With no subscriber attached, the view buttons do nothing.
     ''' </summary>
-    Friend Event MasterForm As SelectionChangedHandler
+    Friend Event SelectionChanged As SelectionChangedHandler
 
 #End Region
 
@@ -28,87 +28,87 @@ Friend NotInheritable Class MaintenanceMenu
 #Region " Button Handlers "
 
     Private Sub OnViewLogs(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeLogButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Logs))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Logs))
     End Sub
 
     Private Sub OnViewAnnuals(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnnualsButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Annuals))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Annuals))
     End Sub
 
     Private Sub OnViewUsers(ByVal sender As Object, ByVal e As System.EventArgs) Handles UsersButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Users))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Users))
     End Sub
 
     Private Sub OnViewDocuments(ByVal sender As Object, ByVal e As System.EventArgs) Handles DocumentsButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Documents))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Documents))
     End Sub
 
     Private Sub OnViewLogins(ByVal sender As Object, ByVal e As System.EventArgs) Handles LoginsButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Logins))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Logins))
     End Sub
 
     Private Sub OnViewLocations(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocationsButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Locations))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Locations))
     End Sub
 
     Private Sub OnViewCountries(ByVal sender As Object, ByVal e As System.EventArgs) Handles CountriesButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Countries))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Countries))
     End Sub
 
     Private Sub OnViewCities(ByVal sender As Object, ByVal e As System.EventArgs) Handles CitiesButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Cities))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Cities))
     End Sub
 
     Private Sub OnViewCounties(ByVal sender As Object, ByVal e As System.EventArgs) Handles CountiesButton.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Counties))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Counties))
     End Sub
 
     Private Sub OnViewAccounts(ByVal sender As Object, ByVal e As System.EventArgs)
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Accounts))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Accounts))
     End Sub
 
     Private Sub OnViewAccountTypes(ByVal sender As Object, ByVal e As System.EventArgs)
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.AccountTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.AccountTypes))
     End Sub
 
     Private Sub OnViewCategories(ByVal sender As Object, ByVal e As System.EventArgs) Handles CategoryItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Categories))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Categories))
     End Sub
 
     Private Sub OnViewCategoryTypes(ByVal sender As Object, ByVal e As System.EventArgs)
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.CategoryTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.CategoryTypes))
     End Sub
 
     Private Sub OnViewDocumentTypes(ByVal sender As Object, ByVal e As System.EventArgs) Handles DocumentTypesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.DocumentTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.DocumentTypes))
     End Sub
 
     Private Sub OnViewGenderTypes(ByVal sender As Object, ByVal e As System.EventArgs) Handles GenderTypesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.GenderTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.GenderTypes))
     End Sub
 
     Private Sub OnViewMobilityTypes(ByVal sender As Object, ByVal e As System.EventArgs) Handles MobilityTypesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.MobilityTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.MobilityTypes))
     End Sub
 
     Private Sub OnViewReviews(ByVal sender As Object, ByVal e As System.EventArgs)
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Reviews))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Reviews))
     End Sub
 
     Private Sub OnViewReviewTypes(ByVal sender As Object, ByVal e As System.EventArgs) Handles TypesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.ReviewTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.ReviewTypes))
     End Sub
 
     Private Sub OnViewStatusTypes(ByVal sender As Object, ByVal e As System.EventArgs)
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.StatusTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.StatusTypes))
     End Sub
 
     Private Sub OnViewVeteranTypes(ByVal sender As Object, ByVal e As System.EventArgs) Handles VeteranTypesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.VeteranTypes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.VeteranTypes))
     End Sub
 
     Private Sub OnViewReferences(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReferencesItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.References))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.References))
     End Sub
 
     Private Sub OnResetAccruals(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetAccrualsItem.Click
@@ -185,14 +185,14 @@ Friend NotInheritable Class MaintenanceMenu
     ''' The Ethnic Types item raises Codes, not a separate ethnic table.
     ''' </summary>
     Private Sub OnCodes(ByVal sender As Object, ByVal e As System.EventArgs) Handles EthnicItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Codes))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Codes))
     End Sub
 
     ''' <summary>
     ''' The Labor Types item raises Laborers.
     ''' </summary>
     Private Sub OnViewLaborers(ByVal sender As Object, ByVal e As System.EventArgs) Handles LaborItem.Click
-        RaiseEvent MasterForm(Me, New Framework.Gui.ChangeEventArgs(TableName.Laborers))
+        RaiseEvent SelectionChanged(Me, New Framework.Gui.ChangeEventArgs(TableName.Laborers))
     End Sub
 
 #End Region

@@ -135,7 +135,7 @@ Friend NotInheritable Class ViewHost : Inherits UserControl
           Case TableName.Lists
             ' Menu-type screens send their selections back through OnChangeRaised, so a choice
             ' there opens a new view here.
-            s &= "List Builder" : ctrl = New MaintenanceMenu : AddHandler CType(ctrl, MaintenanceMenu).MasterForm, New MaintenanceMenu.SelectionChangedHandler(AddressOf OnChangeRaised)
+            s &= "List Builder" : ctrl = New MaintenanceMenu : AddHandler CType(ctrl, MaintenanceMenu).SelectionChanged, New MaintenanceMenu.SelectionChangedHandler(AddressOf OnChangeRaised)
             addToFront = False
           Case TableName.Graphs
             s &= "Statistics" : ctrl = New ChartHostForm
