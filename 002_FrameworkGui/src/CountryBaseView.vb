@@ -26,8 +26,7 @@ Public Class CountryBaseView
   Private m_District As Business.District = Nothing
   Private m_Location As Business.Location = Nothing
   ''' <summary>
-  ''' Only the Validate methods set this, and they only set it to True; nothing here resets it to
-  ''' False.
+  ''' The Validate methods set this to False, then to True only when no handler cancels.
   ''' </summary>
   Private m_IsValid As Boolean
   Private m_Errors As String

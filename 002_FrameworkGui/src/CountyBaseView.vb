@@ -21,7 +21,7 @@ Public Class CountyBaseView
   Private m_County As Business.County = Nothing
   Private m_Company As Business.Company = Nothing
   ''' <summary>
-  ''' Only the Validate methods set this, and they only set it to True.
+  ''' The Validate methods set this to False, then to True only when no handler cancels.
   ''' </summary>
   Private m_IsValid As Boolean
   Private m_Errors As String

@@ -20,7 +20,7 @@ Public Class DayBaseView
   ''' </summary>
   Private m_Day As Business.Day = Nothing
   ''' <summary>
-  ''' Only ValidateDay sets this, and only to True.
+  ''' ValidateDay sets this to False, then to True only when no handler cancels.
   ''' </summary>
   Private m_IsValid As Boolean
   Private m_Errors As String

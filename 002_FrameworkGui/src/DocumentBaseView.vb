@@ -249,7 +249,7 @@ Public Class DocumentBaseView
     Private Sub SaveDocument()
         If m_Document Is Nothing Then Exit Sub
 
-        ' Only an uncanceled validation sets m_IsValid to True. Canceling leaves it as it was.
+        ' Validation sets m_IsValid to False, then to True only when no handler cancels.
         ValidateDocument()
 
         If m_IsValid = False Then

@@ -247,7 +247,7 @@ Public Class DocumentTypeBaseView
     Private Sub SaveDocumentType()
         If m_DocumentType Is Nothing Then Exit Sub
 
-        ' Only an uncanceled validation sets m_IsValid to True. Canceling leaves it as it was.
+        ' Validation sets m_IsValid to False, then to True only when no handler cancels.
         ValidateDocumentType()
 
         If m_IsValid = False Then

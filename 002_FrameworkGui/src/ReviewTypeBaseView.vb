@@ -260,7 +260,7 @@ Public Class ReviewTypeBaseView
 
     ''' <summary>
     ''' Handlers reject by setting Cancel and may describe the problem in Errors, which is
-    ''' appended to the save error message. Cancelling leaves IsValid as it was. Only an
+    ''' appended to the save error message. Each pass sets IsValid to False first. Only an
     ''' uncancelled pass sets it to True.
     ''' </summary>
     Private Sub ValidateReviewType()
