@@ -357,9 +357,9 @@ Public Class EmployeeReport
         col10.Width = 125
         m_Table.Columns.Add(col10)
         
-        ' Status
+        ' W4 Status
         col1 = New Column
-        col1.Name = "Status"
+        col1.Name = "W4 Status"
         col1.Index = 45
         col1.Width = 125
         m_Table.Columns.Add(col1)

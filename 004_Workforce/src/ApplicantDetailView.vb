@@ -423,11 +423,11 @@ Partial Friend NotInheritable Class ApplicantDetailView
 			Employee.StatusID = 25
 			Employee.ZipCode = Applicant.Zip
 
-			' Any failure in building or inserting the employee is swallowed, so the user gets no
-			' message.
+			' A failure in building or inserting the employee is shown to the user.
 			employeeFacade.InsertEmployee(Employee)
 
 		Catch ex As Exception
+			MessageBox.Show(ex.Message)
 
 		End Try
 

@@ -465,8 +465,7 @@ Friend NotInheritable Class MainForm2
         Dim oEmployeeFacade As EmployeeFacade
         Dim sMiddleName, sName As String
         ' Copies the selected applicant into a new employee record and inserts it. Any failure,
-        ' including a failed insert, is swallowed here, so the caller's message box only ever
-        ' reports a missing selection.
+        ' including a failed insert, is passed on to the caller's message box.
         Try
             oEmployee = New Employee
             iCount = 0
@@ -520,6 +519,7 @@ Friend NotInheritable Class MainForm2
             End With
             oEmployeeFacade.InsertEmployee(oEmployee)
         Catch ex As System.Exception
+            Throw
         End Try
     End Sub
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Calls a handler on mouse down, then again from a 20 ms timer once MaxDelay has passed since the
-''' last staged press.
+''' Calls a handler on mouse down, then again from a 20 ms timer, while the button stays down, once
+''' MaxDelay has passed since the last staged press.
 ''' </summary>
 Friend NotInheritable Class AutoRepeatingOperation
 
@@ -106,12 +106,13 @@ Friend NotInheritable Class AutoRepeatingOperation
     End Property
 
     Private Sub timer_Tick(ByVal sender As Object, ByVal args As EventArgs) Handles timer.Tick
-        ' DoOp clears myArgs, so each staged press causes at most one timer call.
+        ' Polling stops once the button is up, so a released button is not repeated.
+        If 0 = GetAsyncKeyState(myMouseButton) Then
+            timer.Enabled = False
+            Return
+        End If
         If myArgs Is Nothing Then
-            ' Nothing staged; stop polling once the button is up.
-            If 0 = GetAsyncKeyState(myMouseButton) Then
-                timer.Enabled = False
-            End If
+            ' Nothing staged.
             Return
         End If
         ' Check to see if the interval is elapsed.
@@ -126,14 +127,11 @@ Friend NotInheritable Class AutoRepeatingOperation
     Private Sub DoOp()
         ' Exceptions from the handler are discarded, and the timer keeps running.
         Try
-            ' Values are copied before clearing, so a press during the handler stages fresh
-            ' arguments.
+            ' The staged press is kept, so the timer repeats it while the button stays down. A
+            ' press during the handler stages fresh arguments.
             Dim params() As Object = New Object(1) {}
             params(0) = myObject
             params(1) = myArgs
-
-            myArgs = Nothing
-            myObject = Nothing
 
             ' Call the operation, and don't generate any stack trace interference.
             myHandler.DynamicInvoke(params)

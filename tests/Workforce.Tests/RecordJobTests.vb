@@ -294,6 +294,15 @@ Public Class RecordJobTests
         Dim hired As Employee = New Database.EmployeeFacade().GetAllEmployees().Single()
         Assert.Equal("Lee", hired.LastName)
         Assert.Equal("ann@example.org", hired.Email1)
+
+        ' With the data file out of reach, converting says why.
+        Dim reachable As String = Database.AccessDb.ConnectionString
+        Driving(Of ApplicantForm)(Sub(form)
+                                      Database.AccessDb.ConnectionString = reachable.Replace("dbResource.mdb", "missing/dbResource.mdb")
+                                      Dim shown As Integer = GuiTests.Answering(DialogResult.OK, Sub() Invoke(form.ApplicantView.ConvertLink, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(form.ApplicantView.ConvertLink.Links(0))))
+                                      Database.AccessDb.ConnectionString = reachable
+                                      Assert.NotEqual(0, shown)
+                                  End Sub, AddressOf pane.Open)
     End Sub
 
     <Fact>
