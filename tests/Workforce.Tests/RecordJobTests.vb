@@ -296,13 +296,9 @@ Public Class RecordJobTests
         Assert.Equal("ann@example.org", hired.Email1)
 
         ' With the data file out of reach, converting says why.
-        Dim reachable As String = Database.AccessDb.ConnectionString
-        Driving(Of ApplicantForm)(Sub(form)
-                                      Database.AccessDb.ConnectionString = reachable.Replace("dbResource.mdb", "missing/dbResource.mdb")
-                                      Dim shown As Integer = GuiTests.Answering(DialogResult.OK, Sub() Invoke(form.ApplicantView.ConvertLink, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(form.ApplicantView.ConvertLink.Links(0))))
-                                      Database.AccessDb.ConnectionString = reachable
-                                      Assert.NotEqual(0, shown)
-                                  End Sub, AddressOf pane.Open)
+        Driving(Of ApplicantForm)(Sub(form) Assert.NotEqual(0, TestDatabase.AnsweredWithTheDataOutOfReach(
+                                      Sub() Invoke(form.ApplicantView.ConvertLink, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(form.ApplicantView.ConvertLink.Links(0))))),
+                                  AddressOf pane.Open)
     End Sub
 
     <Fact>

@@ -18,4 +18,18 @@ Public Module TestDatabase
         Return dataFile
     End Function
 
+    ''' <summary>
+    ''' Runs the action, answering its dialogs, with the data file out of reach (in a folder that
+    ''' does not exist), and then points AccessDb back at it. Returns the number of dialogs shown.
+    ''' </summary>
+    Public Function AnsweredWithTheDataOutOfReach(ByVal action As Action) As Integer
+        Dim reachable As String = Database.AccessDb.ConnectionString
+        Database.AccessDb.ConnectionString = reachable.Replace("dbResource.mdb", "missing/dbResource.mdb")
+        Try
+            Return GuiTests.Answering(DialogResult.OK, action)
+        Finally
+            Database.AccessDb.ConnectionString = reachable
+        End Try
+    End Function
+
 End Module
